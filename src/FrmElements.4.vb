@@ -1,0 +1,413 @@
+Imports System.Math
+Imports PeltaTra.ModelAndAnalysis
+
+Partial Public Class FrmElements
+    Inherits Form
+
+    Private Sub MirrorSelectedElements(ByVal sender As Object, ByVal e As EventArgs)
+        '' Modify Elements
+        ''''''
+        ' If list is empty, get out...
+        Dim SelectedElements() As Object
+        SelectedElements = GetSelectedElements()
+        If GetSelectedElements() Is Nothing Then
+            ' Returning here happens before the model copy and any writes, so an empty selection
+            ' leaves the model untouched.
+            ViewHelpers.ShowStatusMessage(GetStatusLabel(), "Empty selection", ViewHelpers.HighlightLevel.Warning, 4) : Return
+        End If
+        '
+        Dim NumSelectedElements As Integer = SelectedElements.Length
+        Dim i As Integer
+        Dim ElementNumber As Long
+        Dim ElementNumbers() As Long = New Long(NumSelectedElements - 1) {}
+        Dim SortValues() As Double = New Double(NumSelectedElements - 1) {}
+        '
+        ' Copy Model data structure to carry out parent user defined changes
+        Dim CreateStruct As ModelStructure
+        ' The copy is the read source for the permutation below. The write loop overwrites Model
+        ' elements that later iterations still need to read. With selection 3,5 sorted to 5,3,
+        ' element 3 takes element 5's data and element 5 must still get element 3's original data.
+        CreateStruct = ModelAndAnalysis.DeepCopy(Of ModelStructure)(ModelAndAnalysis.Model)
+        '
+        ' Retrieve modified data and load it into the structure
+        '
+        For i = 1 To NumSelectedElements
+            ' Selected items are 1-based element numbers, hence the -1 on every array index.
+            ElementNumber = SelectedElements(i - 1)
+            ElementNumbers(i - 1) = ElementNumber
+            Dim NodeI As Long
+            Dim NodeJ As Long
+            NodeI = ModelAndAnalysis.Model.Element(ElementNumber - 1).NodeI
+            NodeJ = ModelAndAnalysis.Model.Element(ElementNumber - 1).NodeJ
+
+            '' Dimensions of Element
+            ''''''''''''''''''''''''''
+            Dim XMaxI, YMaxI As Double
+            XMaxI = ModelAndAnalysis.Model.Node(NodeI - 1).X.GivenValue
+            YMaxI = ModelAndAnalysis.Model.Node(NodeI - 1).Y.GivenValue
+            Dim XMaxJ, YMaxJ As Double
+            XMaxJ = ModelAndAnalysis.Model.Node(NodeJ - 1).X.GivenValue
+            YMaxJ = ModelAndAnalysis.Model.Node(NodeJ - 1).Y.GivenValue
+            '
+            Dim MaxX, MinX, MaxY, MinY As Double
+            Dim MaxNodeNum, MinNodeNum As Long
+            MaxX = Max(XMaxI, XMaxJ)
+            MinX = Min(XMaxI, XMaxJ)
+            MaxY = Max(YMaxI, YMaxJ)
+            MinY = Min(YMaxI, YMaxJ)
+            MaxNodeNum = Max(NodeI, NodeJ)
+            MinNodeNum = Min(NodeI, NodeJ)
+            Select Case SortByComboBox.Text
+
+                Case "X(i)"
+                    If AscendingOption.Checked Then
+                        ' Ascending uses the smaller end of the bar and descending uses the larger
+                        ' end, so a bar sorts by the extreme nearest the start of the order.
+                        SortValues(i - 1) = MinX
+                    Else
+                        ' Descending order negates the key so one ascending sort serves both
+                        ' directions. For MaxX values 2 and 5 the keys are -2 and -5, which sorts
+                        ' the 5 first.
+                        SortValues(i - 1) = -MaxX
+                    End If
+
+                Case "Y(i)"
+                    If AscendingOption.Checked Then
+                        SortValues(i - 1) = MinY
+                    Else
+                        SortValues(i - 1) = -MaxY
+                    End If
+
+                ' The index sort keys on node numbers, not element numbers. Elements are ranked by
+                ' their lowest or highest end node.
+                Case "Index"
+                    If AscendingOption.Checked Then
+                        SortValues(i - 1) = MinNodeNum
+                    Else
+                        SortValues(i - 1) = -MaxNodeNum
+                    End If
+
+                Case "Node i"
+                    If AscendingOption.Checked Then
+                        SortValues(i - 1) = NodeI
+                    Else
+                        SortValues(i - 1) = -NodeI
+                    End If
+
+                Case TextDecoder.Lookup(-1800225686)
+                    If AscendingOption.Checked Then
+                        SortValues(i - 1) = XMaxI
+                    Else
+                        SortValues(i - 1) = -XMaxI
+                    End If
+
+                Case TextDecoder.Lookup(-1800225676)
+                    If AscendingOption.Checked Then
+                        SortValues(i - 1) = YMaxI
+                    Else
+                        SortValues(i - 1) = -YMaxI
+                    End If
+
+                Case "Node j"
+                    If AscendingOption.Checked Then
+                        SortValues(i - 1) = NodeJ
+                    Else
+                        SortValues(i - 1) = -NodeJ
+                    End If
+
+                Case TextDecoder.Lookup(-1800224840)
+                    If AscendingOption.Checked Then
+                        SortValues(i - 1) = XMaxJ
+                    Else
+                        SortValues(i - 1) = -XMaxJ
+                    End If
+
+                Case TextDecoder.Lookup(-1800224828)
+                    If AscendingOption.Checked Then
+                        SortValues(i - 1) = YMaxJ
+                    Else
+                        SortValues(i - 1) = -YMaxJ
+                    End If
+
+            End Select
+        Next
+
+        '
+        '' Sort load list by increasing order
+        MathUtils.SortWithKeys(SortValues, ElementNumbers)
+        '
+        Dim CurrNodeIndex, NewNodeIndex As Long
+
+        For i = 1 To NumSelectedElements
+            ''
+            ''
+            '' Manual SORT data entries in model data structure based upon selected field and then
+            '' apply this order to all other structure fields
+            ''^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^
+            '' Get current and new index nodes
+            CurrNodeIndex = ElementNumbers(i - 1)
+            ' Data for the i-th sorted element is written into the slot of the i-th selected
+            ' element. The set of element numbers stays the same and only their contents move, so
+            ' the result depends on the order of SelectedElements.
+            NewNodeIndex = SelectedElements(i - 1)
+            '
+            ModelAndAnalysis.Model.Element(NewNodeIndex - 1).NodeI = CreateStruct.Element(CurrNodeIndex - 1).NodeI
+            ModelAndAnalysis.Model.Element(NewNodeIndex - 1).NodeJ = CreateStruct.Element(CurrNodeIndex - 1).NodeJ
+            ModelAndAnalysis.Model.Element(NewNodeIndex - 1).Material = CreateStruct.Element(CurrNodeIndex - 1).Material
+            ModelAndAnalysis.Model.Element(NewNodeIndex - 1).Section = CreateStruct.Element(CurrNodeIndex - 1).Section
+        Next
+        '
+        For i = 1 To NumSelectedElements
+            ''
+            ''
+            '' Manual SORT data entries in model data structure based upon selected field and then
+            '' apply this order to all other structure fields
+            ''^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^
+            '' Get current and new index nodes
+            CurrNodeIndex = ElementNumbers(i - 1)
+            NewNodeIndex = SelectedElements(i - 1)
+            ''
+            ModelAndAnalysis.Model.ElementalLoad(NewNodeIndex - 1).fX.GivenValue = CreateStruct.ElementalLoad(CurrNodeIndex - 1).fX.GivenValue
+            ModelAndAnalysis.Model.ElementalLoad(NewNodeIndex - 1).fY.GivenValue = CreateStruct.ElementalLoad(CurrNodeIndex - 1).fY.GivenValue
+        Next
+        ''^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^
+
+        ''
+        FillList()
+        '
+        ' Keep last one highlighted (current)
+        FormTable.CurrentCell = FormTable.Rows(SelectedElements(NumSelectedElements - 1) - 1).Cells(0)
+        '
+        ' Keep multiple list selections, after list modification
+        For i = 1 To NumSelectedElements
+            Dim RowIndex As Long
+            RowIndex = SelectedElements(i - 1)
+            ' FillList rebuilds the rows, so the same row positions are selected again. They now
+            ' show the reordered data.
+            FormTable.Rows(RowIndex - 1).Selected = True
+        Next
+        '' Repaint Model Area
+        ModelRenderer.PaintToPictureBox(My.Forms.FrmMain.PictureBox1, TrussSession.CurrentInput, TrussSession.Display)
+        '' Draw selected elements
+        DrawSelectedElements()
+        '' Record model change
+        ViewHelpers.RecordModelChange()
+        '' Update navigation buttons
+        UpdateNavigationButtons()
+    End Sub
+
+    Private Sub SelectAllElements(ByVal sender As Object, ByVal e As EventArgs)
+        '' Select all
+        '''''''''''''
+        '
+        FormTable.SelectAll()
+        '' Draw selected elements
+        DrawSelectedElements()
+    End Sub
+
+    Private Sub SetChildControlsEnabled(ByVal sender As Object, ByVal e As EventArgs)
+        ' Both dependent controls follow the check box state.
+        If EnableCheckBox.Checked Then
+            DependentControl1.Enabled = True
+            DependentControl2.Enabled = True
+        Else
+            DependentControl1.Enabled = False
+            DependentControl2.Enabled = False
+        End If
+    End Sub
+
+    Private Sub RefreshDrawing(ByVal sender As Object, ByVal e As MouseEventArgs)
+        ' Draw selected elements
+        DrawSelectedElements()
+    End Sub
+
+    Private Sub CloseIfModelEmpty()
+        '' When is empty, get out...
+        If ModelAndAnalysis.Model.NumSECTIONS = 0 OrElse ModelAndAnalysis.Model.NumMATERIALS = 0 Then
+            My.Forms.FrmMain.SetToolStripItems()
+            ' After Dispose the method returns at once so FillList does not run on the disposed
+            ' form.
+            MyBase.Dispose() '' Close form
+            Return
+        End If
+        ''
+        '' Refill list and update navigation buttons
+        ''''''''''''''''''''''''''''''''''''''''''''
+        FillList()
+        UpdateNavigationButtons()
+    End Sub
+
+    Private Sub HandleSectionsEdited(ByVal sender As Object, ByVal e As EventArgs)
+        ' Steps back one saved model state. The restored state may lack sections or materials, so
+        ' the form checks whether it must close.
+        AppUtilities.MoveToPreviousModel()
+        CloseIfModelEmpty()
+    End Sub
+
+    Private Sub HandleMaterialsEdited(ByVal sender As Object, ByVal e As EventArgs)
+        ' Steps forward one saved model state, followed by the same emptiness check.
+        AppUtilities.MoveToNextModel()
+        CloseIfModelEmpty()
+    End Sub
+
+    Private Sub DrawSelectedElements()
+        '' Draw selected Elements based upon selected table rows
+        ''''''''''''''''''''''''''''''''''''''''''''''''
+        Dim w() As Object = GetSelectedElements()
+        '
+        ' Restore Model view and draw un-transformed model on it 
+        ModelRenderer.PaintToPictureBox(My.Forms.FrmMain.PictureBox1, TrussSession.CurrentInput, TrussSession.Display)
+        ' The plain model is repainted before this check, so old highlights are cleared even when
+        ' nothing is selected.
+        If GetSelectedElements() Is Nothing Then Return
+        ''
+        Dim NumSelectedElements As Integer
+        NumSelectedElements = w.Length
+        ''
+        Dim i As Integer
+        Dim NodeI, NodeJ As Long
+        Dim Pen As Pen
+        Dim FillBrush As SolidBrush
+
+        For i = 1 To NumSelectedElements
+            ''
+            '' Draw selected elements
+            '
+            FillBrush = New SolidBrush(Color.FromArgb(60, SettingsAccess.GetSettings().ColorsGUI_ActiveNode))
+            '
+            Pen = New Pen(SettingsAccess.GetSettings().ColorsGUI_ActiveNode, 3)
+
+            ' The highlight is a 6-pixel line in the active element color at alpha 180, so the bar
+            ' underneath stays partly visible.
+            Pen = New Pen(Color.FromArgb(255, SettingsAccess.GetSettings().ColorsModel_Elements), 6) With {.Color = Color.FromArgb(180, SettingsAccess.GetSettings().ColorsGUI_ActiveElement)}
+            ''
+            NodeI = ModelAndAnalysis.Model.Element(w(i - 1) - 1).NodeI
+            NodeJ = ModelAndAnalysis.Model.Element(w(i - 1) - 1).NodeJ
+            '
+            ' Element bounding rectangle
+            '
+            Dim XMaxI, YMaxI As Double
+            Dim XMaxJ, YMaxJ As Double
+            XMaxI = GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(NodeI - 1).X.GivenValue, TrussSession.CurrentInput.Viewport)
+            YMaxI = GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(NodeI - 1).Y.GivenValue, TrussSession.CurrentInput.Viewport, My.Forms.FrmMain.PictureBox1.Height)
+            '
+            XMaxJ = GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(NodeJ - 1).X.GivenValue, TrussSession.CurrentInput.Viewport)
+            YMaxJ = GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(NodeJ - 1).Y.GivenValue, TrussSession.CurrentInput.Viewport, My.Forms.FrmMain.PictureBox1.Height)
+            '
+            Dim MaxX, MinX, MaxY, MinY As Double
+            MaxX = Max(XMaxI, XMaxJ)
+            MinX = Min(XMaxI, XMaxJ)
+            MaxY = Max(YMaxI, YMaxJ)
+            MinY = Min(YMaxI, YMaxJ)
+            '
+            '' Element Center Line
+            GeometryDrawing.DrawPixelLine(My.Forms.FrmMain.PictureBox1.CreateGraphics(), Pen, CInt(XMaxI), CInt(YMaxI), CInt(XMaxJ), CInt(YMaxJ))
+        Next
+    End Sub
+
+    Private Sub ResetCountDefaults(ByVal sender As Object, ByVal e As EventArgs)
+        ' State update
+        ''''''''''''''
+        If CopyCountUpDown.Controls(1).Text = String.Empty Then
+            ' An empty edit box gets the placeholder text back and a count of 2. That is the
+            ' smallest count for which the subdivision adds elements.
+            CopyCountUpDown.Controls(1).Text = "Select ..."
+            CopyCountUpDown.Value = CDec(2)
+        End If
+    End Sub
+
+    Private Sub UpdateNavigationButtons()
+
+        '' Navigation buttons
+        ''''''''''''''''''''''
+        If TrussSession.ZoomLevel >= 1 Then
+            PreviousButton.Enabled = True
+        Else
+            PreviousButton.Enabled = False
+        End If
+        '
+        If TrussSession.ZoomLevel < (TrussSession.Models.Length - 1) Then
+            NextButton.Enabled = True
+        Else
+            NextButton.Enabled = False
+        End If
+    End Sub
+
+    Private Sub CopyElementsRepeated(ByVal sender As Object, ByVal e As EventArgs)
+        '' Subdivide Selected Elements
+        '''''''''''''''''''''''''''''
+        Dim w() As Object
+        w = GetSelectedElements()
+        If w Is Nothing Then
+            ViewHelpers.ShowStatusMessage(GetStatusLabel(), "Empty selection", ViewHelpers.HighlightLevel.Warning, 4) : Return
+        End If
+        ''
+        Dim NumSelectedElements As Long
+        NumSelectedElements = w.Length
+        ''
+        Dim RowsStep As Integer
+        ' The Decimal value is converted to Integer and taken as the number of pieces per element.
+        RowsStep = CopyCountUpDown.Value
+        ''
+        Dim i As Integer
+        For i = 1 To NumSelectedElements
+            ModelAndAnalysis.Model.SubdivideElement(w(i - 1), RowsStep)
+        Next
+        ''
+        TrussSession.Display = TrussSession.ViewMode.Normal
+        ''
+        My.Forms.FrmMain.SetStatusBarItems()
+        My.Forms.FrmMain.SetToolStripItems()
+        '
+        '' Repaint Model area
+        ''''''''''''''''''''''
+        ModelRenderer.PaintToPictureBox(My.Forms.FrmMain.PictureBox1, TrussSession.CurrentInput, TrussSession.Display)
+        ''
+        FillList()
+        '
+        ' Keep last added selected
+        FormTable.CurrentCell = FormTable.Rows(CInt(ModelAndAnalysis.Model.NumELEMENTS - 1)).Cells(0)
+        '
+        ' Keep multiple list selections, after list modification
+        Dim DuplicatedElements As Object
+        For i = 1 To NumSelectedElements
+            DuplicatedElements = w(i - 1)
+            FormTable.Rows(DuplicatedElements - 1).Selected = True
+        Next
+        ' Remember newly inserted elements
+        Dim NumNewElements As Long
+        ' Splitting one element into RowsStep pieces adds RowsStep - 1 elements. For example, 2
+        ' selected elements with 3 pieces each give 4 new elements.
+        NumNewElements = NumSelectedElements * (RowsStep - 1)
+        For j As Integer = 1 To NumNewElements
+            Dim NewRowIndex As Long
+            ' This selects the last NumNewElements rows of the table. For example, with 10
+            ' elements and 4 new ones, rows 7 to 10 are selected.
+            NewRowIndex = ModelAndAnalysis.Model.NumELEMENTS - NumNewElements + j
+            FormTable.Rows(NewRowIndex - 1).Selected = True
+        Next
+        ''
+        ViewHelpers.RecordModelChange()
+        '' Update navigation buttons
+        ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
+        UpdateNavigationButtons()
+        '' Draw selected Elements based upon selected table rows
+        ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
+        DrawSelectedElements()
+    End Sub
+
+    Private Sub PaintHighlightedCells(ByVal sender As Object, ByVal e As DataGridViewCellPaintingEventArgs)
+        ' Handle painting of select columns. 
+        ' Mark cell background and border using the DatagridView selection background color 
+        ' and the borders the same color as cell styles SelectionBackColor.
+        If FormTable.Columns(3).Index = e.ColumnIndex OrElse FormTable.Columns(7).Index = e.ColumnIndex Then
+            e.Paint(e.CellBounds, DataGridViewPaintParts.Background Or DataGridViewPaintParts.Border Or DataGridViewPaintParts.ContentForeground Or DataGridViewPaintParts.ErrorIcon Or DataGridViewPaintParts.Focus Or DataGridViewPaintParts.SelectionBackground)
+            ' The border widths are left 0, top 0, right 3 and bottom 0, which gives a 3-pixel
+            ' grid-colored rule on the right edge of the cell.
+            ControlPaint.DrawBorder(e.Graphics, e.CellBounds, FormTable.GridColor, 0, ButtonBorderStyle.Solid, FormTable.GridColor, 0, ButtonBorderStyle.Solid, FormTable.GridColor, 3, ButtonBorderStyle.Solid, FormTable.GridColor, 0, ButtonBorderStyle.Solid)
+            ' Setting Handled stops the grid from painting over this custom border.
+            e.Handled = True
+        End If
+    End Sub
+
+End Class

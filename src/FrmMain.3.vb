@@ -1,0 +1,689 @@
+Option Strict Off
+
+Imports System.IO
+
+Partial Public Class FrmMain
+    Inherits Form
+
+    ''' <summary>
+    ''' Exports the current drawing as an image. The file type follows the extension the user types,
+    ''' and the proposed name combines the model name with a suffix for the active view.
+    ''' </summary>
+    Private Sub SaveDrawingAs(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim PicType As String = Nothing
+        Dim InitialFileName As String = Nothing
+        Dim CurrentPicType As TrussSession.ViewMode
+        Dim FName As String
+        Dim DiagS As New System.Windows.Forms.SaveFileDialog()
+        ' This call sits outside the Try, so an exception thrown while rendering is not turned
+        ' into the message box below.
+        ModelRenderer.RenderToBuffer(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
+        Try
+            DiagS.DefaultExt = TextDecoder.DecodeString(-1800219753)
+            DiagS.Filter = TextDecoder.DecodeString(-1800219741)
+            DiagS.Title = TextDecoder.DecodeString(-1800219862)
+            PicType = String.Empty
+            InitialFileName = String.Empty
+
+            ' With no status text the proposed name is only the view suffix below.
+            If TrussSession.StatusText <> String.Empty Then
+                'strip the FolderPath leaving just the file name without the extension
+                InitialFileName = Path.GetFileNameWithoutExtension(TrussSession.StatusText) & TextDecoder.DecodeString(-1800238263)
+            Else
+                InitialFileName = String.Empty
+            End If
+            CurrentPicType = TrussSession.Display
+            ' A Display value not listed here leaves PicType empty, so the proposed name has no
+            ' view suffix.
+            Select Case CurrentPicType
+                Case TrussSession.ViewMode.Input
+                    PicType = TextDecoder.DecodeString(-1800219849)
+                Case TrussSession.ViewMode.DeformedShape
+                    PicType = TextDecoder.DecodeString(-1800219813)
+                Case TrussSession.ViewMode.Displacements
+                    PicType = TextDecoder.DecodeString(-1800219807)
+                Case TrussSession.ViewMode.Reactions
+                    PicType = TextDecoder.DecodeString(-1800220018)
+                Case TrussSession.ViewMode.AxialForces
+                    PicType = TextDecoder.DecodeString(-1800219989)
+                Case TrussSession.ViewMode.Stresses
+                    PicType = TextDecoder.DecodeString(-1800219978)
+                Case TrussSession.ViewMode.Strains
+                    PicType = TextDecoder.DecodeString(-1800219952)
+                Case TrussSession.ViewMode.ForceDiagram
+                    PicType = TextDecoder.DecodeString(-1800219918)
+                Case TrussSession.ViewMode.Utilization
+                    PicType = TextDecoder.DecodeString(-1800216693)
+            End Select
+            DiagS.FileName = InitialFileName & PicType
+
+            ' Cancel or an empty file name returns here, before any file is written or the draw
+            ' context is disposed.
+            If DiagS.ShowDialog = Windows.Forms.DialogResult.OK AndAlso
+               DiagS.FileName.Length > 0 Then
+                FName = DiagS.FileName
+            Else
+                Exit Sub
+            End If
+            ' GetExtension includes the leading dot and returns an empty string for a name without
+            ' one, which falls to Case Else.
+            Select Case Path.GetExtension(FName)
+                Case TextDecoder.DecodeString(-1800220136)
+                    TrussSession.DrawBuffer.Save(FName, System.Drawing.Imaging.ImageFormat.Png)
+                Case TextDecoder.DecodeString(-1800220139), TextDecoder.DecodeString(-1800220126)
+                    TrussSession.DrawBuffer.Save(FName, System.Drawing.Imaging.ImageFormat.Jpeg)
+                Case TextDecoder.DecodeString(-1800220098)
+                    TrussSession.DrawBuffer.Save(FName, System.Drawing.Imaging.ImageFormat.Bmp)
+                Case TextDecoder.DecodeString(-1800220085)
+                    TrussSession.DrawBuffer.Save(FName, System.Drawing.Imaging.ImageFormat.Gif)
+                Case TextDecoder.DecodeString(-1800220096), TextDecoder.DecodeString(-1800220067)
+                    TrussSession.DrawBuffer.Save(FName, System.Drawing.Imaging.ImageFormat.Tiff)
+                Case Else
+                    ' Any other extension, including none, gets the extension from the first case
+                    ' appended and is saved as PNG. Example: "truss.xyz" is written as "truss.xyz"
+                    ' plus that extension.
+                    FName = FName & TextDecoder.DecodeString(-1800220136)
+                    TrussSession.DrawBuffer.Save(FName, System.Drawing.Imaging.ImageFormat.Png)
+            End Select
+            ' Reached only after one of the saves above succeeded.
+            TrussSession.DrawContext.Dispose()
+        Catch Excpt As Exception
+            ' Every failure from the dialog or the save is reported here and not rethrown.
+            MsgBox(TextDecoder.DecodeString(-1800220055) & Excpt.Message, MsgBoxStyle.Critical)
+        End Try
+    End Sub
+
+    Private Sub RunMenuActionOne(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        AppUtilities.MoveToPreviousModel()
+    End Sub
+
+    Private Sub RunMenuActionTwo(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        AppUtilities.MoveToNextModel()
+    End Sub
+
+    ''' <summary>
+    ''' Clicking the active tool again returns to Normal mode with the cross cursor. Otherwise the
+    ''' tool cursor is loaded from a resource in this form's assembly.
+    ''' </summary>
+    Private Sub ToggleAddNodeTool(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If TrussSession.CurrentLoad <> TrussSession.ToolMode.AddNode Then
+            'Reset the mouse operation variable
+            TrussSession.CurrentLoad = TrussSession.ToolMode.AddNode
+            GetCanvas().Cursor = New Cursor(Me.GetType(), TextDecoder.DecodeString(-1800219251))
+            ViewHelpers.ShowStatusMessage(GetStatusLabel(), TextDecoder.DecodeString(-1800219233), ViewHelpers.HighlightLevel.Info, 4)
+        Else
+            TrussSession.CurrentLoad = TrussSession.ToolMode.Normal
+            GetCanvas().Cursor = Cursors.Cross
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Same toggle as the add-node tool, for adding members.
+    ''' </summary>
+    Private Sub ToggleAddElementTool(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If TrussSession.CurrentLoad <> TrussSession.ToolMode.AddElement Then
+            'Reset the mouse operation variable
+            TrussSession.CurrentLoad = TrussSession.ToolMode.AddElement
+            GetCanvas().Cursor = New Cursor(Me.GetType(), TextDecoder.DecodeString(-1800219199))
+            ViewHelpers.ShowStatusMessage(GetStatusLabel(), TextDecoder.DecodeString(-1800219182), ViewHelpers.HighlightLevel.Info, 4)
+        Else
+            TrussSession.CurrentLoad = TrussSession.ToolMode.Normal
+            GetCanvas().Cursor = Cursors.Cross
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Same toggle as the add-node tool, for adding supports.
+    ''' </summary>
+    Private Sub ToggleAddSupportTool(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If TrussSession.CurrentLoad <> TrussSession.ToolMode.AddSupport Then
+            'Reset the mouse operation variable
+            TrussSession.CurrentLoad = TrussSession.ToolMode.AddSupport
+            GetCanvas().Cursor = New Cursor(Me.GetType(), TextDecoder.DecodeString(-1800219366))
+            ViewHelpers.ShowStatusMessage(GetStatusLabel(), TextDecoder.DecodeString(-1800219347), ViewHelpers.HighlightLevel.Info, 4)
+        Else
+            TrussSession.CurrentLoad = TrussSession.ToolMode.Normal
+            GetCanvas().Cursor = Cursors.Cross
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' PlotPoints keeps one stored view per row: scale in column 0 and offsets in columns 1 and 2.
+    ''' Index 0 is the earliest, so at 0 this does nothing.
+    ''' </summary>
+    Private Sub StepBackView(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If TrussSession.SelectedIndex <> 0 Then
+            TrussSession.SelectedIndex = TrussSession.SelectedIndex - 1
+            TrussSession.CurrentInput.Mapping.Scale = TrussSession.PlotPoints(TrussSession.SelectedIndex, 0)
+            ' CInt rounds halves to even, so offset 12.5 becomes 12 and 13.5 becomes 14.
+            TrussSession.CurrentInput.Mapping.OffsetX = CInt(TrussSession.PlotPoints(TrussSession.SelectedIndex, 1))
+            TrussSession.CurrentInput.Mapping.OffsetY = CInt(TrussSession.PlotPoints(TrussSession.SelectedIndex, 2))
+            ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
+            ' The back button is disabled once the earliest stored view is shown.
+            If TrussSession.SelectedIndex = 0 Then
+                GetStepBackButton().Enabled = False
+            Else
+                GetStepBackButton().Enabled = True
+            End If
+        End If
+    End Sub
+
+    Private Sub ResetViewExtent(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ModelRenderer.AnimateView(GetCanvas(), TrussSession.CurrentInput, True, True, TrussSession.Display)
+    End Sub
+
+    ''' <summary>
+    ''' Always leaves the active tool and restores the cross cursor, whichever tool was on.
+    ''' </summary>
+    Private Sub SelectNormalMode(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        'Reset the mouse operation variable
+        TrussSession.CurrentLoad = TrussSession.ToolMode.Normal
+        GetCanvas().Cursor = Cursors.Cross
+    End Sub
+
+    Private Sub ShowOptionsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        My.Forms.DialogOptions.ShowDialog()
+    End Sub
+
+    ''' <summary>
+    ''' Display returns to Input before anything else, so it stays Input even if the user cancels.
+    ''' With model data and ShowGrid False the user is asked first: Yes opens Options before the
+    ''' results dialog, No opens the results dialog alone, and Cancel opens nothing. Any other
+    ''' result from ConfirmSaveChanges also opens nothing.
+    ''' </summary>
+    Private Sub ShowPrimaryResultsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim Yes As System.Windows.Forms.DialogResult
+        TrussSession.Display = TrussSession.ViewMode.Input
+        If ModelAndAnalysis.Model.HasData() Then
+            If TrussSession.ShowGrid = False Then
+                Yes = ConfirmSaveChanges()
+                If Yes = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
+                If Yes = System.Windows.Forms.DialogResult.No Then
+                    My.Forms.DialogPrimaryResults.ShowDialog()
+                ElseIf Yes = System.Windows.Forms.DialogResult.Yes Then
+                    My.Forms.DialogOptions.ShowDialog()
+                    My.Forms.DialogPrimaryResults.ShowDialog()
+                End If
+            Else
+                My.Forms.DialogPrimaryResults.ShowDialog()
+            End If
+        Else
+            My.Forms.DialogPrimaryResults.ShowDialog()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Same confirmation flow as ShowPrimaryResultsDialog, for the secondary results dialog.
+    ''' </summary>
+    Private Sub ShowSecondaryResultsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim Yes As System.Windows.Forms.DialogResult
+        TrussSession.Display = TrussSession.ViewMode.Input
+        If ModelAndAnalysis.Model.HasData() Then
+            If TrussSession.ShowGrid = False Then
+                Yes = ConfirmSaveChanges()
+                If Yes = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
+                If Yes = System.Windows.Forms.DialogResult.No Then
+                    My.Forms.DialogSecondaryResults.ShowDialog()
+                ElseIf Yes = System.Windows.Forms.DialogResult.Yes Then
+                    My.Forms.DialogOptions.ShowDialog()
+                    My.Forms.DialogSecondaryResults.ShowDialog()
+                End If
+            Else
+                My.Forms.DialogSecondaryResults.ShowDialog()
+            End If
+        Else
+            My.Forms.DialogSecondaryResults.ShowDialog()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Same confirmation flow as ShowPrimaryResultsDialog, for the tertiary results dialog.
+    ''' </summary>
+    Private Sub ShowTertiaryResultsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim Yes As System.Windows.Forms.DialogResult
+        TrussSession.Display = TrussSession.ViewMode.Input
+        If ModelAndAnalysis.Model.HasData() Then
+            If TrussSession.ShowGrid = False Then
+                Yes = ConfirmSaveChanges()
+                If Yes = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
+                If Yes = System.Windows.Forms.DialogResult.No Then
+                    My.Forms.DialogTertiaryResults.ShowDialog()
+                ElseIf Yes = System.Windows.Forms.DialogResult.Yes Then
+                    My.Forms.DialogOptions.ShowDialog()
+                    My.Forms.DialogTertiaryResults.ShowDialog()
+                End If
+            Else
+                My.Forms.DialogTertiaryResults.ShowDialog()
+            End If
+        Else
+            My.Forms.DialogTertiaryResults.ShowDialog()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Opens DialogElements only when at least one material and one section exist. Each missing
+    ''' combination gets its own warning, and Display changes only once both checks pass.
+    ''' </summary>
+    Private Sub ShowMaterialsCheck(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If ModelAndAnalysis.Model.NumMATERIALS = 0 AndAlso ModelAndAnalysis.Model.NumSECTIONS = 0 Then
+            ViewHelpers.ShowStatusMessage(GetStatusLabel(), TextDecoder.DecodeString(-1800218512), ViewHelpers.HighlightLevel.Warning, 4)
+            Exit Sub
+        End If
+        If ModelAndAnalysis.Model.NumMATERIALS = 0 AndAlso ModelAndAnalysis.Model.NumSECTIONS >= 1 Then
+            ViewHelpers.ShowStatusMessage(GetStatusLabel(), TextDecoder.DecodeString(-1800219289), ViewHelpers.HighlightLevel.Warning, 4)
+            Exit Sub
+        End If
+        If ModelAndAnalysis.Model.NumSECTIONS = 0 AndAlso ModelAndAnalysis.Model.NumMATERIALS >= 1 Then
+            ViewHelpers.ShowStatusMessage(GetStatusLabel(), TextDecoder.DecodeString(-1800219470), ViewHelpers.HighlightLevel.Warning, 4)
+            Exit Sub
+        End If
+        TrussSession.Display = TrussSession.ViewMode.Input
+        My.Forms.DialogElements.ShowDialog()
+    End Sub
+
+    ''' <summary>
+    ''' Node loads need at least one node.
+    ''' </summary>
+    Private Sub ShowSectionsCheck(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If ModelAndAnalysis.Model.NodeCount() = 0 Then
+            ViewHelpers.ShowStatusMessage(GetStatusLabel(), TextDecoder.DecodeString(-1800217645), ViewHelpers.HighlightLevel.Warning, 4)
+            Exit Sub
+        End If
+        TrussSession.Display = TrussSession.ViewMode.Input
+        My.Forms.DialogNodeLoads.ShowDialog()
+    End Sub
+
+    ''' <summary>
+    ''' Element loads need at least one element.
+    ''' </summary>
+    Private Sub ShowElementsCheck(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If ModelAndAnalysis.Model.NumELEMENTS = 0 Then
+            ViewHelpers.ShowStatusMessage(GetStatusLabel(), TextDecoder.DecodeString(-1800217966), ViewHelpers.HighlightLevel.Warning, 4)
+            Exit Sub
+        End If
+        TrussSession.Display = TrussSession.ViewMode.Input
+        My.Forms.DialogElementLoads.ShowDialog()
+    End Sub
+
+    ''' <summary>
+    ''' Same confirmation flow as ShowPrimaryResultsDialog, for the report dialog.
+    ''' </summary>
+    Private Sub ShowReportDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim Yes As System.Windows.Forms.DialogResult
+        TrussSession.Display = TrussSession.ViewMode.Input
+        If ModelAndAnalysis.Model.HasData() Then
+            If TrussSession.ShowGrid = False Then
+                Yes = ConfirmSaveChanges()
+                If Yes = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
+                If Yes = System.Windows.Forms.DialogResult.No Then
+                    My.Forms.DialogReport.ShowDialog()
+                ElseIf Yes = System.Windows.Forms.DialogResult.Yes Then
+                    My.Forms.DialogOptions.ShowDialog()
+                    My.Forms.DialogReport.ShowDialog()
+                End If
+            Else
+                My.Forms.DialogReport.ShowDialog()
+            End If
+        Else
+            My.Forms.DialogReport.ShowDialog()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Removes zero-length members first and unconnected nodes second. Deleting members can leave
+    ''' nodes unconnected, so the node scan must come after. Each step asks for confirmation, and
+    ''' Cancel ends the whole routine.
+    ''' </summary>
+    Private Sub ApplyNodeSelection(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim FreeNodes() As Long = Nothing
+        If My.Forms.DialogNodes IsNot Nothing Then
+            My.Forms.DialogNodes.Dispose()
+        End If
+        Dim FreeCount As Long
+        Dim ElemIndex, NodeIndex As Integer
+        Dim HasZeroLength As Boolean = False
+        Dim HasFreeNodes As Boolean
+        Dim i As Integer
+        Dim k As Long
+        Dim ZeroIndex As Integer
+        Dim Answer As System.Windows.Forms.DialogResult
+        Dim px, py As Integer
+        Dim FreeAnswer As System.Windows.Forms.DialogResult
+
+        ' This first pass only detects a zero-length member; nothing is deleted until the user
+        ' confirms.
+        For ZeroIndex = 1 To CInt(ModelAndAnalysis.Model.NumELEMENTS)
+            If ModelAndAnalysis.Model.GetElementLength(ZeroIndex) = 0 Then
+                HasZeroLength = True
+                Exit For
+            End If
+        Next
+        If HasZeroLength Then
+            Answer = MessageBox.Show(TextDecoder.DecodeString(-1800219634), TrussSession.FileName, MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation)
+            If Answer = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
+            If Answer = System.Windows.Forms.DialogResult.OK Then
+                ' Each pass restarts the For at 1 after a deletion, because DeleteElement shifts
+                ' the later indices down. A pass ends the loop only when it reaches the last index
+                ' without finding a zero-length member, or when no members remain. Example: with
+                ' six members where 2 and 5 have zero length, pass one deletes 2, pass two deletes
+                ' the old 5 (now 4), and pass three sets the flag at index 4.
+                Do While HasZeroLength
+                    For ElemIndex = 1 To CInt(ModelAndAnalysis.Model.NumELEMENTS)
+                        If ModelAndAnalysis.Model.GetElementLength(ElemIndex) = 0 Then
+                            ModelAndAnalysis.Model.DeleteElement(ElemIndex)
+                            Exit For
+                        End If
+                        If ElemIndex = ModelAndAnalysis.Model.NumELEMENTS Then
+                            HasZeroLength = False
+                        End If
+                    Next
+                    If ModelAndAnalysis.Model.NumELEMENTS = 0 Then
+                        HasZeroLength = False
+                    End If
+                Loop
+            End If
+        End If
+
+        ' Node ids are 1-based and are stored in a 0-based array that grows by one on each hit.
+        ' The lookup below subtracts 1 because Node() is 0-based.
+        HasFreeNodes = False
+        FreeCount = 0
+        For i = 1 To CInt(ModelAndAnalysis.Model.NodeCount())
+            If Not ModelAndAnalysis.Model.IsNodeConnected(i) Then
+                FreeCount = FreeCount + 1
+                ReDim Preserve FreeNodes(CInt(FreeCount - 1))
+                FreeNodes(CInt(FreeCount - 1)) = i
+            End If
+        Next
+        If FreeCount > 0 Then
+            HasFreeNodes = True
+            For k = 1 To FreeCount
+                ' Highlights each free node with a 32 px circle centred on it: a fill at alpha 60
+                ' of the active-node colour plus a 3 px outline. It is drawn straight onto the
+                ' canvas surface, so the next repaint of the control wipes it.
+                Dim NodeBrush As New SolidBrush(Color.FromArgb(60, SettingsAccess.GetSettings().ColorsGUI_ActiveNode))
+                Dim NodePen As New Pen(SettingsAccess.GetSettings().ColorsGUI_ActiveNode, 3)
+                px = CInt(GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(CInt(FreeNodes(CInt(k - 1)) - 1)).X.GivenValue, TrussSession.CurrentInput.Mapping))
+                ' The Y mapping also needs the canvas height, unlike X.
+                py = CInt(GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(CInt(FreeNodes(CInt(k - 1)) - 1)).Y.GivenValue, TrussSession.CurrentInput.Mapping, GetCanvas().Height))
+                GetCanvas().CreateGraphics().FillEllipse(NodeBrush, px - 16, py - 16, 32, 32)
+                GetCanvas().CreateGraphics().DrawEllipse(NodePen, px - 16, py - 16, 32, 32)
+            Next
+        End If
+        If HasFreeNodes Then
+            ' Cancel here returns before UpdateModel, but any zero-length members deleted above
+            ' stay deleted.
+            FreeAnswer = MessageBox.Show(TextDecoder.DecodeString(-1800218687), TrussSession.FileName, MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation)
+            If FreeAnswer = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
+            If FreeAnswer = System.Windows.Forms.DialogResult.OK Then
+                ' Same restart pattern as the member cleanup above. DeleteNode renumbers the later
+                ' nodes, so each pass scans again from node 1 until a full pass finds every node
+                ' connected or no nodes remain.
+                Do While HasFreeNodes
+                    For NodeIndex = 1 To CInt(ModelAndAnalysis.Model.NodeCount())
+                        If Not ModelAndAnalysis.Model.IsNodeConnected(NodeIndex) Then
+                            ModelAndAnalysis.Model.DeleteNode(NodeIndex, False)
+                            Exit For
+                        End If
+                        If NodeIndex = ModelAndAnalysis.Model.NodeCount() Then
+                            HasFreeNodes = False
+                        End If
+                    Next
+                    If ModelAndAnalysis.Model.NodeCount() = 0 Then
+                        HasFreeNodes = False
+                    End If
+                Loop
+            End If
+        End If
+        ' Also reached when nothing was found, so the model is updated even with no deletions.
+        ModelAndAnalysis.Model.UpdateModel()
+    End Sub
+
+    Private Sub RedrawCurrentView(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        TrussSession.Display = TrussSession.ViewMode.Input
+        ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
+    End Sub
+
+    ''' <summary>
+    ''' Combo indices 0 to 2 map to deformed shape, displacements and reactions. Any other index
+    ''' leaves Display unchanged and skips the repaint.
+    ''' </summary>
+    Private Sub ChangeViewModeOne(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Select Case GetViewComboBox().SelectedIndex
+            Case 0
+                TrussSession.Display = TrussSession.ViewMode.DeformedShape
+                ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
+            Case 1
+                TrussSession.Display = TrussSession.ViewMode.Displacements
+                ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
+            Case 2
+                TrussSession.Display = TrussSession.ViewMode.Reactions
+                ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
+        End Select
+    End Sub
+
+    ''' <summary>
+    ''' Indices 0 to 2 map to axial forces, stresses and strains. The repaint runs for every index,
+    ''' so an index outside that range just redraws the current view.
+    ''' </summary>
+    Private Sub ChangeViewModeTwo(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Select Case GetViewComboBox().SelectedIndex
+            Case 0
+                TrussSession.Display = TrussSession.ViewMode.AxialForces
+            Case 1
+                TrussSession.Display = TrussSession.ViewMode.Stresses
+            Case 2
+                TrussSession.Display = TrussSession.ViewMode.Strains
+        End Select
+        ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
+    End Sub
+
+    Private Sub SetViewModeSeven(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        TrussSession.Display = TrussSession.ViewMode.ForceDiagram
+        ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
+    End Sub
+
+    Private Sub SetViewModeEight(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        TrussSession.Display = TrussSession.ViewMode.Utilization
+        ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
+    End Sub
+
+    Private Sub ShowNodesDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        My.Forms.DialogNodes.ShowDialog()
+    End Sub
+
+    Private Sub ShowLoadsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        My.Forms.DialogLoads.ShowDialog()
+    End Sub
+
+    Private Sub ToggleSplitPanel(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' Collapsing and expanding swap each time, so the button is resynced after every change.
+        GetMainSplitContainer().Panel2Collapsed = Not GetMainSplitContainer().Panel2Collapsed
+        SyncPanelToggleButton()
+    End Sub
+
+    Private Sub ShowSupportsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        My.Forms.DialogSupports.ShowDialog()
+    End Sub
+
+    Private Sub ShowAnalysisDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' Analysis needs at least one material and one section. Materials are checked first, so
+        ' only one warning shows.
+        If ModelAndAnalysis.Model.NumMATERIALS < 1 Then
+            ViewHelpers.ShowStatusMessage(GetStatusLabel(), TextDecoder.DecodeString(-1800218965), ViewHelpers.HighlightLevel.Warning, 4)
+            Exit Sub
+        End If
+        If ModelAndAnalysis.Model.NumSECTIONS < 1 Then
+            ViewHelpers.ShowStatusMessage(GetStatusLabel(), TextDecoder.DecodeString(-1800218885), ViewHelpers.HighlightLevel.Warning, 4)
+            Exit Sub
+        End If
+
+        My.Forms.DialogAnalysis.ShowDialog()
+    End Sub
+
+    Private Sub ShowHelpContents(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Help.ShowHelp(Me.ParentForm, SettingsAccess.GetSettings().App_HelpFile, HelpNavigator.TableOfContents, Nothing)
+    End Sub
+
+    Private Sub OpenExamplesFolder(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' The examples folder path is built relative to the running executable, not the working
+        ' directory.
+        Dim DstDir As String = Path.GetDirectoryName(Application.ExecutablePath) & TextDecoder.DecodeString(-1800219084)
+        OpenModelFromPath(DstDir)
+    End Sub
+
+    Private Sub OpenWebsite(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        System.Diagnostics.Process.Start(TextDecoder.DecodeString(-1800233149))
+    End Sub
+
+    Private Sub ShowAboutDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        My.Forms.DialogAbout.ShowDialog()
+    End Sub
+
+    ''' <summary>
+    ''' Remaps the combo index only within the group the current view belongs to. Input, force
+    ''' diagram and utilization views are left as they are. After the first block Display is still
+    ''' in its own group, so the second block cannot also match.
+    ''' </summary>
+    Private Sub SyncViewModeWithSelection(ByVal Sender As System.Object, ByVal e As System.EventArgs)
+        If TrussSession.Display = TrussSession.ViewMode.DeformedShape OrElse TrussSession.Display = TrussSession.ViewMode.Displacements _
+                OrElse TrussSession.Display = TrussSession.ViewMode.Reactions Then
+            Select Case GetViewComboBox().SelectedIndex
+                Case 0
+                    TrussSession.Display = TrussSession.ViewMode.DeformedShape
+                    ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
+                Case 1
+                    TrussSession.Display = TrussSession.ViewMode.Displacements
+                    ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
+                Case 2
+                    TrussSession.Display = TrussSession.ViewMode.Reactions
+                    ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
+            End Select
+        End If
+        If TrussSession.Display = TrussSession.ViewMode.AxialForces OrElse TrussSession.Display = TrussSession.ViewMode.Stresses _
+                OrElse TrussSession.Display = TrussSession.ViewMode.Strains Then
+            Select Case GetViewComboBox().SelectedIndex
+                Case 0
+                    TrussSession.Display = TrussSession.ViewMode.AxialForces
+                    ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
+                Case 1
+                    TrussSession.Display = TrussSession.ViewMode.Stresses
+                    ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
+                Case 2
+                    TrussSession.Display = TrussSession.ViewMode.Strains
+                    ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
+            End Select
+        End If
+    End Sub
+
+#Region "Status bar"
+    ''' <summary>
+    ''' Besides refreshing the labels, this writes to the model. A default material or section below
+    ''' 1 is set to 1 whenever at least one exists.
+    ''' </summary>
+    Public Sub SetStatusBarItems()
+        Dim lbl As ToolStripStatusLabel = Nothing
+        'display the Axes label
+        If SettingsAccess.GetSettings().DrawGeneral_ShowAxes Then
+            GetAxesLabel().ForeColor = System.Drawing.SystemColors.ControlText
+        Else
+            GetAxesLabel().ForeColor = System.Drawing.SystemColors.InactiveCaption
+        End If
+        'display the grid label
+        If SettingsAccess.GetSettings().DrawGeneral_ShowGrid Then
+            GetGridLabel().ForeColor = System.Drawing.SystemColors.ControlText
+        Else
+            GetGridLabel().ForeColor = System.Drawing.SystemColors.InactiveCaption
+        End If
+        'display the grid snap label
+        If SettingsAccess.GetSettings().DrawGeneral_SnapModeOption Then
+            GetSnapLabel().ForeColor = System.Drawing.SystemColors.ControlText
+        Else
+            GetSnapLabel().ForeColor = System.Drawing.SystemColors.InactiveCaption
+        End If
+        'display the snap to node label
+        If SettingsAccess.GetSettings().DrawGeneral_SnapToNodeOption Then
+            GetSnapToNodeLabel().ForeColor = System.Drawing.SystemColors.ControlText
+        Else
+            GetSnapToNodeLabel().ForeColor = System.Drawing.SystemColors.InactiveCaption
+        End If
+        'display the Unit
+        GetUnitsLabel().Text = TextDecoder.DecodeString(-1800216609) & ModelAndAnalysis.Model.Units.DetermineUnit()
+        'display the default section and material
+        'Material button
+        If ModelAndAnalysis.Model.NumMATERIALS > 0 And ModelAndAnalysis.Model.DefaultMaterial < 1 Then ModelAndAnalysis.Model.DefaultMaterial = 1
+        ' DefaultMaterial is 1-based and Material() is 0-based, hence the minus 1. The name is
+        ' appended only when it is not empty.
+        If ModelAndAnalysis.Model.DefaultMaterial > 0 Then
+            GetMaterialLabel().ForeColor = System.Drawing.SystemColors.ControlText
+            GetMaterialLabel().Text = TextDecoder.DecodeString(-1800219068) & CStr(ModelAndAnalysis.Model.DefaultMaterial)
+            If ModelAndAnalysis.Model.Material(CInt(ModelAndAnalysis.Model.DefaultMaterial - 1)).Name <> String.Empty Then
+                lbl = GetMaterialLabel()
+                With lbl
+                    .Text = lbl.Text & TextDecoder.DecodeString(-1800233947) & ModelAndAnalysis.Model.Material(CInt(ModelAndAnalysis.Model.DefaultMaterial - 1)).Name & TextDecoder.DecodeString(-1800233924)
+                End With
+            End If
+        Else
+            ' Zero here means no material is defined, since any existing material was made the
+            ' default above.
+            GetMaterialLabel().ForeColor = Color.DarkRed
+            GetMaterialLabel().Text = TextDecoder.DecodeString(-1800219029)
+        End If
+
+        'CrosSection button
+        If ModelAndAnalysis.Model.NumSECTIONS > 0 And ModelAndAnalysis.Model.DefaultSection < 1 Then ModelAndAnalysis.Model.DefaultSection = 1
+        ' Same 1-based to 0-based rule as for the material above.
+        If ModelAndAnalysis.Model.DefaultSection > 0 Then
+            GetSectionLabel().ForeColor = System.Drawing.SystemColors.ControlText
+            GetSectionLabel().Text = TextDecoder.DecodeString(-1800219009) & CStr(ModelAndAnalysis.Model.DefaultSection)
+            If ModelAndAnalysis.Model.Section(CInt(ModelAndAnalysis.Model.DefaultSection - 1)).Name <> String.Empty Then
+                lbl = GetSectionLabel()
+                With lbl
+                    .Text = lbl.Text & TextDecoder.DecodeString(-1800233947) & ModelAndAnalysis.Model.Section(CInt(ModelAndAnalysis.Model.DefaultSection - 1)).Name & TextDecoder.DecodeString(-1800233924)
+                End With
+            End If
+        Else
+            GetSectionLabel().ForeColor = Color.DarkRed
+            GetSectionLabel().Text = TextDecoder.DecodeString(-1800214129)
+        End If
+    End Sub
+#End Region
+
+#Region "Other Menu Item Click Events"
+    ''' <summary>
+    ''' Reads the current setting and shows the opposite state on the label and check box. The
+    ''' setting itself is not written here.
+    ''' </summary>
+    Private Sub ToggleAxesMenu(sender As Object, e As EventArgs)
+        If SettingsAccess.GetSettings().DrawGeneral_ShowAxes Then
+            Me.GetAxesLabel().ForeColor = System.Drawing.SystemColors.InactiveCaption
+            Me.GetOptionCheckBox().Checked = False
+        Else
+            Me.GetAxesLabel().ForeColor = System.Drawing.SystemColors.ControlText
+            GetOptionCheckBox().Checked = True
+        End If
+    End Sub
+
+    Private Sub ToggleGridMenu(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If SettingsAccess.GetSettings().DrawGeneral_ShowGrid Then
+            Me.GetGridLabel().ForeColor = System.Drawing.SystemColors.InactiveCaption
+            Me.GetSecondOptionCheckBox().Checked = False
+        Else
+            Me.GetGridLabel().ForeColor = System.Drawing.SystemColors.ControlText
+            GetSecondOptionCheckBox().Checked = True
+        End If
+    End Sub
+
+    Private Sub ToggleSnapMenu(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If SettingsAccess.GetSettings().DrawGeneral_SnapModeOption Then
+            Me.GetSnapLabel().ForeColor = System.Drawing.SystemColors.InactiveCaption
+            Me.GetThirdOptionCheckBox().Checked = False
+        Else
+            Me.GetSnapLabel().ForeColor = System.Drawing.SystemColors.ControlText
+            GetThirdOptionCheckBox().Checked = True
+        End If
+    End Sub
+
+#End Region
+
+End Class

@@ -1,0 +1,443 @@
+Partial Public Class FrmMain
+    Inherits Form
+
+#Region "FRMMAIN FORM EVENTS"
+
+    Private Sub HandleCanvasMouseDown(sender As Object, e As MouseEventArgs)
+        Dim cretempx, cretempy As Double
+        Dim abcelementnumber, abcnodenumber As String
+        Dim mousex As Integer = e.X
+        Dim mousey As Integer = e.Y
+        Dim mousex1 As Double = GeometryDrawing.FromDeviceX(mousex, TrussSession.CurrentInput.Mapping)
+        Dim mousey1 As Double = GeometryDrawing.FromDeviceY(mousey, TrussSession.CurrentInput.Mapping, GetDrawingCanvas().Height)
+        ' Stored before any early exit, because mouse-up compares this press point with _lastPoint
+        ' to decide whether to zoom to a window.
+        _pressX = mousex
+        _pressY = mousey
+
+        ' A middle double-click also counts as a middle press, so it falls into the pan branch
+        ' below and exits there.
+        If e.Button = System.Windows.Forms.MouseButtons.Middle And e.Clicks = 2 Then
+            ModelRenderer.AnimateView(GetDrawingCanvas(), TrussSession.CurrentInput, True, True, TrussSession.Display)
+        End If
+
+        If e.Button = Windows.Forms.MouseButtons.Middle OrElse
+           (e.Button = Windows.Forms.MouseButtons.Left AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Pan) Then GetDrawingCanvas().Cursor =
+            New System.Windows.Forms.Cursor(Me.GetType,
+                                            TextDecoder.DecodeString(-1800219251))
+
+        'set the context menu of panel
+        If TrussSession.CurrentLoad = TrussSession.ToolMode.Pan OrElse TrussSession.CurrentLoad = TrussSession.ToolMode.Zoom OrElse TrussSession.CurrentLoad = TrussSession.ToolMode.ZoomWindow Then
+            ' Pan and zoom tools get the view menu; every other tool gets the model menu, which is
+            ' filled below.
+            GetDrawingCanvas().ContextMenuStrip = GetContextMenuStrip()
+        Else
+            GetDrawingCanvas().ContextMenuStrip = GetModelContextMenuStrip()
+        End If
+
+        'gives a node number
+        If _isSelecting = True AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Draw AndAlso TrussSession.Display = TrussSession.ViewMode.Model Then
+            ' Node items are shown only when a node is picked in Draw tool and Model view.
+            GetNodeMenuItem1().Visible = True
+            GetNodeMenuItem2().Visible = True
+            GetNodeMenuItem3().Visible = True
+            GetNodeMenuItem4().Visible = True
+            GetNodeMenuItem5().Visible = True
+            If SettingsAccess.GetSettings().DrawModel_NodABCNumbering = True Then
+                abcnodenumber = TextHelpers.ToColumnName(CLng(_selectedIndex))
+            Else
+                abcnodenumber = _selectedIndex
+            End If
+            ' The sixth item exists only for fixed nodes, and the fifth item's text depends on the
+            ' same test.
+            If ModelAndAnalysis.Model.IsNodeFixed(CLng(_selectedIndex)) = True Then
+                GetNodeMenuItem6().Visible = True
+            Else
+                GetNodeMenuItem6().Visible = False
+            End If
+
+            GetNodeMenuItem1().Text = TextDecoder.DecodeString(-1800214401) & abcnodenumber
+            GetNodeMenuItem2().Text = TextDecoder.DecodeString(-1800214401) & abcnodenumber & TextDecoder.DecodeString(-1800213853)
+            GetNodeMenuItem3().Text = TextDecoder.DecodeString(-1800213840) & abcnodenumber
+            GetNodeMenuItem4().Text = TextDecoder.DecodeString(-1800213819) & abcnodenumber
+            If ModelAndAnalysis.Model.IsNodeFixed(CLng(_selectedIndex)) = True Then
+                GetNodeMenuItem5().Text = TextDecoder.DecodeString(-1800213819) & abcnodenumber & TextDecoder.DecodeString(-1800213853)
+                GetNodeMenuItem6().Text = TextDecoder.DecodeString(-1800213784) & abcnodenumber
+            Else
+                GetNodeMenuItem5().Text = TextDecoder.DecodeString(-1800213772) & abcnodenumber
+            End If
+
+        Else
+            GetNodeMenuItem1().Visible = False
+            GetNodeMenuItem2().Visible = False
+            GetNodeMenuItem3().Visible = False
+            GetNodeMenuItem4().Visible = False
+            GetNodeMenuItem5().Visible = False
+            GetNodeMenuItem6().Visible = False
+        End If
+
+        'gives an element number
+        If _elementModeActive = True AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Draw AndAlso TrussSession.Display = TrussSession.ViewMode.Model Then
+            GetElementMenuItem1().Visible = True
+            GetElementMenuItem2().Visible = True
+            GetElementMenuItem3().Visible = True
+            GetElementMenuItem4().Visible = True
+            GetElementMenuItem5().Visible = True
+            GetElementMenuItem6().Visible = True
+
+            If SettingsAccess.GetSettings().DrawModel_EleABCNumbering = True Then
+                ' _dragMode is used here as the picked element's number.
+                abcelementnumber = TextHelpers.ToColumnName(CLng(_dragMode))
+            Else
+                abcelementnumber = _dragMode
+            End If
+
+            ' The seventh item exists only for elements that carry a load, and the sixth item's
+            ' text depends on the same test.
+            If ModelAndAnalysis.Model.ElementHasLoad(CLng(_dragMode)) = True Then
+                GetElementMenuItem7().Visible = True
+            Else
+                GetElementMenuItem7().Visible = False
+            End If
+
+            GetElementMenuItem1().Text = TextDecoder.DecodeString(-1800228522) & abcelementnumber
+            GetElementMenuItem2().Text = TextDecoder.DecodeString(-1800228522) & abcelementnumber & TextDecoder.DecodeString(-1800213853)
+            GetElementMenuItem3().Text = TextDecoder.DecodeString(-1800213996) & abcelementnumber
+            GetElementMenuItem4().Text = TextDecoder.DecodeString(-1800213954) & abcelementnumber
+            GetElementMenuItem5().Text = TextDecoder.DecodeString(-1800213921) & abcelementnumber
+
+            If ModelAndAnalysis.Model.ElementHasLoad(CLng(_dragMode)) = True Then
+                GetElementMenuItem6().Text = TextDecoder.DecodeString(-1800213921) & abcelementnumber & TextDecoder.DecodeString(-1800213853)
+                GetElementMenuItem7().Text = TextDecoder.DecodeString(-1800213913) & abcelementnumber
+            Else
+                GetElementMenuItem6().Text = TextDecoder.DecodeString(-1800213120) & abcelementnumber
+            End If
+
+        Else
+            GetElementMenuItem1().Visible = False
+            GetElementMenuItem2().Visible = False
+            GetElementMenuItem3().Visible = False
+            GetElementMenuItem4().Visible = False
+            GetElementMenuItem5().Visible = False
+            GetElementMenuItem6().Visible = False
+            GetElementMenuItem7().Visible = False
+        End If
+
+        ' The separator is needed only when both node and element items are shown.
+        If _isSelecting = True AndAlso _elementModeActive = True AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Draw AndAlso TrussSession.Display = TrussSession.ViewMode.Model Then
+            GetNodeElementSeparator().Visible = True
+        Else
+            GetNodeElementSeparator().Visible = False
+        End If
+
+        ' With nothing picked, the model menu is disabled rather than shown empty.
+        If _isSelecting = False AndAlso _elementModeActive = False Then
+            GetModelContextMenuStrip().Enabled = False
+        Else
+            GetModelContextMenuStrip().Enabled = True
+
+        End If
+
+        If e.Button = Windows.Forms.MouseButtons.Left AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.ZoomWindow Then
+            ' Cleared on mouse-up, which then performs the window zoom.
+            _isDragging2 = True
+        End If
+
+        'drag kodu
+        If e.Button = System.Windows.Forms.MouseButtons.Middle OrElse
+           (e.Button = Windows.Forms.MouseButtons.Left AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Pan) Then
+            ' The pan anchor adds the current pan offset to the device position. Exiting here
+            ' skips snapping, drawing and SetToolStripItems for a pan press.
+            _mouseX = TrussSession.CurrentInput.Mapping.PanX + mousex
+            _mouseY = TrussSession.CurrentInput.Mapping.PanY + mousey
+            Exit Sub
+        End If
+
+        ' cretempx and cretempy stay 0 when snapping is off, but they are read only in the snap
+        ' branches.
+        If SettingsAccess.GetSettings().DrawGeneral_SnapModeOption = True Then
+            cretempx = SnapToGrid(mousex1)
+            cretempy = SnapToGrid(mousey1)
+        End If
+
+        'try to draw an element at left mouse button down
+        If e.Button = Windows.Forms.MouseButtons.Left AndAlso
+                TrussSession.CurrentLoad = TrussSession.ToolMode.Draw AndAlso
+                TrussSession.Display = TrussSession.ViewMode.Model Then
+            ' With overlapping elements and the grid hidden, no drawing starts. No shows the grid,
+            ' and every answer leaves the handler.
+            If ModelAndAnalysis.Model.HasOverlappingElements() = True AndAlso TrussSession.ShowGrid = False Then
+                Dim se As DialogResult
+                se = ConfirmSaveChanges()
+
+                If se = DialogResult.No Then
+                    TrussSession.ShowGrid = True
+                End If
+
+                If se <> DialogResult.Yes Then
+                    Exit Sub
+                End If
+                My.Forms.FrmShoDontDrawShared.ShowDialog()
+                Exit Sub
+            Else
+                _isDrawing2 = True
+            End If
+            If _isSelecting = True Then
+                ' _selectedIndex is a one-based node number while Node() is zero-based, hence the
+                ' minus one. _lineStartX and _gridSpacing receive the start's device X and Y.
+                _lineStartX = CInt(GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(_selectedIndex - 1).X.GivenValue, TrussSession.CurrentInput.Mapping))
+                _gridSpacing = CInt(GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(_selectedIndex - 1).Y.GivenValue, TrussSession.CurrentInput.Mapping, GetDrawingCanvas().Height))
+                _dragStartX = ModelAndAnalysis.Model.Node((_selectedIndex - 1)).X.GivenValue
+                _dragStartY = ModelAndAnalysis.Model.Node((_selectedIndex - 1)).Y.GivenValue
+                _nodeHitIndex = _selectedIndex
+                _elementDrawingActive = False
+            Else
+                If SettingsAccess.GetSettings().DrawGeneral_SnapModeOption = True Then
+                    _lineStartX = _snapX
+                    _gridSpacing = _snapY
+                    _dragStartX = cretempx
+                    _dragStartY = cretempy
+                    ' The start node is created at this press, and its index is read back from the
+                    ' model right away, before any other point is created.
+                    ModelAndAnalysis.Model.CreatePointAtUnits(cretempx, cretempy)
+                    _nodeHitIndex = CInt(ModelAndAnalysis.Model.PointAtUnitsReturn())
+
+                    ' True marks that this press created the start node rather than picking an
+                    ' existing one.
+                    _elementDrawingActive = True
+                Else
+                    _lineStartX = e.X
+                    _gridSpacing = e.Y
+                    _dragStartX = mousex1
+                    _dragStartY = mousey1
+                    ModelAndAnalysis.Model.CreatePointAtUnits(mousex1, mousey1)
+                    _nodeHitIndex = CInt(ModelAndAnalysis.Model.PointAtUnitsReturn())
+                    _elementDrawingActive = True
+                End If
+                ' Records the node created for the start point.
+                ViewHelpers.RecordModelChange()
+            End If
+
+            GetDrawingCanvas().Invalidate()
+
+        End If
+        SetToolStripItems()
+
+    End Sub
+
+    Private Sub HandleCanvasMouseUp(sender As Object, e As MouseEventArgs)
+
+        Dim crenewempoinx, crenewempointy As Double
+        Dim mousex3 As Integer
+        Dim mousey3 As Integer
+
+        mousex3 = e.X
+        mousey3 = e.Y
+        Dim mousex1 As Double = GeometryDrawing.FromDeviceX(mousex3, TrussSession.CurrentInput.Mapping)
+        Dim mousey1 As Double = GeometryDrawing.FromDeviceY(mousey3, TrussSession.CurrentInput.Mapping, GetDrawingCanvas().Height)
+
+
+        If _isDragging2 = True AndAlso e.Button = System.Windows.Forms.MouseButtons.Left AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.ZoomWindow Then
+            GetDrawingCanvas().Invalidate()
+            _isDragging2 = False
+
+
+            ' If the release corner equals the press point, no zoom happens and the handler goes
+            ' on to the drawing code below.
+            If _pressX <> _lastPoint.X OrElse _pressY <> _lastPoint.Y Then
+                Dim mousepoint As MathGeometry.TwoDPoint
+                mousepoint.X = GeometryDrawing.FromDeviceX(_pressX, TrussSession.CurrentInput.Mapping)
+                mousepoint.Y = GeometryDrawing.FromDeviceY(_pressY, TrussSession.CurrentInput.Mapping, GetDrawingCanvas().Height)
+                Dim snapfullstartpoint As MathGeometry.TwoDPoint
+                snapfullstartpoint.X = GeometryDrawing.FromDeviceX(_lastPoint.X, TrussSession.CurrentInput.Mapping)
+                snapfullstartpoint.Y = GeometryDrawing.FromDeviceY(_lastPoint.Y, TrussSession.CurrentInput.Mapping, GetDrawingCanvas().Height)
+                ModelRenderer.AnimateZoomToBounds(GetDrawingCanvas(), TrussSession.CurrentInput, mousepoint, snapfullstartpoint, TrussSession.ViewMode.Model, False, True)
+                Exit Sub
+            End If
+        End If
+
+        'drag kodu sonu
+        If SettingsAccess.GetSettings().DrawGeneral_SnapModeOption = True Then
+            ' The snapped end point is also kept in device coordinates in _snapX and _snapY, which
+            ' the next press reads as the start of a snapped line.
+            crenewempoinx = SnapToGrid(mousex1)
+            crenewempointy = SnapToGrid(mousey1)
+            _snapX = CInt(GeometryDrawing.ToDeviceLong(crenewempoinx, TrussSession.CurrentInput.Mapping))
+            _snapY = CInt(GeometryDrawing.ToDeviceYLong(crenewempointy, TrussSession.CurrentInput.Mapping, GetDrawingCanvas().Height))
+        End If
+
+        ' Runs on every release, whatever the button, before the drawing checks.
+        Call ViewHelpers.RecordHistory()
+
+        If e.Button = Windows.Forms.MouseButtons.Left Then
+            ' An element is completed only when the press started on an existing node
+            ' (_elementDrawingActive False) and the node under the cursor at release differs from
+            ' the start node (_nodeHitIndex <> _selectedIndex); otherwise no element is added
+            ' below.
+            If _elementDrawingActive = True OrElse _nodeHitIndex = _selectedIndex Then
+                _isDrawing2 = False
+            End If
+            If _isDrawing2 = True Then
+
+                If _isDrawing2 = True AndAlso ModelAndAnalysis.Model.NumMATERIALS = 0 Then
+
+                    Dim se As DialogResult = AskKeepUnits()
+
+                    If se = DialogResult.Yes Then
+                        Dim matodef1, matodef2, matodef3 As Double
+                        ' In SI the three defaults are used as given; otherwise they are converted
+                        ' from ImperialUnits to the model units as force, mass and stress.
+                        matodef1 = 210
+                        matodef2 = 7850
+                        matodef3 = 235
+                        If ModelAndAnalysis.Model.IsSIUnits() = False Then
+                            matodef1 = UnitConversionTables.ConvertBetweenUnits(matodef1,
+                                                                   ModelAndAnalysis.QuantityKind.WHATForce,
+                                                                   ModelAndAnalysis.ImperialUnits,
+                                                                   ModelAndAnalysis.Model.Units)
+                            matodef2 = UnitConversionTables.ConvertBetweenUnits(matodef2,
+                                                                   ModelAndAnalysis.QuantityKind.WHATMass,
+                                                                   ModelAndAnalysis.ImperialUnits,
+                                                                   ModelAndAnalysis.Model.Units)
+                            matodef3 = UnitConversionTables.ConvertBetweenUnits(matodef3,
+                                                                   ModelAndAnalysis.QuantityKind.WHATStress,
+                                                                   ModelAndAnalysis.ImperialUnits,
+                                                                   ModelAndAnalysis.Model.Units)
+                        End If
+                        ModelAndAnalysis.Model.AddMaterial(TextDecoder.DecodeString(-1800213004), matodef1,
+                                        matodef2,
+                                        matodef3)
+                        ' Index 1 refers to the material just added, because this branch runs only
+                        ' when the material list was empty.
+                        ModelAndAnalysis.Model.DefaultMaterial = 1
+                    End If
+
+                    If se = DialogResult.No Then
+                        My.Forms.FrmDefaultMaterialList.ShowDialog()
+                    End If
+
+                    ' Cancel abandons the element; the start node created at the press stays in
+                    ' the model.
+                    If se = DialogResult.Cancel Then
+                        _isDrawing2 = False
+                        Exit Sub
+                    End If
+                End If
+
+                If _isDrawing2 = True AndAlso ModelAndAnalysis.Model.NumSECTIONS = 0 Then
+                    Dim se As DialogResult = AskConvertUnits()
+                    If se = DialogResult.Yes Then
+                        Dim secdef1, secdef2 As Double
+                        ' In SI these are used as given; otherwise they are converted as an area
+                        ' and as a moment/section modulus.
+                        secdef1 = 28.5
+                        secdef2 = 1943
+
+                        If ModelAndAnalysis.Model.IsSIUnits() = False Then
+                            secdef1 = UnitConversionTables.ConvertBetweenUnits(secdef1, ModelAndAnalysis.QuantityKind.WHATArea,
+                                                                  ModelAndAnalysis.ImperialUnits,
+                                                                  ModelAndAnalysis.Model.Units)
+                            secdef2 = UnitConversionTables.ConvertBetweenUnits(secdef2,
+                                                                  ModelAndAnalysis.QuantityKind.WHATMomANDSECModulus,
+                                                                  ModelAndAnalysis.ImperialUnits,
+                                                                  ModelAndAnalysis.Model.Units)
+                        End If
+                        ModelAndAnalysis.Model.AddSection(TextDecoder.DecodeString(-1800213222), secdef1,
+                                       secdef2)
+                        ' Index 1 refers to the section just added, because this branch runs only
+                        ' when the section list was empty.
+                        ModelAndAnalysis.Model.DefaultSection = 1
+                    End If
+
+                    If se = DialogResult.No Then
+                        My.Forms.FrmDefaultMaterialList.ShowDialog()
+                    End If
+
+                    If se = DialogResult.Cancel Then
+                        _isDrawing2 = False
+                        Exit Sub
+                    End If
+                End If
+
+                ' Reached when the section prompt was answered without adding one; only offers
+                ' help, and the check below still stops the drawing.
+                If _isDrawing2 = True AndAlso ModelAndAnalysis.Model.NumSECTIONS = 0 AndAlso ModelAndAnalysis.Model.NumMATERIALS >= 1 Then
+                    If MessageBox.Show(TextDecoder.DecodeString(-1800213228), TrussSession.FileName, MessageBoxButtons.OKCancel,
+                                       MessageBoxIcon.Question) =
+                        Windows.Forms.DialogResult.OK Then
+                        My.Forms.FrmHowToUseMainForm.ShowDialog()
+                    End If
+                End If
+
+
+                If _isDrawing2 = True Then
+                    ' Last guard: an element needs at least one material and one section.
+                    If ModelAndAnalysis.Model.NumMATERIALS < 1 OrElse ModelAndAnalysis.Model.NumSECTIONS < 1 Then
+                        ViewHelpers.ShowStatusMessage(GetStatusLabel(), TextDecoder.DecodeString(-1800213346), ViewHelpers.HighlightLevel.Warning, 4)
+                        _isDrawing2 = False
+                        Exit Sub
+                    End If
+                End If
+                'default mat and sec if not in sense
+                If ModelAndAnalysis.Model.DefaultMaterial < 1 OrElse ModelAndAnalysis.Model.DefaultMaterial > ModelAndAnalysis.Model.NumMATERIALS Then
+                    ModelAndAnalysis.Model.DefaultMaterial = 1
+                End If
+
+                If ModelAndAnalysis.Model.DefaultSection < 1 OrElse ModelAndAnalysis.Model.DefaultSection > ModelAndAnalysis.Model.NumSECTIONS Then
+                    ModelAndAnalysis.Model.DefaultSection = 1
+                End If
+
+                ' The start and end nodes must differ, so no element connects a node to itself.
+                If _isSelecting = True AndAlso _selectedIndex <> _nodeHitIndex Then
+                    ModelAndAnalysis.Model.AddElement(ModelAndAnalysis.Model.DefaultMaterial, ModelAndAnalysis.Model.DefaultSection, CLng(_nodeHitIndex), CLng(_selectedIndex))
+                End If
+                ' Released on empty space, so the end node is created here at the snapped or raw
+                ' model coordinates.
+                If _isSelecting = False Then
+                    If SettingsAccess.GetSettings().DrawGeneral_SnapModeOption = True Then
+                        ModelAndAnalysis.Model.CreatePointAtUnits(crenewempoinx, crenewempointy)
+                    Else
+                        ModelAndAnalysis.Model.CreatePointAtUnits(mousex1, mousey1)
+                    End If
+
+                    ' The end index is read back right after the point is created, before anything
+                    ' else can add one.
+                    ModelAndAnalysis.Model.AddElement(ModelAndAnalysis.Model.DefaultMaterial, ModelAndAnalysis.Model.DefaultSection, CLng(_nodeHitIndex), ModelAndAnalysis.Model.PointAtUnitsReturn())
+                End If
+
+                ' Both flags are reset so the next press starts a fresh line or zoom window.
+                _isDrawing2 = False
+                _isDragging2 = False
+                Call SetStatusBarItems()
+
+                Call ModelRenderer.PaintToPictureBox(GetDrawingCanvas(), TrussSession.CurrentInput, TrussSession.Display)
+                ViewHelpers.RecordModelChange()
+                SetToolStripItems()
+            End If
+        End If
+
+    End Sub
+
+#End Region
+
+#Region "FRMMAIN CONTROL EVENTS"
+
+    ''' <summary>
+    ''' Images(1) and a checked box mean the second panel is showing, and Images(0) means it is
+    ''' collapsed; the image list needs at least two entries.
+    ''' </summary>
+    Private Sub SyncPanelToggleButton()
+        If GetMainSplitContainer().Panel2Collapsed = False Then
+            GetBrowseButton().Image = GetImageList().Images(1)
+            GetCheckBox22().Checked = True
+        Else
+            GetBrowseButton().Image = GetImageList().Images(0)
+            GetCheckBox22().Checked = False
+        End If
+
+    End Sub
+
+#End Region
+
+
+End Class

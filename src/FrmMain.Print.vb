@@ -1,0 +1,31 @@
+Partial Public Class FrmMain
+    Inherits Form
+
+    Private Sub DrawTrussDiagrams(a As Object, b As EventArgs)
+
+        Dim p As New Pen(Color.Red, 1)
+
+        Dim br As System.Drawing.SolidBrush = New System.Drawing.SolidBrush(System.Drawing.Color.Blue)
+
+        ' Drawing through CreateGraphics is not kept: the next repaint of Picture1 erases these
+        ' arcs.
+        Dim g As Graphics = Picture1.CreateGraphics()
+        GeometryDrawing.DrawArcSegment(g, TrussSession.CurrentView.LW, p, 1, 1, 1, 45, 90)
+
+        Dim g2 As Graphics = Picture1.CreateGraphics()
+        GeometryDrawing.DrawArcIfVisible(g2, TrussSession.CurrentView.LW, p, -2, -2, 50, 45, 90)
+
+        p.Dispose()
+        br.Dispose()
+
+    End Sub
+
+    Private Sub PrintTrussImage(a As Object, b As Printing.PrintPageEventArgs)
+        ' Printer units default to hundredths of an inch, so the image is placed one inch from the
+        ' page corner.
+        ModelRenderer.RenderToBuffer(Picture1, TrussSession.CurrentView, TrussSession.CurrentMode)
+        '寫入真正的產品圖
+        b.Graphics.DrawImage(CType(TrussSession.DrawingImage, Image), 100, 100)
+    End Sub
+
+End Class

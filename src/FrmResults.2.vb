@@ -1,0 +1,58 @@
+Option Explicit On
+Option Infer Off
+
+
+Partial Public Class FrmResults
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Declared WithEvents so Handles clauses can bind to these fields. Assigning a new control to
+    ''' a field detaches those handlers from the old control and attaches them to the new one.
+    ''' Friend access lets any code in the assembly reach them.
+    ''' </summary>
+    Friend WithEvents TabPageSummary As TabPage
+    Friend WithEvents SummaryGrid As DataGridView
+    Friend WithEvents TabPageLoads As TabPage
+    Friend WithEvents LoadsGrid As DataGridView
+    Friend WithEvents ResultsTabControl As TabControl
+    Friend WithEvents TabPageForces As TabPage
+    Friend WithEvents ForcesGrid As DataGridView
+    Friend WithEvents GridMenu As ContextMenuStrip
+    Friend WithEvents ExportMenuItem As ToolStripMenuItem
+    Friend WithEvents StatusLabel As Label
+    Friend WithEvents TabPageDisplacements As TabPage
+    Friend WithEvents NotesBox As RichTextBox
+    Friend WithEvents PrintButton2 As Button
+    Friend WithEvents SaveButton As Button
+    Friend WithEvents HelpToolTip As ToolTip
+    Friend WithEvents ResultLabel1 As Label
+    Friend WithEvents ResultLabel2 As Label
+    Friend WithEvents ResultLabel3 As Label
+    Friend WithEvents ResultLabel4 As Label
+    Friend WithEvents ResultLabel5 As Label
+    Friend WithEvents ResultLabel6 As Label
+    Friend WithEvents ResultLabel7 As Label
+    Friend WithEvents ResultLabel8 As Label
+    Friend WithEvents ExportButton As Button
+    Friend WithEvents ResetButton As Button
+    ''' <summary>
+    ''' Windows Forms makes radio buttons mutually exclusive only among siblings in the same parent
+    ''' container.
+    ''' </summary>
+    Friend WithEvents RadioOptionOne As RadioButton
+    Friend WithEvents RadioOptionTwo As RadioButton
+    Friend WithEvents CheckOptionOne As CheckBox
+    Friend WithEvents CheckOptionTwo As CheckBox
+    Friend WithEvents CheckOptionThree As CheckBox
+    Friend WithEvents DiagramBox As PictureBox
+    Friend WithEvents IconList As ImageList
+    Friend WithEvents RefreshButton As Button
+    Friend WithEvents PlotButton As Button
+    Friend WithEvents ZoomButton As Button
+    Friend WithEvents ClearButton As Button
+    Friend WithEvents CheckOptionFour As CheckBox
+    Friend WithEvents CheckOptionFive As CheckBox
+    Friend WithEvents CheckOptionSix As CheckBox
+    Friend WithEvents CheckOptionSeven As CheckBox
+    Friend WithEvents CheckOptionEight As CheckBox
+End Class

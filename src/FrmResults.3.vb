@@ -1,0 +1,449 @@
+Partial Public Class FrmResults
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Only column 2 is painted here: full content plus a 2-pixel right border in the grid colour.
+    ''' Handled stops the default painting from drawing over it.
+    ''' </summary>
+    Private Sub PaintHighlightedCell(ByVal a As Object, ByVal b As System.Windows.Forms.DataGridViewCellPaintingEventArgs)
+        'this event is used to avoid the messy border between different area of the datagridview
+        If RestraintsGrid.Columns(2).Index = b.ColumnIndex Then
+            b.Paint(b.CellBounds, DataGridViewPaintParts.All)
+            ControlPaint.DrawBorder(b.Graphics, b.CellBounds, RestraintsGrid.GridColor, 0, ButtonBorderStyle.Solid, RestraintsGrid.GridColor, 0, ButtonBorderStyle.Solid, RestraintsGrid.GridColor, 2, ButtonBorderStyle.Solid, RestraintsGrid.GridColor, 0, ButtonBorderStyle.Solid)
+            b.Handled = True
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Wired to both KeyDown and FormClosed, so a key event raised on the form disposes it as well.
+    ''' </summary>
+    Private Sub HandleCloseClick(ByVal a As Object, ByVal b As System.EventArgs) Handles Me.KeyDown, Me.FormClosed
+        MyBase.Dispose()
+    End Sub
+
+    Private Sub HandleClearSortFirst(ByVal a As Object, ByVal b As System.EventArgs)
+        ResetLoadsGridSorting()
+
+        ' SortedColumn is Nothing when no column was sorted, so the arrow is cleared only if one
+        ' exists.
+        If LoadsGrid.SortedColumn IsNot Nothing Then
+            LoadsGrid.SortedColumn.HeaderCell.SortGlyphDirection = SortOrder.None
+        End If
+    End Sub
+
+    Private Sub HandleClearSortSecond(ByVal a As Object, ByVal b As System.EventArgs)
+        ResetForcesGridSorting()
+        If ForcesGrid.SortedColumn IsNot Nothing Then
+            ForcesGrid.SortedColumn.HeaderCell.SortGlyphDirection = SortOrder.None
+        End If
+    End Sub
+
+    Private Sub HandleClearSortThird(ByVal a As Object, ByVal b As System.EventArgs)
+        ResetSummaryGridSorting()
+        If SummaryGrid.SortedColumn IsNot Nothing Then
+            SummaryGrid.SortedColumn.HeaderCell.SortGlyphDirection = SortOrder.None
+        End If
+    End Sub
+
+    Private Sub HandleClearSortFourth(ByVal a As Object, ByVal b As System.EventArgs)
+        ResetRestraintsGridSorting()
+        If RestraintsGrid.SortedColumn IsNot Nothing Then
+            RestraintsGrid.SortedColumn.HeaderCell.SortGlyphDirection = SortOrder.None
+        End If
+    End Sub
+    Private Sub HandleHelpTopicOne(ByVal a As Object, ByVal b As System.EventArgs)
+        Help.ShowHelp(Me.ParentForm, SettingsAccess.GetSettings().App_HelpFile, HelpNavigator.Topic, TextDecoder.DecodeString(-1800245432))
+    End Sub
+    Private Sub HandleHelpTopicTwo(ByVal a As Object, ByVal b As System.EventArgs)
+        Help.ShowHelp(Me.ParentForm, SettingsAccess.GetSettings().App_HelpFile, HelpNavigator.Topic, TextDecoder.DecodeString(-1800245397))
+    End Sub
+    Private Sub HandleHelpTopicThree(ByVal a As Object, ByVal b As System.EventArgs)
+        Help.ShowHelp(Me.ParentForm, SettingsAccess.GetSettings().App_HelpFile, HelpNavigator.Topic, TextDecoder.DecodeString(-1800245385))
+    End Sub
+    Private Sub HandleHelpTopicFour(ByVal a As Object, ByVal b As System.EventArgs)
+        Help.ShowHelp(Me.ParentForm, SettingsAccess.GetSettings().App_HelpFile, HelpNavigator.Topic, TextDecoder.DecodeString(-1800245603))
+    End Sub
+    Private Sub HandleHelpTopicFive(ByVal a As Object, ByVal b As System.EventArgs)
+        Help.ShowHelp(Me.ParentForm, SettingsAccess.GetSettings().App_HelpFile, HelpNavigator.Topic, TextDecoder.DecodeString(-1800245596))
+    End Sub
+    ''' <summary>
+    ''' Returns five cells in this order: force, stress, strain, elongation, strain energy. a is the
+    ''' 1-based member number.
+    ''' </summary>
+    Private Function FormatElementResults(ByVal a As Long) As String()
+        'returns an array of strings, used to create the rows in dgv
+        'creates a string array, produces only the results in actual engineering UNITS (not SI)
+        ' a is the actual member  not the index
+
+        Dim L, A1, EcE, fy, EI As Double
+        Dim Ncr As Double
+        Dim d1, d2 As Double
+        ' Material and section numbers are 1-based, hence the -1 on every lookup.
+        EcE = ModelAndAnalysis.Model.Material(ModelAndAnalysis.Model.Element(a - 1).Material - 1).E.ConvertToUnits(ModelAndAnalysis.QuantityKind.Posit_Stress_Or_Modulus, ModelAndAnalysis.Model.Units)
+        fy = ModelAndAnalysis.Model.Material(ModelAndAnalysis.Model.Element(a - 1).Material - 1).fy.ConvertToUnits(ModelAndAnalysis.QuantityKind.Posit_Soil_Pressure, ModelAndAnalysis.Model.Units)
+        A1 = ModelAndAnalysis.Model.Section(ModelAndAnalysis.Model.Element(a - 1).Section - 1).Area.ConvertToUnits(ModelAndAnalysis.QuantityKind.Posit_Distributed_Load_Or_Area, ModelAndAnalysis.Model.Units)
+        EI = ModelAndAnalysis.Model.Section(ModelAndAnalysis.Model.Element(a - 1).Section - 1).I.ConvertToUnits(ModelAndAnalysis.QuantityKind.Posit_Inertia, ModelAndAnalysis.Model.Units)
+        L = ModelAndAnalysis.Model.GetElementLength(a)
+        Ncr = ModelAndAnalysis.Model.GetBucklingLoad(a)
+
+
+        ' Column 1 of row a-1 is the member's axial force. A negative value means compression.
+        d2 = ModelAndAnalysis.Model.RESULTSElementLocalForcesMAT.Item(a - 1, 1)
+        ' Axial stress N/A. A zero area gives Infinity or NaN, not an exception.
+        d1 = d2 / A1
+        Dim dStrain As Double = d1 / EcE
+
+        ' Elongation = length times strain.
+        Dim dUc As Double = L * dStrain
+        ' Strain energy N²L/(2EA). Example: N=10000, L=2000, E=200000, A=1000 gives
+        ' 0.5*1e8*2000/2e8 = 500.
+        Dim dUe As Double = 0.5 * d2 ^ 2 * L / (EcE * A1)
+        ' Euler load pi²EI/L², made negative to match the compression sign of d2, so N/Ncr comes
+        ' out positive for compressed members. Example: E=200000, I=1e6, L=5000 gives about
+        ' -78957, and d2=-39478 gives a ratio of 0.5.
+        Ncr = -Math.PI ^ 2 * EcE * EI / L ^ 2
+        Dim dLpCR As Double = d2 / Ncr
+        ' Yield utilization |σ/fy|. Example: σ=-180, fy=250 gives 0.72.
+        Dim dUtil As Double = Math.Abs(d1 / fy)
+        Return {MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(d2, ModelAndAnalysis.QuantityKind.Posit_Force, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Force),
+                MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(d1, ModelAndAnalysis.QuantityKind.Posit_Soil_Pressure, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Stress),
+                MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(dStrain, ModelAndAnalysis.QuantityKind.Posit_Strain, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Strain),
+                MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(dUc, ModelAndAnalysis.QuantityKind.Posit_Displacement, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Displacement),
+                MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(dUe, ModelAndAnalysis.QuantityKind.Posit_Spring_Constant, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Energy)}
+    End Function
+    ''' <summary>
+    ''' Returns eight cells for the checks grid, covering buckling and yield utilization of member a
+    ''' (1-based).
+    ''' </summary>
+    Private Function BuildElementUtilizationRow(ByVal a As Long) As String()
+        'returns an array of strings, used to create the rows in dgv
+        'creates a string array, produces only the results in actual engineering UNITS (not SI)
+        ' a is the actual member  not the index
+
+        Dim L, A1, EcE, fy, EI As Double
+        Dim Ncr As Double
+        Dim d1, d2 As Double
+        Dim strCompForce As String = String.Empty
+        Dim strCompStress As String = String.Empty
+        Dim strCompUtil As String = String.Empty
+        Dim bCompYieldCheck As Boolean = False
+
+        Dim strTensUtil As String = String.Empty
+        Dim bTensYieldCheck As Boolean = False
+
+        EcE = ModelAndAnalysis.Model.Material(ModelAndAnalysis.Model.Element(a - 1).Material - 1).E.ConvertToUnits(ModelAndAnalysis.QuantityKind.Posit_Stress_Or_Modulus, ModelAndAnalysis.Model.Units)
+        fy = ModelAndAnalysis.Model.Material(ModelAndAnalysis.Model.Element(a - 1).Material - 1).fy.ConvertToUnits(ModelAndAnalysis.QuantityKind.Posit_Soil_Pressure, ModelAndAnalysis.Model.Units)
+        A1 = ModelAndAnalysis.Model.Section(ModelAndAnalysis.Model.Element(a - 1).Section - 1).Area.ConvertToUnits(ModelAndAnalysis.QuantityKind.Posit_Distributed_Load_Or_Area, ModelAndAnalysis.Model.Units)
+        EI = ModelAndAnalysis.Model.Section(ModelAndAnalysis.Model.Element(a - 1).Section - 1).I.ConvertToUnits(ModelAndAnalysis.QuantityKind.Posit_Inertia, ModelAndAnalysis.Model.Units)
+        L = ModelAndAnalysis.Model.GetElementLength(a)
+        Ncr = ModelAndAnalysis.Model.GetBucklingLoad(a)
+
+        d2 = ModelAndAnalysis.Model.RESULTSElementLocalForcesMAT.Item(a - 1, 1)
+        d1 = d2 / A1
+        Dim dUe As Double = 0.5 * d2 ^ 2 * L / (EcE * A1)
+        ' Euler load pi²EI/L², negative like compressive d2. With EI=0 this is zero and the ratio
+        ' below becomes infinite.
+        Ncr = -Math.PI ^ 2 * EcE * EI / L ^ 2
+        Dim dLpCR As Double = d2 / Ncr
+        Dim dUtil As Double = Math.Abs(d1 / fy)
+
+        Dim strForc As String = MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(d2, ModelAndAnalysis.QuantityKind.Posit_Force, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Force)
+        ' Only compressed members get a buckling load. A zero EI shows the fixed text instead.
+        If d2 < 0.0 Then
+            If EI = 0 Then
+                strCompForce = TextDecoder.DecodeString(-1800245454)
+            Else
+                strCompForce = MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(Ncr, ModelAndAnalysis.QuantityKind.Posit_Force, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Force)
+            End If
+        Else
+            strCompForce = String.Empty
+        End If
+
+        Dim strStress As String = MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(d1, ModelAndAnalysis.QuantityKind.Posit_Soil_Pressure, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Stress)
+
+        strCompStress = String.Empty
+        ' With a zero fy the fixed text replaces the limit. Otherwise the limit takes the stress
+        ' sign: +fy for tension, -fy for compression.
+        If fy = 0 Then
+            strCompStress = TextDecoder.DecodeString(-1800245454)
+        ElseIf d2 >= 0.0 Then
+            strCompStress = MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(fy, ModelAndAnalysis.QuantityKind.Posit_Soil_Pressure, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Stress)
+        Else
+            strCompStress = MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(-fy, ModelAndAnalysis.QuantityKind.Posit_Soil_Pressure, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Stress)
+        End If
+
+
+
+        strCompUtil = String.Empty
+        If fy = 0 Then
+            strCompUtil = TextDecoder.DecodeString(-1800245454)
+        Else
+            strCompUtil = MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(dUtil, ModelAndAnalysis.QuantityKind.Posit_Density, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Utilization)
+        End If
+
+        ' fy > 0 keeps a zero yield stress, whose utilization is infinite, from raising the flag.
+        If dUtil >= 1.0# AndAlso fy > 0.0 Then
+            bCompYieldCheck = True
+        Else
+            bCompYieldCheck = False
+        End If
+
+
+        strTensUtil = String.Empty
+        ' Despite its name, this cell holds the buckling ratio N/Ncr. It is filled only for
+        ' compressed members (d2 < 0).
+        If d2 < 0 Then
+            If EI = 0 Then
+                strTensUtil = TextDecoder.DecodeString(-1800245454)
+            Else
+                strTensUtil = MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(dLpCR, ModelAndAnalysis.QuantityKind.Posit_Density, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Utilization)
+            End If
+
+            ' EI > 0 keeps a zero-inertia member from being flagged by its infinite ratio.
+            If dLpCR >= 1.0# AndAlso EI > 0 Then
+                bTensYieldCheck = True
+            Else
+                bTensYieldCheck = False
+            End If
+        Else
+            strTensUtil = String.Empty
+            bTensYieldCheck = False
+        End If
+
+        ' Callers rely on this order: force, buckling load, N/Ncr, buckling flag, stress, yield
+        ' limit, yield utilization, yield flag. The flags are the Boolean text "True" or "False".
+        Return {strForc, strCompForce, strTensUtil,
+                bTensYieldCheck.ToString, strStress, strCompStress, strCompUtil, bCompYieldCheck.ToString}
+    End Function
+    Private Sub HandleGridKeyDown(ByVal a As Object, ByVal b As System.Windows.Forms.KeyEventArgs)
+        Dim dGdGv As DataGridView = CType(a, DataGridView)
+        If (b.Control) Then
+            Select Case b.KeyCode
+                Case Keys.C
+                    ' Ctrl+C only reports a status here. The copy itself is left to the grid's own
+                    ' key handling.
+                    ViewHelpers.ShowStatusMessage(StatusLabel, TextDecoder.DecodeString(-1800236350), ViewHelpers.HighlightLevel.Ok, 4.0F)
+                Case Keys.A
+                    dGdGv.SelectAll() 'if you pressed control A, than select all cells 
+            End Select
+        End If
+    End Sub
+    Private Sub UpdateCopyMenuState(ByVal a As Object, ByVal b As System.Windows.Forms.DataGridViewCellMouseEventArgs)
+        Dim dGdGv As DataGridView = CType(a, DataGridView)
+        ' Header clicks have index -1. The menu is enabled only when the clicked cell is part of
+        ' the selection.
+        If b.RowIndex <> -1 AndAlso b.ColumnIndex <> -1 Then
+            If dGdGv.SelectedCells.Contains(dGdGv.Rows(b.RowIndex).Cells(b.ColumnIndex)) Then
+                GridMenu.Enabled = True
+                Exit Sub
+            End If
+        End If
+        GridMenu.Enabled = False
+    End Sub
+    Private Sub HandleCopyClick(ByVal a As Object, ByVal b As System.EventArgs)
+        ' Copy goes to whichever grid has focus. With none focused nothing is copied.
+        If LoadsGrid.Focused Then
+            CopyDgvSelectionToClipboard(LoadsGrid)
+        ElseIf ForcesGrid.Focused Then
+            CopyDgvSelectionToClipboard(ForcesGrid)
+        ElseIf SummaryGrid.Focused Then
+            CopyDgvSelectionToClipboard(SummaryGrid)
+        ElseIf RestraintsGrid.Focused Then
+            CopyDgvSelectionToClipboard(RestraintsGrid)
+        End If
+    End Sub
+
+    Private Sub SaveResultsToFile()
+        Dim sfd As SaveFileDialog = New SaveFileDialog()
+        sfd.DefaultExt = TextDecoder.DecodeString(-1800245554)
+        sfd.Filter = TextDecoder.DecodeString(-1800245542)
+        sfd.Title = TextDecoder.DecodeString(-1800245524)
+        sfd.FileName = AppUtilities.GetCurrentFileName() + TextDecoder.DecodeString(-1800245735)
+        If sfd.ShowDialog() = DialogResult.OK Then
+            If sfd.FileName.Length > 0 Then
+                Dim sfile As String = sfd.FileName
+                ' A failed write is reported both in a message box and on the status line. The
+                ' dialog is not shown again.
+                Try
+                    NotesBox.SaveFile(sfd.FileName)
+                    ViewHelpers.ShowStatusMessage(StatusLabel, TextDecoder.DecodeString(-1800238203) + IO.Path.GetFileName(sfile) + TextDecoder.DecodeString(-1800237921), ViewHelpers.HighlightLevel.Ok, 4.0F)
+                Catch ex As Exception
+                    MsgBox(TextDecoder.DecodeString(-1800237915) + ex.Message, MsgBoxStyle.Critical)
+                    ViewHelpers.ShowStatusMessage(StatusLabel, TextDecoder.DecodeString(-1800237915) + ex.Message, ViewHelpers.HighlightLevel.Critical, 4.0F)
+                End Try
+            End If
+        End If
+    End Sub
+
+    Private Sub HandleSaveClick(ByVal a As Object, ByVal b As System.EventArgs)
+        SaveResultsToFile()
+    End Sub
+
+    ''' <summary>
+    ''' Ordering is by Val, so "9" sorts before "10" and text like "12.5 kN" counts as 12.5.
+    ''' Non-numeric text counts as 0.
+    ''' </summary>
+    Public Sub SortAllDGVByValue(ByVal sender As Object, ByVal e As DataGridViewSortCompareEventArgs)
+        'sort string column as numeric values
+        Dim s1, s2 As String
+        Try
+            ' A null cell also compares equal to String.Empty here, so it is replaced the same
+            ' way.
+            If e.CellValue1 = String.Empty Then
+                s1 = TextDecoder.DecodeString(-1800214467)
+            Else
+                s1 = CStr(e.CellValue1)
+            End If
+            If e.CellValue2 = String.Empty Then
+                s2 = TextDecoder.DecodeString(-1800214467)
+            Else
+                s2 = CStr(e.CellValue2)
+            End If
+
+            Dim nVal1 As Double = Val(s1)
+            Dim nVal2 As Double = Val(s2)
+            If nVal1 = nVal2 Then
+                e.SortResult = 0
+            Else
+                If nVal2 > nVal1 Then
+                    e.SortResult = -1
+                Else
+                    e.SortResult = 1
+                End If
+            End If
+            ' If anything above throws, Handled stays False and the grid falls back to its default
+            ' comparison.
+            e.Handled = True
+        Catch ex As Exception
+            'do nothing
+        End Try
+    End Sub
+    Private Sub HandleSortAllClick(ByVal a As Object, ByVal b As System.EventArgs)
+        BuildResultsReport()
+
+    End Sub
+
+
+    Private Sub HandleResultsCheckBoxChanged(ByVal a As Object, ByVal b As System.EventArgs)
+        'this handles all the cvheckbox changes also, when the form is loading 
+
+        If Not JustLoadedForm Then
+            Dim cb As CheckBox = CType(a, CheckBox)
+            ' Settings are matched by control Name with no Case Else. A renamed checkbox is
+            ' silently not saved.
+            Select Case cb.Name
+                Case TextDecoder.DecodeString(-1800212353)
+                    SettingsAccess.GetSettings().Results_Displacements_Checked = CheckOptionThree.Checked
+                Case TextDecoder.DecodeString(-1800211584)
+                    SettingsAccess.GetSettings().Results_ConstrReactions_Checked = CheckOptionOne.Checked
+                Case TextDecoder.DecodeString(-1800211538)
+                    SettingsAccess.GetSettings().Results_ElemResults_Checked = CheckOptionTwo.Checked
+                Case TextDecoder.DecodeString(-1800211535)
+                    SettingsAccess.GetSettings().Results_ElemChecks_Checked = ElementChecksCheckBox.Checked
+                Case TextDecoder.DecodeString(-1800211515)
+                    SettingsAccess.GetSettings().Results_Model_Checked = CheckOptionFour.Checked
+                Case TextDecoder.DecodeString(-1800211498)
+                    SettingsAccess.GetSettings().Results_ForceDiagram_Checked = ForceDiagramCheckBox.Checked
+                Case TextDecoder.DecodeString(-1800211464)
+                    SettingsAccess.GetSettings().Results_StressDiagram_Checked = StressDiagramCheckBox.Checked
+                Case TextDecoder.DecodeString(-1800211711)
+                    SettingsAccess.GetSettings().Results_StrainDiagram_Checked = CheckOptionSix.Checked
+                Case TextDecoder.DecodeString(-1800211670)
+                    SettingsAccess.GetSettings().Results_ForceColorPlot_Checked = ForceColorPlotCheckBox.Checked
+                Case TextDecoder.DecodeString(-1800211662)
+                    SettingsAccess.GetSettings().Results_StressColorPlot_Checked = StressColorPlotCheckBox.Checked
+                Case TextDecoder.DecodeString(-1800211623)
+                    SettingsAccess.GetSettings().Results_StrainColorPlot_Checked = StrainColorPlotCheckBox.Checked
+                Case TextDecoder.DecodeString(-1800211616)
+                    SettingsAccess.GetSettings().Results_D_Checked = ResultsDCheckBox.Checked
+                Case TextDecoder.DecodeString(-1800211587)
+                    SettingsAccess.GetSettings().Results_FBD_Checked = FbdCheckBox.Checked
+            End Select
+            ViewHelpers.ShowStatusMessage(StatusLabel, TextDecoder.DecodeString(-1800245719), ViewHelpers.HighlightLevel.Ok, 4.0F)
+        End If
+    End Sub
+    Private Sub HandleAnalysisColorsChanged(ByVal a As Object, ByVal b As System.EventArgs)
+        ' Skipped while loading, so setting the radio button at load does not rewrite the setting.
+        If Not JustLoadedForm Then
+            SettingsAccess.GetSettings().Results_AnalysisReportUseColors = RadioOptionTwo.Checked
+            ViewHelpers.ShowStatusMessage(StatusLabel, TextDecoder.DecodeString(-1800245719), ViewHelpers.HighlightLevel.Ok, 4.0F)
+        End If
+    End Sub
+    Private Sub HandleTextBoxKeyDown(ByVal a As Object, ByVal b As System.Windows.Forms.KeyEventArgs)
+        Dim TtB As TextBox = CType(a, TextBox)
+
+        'If the current error is THIS textbox's error, clear it.
+        If InputErrorProvider.GetError(TtB) <> "" Then
+            'Clear the error.
+            TtB.Text = ""
+            InputErrorProvider.SetError(TtB, "")
+            TtB.BackColor = Drawing.SystemColors.Window
+            b.Handled = True
+        End If
+        'If Enter is pressed, simulate Tab to validate the value.
+        If b.KeyCode = Windows.Forms.Keys.Enter Then
+            ' SuppressKeyPress keeps the Enter key itself out of the text box.
+            b.SuppressKeyPress = True
+            SendKeys.Send(TextDecoder.DecodeString(-1800235578))
+        End If
+    End Sub
+
+    Private Sub ValidateInputRange(sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+        Dim TtB As TextBox = CType(sender, TextBox)
+        ' The valid size is a whole number from 600 to 1400 inclusive. "800" passes, while "800.5"
+        ' and "1500" fail.
+        Const d0 As Integer = 600
+        Const d4 As Integer = 1400
+        'If the textbox text is invalid:
+        If Not IsNumeric(TtB.Text) OrElse Val(TtB.Text) < d0 OrElse Val(TtB.Text) > d4 OrElse Val(TtB.Text) <> Int(Val(TtB.Text)) Then
+            'Cancel the event and select the text to be corrected by the user.
+            e.Cancel = True
+            TtB.Select(0, TtB.Text.Length)
+            'Set the error status and color for this textbox.
+            InputErrorProvider.SetError(TtB, TextDecoder.DecodeString(-1800209444) + CStr(d0) + TextDecoder.DecodeString(-1800209657) + CStr(d4))
+            TtB.BackColor = Color.LightCoral
+            ' While this is set, leaving a field does not rebuild the report.
+            ErrorInTxt = True
+        End If
+    End Sub
+
+    Private Sub HandlePictSizeValidated(sender As Object, ByVal e As System.EventArgs)
+        Dim TtB As TextBox = CType(sender, TextBox)
+        'clear the error and change back color
+        InputErrorProvider.SetError(TtB, String.Empty)
+        TtB.BackColor = Drawing.SystemColors.Window
+
+        'Check for a change in value.
+        'ValidatedTxtValue is an Integer -> no problem with the following test
+        SettingsAccess.GetSettings().Results_PictSize = CInt(Val(PictSizeBox.Text))
+        If PictSizeBox.Text <> ValidatedTxtValue Then
+            ViewHelpers.ShowStatusMessage(StatusLabel, TextDecoder.DecodeString(-1800209779) + CStr(SettingsAccess.GetSettings().Results_PictSize), ViewHelpers.HighlightLevel.Ok, 4.0F)
+        End If
+        ' Remember this value so the next validation can tell whether it changed.
+        ValidatedTxtValue = CInt(Val(PictSizeBox.Text))
+        ErrorInTxt = False
+        ViewHelpers.ShowStatusMessage(StatusLabel, TextDecoder.DecodeString(-1800245719), ViewHelpers.HighlightLevel.Ok, 4.0F)
+    End Sub
+
+    Private Sub HandleResetFirstClick(ByVal a As Object, ByVal b As System.EventArgs)
+        ResetLoadsGridSorting()
+    End Sub
+
+    Private Sub HandleResetSecondClick(ByVal a As Object, ByVal b As System.EventArgs)
+        ResetForcesGridSorting()
+    End Sub
+    Private Sub HandleResetThirdClick(ByVal a As Object, ByVal b As System.EventArgs)
+        ResetSummaryGridSorting()
+    End Sub
+    Private Sub HandleResetFourthClick(ByVal a As Object, ByVal b As System.EventArgs)
+        ResetRestraintsGridSorting()
+    End Sub
+
+    Private Sub HandleLeaveValidField(ByVal a As Object, ByVal b As System.EventArgs)
+        ' The report is rebuilt only when no field holds an invalid value.
+        If Not ErrorInTxt Then
+            BuildResultsReport()
+        End If
+    End Sub
+
+End Class

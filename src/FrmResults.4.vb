@@ -1,0 +1,214 @@
+Partial Public Class FrmResults
+    Inherits Form
+
+#Region "Class variables declarations"
+
+#End Region
+
+#Region "Subs and functions"
+
+#Region "Form controls"
+    Private Sub BuildResultsReport()
+        Try
+            Dim RTB As RichTextBox = New RichTextBox
+            Dim ElemFontSize As Integer = 9
+            Dim HeaderFontSize As Integer = 8
+            Dim SmallFont As Font = New Font(TextDecoder.DecodeString(-1800213878), ElemFontSize)
+            Dim SmallFontBold As Font = New Font(TextDecoder.DecodeString(-1800213878), ElemFontSize, FontStyle.Bold)
+            Dim NormalFont As Font = New Font(TextDecoder.DecodeString(-1800213878), HeaderFontSize)
+            Dim BigFont As Font = New Font(TextDecoder.DecodeString(-1800246216), ElemFontSize)
+            Dim BigFontUnderline As Font = New Font(TextDecoder.DecodeString(-1800246216), ElemFontSize, FontStyle.Underline)
+            Dim BigFontBold As Font = New Font(TextDecoder.DecodeString(-1800246216), ElemFontSize, FontStyle.Bold)
+            Dim BigFontBoldUnderline As Font = New Font(TextDecoder.DecodeString(-1800246216), ElemFontSize, FontStyle.Bold Or FontStyle.Underline)
+            Dim RichBox1ForeColor As Color = Color.Black
+            Dim RichBox1BackColor As Color = Color.Transparent
+            Dim ModelSize As MathGeometry.TwoDPoint
+            Dim DX As Double, DY As Double
+            Dim ModelRatio As Double
+            Dim i As Integer
+            ' Returns before any work until OnFormLoad clears JustLoadedForm, so the report is
+            ' never built while the column captions are still unset.
+            If JustLoadedForm = True Then
+                Exit Sub
+            End If
+            Cursor.Current = Cursors.WaitCursor
+            ViewHelpers.ShowStatusMessage(StatusLabel, TextDecoder.DecodeString(-1800249305), ViewHelpers.HighlightLevel.Normal, 4.0F)
+            ' Repaints now so the status message shows before the long build holds the UI thread.
+            Me.Refresh()
+            RTB.Text = String.Empty
+
+            TextHelpers.AppendStyledText(RTB, TextDecoder.DecodeString(-1800249239), SmallFontBold, RichBox1ForeColor, RichBox1BackColor, HorizontalAlignment.Left, False)
+            TextHelpers.AppendStyledText(RTB, TextDecoder.DecodeString(-1800248443) & AppUtilities.GetCurrentFileName() & TextDecoder.DecodeString(-1800248426), SmallFont, RichBox1ForeColor, RichBox1BackColor, HorizontalAlignment.Left, True)
+            TextHelpers.AppendStyledText(RTB, TextDecoder.DecodeString(-1800248402) & System.DateTime.Today.ToString(TextDecoder.DecodeString(-1800248393)) & TextDecoder.DecodeString(-1800229369), SmallFont, RichBox1ForeColor, RichBox1BackColor, HorizontalAlignment.Left, True)
+            TextHelpers.AppendStyledText(RTB, System.DateTime.Now.ToLongTimeString & TextDecoder.DecodeString(-1800238318), SmallFont, RichBox1ForeColor, RichBox1BackColor, HorizontalAlignment.Left, False)
+            ' The report sections always follow this order: displacements, reactions, element
+            ' results, element checks. Each appears only when its box is checked.
+            If CheckOptionThree.Checked = True Then 'Displacements
+                AddNodeDisplacementsToRichTextBox(RTB, ElemFontSize, HeaderFontSize)
+            End If
+            If CheckOptionOne.Checked = True Then
+                AddSupportReactionsToRichTextBox(RTB, ElemFontSize, HeaderFontSize)
+            End If
+            If CheckOptionTwo.Checked = True Then
+                AddElementsToRichTextBox(RTB, ElemFontSize, HeaderFontSize)
+            End If
+            If CheckElemChecks.Checked = True Then
+                AddElementChecksToRichTextBox(RTB, ElemFontSize, HeaderFontSize)
+            End If
+            RTB.AppendText(TextDecoder.DecodeString(-1800238318))
+            RTB.AppendText(TextDecoder.DecodeString(-1800238318))
+            RTB.AppendText(TextDecoder.DecodeString(-1800238318))
+            'Pictures for the report -->
+            Dim PictureBox1 As PictureBox = New PictureBox
+            Dim DesiredSize As Integer
+            ' ModelBounds(0) is taken as the lower corner and ModelBounds(1) as the upper one. DX
+            ' and DY are the model's extents.
+            Dim ModelBounds() As MathGeometry.TwoDPoint = ModelAndAnalysis.Model.ApproxModelSize()
+            ModelSize = ModelBounds(0)
+            DX = (ModelBounds(1).X - ModelSize.X)
+            DY = (ModelBounds(1).Y - ModelSize.Y)
+            DesiredSize = SettingsAccess.GetSettings().Results_PictSize
+            ' With no width the ratio cannot be formed, so the picture is square at DesiredSize.
+            If DX = 0 Then
+                PictureBox1.Width = DesiredSize
+                PictureBox1.Height = DesiredSize
+            Else
+                ' The long side gets DesiredSize and the short side is divided by the aspect
+                ' ratio, capped at 2. It is never less than half of DesiredSize. With DesiredSize
+                ' 600, DX 20 and DY 5, the ratio is 0.25, so 1/ratio is 4, capped to 2, giving a
+                ' width of 600 and a height of 300. With DY 0, 1/0 gives Infinity in Double, so
+                ' the height is also 300.
+                ModelRatio = (DY / DX)
+                Select Case ModelRatio
+                    Case Is >= 1
+                        PictureBox1.Height = DesiredSize
+                        PictureBox1.Width = CInt(DesiredSize / Math.Min(2, ModelRatio))
+                    Case Is < 1
+                        PictureBox1.Width = DesiredSize
+                        PictureBox1.Height = CInt(DesiredSize / Math.Min(2, (1 / ModelRatio)))
+                End Select
+            End If
+            Dim SelColl As TrussSession.AnalysisInput = Nothing
+            ' The index is cast to TrussSession.ViewMode. Values 0 to 8 must keep matching the
+            ' enum and the setting checked for each index. The loop order is the order of the
+            ' pictures in the report.
+            For i = 0 To 8
+                If i = 0 And SettingsAccess.GetSettings().Results_Model_Checked = False Then
+                    Continue For
+                End If
+                If i = 1 And SettingsAccess.GetSettings().Results_ForceDiagram_Checked = False Then
+                    Continue For
+                End If
+                If i = 2 And SettingsAccess.GetSettings().Results_StressDiagram_Checked = False Then
+                    Continue For
+                End If
+                If i = 3 And SettingsAccess.GetSettings().Results_StrainDiagram_Checked = False Then
+                    Continue For
+                End If
+                If i = 4 And SettingsAccess.GetSettings().Results_ForceColorPlot_Checked = False Then
+                    Continue For
+                End If
+                If i = 5 And SettingsAccess.GetSettings().Results_StressColorPlot_Checked = False Then
+                    Continue For
+                End If
+                If i = 6 And SettingsAccess.GetSettings().Results_StrainColorPlot_Checked = False Then
+                    Continue For
+                End If
+                If i = 7 And SettingsAccess.GetSettings().Results_D_Checked = False Then
+                    Continue For
+                End If
+                If i = 8 And SettingsAccess.GetSettings().Results_FBD_Checked = False Then
+                    Continue For
+                End If
+                ModelRenderer.AnimateView(PictureBox1, SelColl, False, False, CType(i, TrussSession.ViewMode))
+                ' The image reaches the RichTextBox through the clipboard, so any content the user
+                ' had there is replaced and then cleared.
+                Clipboard.SetImage(TrussSession.DrawBuffer)
+                RTB.Paste()
+                RTB.AppendText(TextDecoder.DecodeString(-1800238318))
+                RTB.AppendText(TextDecoder.DecodeString(-1800238318))
+                Clipboard.Clear()
+            Next i
+            'Pictures for the report <--
+            NotesBox.Rtf = RTB.Rtf
+            RTB.Dispose()
+            Cursor.Current = Cursors.Default
+            StatusLabel.Visible = False
+        Catch ex As Exception
+            MsgBox(TextDecoder.DecodeString(-1800248369) & ex.Message, vbCritical)
+            ViewHelpers.ShowStatusMessage(StatusLabel, TextDecoder.DecodeString(-1800248565) & ex.Message, ViewHelpers.HighlightLevel.Critical, 4.0F)
+        End Try
+        If ModelAndAnalysis.Model.CountElements() > CLng(10) Then
+            MyBase.Dispose()
+        End If
+    End Sub
+    ''' <summary>
+    ''' Copies the saved settings into this form's controls. PictSizeBox gets the picture size as
+    ''' text.
+    ''' </summary>
+    Public Sub MakeControlsFromSettings()
+        ResultLabel4.BackColor = SettingsAccess.GetSettings().App_ColorConstrainedDOF
+        ResultLabel3.BackColor = SettingsAccess.GetSettings().App_ColorSpringDOF
+        ResultLabel8.BackColor = SettingsAccess.GetSettings().App_ColorConstrainedDOF
+        ResultLabel7.BackColor = SettingsAccess.GetSettings().App_ColorSpringDOF
+        RadioOptionTwo.Checked = SettingsAccess.GetSettings().Results_AnalysisReportUseColors
+        ' Both radio buttons are set, so exactly one is checked whatever the prior state.
+        RadioOptionOne.Checked = Not SettingsAccess.GetSettings().Results_AnalysisReportUseColors
+        CheckOptionThree.Checked = SettingsAccess.GetSettings().Results_Displacements_Checked
+        CheckOptionOne.Checked = SettingsAccess.GetSettings().Results_ConstrReactions_Checked
+        CheckOptionTwo.Checked = SettingsAccess.GetSettings().Results_ElemResults_Checked
+        CheckElemChecks.Checked = SettingsAccess.GetSettings().Results_ElemChecks_Checked
+        CheckOptionFour.Checked = SettingsAccess.GetSettings().Results_Model_Checked
+        CheckForceDiagram.Checked = SettingsAccess.GetSettings().Results_ForceDiagram_Checked
+        CheckStressDiagram.Checked = SettingsAccess.GetSettings().Results_StressDiagram_Checked
+        CheckOptionSix.Checked = SettingsAccess.GetSettings().Results_StrainDiagram_Checked
+        CheckForceColorPlot.Checked = SettingsAccess.GetSettings().Results_ForceColorPlot_Checked
+        CheckStressColorPlot.Checked = SettingsAccess.GetSettings().Results_StressColorPlot_Checked
+        CheckStrainColorPlot.Checked = SettingsAccess.GetSettings().Results_StrainColorPlot_Checked
+        CheckDeformedShape.Checked = SettingsAccess.GetSettings().Results_D_Checked
+        CheckFreeBody.Checked = SettingsAccess.GetSettings().Results_FBD_Checked
+        PictSizeBox.Text = CStr(SettingsAccess.GetSettings().Results_PictSize)
+    End Sub
+    Private Sub OnFormLoad(a As Object, b As EventArgs) Handles MyBase.Load
+        Me.Text = TrussSession.FileName & TextDecoder.DecodeString(-1800248543)
+        MakeControlsFromSettings()
+
+        ' The report reuses the grids' own captions. Each grid needs at least the columns indexed
+        ' here, up to index 5 in ChecksGrid, or an ArgumentOutOfRangeException is thrown.
+        NodeDisplCol0Text = LoadsGrid.Columns(0).HeaderText
+        NodeDisplCol1Text = LoadsGrid.Columns(1).HeaderText
+        NodeDisplCol2Text = LoadsGrid.Columns(2).HeaderText
+
+        ReactionsCol0Text = ForcesGrid.Columns(0).HeaderText
+        ReactionsCol1Text = ForcesGrid.Columns(1).HeaderText
+        ReactionsCol2Text = ForcesGrid.Columns(2).HeaderText
+
+        ElemCol0Text = SummaryGrid.Columns(0).HeaderText
+        ElemCol1Text = SummaryGrid.Columns(1).HeaderText
+        ElemCol2Text = SummaryGrid.Columns(2).HeaderText
+        ElemCol3Text = SummaryGrid.Columns(3).HeaderText
+        ElemCol4Text = SummaryGrid.Columns(4).HeaderText
+
+        ElemChecksCol0Text = ChecksGrid.Columns(0).HeaderText
+        ElemChecksCol1Text = ChecksGrid.Columns(1).HeaderText
+        ElemChecksCol2Text = ChecksGrid.Columns(2).HeaderText
+        ElemChecksCol3Text = ChecksGrid.Columns(3).HeaderText
+        ElemChecksCol4Text = ChecksGrid.Columns(4).HeaderText
+        ElemChecksCol5Text = ChecksGrid.Columns(5).HeaderText
+
+        ' Cleared only after the captions are read, so BuildResultsReport does nothing while
+        ' settings are copied into the controls above.
+        JustLoadedForm = False
+        If ModelAndAnalysis.Model.CountElements() > CLng(10) Then
+            My.Forms.FrmPreferences.Dispose()
+        End If
+    End Sub
+    Private Overloads Sub OnFormClosed(a As Object, b As FormClosedEventArgs) Handles Me.FormClosed
+        My.Forms.FrmPreferences.ApplySettingsToControls(7)
+        MyBase.Dispose()
+    End Sub
+#End Region
+
+#End Region
+
+End Class

@@ -1,0 +1,149 @@
+Partial Public Class FrmUnits
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TitleLabel2 As Label
+    Friend WithEvents HeaderLabel2 As Label
+    Friend WithEvents VolumeBox2 As ComboBox
+    Friend WithEvents MassBox As ComboBox
+    Friend WithEvents AccelerationPrecision2 As NumericUpDown
+    Friend WithEvents AnglePrecision As NumericUpDown
+    Friend WithEvents DistributedLoadPrecision As NumericUpDown
+    Friend WithEvents StiffnessPrecision As NumericUpDown
+    Friend WithEvents SectionDimsPrecision As NumericUpDown
+    Friend WithEvents MomentOfInertiaPrecision As NumericUpDown
+    Friend WithEvents AreaPrecision As NumericUpDown
+    Friend WithEvents ElasticModulusPrecision2 As NumericUpDown
+    Friend WithEvents DensityPrecision As NumericUpDown
+    Friend WithEvents UnitSystemGroup As GroupBox
+    Friend WithEvents Option3Radio As RadioButton
+    Friend WithEvents Option0Radio As RadioButton
+    Friend WithEvents Option2Radio As RadioButton
+    Friend WithEvents Option1Radio2 As RadioButton
+    Friend WithEvents OptionsPanel2 As Panel
+    Friend WithEvents Option4Radio As RadioButton
+    Friend WithEvents UtilizationBox As ComboBox
+    Friend WithEvents StrainBox As ComboBox
+    Friend WithEvents CaptionLabel2 As Label
+    Friend WithEvents DescriptionLabel2 As Label
+    Friend WithEvents FooterLabel2 As Label
+    Friend WithEvents ConfirmButton As Button
+    Friend WithEvents HelpToolTip2 As ToolTip
+    Friend WithEvents CancelButton As Button
+    Friend WithEvents AutoDecimalsCheck As CheckBox
+    Friend WithEvents ResetButton As Button
+
+    ''' <summary>
+    ''' Loads the user interface for this form.
+    ''' </summary>
+
+    Private Sub SelectUnitOption(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        'Collect the values from the decimals and display them on the form:
+        Call Me.LoadDecimals()
+
+        'Collect the values from the units and display them on the form:
+        Select Case ModelAndAnalysis.Model.Units.Unit
+            ' Each unit system maps to exactly one option button. A value outside these five cases
+            ' leaves every option unchecked.
+            Case EUnits.I : Me.Option0Radio.Checked = True
+            Case EUnits.SI_MM_KG_S : Me.Option1Radio2.Checked = True
+            Case EUnits.SI_KN : Me.Option2Radio.Checked = True
+            Case EUnits.SI_MN : Me.Option3Radio.Checked = True
+            ' Only the custom system copies the model's stored labels into the boxes; the
+            ' predefined systems leave them as they were. Loading after the check means the stored
+            ' labels are the last values written.
+            Case EUnits.Custom : Me.Option4Radio.Checked = True : Me.LoadUnitLabels()
+        End Select
+    End Sub
+
+    ''' <summary>
+    ''' Collects the values from the decimals and displays them on the form.
+    ''' </summary>
+
+    Private Sub LoadDecimals()
+        'Display the values of the decimals on the form:
+        Me.TrussNumeric08.Value = ModelAndAnalysis.Model.Decimals.Coordinates
+        ' Setting a NumericUpDown value throws ArgumentOutOfRangeException when it falls outside
+        ' the control's Minimum and Maximum. Each control's range must therefore cover every
+        ' decimal count the model can hold, or the form fails while loading.
+        Me.AccelerationPrecision2.Value = ModelAndAnalysis.Model.Decimals.Acceleration
+        Me.ElasticModulusPrecision2.Value = ModelAndAnalysis.Model.Decimals.ElasticModulus
+        Me.DensityPrecision.Value = ModelAndAnalysis.Model.Decimals.Density
+        Me.TrussNumeric05.Value = ModelAndAnalysis.Model.Decimals.Stress
+        Me.AreaPrecision.Value = ModelAndAnalysis.Model.Decimals.Area
+        Me.MomentOfInertiaPrecision.Value = ModelAndAnalysis.Model.Decimals.MomentOfInertia
+        Me.SectionDimsPrecision.Value = ModelAndAnalysis.Model.Decimals.SectionDims
+        Me.StiffnessPrecision.Value = ModelAndAnalysis.Model.Decimals.Stiffness
+        Me.TrussNumeric11.Value = ModelAndAnalysis.Model.Decimals.Force
+        Me.DistributedLoadPrecision.Value = ModelAndAnalysis.Model.Decimals.DistributedLoad
+        Me.AnglePrecision.Value = ModelAndAnalysis.Model.Decimals.Angle
+        Me.TrussNumeric10.Value = ModelAndAnalysis.Model.Decimals.Length1
+        Me.TrussNumeric07.Value = ModelAndAnalysis.Model.Decimals.Volume
+        Me.TrussNumeric06.Value = ModelAndAnalysis.Model.Decimals.Mass
+        Me.TrussNumeric02.Value = ModelAndAnalysis.Model.Decimals.Moment
+        Me.TrussNumeric09.Value = ModelAndAnalysis.Model.Decimals.Displacement
+        Me.TrussNumeric01.Value = ModelAndAnalysis.Model.Decimals.Energy
+        Me.TrussNumeric04.Value = ModelAndAnalysis.Model.Decimals.Strain
+        Me.TrussNumeric03.Value = ModelAndAnalysis.Model.Decimals.Utilization
+    End Sub
+
+    ''' <summary>
+    ''' Collects the values from the units and displays them on the form.
+    ''' </summary>
+
+    Private Sub LoadUnitLabels()
+        'Display the values from the units on the form:
+        Me.TrussCombo05.Text = ModelAndAnalysis.Model.Units.Coordinates
+        ' The box paired with each quantity here must match the pairing in SaveUnits. A mismatch
+        ' would write one quantity's label onto another when the form is saved.
+        Me.TrussCombo07.Text = ModelAndAnalysis.Model.Units.Acceleration
+        Me.TrussCombo02.Text = ModelAndAnalysis.Model.Units.ElasticModulus
+        Me.TrussCombo01.Text = ModelAndAnalysis.Model.Units.Density
+        Me.TrussCombo03.Text = ModelAndAnalysis.Model.Units.Stress
+        Me.AreaUnitBox.Text = ModelAndAnalysis.Model.Units.Area
+        Me.TrussCombo06.Text = ModelAndAnalysis.Model.Units.MomentOfInertia
+        Me.TrussCombo14.Text = ModelAndAnalysis.Model.Units.SectionDims
+        Me.TrussCombo09.Text = ModelAndAnalysis.Model.Units.Stiffness
+        Me.TrussCombo16.Text = ModelAndAnalysis.Model.Units.Force
+        Me.TrussCombo08.Text = ModelAndAnalysis.Model.Units.DistributedLoad
+        Me.TrussCombo11.Text = ModelAndAnalysis.Model.Units.Angle
+        Me.LengthUnitBox.Text = ModelAndAnalysis.Model.Units.Length1
+        Me.VolumeBox2.Text = ModelAndAnalysis.Model.Units.Volume
+        Me.MassBox.Text = ModelAndAnalysis.Model.Units.Mass
+        Me.TrussCombo10.Text = ModelAndAnalysis.Model.Units.Moment
+        Me.TrussCombo12.Text = ModelAndAnalysis.Model.Units.Displacement
+        Me.TrussCombo13.Text = ModelAndAnalysis.Model.Units.Energy
+        Me.StrainBox.Text = ModelAndAnalysis.Model.Units.Strain
+        Me.UtilizationBox.Text = ModelAndAnalysis.Model.Units.Utilization
+    End Sub
+
+    ''' <summary>
+    ''' Saves the units selected on the form.
+    ''' </summary>
+
+    Private Sub SaveUnits()
+        'Save the values from the form on the units:
+        ModelAndAnalysis.Model.Units.Coordinates = Me.TrussCombo05.Text
+        ' Labels are copied verbatim, including empty or typed-in text. No check is made that the
+        ' text names a known unit.
+        ModelAndAnalysis.Model.Units.Acceleration = Me.TrussCombo07.Text
+        ModelAndAnalysis.Model.Units.ElasticModulus = Me.TrussCombo02.Text
+        ModelAndAnalysis.Model.Units.Density = Me.TrussCombo01.Text
+        ModelAndAnalysis.Model.Units.Stress = Me.TrussCombo03.Text
+        ModelAndAnalysis.Model.Units.Area = Me.AreaUnitBox.Text
+        ModelAndAnalysis.Model.Units.MomentOfInertia = Me.TrussCombo06.Text
+        ModelAndAnalysis.Model.Units.SectionDims = Me.TrussCombo14.Text
+        ModelAndAnalysis.Model.Units.Stiffness = Me.TrussCombo09.Text
+        ModelAndAnalysis.Model.Units.Force = Me.TrussCombo16.Text
+        ModelAndAnalysis.Model.Units.DistributedLoad = Me.TrussCombo08.Text
+        ModelAndAnalysis.Model.Units.Angle = Me.TrussCombo11.Text
+        ModelAndAnalysis.Model.Units.Length1 = Me.LengthUnitBox.Text
+        ModelAndAnalysis.Model.Units.Volume = Me.VolumeBox2.Text
+        ModelAndAnalysis.Model.Units.Mass = Me.MassBox.Text
+        ModelAndAnalysis.Model.Units.Moment = Me.TrussCombo10.Text
+        ModelAndAnalysis.Model.Units.Displacement = Me.TrussCombo12.Text
+        ModelAndAnalysis.Model.Units.Energy = Me.TrussCombo13.Text
+        ModelAndAnalysis.Model.Units.Strain = Me.StrainBox.Text
+        ModelAndAnalysis.Model.Units.Utilization = Me.UtilizationBox.Text
+    End Sub
+
+End Class

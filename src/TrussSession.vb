@@ -1,0 +1,138 @@
+Partial Friend Module TrussSession
+
+    Public FileName As String
+    Public HasResults As Boolean
+    Public IsModified As Boolean
+    Public ShowGrid As Boolean = False
+    Public DecimalPlaces As Integer = 8
+    Public YieldStrength As Double = 290
+    Public MaxIterations As Integer = 16
+    Public Tolerance As Double = 0.05
+
+    ''' <summary>
+    ''' These arrays are Nothing until sized with ReDim, so indexing them before that throws.
+    ''' </summary>
+    Public Members() As TrussSession.MemberRecord
+    ''' <summary>
+    ''' Assigning Members to this variable would share one array, so later edits to Members would
+    ''' show here too.
+    ''' </summary>
+    Public UndoMembers() As TrussSession.MemberRecord
+    Public MemberResults() As TrussSession.MemberResult
+
+    ''' <summary>
+    ''' Nothing in this module ties these counts to the array lengths, so they must be updated
+    ''' whenever the arrays are resized.
+    ''' </summary>
+    Public MemberCount As Integer
+    Public ResultCount As Integer
+    Public MemberNames() As String
+    Public JointCount As Integer
+    Public SupportCount As Integer
+    Public JointNames() As String
+    Public LoadCount As Integer
+    Public LoadCaseIndex As Integer
+    Public LoadNames() As String
+    Public CurrentInput As TrussSession.AnalysisInput
+    Public SelectedIndex As Integer
+
+    ''' <summary>
+    ''' Bounds are inclusive, so this holds 101 rows of 3 values, with row indexes 0 through 100.
+    ''' </summary>
+    Public PlotPoints(0 To 100, 0 To 2) As Double
+
+    ''' <summary>
+    ''' Both models are created when the module is first used, as separate instances.
+    ''' </summary>
+    Public AnalysisModel As New PeltaTra.ModelAndAnalysis.ModelStructure
+    Public ReferenceModel As New PeltaTra.ModelAndAnalysis.ModelStructure
+
+    ''' <summary>
+    ''' Eight entries, with indexes 0 through 7.
+    ''' </summary>
+    Public ForceVector(0 To 7) As Double
+    Public StatusText As String
+    Public StartTicks As Long
+    Public ElapsedTicks As Long
+    Public DrawBuffer As Bitmap
+    Public DrawContext As System.Drawing.Graphics
+    Public ZoomLevel As Integer
+    Public Models() As PeltaTra.ModelAndAnalysis.ModelStructure
+    Public PrintContext As System.Drawing.Graphics
+    Public CurrentLoad As TrussSession.ToolMode
+    Public Display As TrussSession.ViewMode
+
+    ''' <summary>
+    ''' This is a value type, so reading an element of Members gives a copy; changes must be stored
+    ''' back into the array element.
+    ''' </summary>
+    Public Structure MemberRecord
+        Public SectionName As String
+        Public Material As String
+        Public Length As Double
+        Public Angle As Double
+        Public Area As Double
+        Public Inertia As Double
+        Public ElasticModulus As Double
+        Public Stress As Double
+        Public Strain As Double
+        Public AxialForce As Double
+        Public ShearForce As Double
+        Public BendingMoment As Double
+        Public Deflection As Double
+        Public StartX As Double
+        Public StartY As Double
+        Public EndX As Double
+        Public EndY As Double
+        Public Mass As Double
+        Public Weight As Double
+        Public Temperature As Double
+        Public ThermalExpansion As Double
+        Public SafetyFactor As Double
+        Public Utilization As Double
+        Public Tension As Double
+    End Structure
+
+    Public Structure NodalLoad2
+        Public Magnitude As Double
+        Public NodeId As Integer
+        Public Direction As Integer
+    End Structure
+
+    Public Structure MemberResult
+        ''' <summary>
+        ''' Fields declared with Dim in a Structure are Public.
+        ''' </summary>
+        Dim MemberName As String
+        Dim ResultLabel As String
+        Dim MaxForce As Double
+        Dim MinForce As Double
+        Dim MaxStress As Double
+        Dim MinStress As Double
+        Dim MaxDeflection As Double
+        Dim MinDeflection As Double
+        Dim MaxMoment As Double
+        Dim MinMoment As Double
+        Dim MaxShear As Double
+        Dim MinShear As Double
+        Dim MaxStrain As Double
+        Dim MinStrain As Double
+        Dim MaxUtilization As Double
+        Dim MinUtilization As Double
+    End Structure
+
+    Public Structure AnalysisInput
+        Dim Load As TrussSession.NodalLoad2
+        Dim Support As TrussSession.Displacement2
+    End Structure
+
+    Public Structure Displacement2
+        Public X As Double
+        Public Y As Double
+
+        Public Rotation As Double
+        Public Settlement As Double
+        Public Offset As Double
+    End Structure
+
+End Module

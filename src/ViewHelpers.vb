@@ -1,0 +1,134 @@
+#Region "Imports"
+
+#End Region
+
+Module ViewHelpers
+
+    Public Enum HighlightLevel
+        ST_INFO = 0
+        ST_WARNING = 1
+        ST_ERROR = 2
+        ST_CRITICAL = 3
+    End Enum
+
+    ''' <summary>
+    ''' ST_INFO has no case below, so the label keeps its current back colour.
+    ''' </summary>
+    Public Sub ShowStatusMessage(ByVal lbl As Label, ByVal text As String, ByVal State As HighlightLevel, ByVal seconds As Single)
+
+        lbl.Text = text
+        lbl.Visible = True
+
+        Select Case State
+            Case HighlightLevel.ST_CRITICAL
+                lbl.BackColor = Drawing.Color.LightCoral
+            Case HighlightLevel.ST_WARNING
+                lbl.BackColor = Drawing.Color.Yellow
+            Case HighlightLevel.ST_ERROR
+                lbl.BackColor = Drawing.Color.Orange
+        End Select
+
+        ' The interval is in milliseconds, so 1.5 seconds becomes 1500, and a Windows Forms timer
+        ' rejects intervals below 1. Stopping first restarts the countdown for each new message.
+        AppUtilities.HideTimer.Interval = (seconds * 1000)
+        If (AppUtilities.HideTimer.Enabled) Then AppUtilities.HideTimer.Enabled = False
+        AppUtilities.HideTimer.Start()
+        AppUtilities.StatusLabel = lbl
+
+    End Sub
+
+    Public Sub RecordHistory()
+
+        ' A new entry of node, element and support counts is stored only when the history is empty
+        ' or a count differs from the current entry.
+        If (TrussSession.SelectedIndex = -1) OrElse (TrussSession.PlotPoints(TrussSession.SelectedIndex, 0) <> TrussSession.CurrentInput.Totals.NodeCount) OrElse (TrussSession.PlotPoints(TrussSession.SelectedIndex, 1) <> TrussSession.CurrentInput.Totals.ElementCount) OrElse (TrussSession.PlotPoints(TrussSession.SelectedIndex, 2) <> TrussSession.CurrentInput.Totals.SupportCount) Then
+
+            ' Rows 0 to 100 are used. When full, the rows shift down one, dropping the oldest, and
+            ' the index drops to 99 before the increment.
+            If TrussSession.SelectedIndex = 100 Then
+
+                Dim ii As Integer
+                For ii = 1 To 100
+                    TrussSession.PlotPoints(ii - 1, 0) = TrussSession.PlotPoints(ii, 0)
+                    TrussSession.PlotPoints(ii - 1, 1) = TrussSession.PlotPoints(ii, 1)
+                    TrussSession.PlotPoints(ii - 1, 2) = TrussSession.PlotPoints(ii, 2)
+                Next ii
+                TrussSession.SelectedIndex = 99
+
+            End If
+
+            TrussSession.SelectedIndex = TrussSession.SelectedIndex + 1
+            TrussSession.PlotPoints(TrussSession.SelectedIndex, 0) = TrussSession.CurrentInput.Totals.NodeCount
+            TrussSession.PlotPoints(TrussSession.SelectedIndex, 1) = TrussSession.CurrentInput.Totals.ElementCount
+            TrussSession.PlotPoints(TrussSession.SelectedIndex, 2) = TrussSession.CurrentInput.Totals.SupportCount
+
+            ' Undo is enabled only when an earlier entry exists.
+            If TrussSession.SelectedIndex = 0 Then
+                My.Forms.FrmMain.tsbUndo.Enabled = False
+            Else
+                My.Forms.FrmMain.tsbUndo.Enabled = True
+            End If
+        End If
+
+    End Sub
+
+    Public Sub ResetHistory()
+
+        ' Setting -1 forces RecordHistory to store the current counts as entry 0 and disable undo.
+        TrussSession.SelectedIndex = -1
+        RecordHistory()
+
+    End Sub
+
+    Public Sub PushModel()
+
+        ' Leaves the current model as the only snapshot, at level 0.
+        TrussSession.ZoomLevel = 0
+        ReDim Preserve TrussSession.Models(TrussSession.ZoomLevel)
+
+        TrussSession.Models(TrussSession.ZoomLevel) = ModelAndAnalysis.DeepCopy(Of ModelAndAnalysis.ModelStructure)(ModelAndAnalysis.Model)
+
+    End Sub
+
+    Public Sub RecordModelChange()
+
+        If Not (ModelAndAnalysis.Model = TrussSession.Models(TrussSession.ZoomLevel)) Then
+
+            TrussSession.ZoomLevel = TrussSession.ZoomLevel + 1
+
+            ' At most 51 snapshots (0 to 50) are kept. Beyond that, entries shift down one, the
+            ' newest goes in slot 50 and the level stays at 50.
+            If TrussSession.ZoomLevel <= 50 Then
+
+                ' ReDim Preserve sets the upper bound to the new level, dropping any snapshots
+                ' after it.
+                ReDim Preserve TrussSession.Models(TrussSession.ZoomLevel)
+                TrussSession.Models(TrussSession.ZoomLevel) = ModelAndAnalysis.DeepCopy(Of ModelAndAnalysis.ModelStructure)(ModelAndAnalysis.Model)
+
+            Else
+
+                Dim i As Integer
+
+                For i = 0 To TrussSession.ZoomLevel - 2
+                    TrussSession.Models(i) = ModelAndAnalysis.DeepCopy(Of ModelAndAnalysis.ModelStructure)(TrussSession.Models(i + 1))
+                Next
+
+                TrussSession.Models(TrussSession.ZoomLevel - 1) = ModelAndAnalysis.DeepCopy(Of ModelAndAnalysis.ModelStructure)(ModelAndAnalysis.Model)
+                TrussSession.ZoomLevel = TrussSession.ZoomLevel - 1
+
+            End If
+
+            ' Any recorded change marks the model as not analysed.
+            ModelAndAnalysis.Model.Analyzed = False
+
+            My.Forms.FrmMain.SetToolStripItems()
+            My.Forms.FrmMain.SetStatusBarItems()
+
+            TrussSession.Display = TrussSession.ViewMode.NONE
+            ModelRenderer.PaintToPictureBox(My.Forms.FrmMain.picCanvas, TrussSession.CurrentInput, TrussSession.Display)
+
+        End If
+
+    End Sub
+
+End Module

@@ -1,0 +1,53 @@
+Partial Class FrmUnits
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TrussLabel01 As System.Windows.Forms.Label
+    Friend WithEvents TrussLabel02 As System.Windows.Forms.Label
+    Friend WithEvents TrussLabel03 As System.Windows.Forms.Label
+    Friend WithEvents TrussLabel04 As System.Windows.Forms.Label
+    Friend WithEvents TrussLabel05 As System.Windows.Forms.Label
+    Friend WithEvents TrussCombo01 As System.Windows.Forms.ComboBox
+    Friend WithEvents TrussCombo02 As System.Windows.Forms.ComboBox
+    Friend WithEvents TrussCombo03 As System.Windows.Forms.ComboBox
+    Friend WithEvents TrussCombo04 As System.Windows.Forms.ComboBox
+    Friend WithEvents TrussCombo05 As System.Windows.Forms.ComboBox
+    Friend WithEvents TrussCombo06 As System.Windows.Forms.ComboBox
+    Friend WithEvents TrussLabel06 As System.Windows.Forms.Label
+    Friend WithEvents TrussCombo07 As System.Windows.Forms.ComboBox
+    Friend WithEvents TrussLabel07 As System.Windows.Forms.Label
+    Friend WithEvents TrussCombo08 As System.Windows.Forms.ComboBox
+    Friend WithEvents TrussLabel08 As System.Windows.Forms.Label
+    Friend WithEvents TrussCombo09 As System.Windows.Forms.ComboBox
+    Friend WithEvents TrussLabel09 As System.Windows.Forms.Label
+    Friend WithEvents TrussCombo10 As System.Windows.Forms.ComboBox
+    Friend WithEvents TrussLabel10 As System.Windows.Forms.Label
+    Friend WithEvents TrussCombo11 As System.Windows.Forms.ComboBox
+    Friend WithEvents TrussLabel11 As System.Windows.Forms.Label
+    Friend WithEvents TrussCombo12 As System.Windows.Forms.ComboBox
+    Friend WithEvents TrussLabel12 As System.Windows.Forms.Label
+    Friend WithEvents TrussCombo13 As System.Windows.Forms.ComboBox
+    Friend WithEvents TrussLabel13 As System.Windows.Forms.Label
+    Friend WithEvents TrussNumeric01 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrussNumeric02 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrussLabel14 As System.Windows.Forms.Label
+    Friend WithEvents TrussNumeric03 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrussLabel15 As System.Windows.Forms.Label
+    Friend WithEvents TrussNumeric04 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrussNumeric05 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrussLabel16 As System.Windows.Forms.Label
+    Friend WithEvents TrussNumeric06 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrussLabel17 As System.Windows.Forms.Label
+    Friend WithEvents TrussNumeric07 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrussNumeric08 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrussNumeric09 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrussCombo14 As System.Windows.Forms.ComboBox
+    Friend WithEvents TrussLabel18 As System.Windows.Forms.Label
+    Friend WithEvents TrussCombo15 As System.Windows.Forms.ComboBox
+    Friend WithEvents TrussNumeric10 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrussLabel19 As System.Windows.Forms.Label
+    Friend WithEvents TrussCombo16 As System.Windows.Forms.ComboBox
+    Friend WithEvents TrussLabel20 As System.Windows.Forms.Label
+    Friend WithEvents TrussNumeric11 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrussLabel21 As System.Windows.Forms.Label
+    Friend WithEvents TrussLabel22 As System.Windows.Forms.Label
+End Class
