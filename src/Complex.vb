@@ -160,7 +160,7 @@ Friend Module ComplexMath
             Dim t As Double = b.Real
             Dim z As Double = b.Imaginary
 
-            Dim alpha As Double = a.Arg()
+            Dim alpha As Double = a.Argument()
 
             ' Polar form: the magnitude is |a|^t·e^(-z·alpha), with alpha used as the angle of a.
             Dim C As Double = System.Math.Pow(System.Math.Pow(x, 2) + System.Math.Pow(y, 2), t / 2) * System.Math.Exp(-z * alpha)
@@ -202,6 +202,20 @@ Friend Module ComplexMath
         End Operator
 
 #End Region ' res=a==b
+
+        ''' <summary>
+        ''' The angle of the number in the complex plane, in radians (-pi to pi).
+        ''' </summary>
+        Public Function Argument() As Double
+            Return System.Math.Atan2(Imaginary, Real)
+        End Function
+
+        ''' <summary>
+        ''' The absolute value of the number.
+        ''' </summary>
+        Public Function Modulus() As Double
+            Return System.Math.Sqrt(Real * Real + Imaginary * Imaginary)
+        End Function
 
         '-----------------------------------------------------------------
         '  TOSTRING

@@ -6,22 +6,22 @@ Imports System.Drawing.Drawing2D
 Friend Module GeometryDrawing
 
     ''' <summary>
-    ''' X is multiplied by ps.Magnitude, shifted by ps.NodeId, and rounded by CLng with ties to
-    ''' even. With Magnitude 50 and NodeId 10, x = 2 maps to 90.
+    ''' X is multiplied by ps.Scale, shifted by ps.OffsetX, and rounded by CLng with ties to
+    ''' even. With Scale 50 and OffsetX 10, x = 2 maps to 90.
     ''' </summary>
     Public Function ToDeviceLong(ByVal Length As Double,
                                  ByVal ps As TrussSession.NodalLoad2) As Long
-        Return CLng((Length * ps.Magnitude) - ps.NodeId)
+        Return CLng((Length * ps.Scale) - ps.OffsetX)
     End Function
 
     ''' <summary>
-    ''' Y is flipped so model y grows upward on screen. With Height 400, Magnitude 50 and Direction
+    ''' Y is flipped so model y grows upward on screen. With Height 400, Scale 50 and OffsetY
     ''' 20, y = 2 maps to 400 - 100 - 20 = 280.
     ''' </summary>
     Public Function ToDeviceYLong(ByVal Length As Double,
                                   ByVal ps As TrussSession.NodalLoad2, _
                                   ByVal Height As Integer) As Long
-        Return CLng(Height - (Length * ps.Magnitude) - ps.Direction)
+        Return CLng(Height - (Length * ps.Scale) - ps.OffsetY)
     End Function
 
     ''' <summary>
@@ -30,7 +30,7 @@ Friend Module GeometryDrawing
     ''' </summary>
     Public Function FromDeviceX(ByVal Length As Integer, _
                                 ByVal ps As TrussSession.NodalLoad2) As Double
-        Return (Length + ps.NodeId) / ps.Magnitude
+        Return (Length + ps.OffsetX) / ps.Scale
     End Function
 
     ''' <summary>
@@ -39,7 +39,7 @@ Friend Module GeometryDrawing
     Public Function FromDeviceY(ByVal Length As Integer,
                                 ByVal ps As TrussSession.NodalLoad2,
                                 ByVal Height As Integer) As Double
-        Return (Height - Length - ps.Direction) / ps.Magnitude
+        Return (Height - Length - ps.OffsetY) / ps.Scale
     End Function
 
     ''' <summary>
@@ -47,12 +47,12 @@ Friend Module GeometryDrawing
     ''' </summary>
     Public Function ToDeviceLength(ByVal Length As Double,
                                    ByVal ps As TrussSession.NodalLoad2) As Long
-        Return CLng(Length * ps.Magnitude)
+        Return CLng(Length * ps.Scale)
     End Function
 
     Public Function FromDeviceLength(ByVal Length As Integer,
                                      ByVal ps As TrussSession.NodalLoad2) As Double
-        Return Length / ps.Magnitude
+        Return Length / ps.Scale
     End Function
     Public Sub DrawWorldLine(ByVal g As Graphics,
                              ByVal ps As TrussSession.NodalLoad2,

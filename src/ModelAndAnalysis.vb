@@ -18,6 +18,29 @@ Partial Module ModelAndAnalysis
     Public FreeDisplacements As Matrix1
     Public SupportReactions As Matrix1
 
+    Public Enum QuantityKind
+        Coordinates = 0
+        Acceleration = 1
+        ElasticModulus = 2
+        Density = 3
+        Stress = 4
+        Area = 5
+        MomentOfInertia = 6
+        SectionDims = 7
+        Stiffness = 8
+        Force = 9
+        DistributedLoad = 10
+        Angle = 11
+        Length1 = 12
+        Volume = 13
+        Mass = 14
+        Moment = 15
+        Displacement = 16
+        Energy = 17
+        Strain = 18
+        Utilization = 19
+    End Enum
+
     ' STRUCTURES
     '****************************************************************************
     <Serializable> Public Structure UnitsStructure
@@ -561,6 +584,52 @@ Partial Module ModelAndAnalysis
         End Sub
 
         ''' <summary>
+        ''' Appends a node at the given values in the model's units, with no constraint, spring
+        ''' or load; it becomes node NodeCount().
+        ''' </summary>
+        Public Sub AddNode(ByVal X As Double, ByVal Y As Double)
+            ReDim Preserve Node(CInt(NodeCount()))
+            ReDim Preserve Constraint(CInt(NodeCount()))
+            ReDim Preserve Spring(CInt(NodeCount()))
+            ReDim Preserve NodalLoad(CInt(NodeCount()))
+            Node(CInt(NodeCount())).X.GivenValue = X
+            Node(CInt(NodeCount())).Y.GivenValue = Y
+            NodeCount(NodeCount() + 1)
+            Analyzed = False   ' Results are no longer valid
+        End Sub
+
+        ''' <summary>
+        ''' Appends a member from node NI to node NJ with no load; it becomes member NumELEMENTS.
+        ''' </summary>
+        Public Sub AddElement(ByVal Mat As Long, ByVal Sec As Long, ByVal NI As Long, ByVal NJ As Long)
+            ReDim Preserve Element(CInt(NumELEMENTS))
+            ReDim Preserve ElementalLoad(CInt(NumELEMENTS))
+            Element(CInt(NumELEMENTS)).Material = Mat
+            Element(CInt(NumELEMENTS)).Section = Sec
+            Element(CInt(NumELEMENTS)).NodeI = NI
+            Element(CInt(NumELEMENTS)).NodeJ = NJ
+            NumELEMENTS += 1
+            Analyzed = False   ' Results are no longer valid
+        End Sub
+
+        Public Sub AddMaterial(ByVal Name As String, ByVal E As Double, ByVal Density As Double, ByVal Fy As Double)
+            ReDim Preserve Material(CInt(NumMATERIALS))
+            Material(CInt(NumMATERIALS)).Name = Name
+            Material(CInt(NumMATERIALS)).ElasticModulus2.GivenValue = E
+            Material(CInt(NumMATERIALS)).Density2.GivenValue = Density
+            Material(CInt(NumMATERIALS)).YieldStress.GivenValue = Fy
+            NumMATERIALS += 1
+        End Sub
+
+        Public Sub AddSection(ByVal Name As String, ByVal Area As Double, ByVal Inertia As Double)
+            ReDim Preserve Section(CInt(NumSECTIONS))
+            Section(CInt(NumSECTIONS)).Name = Name
+            Section(CInt(NumSECTIONS)).Area.GivenValue = Area
+            Section(CInt(NumSECTIONS)).MomentOfInertia2.GivenValue = Inertia
+            NumSECTIONS += 1
+        End Sub
+
+        ''' <summary>
         ''' Erase sets the arrays to Nothing. Counts go to zero first, so loops bounded by them
         ''' never touch the erased arrays. Result matrices are left as they are, and Analyzed =
         ''' False marks them stale.
@@ -782,6 +851,7 @@ Partial Module ModelAndAnalysis
             ' Counts are raised last because every index above depends on the old values.
             NodeCount(NodeCount() + i)
             NumELEMENTS += i
+            Analyzed = False   ' Results are no longer valid
         End Sub
 
         ''' <summary>
@@ -857,7 +927,7 @@ Partial Module ModelAndAnalysis
             Dim X2 As Double = Node(D2 - 1).X.GivenValue
             Dim Y2 As Double = Node(D2 - 1).Y.GivenValue
             Dim VecE As New ComplexMath.Complex(X2 - X1, Y2 - Y1)
-            Return VecE.coi()
+            Return VecE.Argument()
         End Function
 
         ''' <summary>

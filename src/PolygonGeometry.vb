@@ -179,9 +179,9 @@ Friend Module PolygonGeometry
         Dim total As Double = 0.0
         For i As Integer = 0 To pointCount - 1
             If i <> pointCount - 1 Then
-                total = total + Distance(points(i), points(i + 1))
+                total = total + MathGeometry.Distance(points(i), points(i + 1))
             Else
-                total = total + Distance(points(i), points(0))
+                total = total + MathGeometry.Distance(points(i), points(0))
             End If
         Next
         Return total

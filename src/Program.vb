@@ -105,8 +105,8 @@ Module TrussAnalysis
         m1 = ModelAndAnalysis.Model.NumELEMENTS
         ' These counts give how many rows of LoadTable and SupportTable are read, starting at row
         ' 1.
-        nc = ModelAndAnalysis.Model.LoadCount()
-        lq = ModelAndAnalysis.Model.ConstraintCount()
+        nc = ModelAndAnalysis.Model.CountNodesWithLoad()
+        lq = ModelAndAnalysis.Model.CountConstrainedNodes()
 
         ' ASSEMBLY PHASE
 
@@ -651,7 +651,7 @@ Module TrussAnalysis
     End Sub
 
     Public Function FormatFixedWidth(ByVal Value As Double, ByVal Width As Integer, ByVal Decimals As Integer) As String
-        Value = RoundToDecimals(Value, Decimals)
+        Value = MathUtils.RoundToSignificant(Value, Decimals)
         Dim Result As String
         Dim Zeros As String = String.Empty
         Dim i, j, m, n As Integer

@@ -62,6 +62,25 @@ Partial Friend Module TrussSession
     Public CurrentLoad As TrussSession.ToolMode
     Public Display As TrussSession.ViewMode
 
+    Public Enum ViewMode
+        Model = 0
+        AxialForces = 1
+        AxialStresses = 2
+        AxialStrains = 3
+        ColorForces = 4
+        ColorStresses = 5
+        ColorStrains = 6
+        Deformed = 7
+        Reactions = 8
+    End Enum
+
+    Public Enum ToolMode
+        Normal = 0
+        Pan = 1
+        Zoom = 2
+        ZoomWindow = 3
+    End Enum
+
     ''' <summary>
     ''' This is a value type, so reading an element of Members gives a copy; changes must be stored
     ''' back into the array element.
@@ -94,9 +113,9 @@ Partial Friend Module TrussSession
     End Structure
 
     Public Structure NodalLoad2
-        Public Magnitude As Double
-        Public NodeId As Integer
-        Public Direction As Integer
+        Public Scale As Double
+        Public OffsetX As Integer
+        Public OffsetY As Integer
     End Structure
 
     Public Structure MemberResult
@@ -127,12 +146,12 @@ Partial Friend Module TrussSession
     End Structure
 
     Public Structure Displacement2
-        Public X As Double
-        Public Y As Double
+        Public SymbolSize As Double
+        Public ForceScale As Double
 
-        Public Rotation As Double
-        Public Settlement As Double
-        Public Offset As Double
+        Public StressScale As Double
+        Public StrainScale As Double
+        Public DisplacementScale As Double
     End Structure
 
 End Module

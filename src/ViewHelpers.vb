@@ -9,6 +9,14 @@ Module ViewHelpers
         ST_WARNING = 1
         ST_ERROR = 2
         ST_CRITICAL = 3
+        Info = ST_INFO
+        Ok = ST_INFO
+        Success = ST_INFO
+        Normal = ST_INFO
+        Important = ST_INFO
+        Warning = ST_WARNING
+        [Error] = ST_ERROR
+        Critical = ST_CRITICAL
     End Enum
 
     ''' <summary>
