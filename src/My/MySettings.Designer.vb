@@ -1362,4 +1362,17 @@ Namespace My
             
         End Sub
     End Class
+
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute(),  _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute()>  _
+    Friend Module MySettingsProperty
+        
+        <Global.System.ComponentModel.Design.HelpKeywordAttribute("My.Settings")>  _
+        Friend ReadOnly Property Settings() As Global.PeltaTra.My.MySettings
+            Get
+                Return Global.PeltaTra.My.MySettings.Default
+            End Get
+        End Property
+    End Module
 End Namespace
