@@ -11,14 +11,14 @@ Module AppUtilities
         ModelAndAnalysis.Model = ModelAndAnalysis.DeepCopy(Of ModelAndAnalysis.ModelStructure)(TrussSession.Models(TrussSession.ZoomLevel - 1))
         '
         TrussSession.ZoomLevel -= 1
-        TrussSession.CurrentMode = TrussSession.ViewMode.PreProcessor
+        TrussSession.Display = TrussSession.ViewMode.Model
         '
-        ModelRenderer.PaintToPictureBox(My.Forms.MainForm.GetCanvas(), TrussSession.CurrentView, TrussSession.CurrentMode)
+        ModelRenderer.PaintToPictureBox(My.Forms.FrmMain.GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
 
         ModelAndAnalysis.Model.Analyzed = False
 
-        My.Forms.MainForm.SetToolStripItems()
-        My.Forms.MainForm.SetStatusBarItems()
+        My.Forms.FrmMain.SetToolStripItems()
+        My.Forms.FrmMain.SetStatusBarItems()
     End Sub
 
     Public Sub MoveToNextModel()
@@ -27,14 +27,14 @@ Module AppUtilities
         ModelAndAnalysis.Model = ModelAndAnalysis.DeepCopy(Of ModelAndAnalysis.ModelStructure)(TrussSession.Models(TrussSession.ZoomLevel + 1))
         '
         TrussSession.ZoomLevel += 1
-        TrussSession.CurrentMode = TrussSession.ViewMode.PreProcessor
+        TrussSession.Display = TrussSession.ViewMode.Model
         '
-        ModelRenderer.PaintToPictureBox(My.Forms.MainForm.GetCanvas(), TrussSession.CurrentView, TrussSession.CurrentMode)
+        ModelRenderer.PaintToPictureBox(My.Forms.FrmMain.GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
 
         ModelAndAnalysis.Model.Analyzed = False
 
-        My.Forms.MainForm.SetToolStripItems()
-        My.Forms.MainForm.SetStatusBarItems()
+        My.Forms.FrmMain.SetToolStripItems()
+        My.Forms.FrmMain.SetStatusBarItems()
     End Sub
 
 #Region "security"
@@ -99,10 +99,10 @@ Module AppUtilities
 
     '// app metadata
     Public Function GetCurrentFileName() As String
-        If TrussSession.CurrentFilePath = String.Empty Then
+        If TrussSession.StatusText = String.Empty Then
             Return "v1.0 (mmxx)"
         Else
-            Return System.IO.Path.GetFileName(TrussSession.CurrentFilePath)
+            Return System.IO.Path.GetFileName(TrussSession.StatusText)
         End If
     End Function
 

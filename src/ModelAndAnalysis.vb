@@ -120,7 +120,31 @@ Partial Module ModelAndAnalysis
             If Me = MetricUnits Then Return TextDecoder.DecodeString(-1800172631)
             Return TextDecoder.DecodeString(-1800173466)
         End Function
+
+        ''' <summary>
+        ''' The preset's name in brackets, as a suffix of the window title; empty when the name is.
+        ''' </summary>
+        Public Function ToDisplayString() As String
+            Return TextHelpers.WrapIfNotEmpty(PresetName())
+        End Function
+
+        ''' <summary>
+        ''' The kind of unit system, for the messages that offer to keep or convert units.
+        ''' </summary>
+        Public Function GetUnitsType() As UnitsType
+            Select Case PresetIndex()
+                Case 1 : Return UnitsType.SI_mm
+                Case 3 : Return UnitsType.SI
+                Case Else : Return UnitsType.Other
+            End Select
+        End Function
     End Structure
+
+    Public Enum UnitsType
+        SI
+        SI_mm
+        Other
+    End Enum
     ''' <summary>
     ''' Reset and IsEmpty use this preset, so a model with no units chosen compares equal to it.
     ''' </summary>
@@ -991,6 +1015,14 @@ Partial Module ModelAndAnalysis
 
             Return Countor
 
+        End Function
+
+        ''' <summary>
+        ''' True when the model uses the preset that the default material and section values are
+        ''' given in, so they are used as given.
+        ''' </summary>
+        Public Function IsSIUnits() As Boolean
+            Return Units = ImperialUnits
         End Function
 
         Public Function HasDefaultUnits() As Boolean

@@ -66,7 +66,7 @@ Module ModelFileIO
                     versionMinor = versionParts(1)
                 Else
                     MsgBox("Input file is incorrect or was produced with a non-validated Fabrikam software! Will not open input file!", MsgBoxStyle.Critical, TrussSession.FileName)
-                    ViewHelpers.ShowStatusMessage(My.Forms.MainForm.StatusLabel, "Input file is incorrect or was produced with a non-validated Fabrikam software! Will not open input file!", ViewHelpers.HighlightLevel.Error, 4.0F)
+                    ViewHelpers.ShowStatusMessage(My.Forms.FrmMain.StatusLabel, "Input file is incorrect or was produced with a non-validated Fabrikam software! Will not open input file!", ViewHelpers.HighlightLevel.Error, 4.0F)
                     Return False
                 End If
                 Dim fileVersion As String = versionMajor & "." & versionMinor
@@ -373,7 +373,7 @@ Module ModelFileIO
                     ' is read.
                     If unitsOk = False Then
                         MsgBox("Not enough precision is used on input! Will not open input file!", MsgBoxStyle.Critical, TrussSession.FileName)
-                        ViewHelpers.ShowStatusMessage(My.Forms.MainForm.StatusLabel, "Not enough precision is used on input! Will not open input file!", ViewHelpers.HighlightLevel.Error, 4.0F)
+                        ViewHelpers.ShowStatusMessage(My.Forms.FrmMain.StatusLabel, "Not enough precision is used on input! Will not open input file!", ViewHelpers.HighlightLevel.Error, 4.0F)
                         Return False
                     End If
 
@@ -554,23 +554,23 @@ Module ModelFileIO
                     ' and CaptureModelState stores them in ForceVector slots 0 to 7.
                     input.Load.Scale = Val(line)
                     line = reader.ReadLine
-                    input.Load.ArrowSize = Val(line)
+                    input.Load.OffsetX = Val(line)
                     line = reader.ReadLine
-                    input.Load.LineWidth = Val(line)
+                    input.Load.OffsetY = Val(line)
                     line = reader.ReadLine
-                    input.Support.Scale = Val(line)
+                    input.Support.SymbolSize = Val(line)
                     line = reader.ReadLine
-                    input.Support.Width = Val(line)
+                    input.Support.ForceScale = Val(line)
                     line = reader.ReadLine
-                    input.Support.Height = Val(line)
+                    input.Support.StressScale = Val(line)
                     line = reader.ReadLine
-                    input.Support.OffsetX = Val(line)
+                    input.Support.StrainScale = Val(line)
                     line = reader.ReadLine
-                    input.Support.OffsetY = Val(line)
+                    input.Support.DisplacementScale = Val(line)
 
                 ElseIf Val(fileVersion) > 1 Then
                     MsgBox("Input file was produced with a " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & " newer version of the software which is non-validated by Fabrikam can not be open with this version!", MsgBoxStyle.Critical, TrussSession.FileName)
-                    ViewHelpers.ShowStatusMessage(My.Forms.MainForm.StatusLabel, "Input file was produced with a newer version of the software which is non-validated by Fabrikam can not be open with this version!", ViewHelpers.HighlightLevel.Error, 4.0F)
+                    ViewHelpers.ShowStatusMessage(My.Forms.FrmMain.StatusLabel, "Input file was produced with a newer version of the software which is non-validated by Fabrikam can not be open with this version!", ViewHelpers.HighlightLevel.Error, 4.0F)
                     Return False
                 End If
                 reader.Close()
@@ -579,7 +579,7 @@ Module ModelFileIO
             ' With keepFilePath True, the session path stays as it was, so the loaded file does
             ' not become the current document.
             If keepFilePath = False Then TrussSession.StatusText = fileName
-            If showMessage = True Then ViewHelpers.ShowStatusMessage(My.Forms.MainForm.StatusLabel, "Αρχείο " & Path.GetFileName(TrussSession.StatusText) & " φορτώθηκε", ViewHelpers.HighlightLevel.Success, 4.0F)
+            If showMessage = True Then ViewHelpers.ShowStatusMessage(My.Forms.FrmMain.StatusLabel, "Αρχείο " & Path.GetFileName(TrussSession.StatusText) & " φορτώθηκε", ViewHelpers.HighlightLevel.Success, 4.0F)
             ' The snapshot is taken after a successful load, so HasUnsavedChanges reports False
             ' for a model just loaded.
             CaptureModelState()
@@ -588,7 +588,7 @@ Module ModelFileIO
         Catch ex As Exception
 
             MsgBox("Error reading input file: " & ex.Message, MsgBoxStyle.Critical, TrussSession.FileName)
-            ViewHelpers.ShowStatusMessage(My.Forms.MainForm.StatusLabel, "Error reading input file: " & ex.Message, ViewHelpers.HighlightLevel.Error, 4.0F)
+            ViewHelpers.ShowStatusMessage(My.Forms.FrmMain.StatusLabel, "Error reading input file: " & ex.Message, ViewHelpers.HighlightLevel.Error, 4.0F)
             Return False
         End Try
 
@@ -752,13 +752,13 @@ Module ModelFileIO
                 ' Settings are written in the order LoadModel reads them and CaptureModelState
                 ' stores them.
                 writer.WriteLine(CStr(TrussSession.CurrentInput.Load.Scale))
-                writer.WriteLine(CStr(TrussSession.CurrentInput.Load.ArrowSize))
-                writer.WriteLine(CStr(TrussSession.CurrentInput.Load.LineWidth))
-                writer.WriteLine(CStr(TrussSession.CurrentInput.Support.Scale))
-                writer.WriteLine(CStr(TrussSession.CurrentInput.Support.Width))
-                writer.WriteLine(CStr(TrussSession.CurrentInput.Support.Height))
-                writer.WriteLine(CStr(TrussSession.CurrentInput.Support.OffsetX))
-                writer.WriteLine(CStr(TrussSession.CurrentInput.Support.OffsetY))
+                writer.WriteLine(CStr(TrussSession.CurrentInput.Load.OffsetX))
+                writer.WriteLine(CStr(TrussSession.CurrentInput.Load.OffsetY))
+                writer.WriteLine(CStr(TrussSession.CurrentInput.Support.SymbolSize))
+                writer.WriteLine(CStr(TrussSession.CurrentInput.Support.ForceScale))
+                writer.WriteLine(CStr(TrussSession.CurrentInput.Support.StressScale))
+                writer.WriteLine(CStr(TrussSession.CurrentInput.Support.StrainScale))
+                writer.WriteLine(CStr(TrussSession.CurrentInput.Support.DisplacementScale))
                 writer.Close()
 
                 ' The snapshot is taken only after every write succeeded. An exception skips it,
@@ -767,13 +767,13 @@ Module ModelFileIO
 
                 ' After a save, the saved path becomes the session path shown in the status text.
                 TrussSession.StatusText = fileName
-                ViewHelpers.ShowStatusMessage(My.Forms.MainForm.StatusLabel, "Αρχείο " & Path.GetFileName(TrussSession.StatusText) & " αποθηκεύτηκε", ViewHelpers.HighlightLevel.Success, 4.0F)
+                ViewHelpers.ShowStatusMessage(My.Forms.FrmMain.StatusLabel, "Αρχείο " & Path.GetFileName(TrussSession.StatusText) & " αποθηκεύτηκε", ViewHelpers.HighlightLevel.Success, 4.0F)
                 Return True
             End Using
 
         Catch ex As Exception
             MsgBox("Error writing input file: " & ex.Message, MsgBoxStyle.Critical, TrussSession.FileName)
-            ViewHelpers.ShowStatusMessage(My.Forms.MainForm.StatusLabel, "Error writing input file: " & ex.Message, ViewHelpers.HighlightLevel.Error, 4.0F)
+            ViewHelpers.ShowStatusMessage(My.Forms.FrmMain.StatusLabel, "Error writing input file: " & ex.Message, ViewHelpers.HighlightLevel.Error, 4.0F)
             Return False
         End Try
     End Function
@@ -787,13 +787,13 @@ Module ModelFileIO
         ' Slots 0 to 7 hold the display settings in a fixed order that HasUnsavedChanges must use
         ' too.
         TrussSession.ForceVector(0) = TrussSession.CurrentInput.Load.Scale
-        TrussSession.ForceVector(1) = TrussSession.CurrentInput.Load.ArrowSize
-        TrussSession.ForceVector(2) = TrussSession.CurrentInput.Load.LineWidth
-        TrussSession.ForceVector(3) = TrussSession.CurrentInput.Support.Scale
-        TrussSession.ForceVector(4) = TrussSession.CurrentInput.Support.Width
-        TrussSession.ForceVector(5) = TrussSession.CurrentInput.Support.Height
-        TrussSession.ForceVector(6) = TrussSession.CurrentInput.Support.OffsetX
-        TrussSession.ForceVector(7) = TrussSession.CurrentInput.Support.OffsetY
+        TrussSession.ForceVector(1) = TrussSession.CurrentInput.Load.OffsetX
+        TrussSession.ForceVector(2) = TrussSession.CurrentInput.Load.OffsetY
+        TrussSession.ForceVector(3) = TrussSession.CurrentInput.Support.SymbolSize
+        TrussSession.ForceVector(4) = TrussSession.CurrentInput.Support.ForceScale
+        TrussSession.ForceVector(5) = TrussSession.CurrentInput.Support.StressScale
+        TrussSession.ForceVector(6) = TrussSession.CurrentInput.Support.StrainScale
+        TrussSession.ForceVector(7) = TrussSession.CurrentInput.Support.DisplacementScale
     End Sub
 
     ''' <summary>
@@ -816,9 +816,7 @@ Module ModelFileIO
     ''' unit and default decimal objects never counts as changed, whatever the snapshot holds.
     ''' </summary>
     Public Function HasUnsavedChanges() As Boolean
-        ' Is compares references. A Units or Decimals object with the same values, but not the
-        ' shared BlankUnits or DefaultDecimals instance, does not count as blank.
-        If PeltaTra.ModelAndAnalysis.Model.NodeCount() = 0 AndAlso PeltaTra.ModelAndAnalysis.Model.NumELEMENTS = 0 AndAlso PeltaTra.ModelAndAnalysis.Model.NumMATERIALS = 0 AndAlso PeltaTra.ModelAndAnalysis.Model.NumSECTIONS = 0 AndAlso PeltaTra.ModelAndAnalysis.Model.AccelerationX.GivenValue = 0 AndAlso PeltaTra.ModelAndAnalysis.Model.AccelerationY.GivenValue = 0 AndAlso PeltaTra.ModelAndAnalysis.Model.Units Is PeltaTra.ModelAndAnalysis.BlankUnits AndAlso PeltaTra.ModelAndAnalysis.Model.Decimals Is PeltaTra.ModelAndAnalysis.DefaultDecimals Then
+        If PeltaTra.ModelAndAnalysis.Model.NodeCount() = 0 AndAlso PeltaTra.ModelAndAnalysis.Model.NumELEMENTS = 0 AndAlso PeltaTra.ModelAndAnalysis.Model.NumMATERIALS = 0 AndAlso PeltaTra.ModelAndAnalysis.Model.NumSECTIONS = 0 AndAlso PeltaTra.ModelAndAnalysis.Model.AccelerationX.GivenValue = 0 AndAlso PeltaTra.ModelAndAnalysis.Model.AccelerationY.GivenValue = 0 AndAlso PeltaTra.ModelAndAnalysis.Model.Units = PeltaTra.ModelAndAnalysis.BlankUnits AndAlso PeltaTra.ModelAndAnalysis.Model.Decimals = PeltaTra.ModelAndAnalysis.DefaultDecimals Then
             Return False
 
         Else
@@ -826,13 +824,13 @@ Module ModelFileIO
             ' snapshot counts as unsaved.
             If PeltaTra.ModelAndAnalysis.Model <> TrussSession.AnalysisModel Then Return True
             If TrussSession.ForceVector(0) <> TrussSession.CurrentInput.Load.Scale Then Return True
-            If TrussSession.ForceVector(1) <> TrussSession.CurrentInput.Load.ArrowSize Then Return True
-            If TrussSession.ForceVector(2) <> TrussSession.CurrentInput.Load.LineWidth Then Return True
-            If TrussSession.ForceVector(3) <> TrussSession.CurrentInput.Support.Scale Then Return True
-            If TrussSession.ForceVector(4) <> TrussSession.CurrentInput.Support.Width Then Return True
-            If TrussSession.ForceVector(5) <> TrussSession.CurrentInput.Support.Height Then Return True
-            If TrussSession.ForceVector(6) <> TrussSession.CurrentInput.Support.OffsetX Then Return True
-            If TrussSession.ForceVector(7) <> TrussSession.CurrentInput.Support.OffsetY Then Return True
+            If TrussSession.ForceVector(1) <> TrussSession.CurrentInput.Load.OffsetX Then Return True
+            If TrussSession.ForceVector(2) <> TrussSession.CurrentInput.Load.OffsetY Then Return True
+            If TrussSession.ForceVector(3) <> TrussSession.CurrentInput.Support.SymbolSize Then Return True
+            If TrussSession.ForceVector(4) <> TrussSession.CurrentInput.Support.ForceScale Then Return True
+            If TrussSession.ForceVector(5) <> TrussSession.CurrentInput.Support.StressScale Then Return True
+            If TrussSession.ForceVector(6) <> TrussSession.CurrentInput.Support.StrainScale Then Return True
+            If TrussSession.ForceVector(7) <> TrussSession.CurrentInput.Support.DisplacementScale Then Return True
 
             Return False
 

@@ -47,9 +47,9 @@ Module ViewHelpers
 
     Public Sub RecordHistory()
 
-        ' A new entry of node, element and support counts is stored only when the history is empty
-        ' or a count differs from the current entry.
-        If (TrussSession.SelectedIndex = -1) OrElse (TrussSession.PlotPoints(TrussSession.SelectedIndex, 0) <> TrussSession.CurrentInput.Totals.NodeCount) OrElse (TrussSession.PlotPoints(TrussSession.SelectedIndex, 1) <> TrussSession.CurrentInput.Totals.ElementCount) OrElse (TrussSession.PlotPoints(TrussSession.SelectedIndex, 2) <> TrussSession.CurrentInput.Totals.SupportCount) Then
+        ' A new entry of the view's scale and offsets is stored only when the history is empty
+        ' or a value differs from the current entry.
+        If (TrussSession.SelectedIndex = -1) OrElse (TrussSession.PlotPoints(TrussSession.SelectedIndex, 0) <> TrussSession.CurrentInput.Load.Scale) OrElse (TrussSession.PlotPoints(TrussSession.SelectedIndex, 1) <> TrussSession.CurrentInput.Load.OffsetX) OrElse (TrussSession.PlotPoints(TrussSession.SelectedIndex, 2) <> TrussSession.CurrentInput.Load.OffsetY) Then
 
             ' Rows 0 to 100 are used. When full, the rows shift down one, dropping the oldest, and
             ' the index drops to 99 before the increment.
@@ -66,9 +66,9 @@ Module ViewHelpers
             End If
 
             TrussSession.SelectedIndex = TrussSession.SelectedIndex + 1
-            TrussSession.PlotPoints(TrussSession.SelectedIndex, 0) = TrussSession.CurrentInput.Totals.NodeCount
-            TrussSession.PlotPoints(TrussSession.SelectedIndex, 1) = TrussSession.CurrentInput.Totals.ElementCount
-            TrussSession.PlotPoints(TrussSession.SelectedIndex, 2) = TrussSession.CurrentInput.Totals.SupportCount
+            TrussSession.PlotPoints(TrussSession.SelectedIndex, 0) = TrussSession.CurrentInput.Load.Scale
+            TrussSession.PlotPoints(TrussSession.SelectedIndex, 1) = TrussSession.CurrentInput.Load.OffsetX
+            TrussSession.PlotPoints(TrussSession.SelectedIndex, 2) = TrussSession.CurrentInput.Load.OffsetY
 
             ' Undo is enabled only when an earlier entry exists.
             If TrussSession.SelectedIndex = 0 Then
@@ -132,7 +132,7 @@ Module ViewHelpers
             My.Forms.FrmMain.SetToolStripItems()
             My.Forms.FrmMain.SetStatusBarItems()
 
-            TrussSession.Display = TrussSession.ViewMode.NONE
+            TrussSession.Display = TrussSession.ViewMode.Model
             ModelRenderer.PaintToPictureBox(My.Forms.FrmMain.picCanvas, TrussSession.CurrentInput, TrussSession.Display)
 
         End If
