@@ -110,6 +110,39 @@ Partial Friend Module TrussSession
         Public SafetyFactor As Double
         Public Utilization As Double
         Public Tension As Double
+
+        ''' <summary>
+        ''' Fills the record from one comma-separated row of a section database, the columns in
+        ''' the order of the fields above; a missing column leaves its field empty or 0.
+        ''' </summary>
+        Public Sub ParseFromLine(ByVal line As String)
+            Dim p() As String = line.Split(","c)
+            Dim col = Function(i As Integer) If(i < p.Length, p(i).Trim(), String.Empty)
+            SectionName = col(0)
+            Material = col(1)
+            Length = Val(col(2))
+            Angle = Val(col(3))
+            Area = Val(col(4))
+            Inertia = Val(col(5))
+            ElasticModulus = Val(col(6))
+            Stress = Val(col(7))
+            Strain = Val(col(8))
+            AxialForce = Val(col(9))
+            ShearForce = Val(col(10))
+            BendingMoment = Val(col(11))
+            Deflection = Val(col(12))
+            StartX = Val(col(13))
+            StartY = Val(col(14))
+            EndX = Val(col(15))
+            EndY = Val(col(16))
+            Mass = Val(col(17))
+            Weight = Val(col(18))
+            Temperature = Val(col(19))
+            ThermalExpansion = Val(col(20))
+            SafetyFactor = Val(col(21))
+            Utilization = Val(col(22))
+            Tension = Val(col(23))
+        End Sub
     End Structure
 
     Public Structure NodalLoad2
@@ -138,6 +171,31 @@ Partial Friend Module TrussSession
         Dim MinStrain As Double
         Dim MaxUtilization As Double
         Dim MinUtilization As Double
+
+        ''' <summary>
+        ''' Fills the record from one comma-separated row of a section database, the columns in
+        ''' the order of the fields above; a missing column leaves its field empty or 0.
+        ''' </summary>
+        Public Sub ParseFromLine(ByVal line As String)
+            Dim p() As String = line.Split(","c)
+            Dim col = Function(i As Integer) If(i < p.Length, p(i).Trim(), String.Empty)
+            MemberName = col(0)
+            ResultLabel = col(1)
+            MaxForce = Val(col(2))
+            MinForce = Val(col(3))
+            MaxStress = Val(col(4))
+            MinStress = Val(col(5))
+            MaxDeflection = Val(col(6))
+            MinDeflection = Val(col(7))
+            MaxMoment = Val(col(8))
+            MinMoment = Val(col(9))
+            MaxShear = Val(col(10))
+            MinShear = Val(col(11))
+            MaxStrain = Val(col(12))
+            MinStrain = Val(col(13))
+            MaxUtilization = Val(col(14))
+            MinUtilization = Val(col(15))
+        End Sub
     End Structure
 
     Public Structure AnalysisInput
