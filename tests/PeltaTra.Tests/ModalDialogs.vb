@@ -1,0 +1,29 @@
+''' <summary>
+''' Closes the message boxes and dialogs that the code under test opens, so that a test runs
+''' through them as a user pressing Escape would. Each closed dialog's text is kept.
+''' </summary>
+Public NotInheritable Class ModalDialogs
+    Implements IDisposable
+
+    Private ReadOnly _timer As New Timer With {.Interval = 100}
+    Public ReadOnly Texts As New List(Of String)
+
+    Public Sub New()
+        AddHandler _timer.Tick, AddressOf CloseModal
+        _timer.Start()
+    End Sub
+
+    Private Sub CloseModal(sender As Object, e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If f.Modal Then
+                Texts.Add(f.Text & "|" & String.Join("|", f.Controls.Cast(Of Control)().Select(Function(c) c.Text)))
+                f.Close()
+            End If
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        _timer.Dispose()
+    End Sub
+
+End Class
