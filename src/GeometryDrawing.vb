@@ -526,6 +526,8 @@ Friend Module GeometryDrawing
         ' Zero falls in the first band. The alpha of all three colours is ignored, so the result
         ' is always opaque.
         Dim A1 As Double = -l
+        ' A zero range (every value zero) takes the middle colour; interpolating would divide by 0.
+        If l = 0 Then Return Color.FromArgb(Colorb.R, Colorb.G, Colorb.B)
         Select Case value
             Case <= 0
                 'Color A To color B

@@ -16,7 +16,7 @@ Module ModelRenderer
         Call RenderToBuffer(uiPictureBox, uiView, plotType)
         Dim PBox As Graphics = uiPictureBox.CreateGraphics
         PBox.DrawImage(TrussSession.DrawBuffer, 0, 0)
-        TrussSession.DrawContext.Dispose()
+        PBox.Dispose()
 
     End Sub
 
@@ -190,7 +190,7 @@ Module ModelRenderer
                 ' Below 15 px the grid is skipped entirely with a status warning, and nothing of
                 ' it is drawn.
                 If spacing < 15 Then
-                    ViewHelpers.ShowStatusMessage(My.Forms.MainForm.StatusLabel, TextDecoder.DecodeString(-1800165305), ViewHelpers.HighlightLevel.Warning, 4)
+                    ViewHelpers.ShowStatusMessage(My.Forms.FrmMain.StatusLabel, TextDecoder.DecodeString(-1800165305), ViewHelpers.HighlightLevel.Warning, 4)
                     Exit Sub
                 End If
 
@@ -329,7 +329,7 @@ Module ModelRenderer
 
         ' Nodes are numbered from 1 for labels, while the model arrays are zero-based, hence i - 1
         ' throughout.
-        For i = 1 To ModelAndAnalysis.Model.NumberOfNodes()
+        For i = 1 To ModelAndAnalysis.Model.NodeCount()
             If SettingsAccess.GetSettings().DrawModel_NodShowNodes Then
                 If showNodes Then
                     GeometryDrawing.FillAndOutlineCircle(g, view.Load, nodeFill, nodePen, ModelAndAnalysis.Model.Node(i - 1).X.GivenValue, ModelAndAnalysis.Model.Node(i - 1).Y.GivenValue, nodeRadius)
@@ -401,7 +401,7 @@ Module ModelRenderer
                         ' Image index is supportType - 1. Types 2, 3 and 4 are X-only, Y-only and
                         ' both constraints, and types 5 and 6 are X and Y springs. Every image is
                         ' 71x71 and centred on the node by the 35 px shift.
-                        supportImage = New Bitmap(My.Forms.MainForm.SupportImages.Images(supportType - 1))
+                        supportImage = New Bitmap(My.Forms.FrmMain.SupportImages.Images(supportType - 1))
                         Dim destRect As New Rectangle(CInt(GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(i - 1).X.GivenValue, view.Load) - 35), CInt(GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(i - 1).Y.GivenValue, view.Load, height) - 35), 71, 71)
                         g.DrawImage(supportImage, destRect, 0, 0, 71, 71, GraphicsUnit.Pixel, imageAttr)
                     End If
@@ -411,13 +411,13 @@ Module ModelRenderer
                     If ModelAndAnalysis.Model.Spring(i - 1).KXStif.GivenValue <> 0 OrElse ModelAndAnalysis.Model.Spring(i - 1).KYStif.GivenValue <> 0 Then
                         If ModelAndAnalysis.Model.Spring(i - 1).KXStif.GivenValue <> 0 Then
                             supportType = 5
-                            supportImage = New Bitmap(My.Forms.MainForm.SupportImages.Images(supportType - 1))
+                            supportImage = New Bitmap(My.Forms.FrmMain.SupportImages.Images(supportType - 1))
                             Dim destRect As New Rectangle(CInt(GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(i - 1).X.GivenValue, view.Load) - 35), CInt(GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(i - 1).Y.GivenValue, view.Load, height) - 35), 71, 71)
                             g.DrawImage(supportImage, destRect, 0, 0, 71, 71, GraphicsUnit.Pixel, imageAttr)
                         End If
                         If ModelAndAnalysis.Model.Spring(i - 1).KYStif.GivenValue <> 0 Then
                             supportType = 6
-                            supportImage = New Bitmap(My.Forms.MainForm.SupportImages.Images(supportType - 1))
+                            supportImage = New Bitmap(My.Forms.FrmMain.SupportImages.Images(supportType - 1))
                             Dim destRect As New Rectangle(CInt(GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(i - 1).X.GivenValue, view.Load) - 35), CInt(GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(i - 1).Y.GivenValue, view.Load, height) - 35), 71, 71)
                             g.DrawImage(supportImage, destRect, 0, 0, 71, 71, GraphicsUnit.Pixel, imageAttr)
                         End If
@@ -497,8 +497,8 @@ Module ModelRenderer
             pointJ.Y = ModelAndAnalysis.Model.Node(nodeJ - 1).Y.GivenValue
             midPoint.X = (4.5 * pointI.X + 5.5 * pointJ.X) / 10
             midPoint.Y = (4.5 * pointI.Y + 5.5 * pointJ.Y) / 10
-            ModelAndAnalysis.Model.ElementAngle(e)
-            length = ModelAndAnalysis.Model.ElementLength(e)
+            ModelAndAnalysis.Model.ElementVectorLengthInUnits(e)
+            length = ModelAndAnalysis.Model.ElementLengthInUnits(e)
             ' The member angle is taken from the node coordinates in radians. angleDeg rotates the
             ' label, and angleDisplay is only the printed value in the model's angle unit.
             Dim direction As New ComplexMath.Complex(pointJ.X - pointI.X, pointJ.Y - pointI.Y)
@@ -611,9 +611,9 @@ Module ModelRenderer
         ' against MaxForce(True) in Reactions mode. Every other mode draws nothing.
         Select Case mode
             Case TrussSession.ViewMode.Model, TrussSession.ViewMode.ColorForces
-                maxForce = ModelAndAnalysis.Model.MaxForce(False)
+                maxForce = ModelAndAnalysis.Model.MaxForceMagnitude(False)
             Case TrussSession.ViewMode.Reactions
-                maxForce = ModelAndAnalysis.Model.MaxForce(True)
+                maxForce = ModelAndAnalysis.Model.MaxForceMagnitude(True)
             Case Else
                 Exit Sub
         End Select
@@ -621,7 +621,7 @@ Module ModelRenderer
         Dim shiftX, shiftY, resultShiftX, resultShiftY As Double
         Dim resultant As ComplexMath.Complex
 
-        For i = 1 To CInt(ModelAndAnalysis.Model.NumberOfNodes())
+        For i = 1 To CInt(ModelAndAnalysis.Model.NodeCount())
             x = ModelAndAnalysis.Model.Node(i - 1).X.GivenValue
             y = ModelAndAnalysis.Model.Node(i - 1).Y.GivenValue
 
@@ -749,7 +749,7 @@ Module ModelRenderer
         For c = 1 To ModelAndAnalysis.Model.NumELEMENTS
             ' The first pass finds the largest single component over all elements. Every element
             ' that passes the non-zero guard below therefore divides by a positive maxLoad.
-            currentMax = Math.Max(Math.Abs(ModelAndAnalysis.Model.ElementalLoad(c - 1).fX.GivenValue), Math.Abs(ModelAndAnalysis.Model.ElementalLoad(c - 1).fY.GivenValue))
+            currentMax = Math.Max(Math.Abs(ModelAndAnalysis.Model.ElementalLoad(c - 1).ForceX.GivenValue), Math.Abs(ModelAndAnalysis.Model.ElementalLoad(c - 1).ForceY.GivenValue))
             If currentMax > maxLoad Then
                 maxLoad = currentMax
             End If
@@ -758,13 +758,13 @@ Module ModelRenderer
         ' The second pass reuses c only as the interior-arrow counter, after the maximum pass has
         ' finished with it.
         For i = 1 To ModelAndAnalysis.Model.NumELEMENTS
-            If ModelAndAnalysis.Model.ElementalLoad(i - 1).fX.GivenValue <> 0 OrElse ModelAndAnalysis.Model.ElementalLoad(i - 1).fY.GivenValue <> 0 Then
+            If ModelAndAnalysis.Model.ElementalLoad(i - 1).ForceX.GivenValue <> 0 OrElse ModelAndAnalysis.Model.ElementalLoad(i - 1).ForceY.GivenValue <> 0 Then
                 x1 = GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(ModelAndAnalysis.Model.Element(i - 1).NodeI - 1).X.GivenValue, view.Load)
                 y1 = GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(ModelAndAnalysis.Model.Element(i - 1).NodeI - 1).Y.GivenValue, view.Load, height)
                 x2 = GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(ModelAndAnalysis.Model.Element(i - 1).NodeJ - 1).X.GivenValue, view.Load)
                 y2 = GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(ModelAndAnalysis.Model.Element(i - 1).NodeJ - 1).Y.GivenValue, view.Load, height)
-                loadX = ModelAndAnalysis.Model.ElementalLoad(i - 1).fX.GivenValue
-                loadY = ModelAndAnalysis.Model.ElementalLoad(i - 1).fY.GivenValue
+                loadX = ModelAndAnalysis.Model.ElementalLoad(i - 1).ForceX.GivenValue
+                loadY = ModelAndAnalysis.Model.ElementalLoad(i - 1).ForceY.GivenValue
                 ' Interior arrows are spaced about every 30 px of device length, with 1 to 5
                 ' segments. A 200 px member gives 5 segments (4 interior arrows), and a 45 px
                 ' member gives 1 segment and none.
@@ -947,11 +947,11 @@ Module ModelRenderer
         headPen.Width = arrowPen.Width / 2
         Dim headBrush As New SolidBrush(SettingsAccess.GetSettings().ColorsF_SupportReactions)
         headBrush.Color = Color.FromArgb(160, headBrush.Color.R, headBrush.Color.G, headBrush.Color.B)
-        maxReaction = ModelAndAnalysis.Model.MaxForce(True)
+        maxReaction = ModelAndAnalysis.Model.MaxForceMagnitude(True)
         endCapPen.EndCap = LineCap.Round
         valueText = String.Empty
 
-        For i = 1 To CInt(ModelAndAnalysis.Model.NumberOfNodes())
+        For i = 1 To CInt(ModelAndAnalysis.Model.NodeCount())
             x = ModelAndAnalysis.Model.Node(i - 1).X.GivenValue
             y = ModelAndAnalysis.Model.Node(i - 1).Y.GivenValue
 
@@ -1012,7 +1012,7 @@ Module ModelRenderer
         Next
 
         ' The equilibrium sums are ordered X force, Y force, then moment.
-        Dim sums() As Double = ModelAndAnalysis.Model.EquilibriumSums()
+        Dim sums() As Double = ModelAndAnalysis.Model.GlobalResultantsRaw()
         sumX = UnitConversionTables.ConvertToDisplayUnits(sums(0), ModelAndAnalysis.QuantityKind.Force, ModelAndAnalysis.Model.Units)
         sumY = UnitConversionTables.ConvertToDisplayUnits(sums(1), ModelAndAnalysis.QuantityKind.Force, ModelAndAnalysis.Model.Units)
         sumM = UnitConversionTables.ConvertToDisplayUnits(sums(2), ModelAndAnalysis.QuantityKind.Moment, ModelAndAnalysis.Model.Units)
@@ -1092,21 +1092,19 @@ Module ModelRenderer
             pointI.Y = CSng(ModelAndAnalysis.Model.Node(nodeI - 1).Y.GivenValue)
             pointJ.X = CSng(ModelAndAnalysis.Model.Node(nodeJ - 1).X.GivenValue)
             pointJ.Y = CSng(ModelAndAnalysis.Model.Node(nodeJ - 1).Y.GivenValue)
-            ModelAndAnalysis.Model.ElementAngle(f)
+            ModelAndAnalysis.Model.ElementVectorLengthInUnits(f)
             ModelAndAnalysis.Model.ElementLength(f)
-            ModelAndAnalysis.Model.ElementStiffness(f)
-            elasticity = ModelAndAnalysis.Model.Material(ModelAndAnalysis.Model.Element(f - 1).Material - 1).E.ConvertedValue(ModelAndAnalysis.QuantityKind.Elasticity, ModelAndAnalysis.Model.Units)
-            area = ModelAndAnalysis.Model.Section(ModelAndAnalysis.Model.Element(f - 1).Section - 1).Area.ConvertedValue(ModelAndAnalysis.QuantityKind.Area, ModelAndAnalysis.Model.Units)
+            elasticity = ModelAndAnalysis.Model.Material(ModelAndAnalysis.Model.Element(f - 1).Material - 1).ElasticModulus2.ConvertTo(ModelAndAnalysis.QuantityKind.ElasticModulus, ModelAndAnalysis.Model.Units)
+            area = ModelAndAnalysis.Model.Section(ModelAndAnalysis.Model.Element(f - 1).Section - 1).Area.ConvertTo(ModelAndAnalysis.QuantityKind.Area, ModelAndAnalysis.Model.Units)
             Dim offsetTop, rotatedTop, rotatedBottom, offset As PointF
             Dim memberVector As New ComplexMath.Complex(pointJ.X - pointI.X, pointJ.Y - pointI.Y)
             angle = CSng(memberVector.Argument())
             Dim forceI As Double = ModelAndAnalysis.Model.RESULTSElementLocalForcesMAT.Item(f - 1, 0)
             forceJ = ModelAndAnalysis.Model.RESULTSElementLocalForcesMAT.Item(f - 1, 1)
-            ' Drawing stops here, for this element and every later one, unless the two end forces
-            ' of this element sum to exactly zero. Nothing from this element is drawn once the sub
-            ' exits.
-            If forceI + forceJ <> 0 Then
-                Exit Sub
+            ' A member whose two end forces are not equal and opposite (beyond round-off) has no
+            ' single axial value, so it is skipped and the later members are still drawn.
+            If Math.Abs(forceI + forceJ) > 0.000001 * (Math.Abs(forceI) + Math.Abs(forceJ)) Then
+                Continue For
             End If
 
             axialForce = UnitConversionTables.ConvertToDisplayUnits(forceJ, ModelAndAnalysis.QuantityKind.Force, ModelAndAnalysis.Model.Units)
@@ -1320,8 +1318,8 @@ Module ModelRenderer
         Dim elasticity, area, strain As Double
 
         For i = 1 To ModelAndAnalysis.Model.NumELEMENTS
-            elasticity = ModelAndAnalysis.Model.Material(ModelAndAnalysis.Model.Element(i - 1).Material - 1).E.ConvertedValue(ModelAndAnalysis.QuantityKind.Elasticity, ModelAndAnalysis.Model.Units)
-            area = ModelAndAnalysis.Model.Section(ModelAndAnalysis.Model.Element(i - 1).Section - 1).Area.ConvertedValue(ModelAndAnalysis.QuantityKind.Area, ModelAndAnalysis.Model.Units)
+            elasticity = ModelAndAnalysis.Model.Material(ModelAndAnalysis.Model.Element(i - 1).Material - 1).ElasticModulus2.ConvertTo(ModelAndAnalysis.QuantityKind.ElasticModulus, ModelAndAnalysis.Model.Units)
+            area = ModelAndAnalysis.Model.Section(ModelAndAnalysis.Model.Element(i - 1).Section - 1).Area.ConvertTo(ModelAndAnalysis.QuantityKind.Area, ModelAndAnalysis.Model.Units)
             force = ModelAndAnalysis.Model.RESULTSElementLocalForcesMAT.Item(i - 1, 1)
             stress = force / area
             strain = stress / elasticity
@@ -1358,8 +1356,8 @@ Module ModelRenderer
             midPoint.Y = CSng((5 * pointI.Y + 5 * pointJ.Y) / 10)
             Dim memberVector As New ComplexMath.Complex(pointJ.X - pointI.X, pointJ.Y - pointI.Y)
             angleDeg = MathUtils.ToDegrees(memberVector.Argument())
-            elementElasticity = ModelAndAnalysis.Model.Material(ModelAndAnalysis.Model.Element(elementNumber - 1).Material - 1).E.ConvertedValue(ModelAndAnalysis.QuantityKind.Elasticity, ModelAndAnalysis.Model.Units)
-            elementArea = ModelAndAnalysis.Model.Section(ModelAndAnalysis.Model.Element(elementNumber - 1).Section - 1).Area.ConvertedValue(ModelAndAnalysis.QuantityKind.Area, ModelAndAnalysis.Model.Units)
+            elementElasticity = ModelAndAnalysis.Model.Material(ModelAndAnalysis.Model.Element(elementNumber - 1).Material - 1).ElasticModulus2.ConvertTo(ModelAndAnalysis.QuantityKind.ElasticModulus, ModelAndAnalysis.Model.Units)
+            elementArea = ModelAndAnalysis.Model.Section(ModelAndAnalysis.Model.Element(elementNumber - 1).Section - 1).Area.ConvertTo(ModelAndAnalysis.QuantityKind.Area, ModelAndAnalysis.Model.Units)
             Dim elementForce As Double = ModelAndAnalysis.Model.RESULTSElementLocalForcesMAT.Item(elementNumber - 1, 1)
             forceDisplay = UnitConversionTables.ConvertToDisplayUnits(elementForce, ModelAndAnalysis.QuantityKind.Force, ModelAndAnalysis.Model.Units)
             Dim stressBase As Double = elementForce / elementArea
@@ -1367,7 +1365,7 @@ Module ModelRenderer
             strainDisplay = UnitConversionTables.ConvertToDisplayUnits(stressBase / elementElasticity, ModelAndAnalysis.QuantityKind.Strain, ModelAndAnalysis.Model.Units)
             ' Extremes are read in pairs: 0/1 are force min/max, 2/3 stress, and 4/5 strain, all
             ' in display units.
-            extremes = ModelAndAnalysis.Model.ColorPlotExtremes()
+            extremes = ModelAndAnalysis.Model.AxialStressRangeInUnits()
             valueText = String.Empty
             ' Color plots drawn on the deformed shape use the same rule as DrawDeformedShape. Each
             ' displacement is converted to display units, multiplied by DisplacementScale and
@@ -1753,14 +1751,13 @@ Module ModelRenderer
         Dim nodeCount As Long
         Dim boxWidth As Double = box.Width
         boxHeight = box.Height
-        Dim result As TrussSession.AnalysisInput = Nothing
+        Dim result As TrussSession.AnalysisInput = view
         ' The margin is 20 % of the shorter side. For an 800x600 box, that is 120 px.
         Dim margin As Double = Math.Min(boxWidth, boxHeight) * 0.2
-        nodeCount = ModelAndAnalysis.Model.NumberOfNodes()
+        nodeCount = ModelAndAnalysis.Model.NodeCount()
 
         ' With no nodes or a single node, only Scale and the offsets are set. SymbolSize and every
-        ' diagram scale keep the zero of a fresh value, and callers copy those zeros into the
-        ' view.
+        ' diagram scale keep the values of the given view.
         If nodeCount = 0 Then
             result.Load.Scale = view.Load.Scale
             ' OffsetX = -100 and OffsetY = 100 place the world origin 100 px right of the left
@@ -1774,7 +1771,7 @@ Module ModelRenderer
             result.Load.OffsetX = CInt(GeometryDrawing.ToDeviceLength(ModelAndAnalysis.Model.Node(0).X.GivenValue, view.Load) - boxWidth / 2)
             result.Load.OffsetY = CInt(boxHeight - GeometryDrawing.ToDeviceLength(ModelAndAnalysis.Model.Node(0).Y.GivenValue, view.Load) - boxHeight / 2)
         ElseIf nodeCount >= 2 Then
-            Dim bounds() As MathGeometry.TwoDPoint = ModelAndAnalysis.Model.ModelBounds()
+            Dim bounds() As MathGeometry.TwoDPoint = ModelAndAnalysis.Model.BoundingBox()
             Dim lowerCorner As MathGeometry.TwoDPoint = bounds(0)
             Dim upperCorner As MathGeometry.TwoDPoint = bounds(1)
             result = ComputeZoomedView(box, lowerCorner, upperCorner, CInt(margin), view, True, mode)
@@ -1811,11 +1808,11 @@ Module ModelRenderer
         Dim diagramSize, displacementSize As Double
         Dim usableWidth, usableHeight As Integer
 
-        ' Identical corners give no extent to fit. The function returns the default value with
-        ' every field zero and skips ClampViewScales.
+        ' Identical corners give no extent to fit. The function returns the view unchanged and
+        ' skips ClampViewScales.
         If lowerCorner.X = upperCorner.X Then
             If lowerCorner.Y = upperCorner.Y Then
-                Return Nothing
+                Return result
             End If
         End If
 
@@ -1862,20 +1859,20 @@ Module ModelRenderer
         diagramSize = margin - 20
         displacementSize = 30
 
-        ' The maxima are read only for result modes. In Model mode they stay zero, and no branch
-        ' below uses them.
-        If mode <> TrussSession.ViewMode.Model Then
-            Dim maxValues() As Double = ModelAndAnalysis.Model.MaxDiagramValues()
+        ' The maxima are read only for result modes of an analysed model. Otherwise they stay
+        ' zero, and the branches below keep the current scales.
+        If mode <> TrussSession.ViewMode.Model AndAlso ModelAndAnalysis.Model.Analyzed Then
+            Dim maxValues() As Double = ModelAndAnalysis.Model.ElementMaxStressesInUnits()
             maxForce = maxValues(0)
             maxStress = maxValues(1)
             maxStrain = maxValues(2)
-            maxDisplacement = ModelAndAnalysis.Model.MaxDisplacement()
+            maxDisplacement = ModelAndAnalysis.Model.MaxDisplacementInUnits()
         End If
 
         If fitScales Then
             Select Case mode
                 Case TrussSession.ViewMode.Model, TrussSession.ViewMode.Reactions
-                    result.Support.SymbolSize = GeometryDrawing.ToDeviceLength(TrussSession.MaxIterations, result.Load) * 10.0
+                    result.Support.SymbolSize = GeometryDrawing.FromDeviceLength(TrussSession.MaxIterations, result.Load) * 10.0
                 Case TrussSession.ViewMode.AxialForces
                     If Math.Abs(maxForce) > 0.0000000001 Then
                         ' The scale is chosen so that Load.Scale * ForceScale * maxForce equals
@@ -1922,11 +1919,11 @@ Module ModelRenderer
         ' The diagram limits need analysis results, so before analysis only the view scale is
         ' clamped.
         If ModelAndAnalysis.Model.Analyzed Then
-            Dim maxValues() As Double = ModelAndAnalysis.Model.MaxDiagramValues()
+            Dim maxValues() As Double = ModelAndAnalysis.Model.ElementMaxStressesInUnits()
             maxForce = maxValues(0)
             Dim maxStress As Double = maxValues(1)
             Dim maxStrain As Double = maxValues(2)
-            Dim maxDisplacement As Double = ModelAndAnalysis.Model.MaxDisplacement()
+            Dim maxDisplacement As Double = ModelAndAnalysis.Model.MaxDisplacementInUnits()
 
             ' The largest ordinate of any diagram or displaced shape is capped at 10000 px. For
             ' example, with scale 50, ForceScale 5 and maxForce 100, the product is 25000, so
@@ -1958,14 +1955,14 @@ Module ModelRenderer
         Dim extremes() As Double
         Dim maxValue, maxAbs As Double
         Dim index As Long = elementNumber
-        Dim elasticity As Double = ModelAndAnalysis.Model.Material(ModelAndAnalysis.Model.Element(index - 1).Material - 1).E.ConvertedValue(ModelAndAnalysis.QuantityKind.Elasticity, ModelAndAnalysis.Model.Units)
-        Dim area As Double = ModelAndAnalysis.Model.Section(ModelAndAnalysis.Model.Element(index - 1).Section - 1).Area.ConvertedValue(ModelAndAnalysis.QuantityKind.Area, ModelAndAnalysis.Model.Units)
+        Dim elasticity As Double = ModelAndAnalysis.Model.Material(ModelAndAnalysis.Model.Element(index - 1).Material - 1).ElasticModulus2.ConvertTo(ModelAndAnalysis.QuantityKind.ElasticModulus, ModelAndAnalysis.Model.Units)
+        Dim area As Double = ModelAndAnalysis.Model.Section(ModelAndAnalysis.Model.Element(index - 1).Section - 1).Area.ConvertTo(ModelAndAnalysis.QuantityKind.Area, ModelAndAnalysis.Model.Units)
         Dim force As Double = ModelAndAnalysis.Model.RESULTSElementLocalForcesMAT.Item(index - 1, 1)
         forceDisplay = UnitConversionTables.ConvertToDisplayUnits(force, ModelAndAnalysis.QuantityKind.Force, ModelAndAnalysis.Model.Units)
         Dim stressBase As Double = force / area
         stressDisplay = UnitConversionTables.ConvertToDisplayUnits(stressBase, ModelAndAnalysis.QuantityKind.Stress, ModelAndAnalysis.Model.Units)
         Dim strainDisplay As Double = UnitConversionTables.ConvertToDisplayUnits(stressBase / elasticity, ModelAndAnalysis.QuantityKind.Strain, ModelAndAnalysis.Model.Units)
-        extremes = ModelAndAnalysis.Model.ColorPlotExtremes()
+        extremes = ModelAndAnalysis.Model.AxialStressRangeInUnits()
 
         Select Case plotType
             Case 4
@@ -1994,14 +1991,14 @@ Module ModelRenderer
     ''' any other plotType returns 0.
     ''' </summary>
     Public Function ElementUtilization(elementNumber As Long, plotType As Integer) As Double
-        Dim ranges() As Double = ModelAndAnalysis.Model.ColorPlotRanges()
+        Dim ranges() As Double = ModelAndAnalysis.Model.AxialStressRange()
         Dim result As Double
         Dim maxForce As Double = Math.Max(Math.Abs(ranges(0)), Math.Abs(ranges(1)))
         Dim maxStress As Double = Math.Max(Math.Abs(ranges(2)), Math.Abs(ranges(3)))
         Dim maxStrain As Double = Math.Max(Math.Abs(ranges(4)), Math.Abs(ranges(5)))
         Dim force, stress As Double
-        Dim elasticity As Double = ModelAndAnalysis.Model.Material(ModelAndAnalysis.Model.Element(elementNumber - 1).Material - 1).E.ConvertedValue(ModelAndAnalysis.QuantityKind.Elasticity, ModelAndAnalysis.Model.Units)
-        Dim area As Double = ModelAndAnalysis.Model.Section(ModelAndAnalysis.Model.Element(elementNumber - 1).Section - 1).Area.ConvertedValue(ModelAndAnalysis.QuantityKind.Area, ModelAndAnalysis.Model.Units)
+        Dim elasticity As Double = ModelAndAnalysis.Model.Material(ModelAndAnalysis.Model.Element(elementNumber - 1).Material - 1).ElasticModulus2.ConvertTo(ModelAndAnalysis.QuantityKind.ElasticModulus, ModelAndAnalysis.Model.Units)
+        Dim area As Double = ModelAndAnalysis.Model.Section(ModelAndAnalysis.Model.Element(elementNumber - 1).Section - 1).Area.ConvertTo(ModelAndAnalysis.QuantityKind.Area, ModelAndAnalysis.Model.Units)
         force = ModelAndAnalysis.Model.RESULTSElementLocalForcesMAT.Item(elementNumber - 1, 1)
         stress = force / area
         Dim strain As Double = stress / elasticity
