@@ -1458,7 +1458,9 @@ Module ModelRenderer
         topPoint.X = bottomPoint.X
         topPoint.Y = 40
         ' The bar bottom (290) stands for -maxAbs and the top (40) for +maxAbs. With maxAbs 50, a
-        ' minimum of -20 lands at y 215.
+        ' minimum of -20 lands at y 215. A zero range (all values zero) puts both markers at the
+        ' middle, where zero sits.
+        If maxAbs = 0 Then maxAbs = 1
         maxY = CSng(MathUtils.Interpolate(-maxAbs, maxValue, maxAbs, bottomPoint.Y, topPoint.Y))
         minY = CSng(MathUtils.Interpolate(-maxAbs, minValue, maxAbs, bottomPoint.Y, topPoint.Y))
         maxColor = GeometryDrawing.BlendColor(maxValue, maxAbs, SettingsAccess.GetSettings().Colors_Compression, SettingsAccess.GetSettings().Colors_ZeroTension, SettingsAccess.GetSettings().Colors_Tension)
