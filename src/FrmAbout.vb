@@ -50,7 +50,7 @@ Public NotInheritable Class FrmAbout
 
    Private Sub FrmAbout_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
       ' The caption acts as a format string, and {0} becomes the application title.
-      Text = String.Format(Text, TrussSession.AppTitle)
+      Text = String.Format(Text, TrussSession.FileName)
       ' For example, version 1.2.6000.21600 shows as "1.2 - 1.2.6000.21600 Beta" after the prefix.
       VersionLabel.Text = String.Concat(My.Resources.Text_Version, My.Application.Info.Version.Major.ToString, ".", My.Application.Info.Version.Minor.ToString, " - ", My.Application.Info.Version.ToString, " Beta")
       CopyrightLabel.Text = My.Application.Info.Copyright

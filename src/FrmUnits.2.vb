@@ -28,7 +28,7 @@ Partial Public Class FrmUnits
     Friend WithEvents FooterLabel2 As Label
     Friend WithEvents ConfirmButton As Button
     Friend WithEvents HelpToolTip2 As ToolTip
-    Friend WithEvents CancelButton As Button
+    Friend Shadows WithEvents CancelButton As Button
     Friend WithEvents AutoDecimalsCheck As CheckBox
     Friend WithEvents ResetButton As Button
 
@@ -41,17 +41,17 @@ Partial Public Class FrmUnits
         Call Me.LoadDecimals()
 
         'Collect the values from the units and display them on the form:
-        Select Case ModelAndAnalysis.Model.Units.Unit
+        Select Case ModelAndAnalysis.Model.Units.PresetIndex()
             ' Each unit system maps to exactly one option button. A value outside these five cases
             ' leaves every option unchecked.
-            Case EUnits.I : Me.Option0Radio.Checked = True
-            Case EUnits.SI_MM_KG_S : Me.Option1Radio2.Checked = True
-            Case EUnits.SI_KN : Me.Option2Radio.Checked = True
-            Case EUnits.SI_MN : Me.Option3Radio.Checked = True
+            Case 0 : Me.Option0Radio.Checked = True
+            Case 1 : Me.Option1Radio2.Checked = True
+            Case 2 : Me.Option2Radio.Checked = True
+            Case 3 : Me.Option3Radio.Checked = True
             ' Only the custom system copies the model's stored labels into the boxes; the
             ' predefined systems leave them as they were. Loading after the check means the stored
             ' labels are the last values written.
-            Case EUnits.Custom : Me.Option4Radio.Checked = True : Me.LoadUnitLabels()
+            Case 4 : Me.Option4Radio.Checked = True : Me.LoadUnitLabels()
         End Select
     End Sub
 
@@ -99,14 +99,14 @@ Partial Public Class FrmUnits
         Me.TrussCombo02.Text = ModelAndAnalysis.Model.Units.ElasticModulus
         Me.TrussCombo01.Text = ModelAndAnalysis.Model.Units.Density
         Me.TrussCombo03.Text = ModelAndAnalysis.Model.Units.Stress
-        Me.AreaUnitBox.Text = ModelAndAnalysis.Model.Units.Area
+        Me.TrussCombo04.Text = ModelAndAnalysis.Model.Units.Area
         Me.TrussCombo06.Text = ModelAndAnalysis.Model.Units.MomentOfInertia
         Me.TrussCombo14.Text = ModelAndAnalysis.Model.Units.SectionDims
         Me.TrussCombo09.Text = ModelAndAnalysis.Model.Units.Stiffness
         Me.TrussCombo16.Text = ModelAndAnalysis.Model.Units.Force
         Me.TrussCombo08.Text = ModelAndAnalysis.Model.Units.DistributedLoad
         Me.TrussCombo11.Text = ModelAndAnalysis.Model.Units.Angle
-        Me.LengthUnitBox.Text = ModelAndAnalysis.Model.Units.Length1
+        Me.TrussCombo15.Text = ModelAndAnalysis.Model.Units.Length1
         Me.VolumeBox2.Text = ModelAndAnalysis.Model.Units.Volume
         Me.MassBox.Text = ModelAndAnalysis.Model.Units.Mass
         Me.TrussCombo10.Text = ModelAndAnalysis.Model.Units.Moment
@@ -129,14 +129,14 @@ Partial Public Class FrmUnits
         ModelAndAnalysis.Model.Units.ElasticModulus = Me.TrussCombo02.Text
         ModelAndAnalysis.Model.Units.Density = Me.TrussCombo01.Text
         ModelAndAnalysis.Model.Units.Stress = Me.TrussCombo03.Text
-        ModelAndAnalysis.Model.Units.Area = Me.AreaUnitBox.Text
+        ModelAndAnalysis.Model.Units.Area = Me.TrussCombo04.Text
         ModelAndAnalysis.Model.Units.MomentOfInertia = Me.TrussCombo06.Text
         ModelAndAnalysis.Model.Units.SectionDims = Me.TrussCombo14.Text
         ModelAndAnalysis.Model.Units.Stiffness = Me.TrussCombo09.Text
         ModelAndAnalysis.Model.Units.Force = Me.TrussCombo16.Text
         ModelAndAnalysis.Model.Units.DistributedLoad = Me.TrussCombo08.Text
         ModelAndAnalysis.Model.Units.Angle = Me.TrussCombo11.Text
-        ModelAndAnalysis.Model.Units.Length1 = Me.LengthUnitBox.Text
+        ModelAndAnalysis.Model.Units.Length1 = Me.TrussCombo15.Text
         ModelAndAnalysis.Model.Units.Volume = Me.VolumeBox2.Text
         ModelAndAnalysis.Model.Units.Mass = Me.MassBox.Text
         ModelAndAnalysis.Model.Units.Moment = Me.TrussCombo10.Text

@@ -10,8 +10,8 @@ Partial Public Class FrmUnits
     Private Sub ReadDecimalSettings()
 
         ModelAndAnalysis.Model.Decimals.Coordinates = TrussNumeric08.Value
-        ModelAndAnalysis.Model.Decimals.Acceleration = AccelerationPrecision.Value
-        ModelAndAnalysis.Model.Decimals.ElasticModulus = ElasticModulusPrecision.Value
+        ModelAndAnalysis.Model.Decimals.Acceleration = AccelerationPrecision2.Value
+        ModelAndAnalysis.Model.Decimals.ElasticModulus = ElasticModulusPrecision2.Value
         ModelAndAnalysis.Model.Decimals.Density = DensityPrecision.Value
         ModelAndAnalysis.Model.Decimals.Stress = TrussNumeric05.Value
         ModelAndAnalysis.Model.Decimals.Area = AreaPrecision.Value
@@ -43,15 +43,15 @@ Partial Public Class FrmUnits
         TrussCombo02.Enabled = True
         TrussCombo01.Enabled = True
         TrussCombo03.Enabled = True
-        AreaBox.Enabled = True
+        TrussCombo04.Enabled = True
         TrussCombo06.Enabled = True
         TrussCombo14.Enabled = True
         TrussCombo09.Enabled = True
         TrussCombo16.Enabled = True
         TrussCombo08.Enabled = True
         TrussCombo11.Enabled = True
-        LengthBox.Enabled = True
-        VolumeBox.Enabled = True
+        TrussCombo15.Enabled = True
+        VolumeBox2.Enabled = True
         MassBox.Enabled = True
         TrussCombo10.Enabled = True
         TrussCombo12.Enabled = True
@@ -71,15 +71,15 @@ Partial Public Class FrmUnits
         TrussCombo02.Enabled = False
         TrussCombo01.Enabled = False
         TrussCombo03.Enabled = False
-        AreaBox.Enabled = False
+        TrussCombo04.Enabled = False
         TrussCombo06.Enabled = False
         TrussCombo14.Enabled = False
         TrussCombo09.Enabled = False
         TrussCombo16.Enabled = False
         TrussCombo08.Enabled = False
         TrussCombo11.Enabled = False
-        LengthBox.Enabled = False
-        VolumeBox.Enabled = False
+        TrussCombo15.Enabled = False
+        VolumeBox2.Enabled = False
         MassBox.Enabled = False
         TrussCombo10.Enabled = False
         TrussCombo12.Enabled = False
@@ -119,9 +119,9 @@ Partial Public Class FrmUnits
         ' The pressure table feeds both the elastic modulus box here and the stress box
         ' (TrussCombo03). Any change to the pressure units affects both.
         TrussCombo02.Items.Clear()
-        ReDim al(UnitConversionTables.Tables.PressureUnits.Length - 1)
-        For i = 0 To UnitConversionTables.Tables.PressureUnits.Length - 1
-            al(i) = UnitConversionTables.Tables.PressureUnits(i).Symbol
+        ReDim al(UnitConversionTables.Tables.StressUnits.Length - 1)
+        For i = 0 To UnitConversionTables.Tables.StressUnits.Length - 1
+            al(i) = UnitConversionTables.Tables.StressUnits(i).Symbol
         Next
 
         TrussCombo02.Items.AddRange(al)
@@ -136,30 +136,30 @@ Partial Public Class FrmUnits
         TrussCombo01.Items.AddRange(al)
 
         TrussCombo03.Items.Clear()
-        ReDim al(UnitConversionTables.Tables.PressureUnits.Length - 1)
-        For i = 0 To UnitConversionTables.Tables.PressureUnits.Length - 1
-            al(i) = UnitConversionTables.Tables.PressureUnits(i).Symbol
+        ReDim al(UnitConversionTables.Tables.StressUnits.Length - 1)
+        For i = 0 To UnitConversionTables.Tables.StressUnits.Length - 1
+            al(i) = UnitConversionTables.Tables.StressUnits(i).Symbol
         Next
 
         TrussCombo03.Items.AddRange(al)
 
-        AreaBox.Items.Clear()
+        TrussCombo04.Items.Clear()
         ReDim al(UnitConversionTables.Tables.AreaUnits.Length - 1)
         For i = 0 To UnitConversionTables.Tables.AreaUnits.Length - 1
             al(i) = UnitConversionTables.Tables.AreaUnits(i).Symbol
         Next
 
-        AreaBox.Items.AddRange(al)
+        TrussCombo04.Items.AddRange(al)
 
         TrussCombo06.Items.Clear()
-        ReDim al(UnitConversionTables.Tables.InertiaUnits.Length - 1)
-        For i = 0 To UnitConversionTables.Tables.InertiaUnits.Length - 1
-            al(i) = UnitConversionTables.Tables.InertiaUnits(i).Symbol
+        ReDim al(UnitConversionTables.Tables.MomentOfInertiaUnits.Length - 1)
+        For i = 0 To UnitConversionTables.Tables.MomentOfInertiaUnits.Length - 1
+            al(i) = UnitConversionTables.Tables.MomentOfInertiaUnits(i).Symbol
         Next
 
         TrussCombo06.Items.AddRange(al)
 
-        ' The length table also feeds the section dimension box, LengthBox and the displacement
+        ' The length table also feeds the section dimension box, TrussCombo15 and the displacement
         ' box (TrussCombo12). These four lists always hold the same entries.
         TrussCombo14.Items.Clear()
         ReDim al(UnitConversionTables.Tables.LengthUnits.Length - 1)
@@ -172,9 +172,9 @@ Partial Public Class FrmUnits
         ' The force-per-length table feeds both the stiffness box here and the distributed load
         ' box (TrussCombo08).
         TrussCombo09.Items.Clear()
-        ReDim al(UnitConversionTables.Tables.ForcePerLengthUnits.Length - 1)
-        For i = 0 To UnitConversionTables.Tables.ForcePerLengthUnits.Length - 1
-            al(i) = UnitConversionTables.Tables.ForcePerLengthUnits(i).Symbol
+        ReDim al(UnitConversionTables.Tables.StiffnessUnits.Length - 1)
+        For i = 0 To UnitConversionTables.Tables.StiffnessUnits.Length - 1
+            al(i) = UnitConversionTables.Tables.StiffnessUnits(i).Symbol
         Next
 
         TrussCombo09.Items.AddRange(al)
@@ -189,9 +189,9 @@ Partial Public Class FrmUnits
         TrussCombo16.Items.AddRange(al)
 
         TrussCombo08.Items.Clear()
-        ReDim al(UnitConversionTables.Tables.ForcePerLengthUnits.Length - 1)
-        For i = 0 To UnitConversionTables.Tables.ForcePerLengthUnits.Length - 1
-            al(i) = UnitConversionTables.Tables.ForcePerLengthUnits(i).Symbol
+        ReDim al(UnitConversionTables.Tables.StiffnessUnits.Length - 1)
+        For i = 0 To UnitConversionTables.Tables.StiffnessUnits.Length - 1
+            al(i) = UnitConversionTables.Tables.StiffnessUnits(i).Symbol
         Next
 
         TrussCombo08.Items.AddRange(al)
@@ -205,21 +205,21 @@ Partial Public Class FrmUnits
         TrussCombo11.Items.AddRange(al)
 
 
-        LengthBox.Items.Clear()
+        TrussCombo15.Items.Clear()
         ReDim al(UnitConversionTables.Tables.LengthUnits.Length - 1)
         For i = 0 To UnitConversionTables.Tables.LengthUnits.Length - 1
             al(i) = UnitConversionTables.Tables.LengthUnits(i).Symbol
         Next
 
-        LengthBox.Items.AddRange(al)
+        TrussCombo15.Items.AddRange(al)
 
-        VolumeBox.Items.Clear()
+        VolumeBox2.Items.Clear()
         ReDim al(UnitConversionTables.Tables.VolumeUnits.Length - 1)
         For i = 0 To UnitConversionTables.Tables.VolumeUnits.Length - 1
             al(i) = UnitConversionTables.Tables.VolumeUnits(i).Symbol
         Next
 
-        VolumeBox.Items.AddRange(al)
+        VolumeBox2.Items.AddRange(al)
 
         MassBox.Items.Clear()
         ReDim al(UnitConversionTables.Tables.MassUnits.Length - 1)
@@ -262,9 +262,9 @@ Partial Public Class FrmUnits
         StrainBox.Items.AddRange(al)
 
         UtilizationBox.Items.Clear()
-        ReDim al(UnitConversionTables.Tables.RatioUnits.Length - 1)
-        For i = 0 To UnitConversionTables.Tables.RatioUnits.Length - 1
-            al(i) = UnitConversionTables.Tables.RatioUnits(i).Symbol
+        ReDim al(UnitConversionTables.Tables.UtilizationUnits.Length - 1)
+        For i = 0 To UnitConversionTables.Tables.UtilizationUnits.Length - 1
+            al(i) = UnitConversionTables.Tables.UtilizationUnits(i).Symbol
         Next
 
         UtilizationBox.Items.AddRange(al)
@@ -277,7 +277,7 @@ Partial Public Class FrmUnits
     ''' decimals are on and the form is not loading, it also resets the precision boxes to
     ''' DefaultDecimals.
     ''' </summary>
-    Private Sub OnUnitSetAChecked(sender As Object, e As EventArgs)
+    Private Sub OnUnitSetAChecked(sender As Object, e As EventArgs) Handles Option0Radio.CheckedChanged
 
         ' The preset is applied only while this radio is checked. A call that arrives as the radio
         ' is being cleared changes nothing.
@@ -288,15 +288,15 @@ Partial Public Class FrmUnits
             TrussCombo02.Text = ModelAndAnalysis.BlankUnits.ElasticModulus
             TrussCombo01.Text = ModelAndAnalysis.BlankUnits.Density
             TrussCombo03.Text = ModelAndAnalysis.BlankUnits.Stress
-            AreaBox.Text = ModelAndAnalysis.BlankUnits.Area
+            TrussCombo04.Text = ModelAndAnalysis.BlankUnits.Area
             TrussCombo06.Text = ModelAndAnalysis.BlankUnits.MomentOfInertia
             TrussCombo14.Text = ModelAndAnalysis.BlankUnits.SectionDims
             TrussCombo09.Text = ModelAndAnalysis.BlankUnits.Stiffness
             TrussCombo16.Text = ModelAndAnalysis.BlankUnits.Force
             TrussCombo08.Text = ModelAndAnalysis.BlankUnits.DistributedLoad
             TrussCombo11.Text = ModelAndAnalysis.BlankUnits.Angle
-            LengthBox.Text = ModelAndAnalysis.BlankUnits.Length1
-            VolumeBox.Text = ModelAndAnalysis.BlankUnits.Volume
+            TrussCombo15.Text = ModelAndAnalysis.BlankUnits.Length1
+            VolumeBox2.Text = ModelAndAnalysis.BlankUnits.Volume
             MassBox.Text = ModelAndAnalysis.BlankUnits.Mass
             TrussCombo10.Text = ModelAndAnalysis.BlankUnits.Moment
             TrussCombo12.Text = ModelAndAnalysis.BlankUnits.Displacement
@@ -318,8 +318,8 @@ Partial Public Class FrmUnits
                     Exit Sub
                 End If
                 TrussNumeric08.Text = ModelAndAnalysis.DefaultDecimals.Coordinates
-                AccelerationPrecision.Text = ModelAndAnalysis.DefaultDecimals.Acceleration
-                ElasticModulusPrecision.Text = ModelAndAnalysis.DefaultDecimals.ElasticModulus
+                AccelerationPrecision2.Text = ModelAndAnalysis.DefaultDecimals.Acceleration
+                ElasticModulusPrecision2.Text = ModelAndAnalysis.DefaultDecimals.ElasticModulus
                 DensityPrecision.Text = ModelAndAnalysis.DefaultDecimals.Density
                 TrussNumeric05.Text = ModelAndAnalysis.DefaultDecimals.Stress
                 AreaPrecision.Text = ModelAndAnalysis.DefaultDecimals.Area
@@ -346,24 +346,24 @@ Partial Public Class FrmUnits
     ''' always written and locked, and decimals only when automatic decimals are on and the form is
     ''' not loading.
     ''' </summary>
-    Private Sub OnUnitSetBChecked(sender As Object, e As EventArgs)
+    Private Sub OnUnitSetBChecked(sender As Object, e As EventArgs) Handles Option1Radio2.CheckedChanged
 
-        If Option1Radio.Checked = True Then
+        If Option1Radio2.Checked = True Then
 
             TrussCombo05.Text = ModelAndAnalysis.ImperialUnits.Coordinates
             TrussCombo07.Text = ModelAndAnalysis.ImperialUnits.Acceleration
             TrussCombo02.Text = ModelAndAnalysis.ImperialUnits.ElasticModulus
             TrussCombo01.Text = ModelAndAnalysis.ImperialUnits.Density
             TrussCombo03.Text = ModelAndAnalysis.ImperialUnits.Stress
-            AreaBox.Text = ModelAndAnalysis.ImperialUnits.Area
+            TrussCombo04.Text = ModelAndAnalysis.ImperialUnits.Area
             TrussCombo06.Text = ModelAndAnalysis.ImperialUnits.MomentOfInertia
             TrussCombo14.Text = ModelAndAnalysis.ImperialUnits.SectionDims
             TrussCombo09.Text = ModelAndAnalysis.ImperialUnits.Stiffness
             TrussCombo16.Text = ModelAndAnalysis.ImperialUnits.Force
             TrussCombo08.Text = ModelAndAnalysis.ImperialUnits.DistributedLoad
             TrussCombo11.Text = ModelAndAnalysis.ImperialUnits.Angle
-            LengthBox.Text = ModelAndAnalysis.ImperialUnits.Length1
-            VolumeBox.Text = ModelAndAnalysis.ImperialUnits.Volume
+            TrussCombo15.Text = ModelAndAnalysis.ImperialUnits.Length1
+            VolumeBox2.Text = ModelAndAnalysis.ImperialUnits.Volume
             MassBox.Text = ModelAndAnalysis.ImperialUnits.Mass
             TrussCombo10.Text = ModelAndAnalysis.ImperialUnits.Moment
             TrussCombo12.Text = ModelAndAnalysis.ImperialUnits.Displacement
@@ -380,8 +380,8 @@ Partial Public Class FrmUnits
                     Exit Sub
                 End If
                 TrussNumeric08.Text = ModelAndAnalysis.MetricDecimals.Coordinates
-                AccelerationPrecision.Text = ModelAndAnalysis.MetricDecimals.Acceleration
-                ElasticModulusPrecision.Text = ModelAndAnalysis.MetricDecimals.ElasticModulus
+                AccelerationPrecision2.Text = ModelAndAnalysis.MetricDecimals.Acceleration
+                ElasticModulusPrecision2.Text = ModelAndAnalysis.MetricDecimals.ElasticModulus
                 DensityPrecision.Text = ModelAndAnalysis.MetricDecimals.Density
                 TrussNumeric05.Text = ModelAndAnalysis.MetricDecimals.Stress
                 AreaPrecision.Text = ModelAndAnalysis.MetricDecimals.Area

@@ -6,22 +6,22 @@ Partial Public Class FrmUnits
     ''' The handler also runs when the radio is unchecked, so the Checked test keeps a deselected
     ''' preset from overwriting the fields.
     ''' </summary>
-    Private Sub ShowStandardUnits(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ShowStandardUnits(ByVal sender As Object, ByVal e As EventArgs) Handles Option2Radio.CheckedChanged
         If Option2Radio.Checked Then
             TrussCombo05.Text = ModelAndAnalysis.ExtendedUnits.Coordinates
             TrussCombo07.Text = ModelAndAnalysis.ExtendedUnits.Acceleration
             TrussCombo02.Text = ModelAndAnalysis.ExtendedUnits.ElasticModulus
             TrussCombo01.Text = ModelAndAnalysis.ExtendedUnits.Density
             TrussCombo03.Text = ModelAndAnalysis.ExtendedUnits.Stress
-            AreaCombo.Text = ModelAndAnalysis.ExtendedUnits.Area
+            TrussCombo04.Text = ModelAndAnalysis.ExtendedUnits.Area
             TrussCombo06.Text = ModelAndAnalysis.ExtendedUnits.MomentOfInertia
             TrussCombo14.Text = ModelAndAnalysis.ExtendedUnits.SectionDims
             TrussCombo09.Text = ModelAndAnalysis.ExtendedUnits.Stiffness
             TrussCombo16.Text = ModelAndAnalysis.ExtendedUnits.Force
             TrussCombo08.Text = ModelAndAnalysis.ExtendedUnits.DistributedLoad
             TrussCombo11.Text = ModelAndAnalysis.ExtendedUnits.Angle
-            LengthCombo.Text = ModelAndAnalysis.ExtendedUnits.Length1
-            VolumeCombo.Text = ModelAndAnalysis.ExtendedUnits.Volume
+            TrussCombo15.Text = ModelAndAnalysis.ExtendedUnits.Length1
+            VolumeBox2.Text = ModelAndAnalysis.ExtendedUnits.Volume
             MassBox.Text = ModelAndAnalysis.ExtendedUnits.Mass
             TrussCombo10.Text = ModelAndAnalysis.ExtendedUnits.Moment
             TrussCombo12.Text = ModelAndAnalysis.ExtendedUnits.Displacement
@@ -39,8 +39,8 @@ Partial Public Class FrmUnits
                     ' This preset takes its decimals from ImperialDecimals, not from the unit set
                     ' used above.
                     TrussNumeric08.Text = ModelAndAnalysis.ImperialDecimals.Coordinates
-                    AccelerationPrecision.Text = ModelAndAnalysis.ImperialDecimals.Acceleration
-                    ElasticModulusPrecision.Text = ModelAndAnalysis.ImperialDecimals.ElasticModulus
+                    AccelerationPrecision2.Text = ModelAndAnalysis.ImperialDecimals.Acceleration
+                    ElasticModulusPrecision2.Text = ModelAndAnalysis.ImperialDecimals.ElasticModulus
                     DensityPrecision.Text = ModelAndAnalysis.ImperialDecimals.Density
                     TrussNumeric05.Text = ModelAndAnalysis.ImperialDecimals.Stress
                     AreaPrecision.Text = ModelAndAnalysis.ImperialDecimals.Area
@@ -68,22 +68,22 @@ Partial Public Class FrmUnits
     ''' from ReportDecimals. It follows the same Checked and JustLoadedForm rules as
     ''' ShowStandardUnits.
     ''' </summary>
-    Private Sub ShowAlternateUnits(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ShowAlternateUnits(ByVal sender As Object, ByVal e As EventArgs) Handles Option3Radio.CheckedChanged
         If Option3Radio.Checked Then
             TrussCombo05.Text = ModelAndAnalysis.MetricUnits.Coordinates
             TrussCombo07.Text = ModelAndAnalysis.MetricUnits.Acceleration
             TrussCombo02.Text = ModelAndAnalysis.MetricUnits.ElasticModulus
             TrussCombo01.Text = ModelAndAnalysis.MetricUnits.Density
             TrussCombo03.Text = ModelAndAnalysis.MetricUnits.Stress
-            AreaCombo.Text = ModelAndAnalysis.MetricUnits.Area
+            TrussCombo04.Text = ModelAndAnalysis.MetricUnits.Area
             TrussCombo06.Text = ModelAndAnalysis.MetricUnits.MomentOfInertia
             TrussCombo14.Text = ModelAndAnalysis.MetricUnits.SectionDims
             TrussCombo09.Text = ModelAndAnalysis.MetricUnits.Stiffness
             TrussCombo16.Text = ModelAndAnalysis.MetricUnits.Force
             TrussCombo08.Text = ModelAndAnalysis.MetricUnits.DistributedLoad
             TrussCombo11.Text = ModelAndAnalysis.MetricUnits.Angle
-            LengthCombo.Text = ModelAndAnalysis.MetricUnits.Length1
-            VolumeCombo.Text = ModelAndAnalysis.MetricUnits.Volume
+            TrussCombo15.Text = ModelAndAnalysis.MetricUnits.Length1
+            VolumeBox2.Text = ModelAndAnalysis.MetricUnits.Volume
             MassBox.Text = ModelAndAnalysis.MetricUnits.Mass
             TrussCombo10.Text = ModelAndAnalysis.MetricUnits.Moment
             TrussCombo12.Text = ModelAndAnalysis.MetricUnits.Displacement
@@ -94,8 +94,8 @@ Partial Public Class FrmUnits
             If AutoDecimalsCheck.Checked Then
                 If JustLoadedForm = False Then
                     TrussNumeric08.Text = ModelAndAnalysis.ReportDecimals.Coordinates
-                    AccelerationPrecision.Text = ModelAndAnalysis.ReportDecimals.Acceleration
-                    ElasticModulusPrecision.Text = ModelAndAnalysis.ReportDecimals.ElasticModulus
+                    AccelerationPrecision2.Text = ModelAndAnalysis.ReportDecimals.Acceleration
+                    ElasticModulusPrecision2.Text = ModelAndAnalysis.ReportDecimals.ElasticModulus
                     DensityPrecision.Text = ModelAndAnalysis.ReportDecimals.Density
                     TrussNumeric05.Text = ModelAndAnalysis.ReportDecimals.Stress
                     AreaPrecision.Text = ModelAndAnalysis.ReportDecimals.Area
@@ -122,7 +122,7 @@ Partial Public Class FrmUnits
     ''' Custom units only unlock the fields and leave their text alone. Whatever the last preset
     ''' wrote stays as the starting point for editing.
     ''' </summary>
-    Private Sub OnResetCheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnResetCheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Option4Radio.CheckedChanged
         If Option4Radio.Checked Then
             EnableInputControls()
         End If
@@ -134,10 +134,10 @@ Partial Public Class FrmUnits
     ''' </summary>
     Public Function Are20ComboBoxesEmpty() As Boolean
         If TrussCombo05.Text = String.Empty AndAlso TrussCombo07.Text = String.Empty AndAlso TrussCombo02.Text = String.Empty _
-            AndAlso TrussCombo01.Text = String.Empty AndAlso TrussCombo03.Text = String.Empty AndAlso AreaCombo.Text = String.Empty _
+            AndAlso TrussCombo01.Text = String.Empty AndAlso TrussCombo03.Text = String.Empty AndAlso TrussCombo04.Text = String.Empty _
             AndAlso TrussCombo06.Text = String.Empty AndAlso TrussCombo14.Text = String.Empty AndAlso TrussCombo09.Text = String.Empty _
             AndAlso TrussCombo16.Text = String.Empty AndAlso TrussCombo08.Text = String.Empty AndAlso TrussCombo11.Text = String.Empty _
-            AndAlso LengthCombo.Text = String.Empty AndAlso VolumeCombo.Text = String.Empty AndAlso MassBox.Text = String.Empty _
+            AndAlso TrussCombo15.Text = String.Empty AndAlso VolumeBox2.Text = String.Empty AndAlso MassBox.Text = String.Empty _
             AndAlso TrussCombo10.Text = String.Empty AndAlso TrussCombo12.Text = String.Empty AndAlso TrussCombo13.Text = String.Empty _
              AndAlso StrainBox.Text = String.Empty AndAlso UtilizationBox.Text = String.Empty Then
             Return True
@@ -157,10 +157,10 @@ Partial Public Class FrmUnits
             ' StrainBox and UtilizationBox are not part of this test. With the other eighteen
             ' filled, the result is True even if both of them are empty.
             If TrussCombo05.Text <> String.Empty AndAlso TrussCombo07.Text <> String.Empty AndAlso TrussCombo02.Text <> String.Empty _
-AndAlso TrussCombo01.Text <> String.Empty AndAlso TrussCombo03.Text <> String.Empty AndAlso AreaCombo.Text <> String.Empty _
+AndAlso TrussCombo01.Text <> String.Empty AndAlso TrussCombo03.Text <> String.Empty AndAlso TrussCombo04.Text <> String.Empty _
 AndAlso TrussCombo06.Text <> String.Empty AndAlso TrussCombo14.Text <> String.Empty AndAlso TrussCombo09.Text <> String.Empty _
 AndAlso TrussCombo16.Text <> String.Empty AndAlso TrussCombo08.Text <> String.Empty AndAlso TrussCombo11.Text <> String.Empty _
-AndAlso LengthCombo.Text <> String.Empty AndAlso VolumeCombo.Text <> String.Empty AndAlso MassBox.Text <> String.Empty _
+AndAlso TrussCombo15.Text <> String.Empty AndAlso VolumeBox2.Text <> String.Empty AndAlso MassBox.Text <> String.Empty _
 AndAlso TrussCombo10.Text <> String.Empty AndAlso TrussCombo12.Text <> String.Empty AndAlso TrussCombo13.Text <> String.Empty Then
                 Return True
             End If
@@ -173,7 +173,7 @@ AndAlso TrussCombo10.Text <> String.Empty AndAlso TrussCombo12.Text <> String.Em
     ''' blank form stays uncoloured, matching the all-empty case that AreComboBoxesAcceptable
     ''' accepts.
     ''' </summary>
-    Private Sub HighlightEmptyComboBoxes(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub HighlightEmptyComboBoxes(ByVal sender As Object, ByVal e As EventArgs) Handles TrussCombo05.SelectedIndexChanged, TrussCombo07.SelectedIndexChanged, TrussCombo02.SelectedIndexChanged, TrussCombo01.SelectedIndexChanged, TrussCombo03.SelectedIndexChanged, TrussCombo04.SelectedIndexChanged, TrussCombo06.SelectedIndexChanged, TrussCombo14.SelectedIndexChanged, TrussCombo09.SelectedIndexChanged, TrussCombo16.SelectedIndexChanged, TrussCombo08.SelectedIndexChanged, TrussCombo11.SelectedIndexChanged, TrussCombo15.SelectedIndexChanged, VolumeBox2.SelectedIndexChanged, MassBox.SelectedIndexChanged, TrussCombo10.SelectedIndexChanged, TrussCombo12.SelectedIndexChanged, TrussCombo13.SelectedIndexChanged
         ' The all-empty state is read once before any colour changes, so every field below is
         ' judged against the same snapshot.
         Dim Are20Empty As Boolean = Are20ComboBoxesEmpty()
@@ -208,10 +208,10 @@ AndAlso TrussCombo10.Text <> String.Empty AndAlso TrussCombo12.Text <> String.Em
         Else
             TrussCombo03.BackColor = SystemColors.Window
         End If
-        If AreaCombo.Text = String.Empty AndAlso Are20Empty = False Then
-            AreaCombo.BackColor = Color.Tomato
+        If TrussCombo04.Text = String.Empty AndAlso Are20Empty = False Then
+            TrussCombo04.BackColor = Color.Tomato
         Else
-            AreaCombo.BackColor = SystemColors.Window
+            TrussCombo04.BackColor = SystemColors.Window
         End If
         If TrussCombo06.Text = String.Empty AndAlso Are20Empty = False Then
             TrussCombo06.BackColor = Color.Tomato
@@ -243,15 +243,15 @@ AndAlso TrussCombo10.Text <> String.Empty AndAlso TrussCombo12.Text <> String.Em
         Else
             TrussCombo11.BackColor = SystemColors.Window
         End If
-        If LengthCombo.Text = String.Empty AndAlso Are20Empty = False Then
-            LengthCombo.BackColor = Color.Tomato
+        If TrussCombo15.Text = String.Empty AndAlso Are20Empty = False Then
+            TrussCombo15.BackColor = Color.Tomato
         Else
-            LengthCombo.BackColor = SystemColors.Window
+            TrussCombo15.BackColor = SystemColors.Window
         End If
-        If VolumeCombo.Text = String.Empty AndAlso Are20Empty = False Then
-            VolumeCombo.BackColor = Color.Tomato
+        If VolumeBox2.Text = String.Empty AndAlso Are20Empty = False Then
+            VolumeBox2.BackColor = Color.Tomato
         Else
-            VolumeCombo.BackColor = SystemColors.Window
+            VolumeBox2.BackColor = SystemColors.Window
         End If
         If MassBox.Text = String.Empty AndAlso Are20Empty = False Then
             MassBox.BackColor = Color.Tomato
@@ -279,7 +279,7 @@ AndAlso TrussCombo10.Text <> String.Empty AndAlso TrussCombo12.Text <> String.Em
     ''' Dispose runs after _initializing is cleared, so the closed form's resources are released on
     ''' close rather than left until collection.
     ''' </summary>
-    Private Sub HandleFormClosed(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub HandleFormClosed(ByVal sender As Object, ByVal e As EventArgs) Handles CancelButton.Click
         _initializing = False
         Dispose()
     End Sub
@@ -297,15 +297,15 @@ AndAlso TrussCombo10.Text <> String.Empty AndAlso TrussCombo12.Text <> String.Em
         units.ElasticModulus = TrussCombo02.Text
         units.Density = TrussCombo01.Text
         units.Stress = TrussCombo03.Text
-        units.Area = AreaCombo.Text
+        units.Area = TrussCombo04.Text
         units.MomentOfInertia = TrussCombo06.Text
         units.SectionDims = TrussCombo14.Text
         units.Stiffness = TrussCombo09.Text
         units.Force = TrussCombo16.Text
         units.DistributedLoad = TrussCombo08.Text
         units.Angle = TrussCombo11.Text
-        units.Length1 = LengthCombo.Text
-        units.Volume = VolumeCombo.Text
+        units.Length1 = TrussCombo15.Text
+        units.Volume = VolumeBox2.Text
         units.Mass = MassBox.Text
         units.Moment = TrussCombo10.Text
         units.Displacement = TrussCombo12.Text
@@ -331,7 +331,7 @@ AndAlso TrussCombo10.Text <> String.Empty AndAlso TrussCombo12.Text <> String.Em
         ' Length1, for example, still returns False.
         If TrussCombo05.Text <> ModelAndAnalysis.Model.Units.Coordinates OrElse TrussCombo07.Text <> ModelAndAnalysis.Model.Units.Acceleration _
             OrElse TrussCombo02.Text <> ModelAndAnalysis.Model.Units.ElasticModulus OrElse TrussCombo01.Text <> ModelAndAnalysis.Model.Units.Density _
-            OrElse TrussCombo03.Text <> ModelAndAnalysis.Model.Units.Stress OrElse AreaCombo.Text <> ModelAndAnalysis.Model.Units.Area _
+            OrElse TrussCombo03.Text <> ModelAndAnalysis.Model.Units.Stress OrElse TrussCombo04.Text <> ModelAndAnalysis.Model.Units.Area _
             OrElse TrussCombo06.Text <> ModelAndAnalysis.Model.Units.MomentOfInertia OrElse TrussCombo09.Text <> ModelAndAnalysis.Model.Units.Stiffness _
             OrElse TrussCombo16.Text <> ModelAndAnalysis.Model.Units.Force OrElse TrussCombo08.Text <> ModelAndAnalysis.Model.Units.DistributedLoad Then
             Return True

@@ -14,7 +14,7 @@ Partial Public Class FrmUnits
         ' update the given value
         If ModelAndAnalysis.Model.Units.Coordinates <> newOptions.Coordinates Then
             ' Indexes run from 0 to NumNODES - 1. A model with no nodes skips the loop.
-            For iJ = 1 To ModelAndAnalysis.Model.NumNODES()
+            For iJ = 1 To ModelAndAnalysis.Model.NodeCount()
                 ModelAndAnalysis.Model.Node(iJ - 1).X.GivenValue = UnitConversionTables.ConvertBetweenUnits(ModelAndAnalysis.Model.Node(iJ - 1).X.GivenValue, ModelAndAnalysis.QuantityKind.Coordinates, ModelAndAnalysis.Model.Units, newOptions)
                 ModelAndAnalysis.Model.Node(iJ - 1).Y.GivenValue = UnitConversionTables.ConvertBetweenUnits(ModelAndAnalysis.Model.Node(iJ - 1).Y.GivenValue, ModelAndAnalysis.QuantityKind.Coordinates, ModelAndAnalysis.Model.Units, newOptions)
             Next iJ
@@ -27,18 +27,18 @@ Partial Public Class FrmUnits
 
         If ModelAndAnalysis.Model.Units.ElasticModulus <> newOptions.ElasticModulus Then
             For iJ = 1 To ModelAndAnalysis.Model.NumMATERIALS
-                ModelAndAnalysis.Model.Material(iJ - 1).E.GivenValue = UnitConversionTables.ConvertBetweenUnits(ModelAndAnalysis.Model.Material(iJ - 1).E.GivenValue, ModelAndAnalysis.QuantityKind.ElasticModulus, ModelAndAnalysis.Model.Units, newOptions)
+                ModelAndAnalysis.Model.Material(iJ - 1).ElasticModulus2.GivenValue = UnitConversionTables.ConvertBetweenUnits(ModelAndAnalysis.Model.Material(iJ - 1).ElasticModulus2.GivenValue, ModelAndAnalysis.QuantityKind.ElasticModulus, ModelAndAnalysis.Model.Units, newOptions)
             Next iJ
         End If
         If ModelAndAnalysis.Model.Units.Density <> newOptions.Density Then
             For iJ = 1 To ModelAndAnalysis.Model.NumMATERIALS
-                ModelAndAnalysis.Model.Material(iJ - 1).d.GivenValue = UnitConversionTables.ConvertBetweenUnits(ModelAndAnalysis.Model.Material(iJ - 1).d.GivenValue, ModelAndAnalysis.QuantityKind.Density, ModelAndAnalysis.Model.Units, newOptions)
+                ModelAndAnalysis.Model.Material(iJ - 1).Density2.GivenValue = UnitConversionTables.ConvertBetweenUnits(ModelAndAnalysis.Model.Material(iJ - 1).Density2.GivenValue, ModelAndAnalysis.QuantityKind.Density, ModelAndAnalysis.Model.Units, newOptions)
             Next iJ
         End If
 
         If ModelAndAnalysis.Model.Units.Stress <> newOptions.Stress Then
             For iJ = 1 To ModelAndAnalysis.Model.NumMATERIALS
-                ModelAndAnalysis.Model.Material(iJ - 1).fy.GivenValue = UnitConversionTables.ConvertBetweenUnits(ModelAndAnalysis.Model.Material(iJ - 1).fy.GivenValue, ModelAndAnalysis.QuantityKind.Stress, ModelAndAnalysis.Model.Units, newOptions)
+                ModelAndAnalysis.Model.Material(iJ - 1).YieldStress.GivenValue = UnitConversionTables.ConvertBetweenUnits(ModelAndAnalysis.Model.Material(iJ - 1).YieldStress.GivenValue, ModelAndAnalysis.QuantityKind.Stress, ModelAndAnalysis.Model.Units, newOptions)
             Next iJ
         End If
 
@@ -49,34 +49,34 @@ Partial Public Class FrmUnits
         End If
         If ModelAndAnalysis.Model.Units.MomentOfInertia <> newOptions.MomentOfInertia Then
             For iJ = 1 To ModelAndAnalysis.Model.NumSECTIONS
-                ModelAndAnalysis.Model.Section(iJ - 1).I.GivenValue = UnitConversionTables.ConvertBetweenUnits(ModelAndAnalysis.Model.Section(iJ - 1).I.GivenValue, ModelAndAnalysis.QuantityKind.AreaMomentOfInertia, ModelAndAnalysis.Model.Units, newOptions)
+                ModelAndAnalysis.Model.Section(iJ - 1).MomentOfInertia2.GivenValue = UnitConversionTables.ConvertBetweenUnits(ModelAndAnalysis.Model.Section(iJ - 1).MomentOfInertia2.GivenValue, ModelAndAnalysis.QuantityKind.MomentOfInertia, ModelAndAnalysis.Model.Units, newOptions)
             Next iJ
         End If
 
         ' Spring and NodalLoad are indexed by node here, so both loops run over NumNODES rather
         ' than a count of their own.
         If ModelAndAnalysis.Model.Units.Stiffness <> newOptions.Stiffness Then
-            For iJ = 1 To ModelAndAnalysis.Model.NumNODES()
+            For iJ = 1 To ModelAndAnalysis.Model.NodeCount()
                 ModelAndAnalysis.Model.Spring(iJ - 1).KXStif.GivenValue = UnitConversionTables.ConvertBetweenUnits(ModelAndAnalysis.Model.Spring(iJ - 1).KXStif.GivenValue, ModelAndAnalysis.QuantityKind.Stiffness, ModelAndAnalysis.Model.Units, newOptions)
                 ModelAndAnalysis.Model.Spring(iJ - 1).KYStif.GivenValue = UnitConversionTables.ConvertBetweenUnits(ModelAndAnalysis.Model.Spring(iJ - 1).KYStif.GivenValue, ModelAndAnalysis.QuantityKind.Stiffness, ModelAndAnalysis.Model.Units, newOptions)
             Next iJ
         End If
 
         If ModelAndAnalysis.Model.Units.Force <> newOptions.Force Then
-            For iJ = 1 To ModelAndAnalysis.Model.NumNODES()
+            For iJ = 1 To ModelAndAnalysis.Model.NodeCount()
                 ModelAndAnalysis.Model.NodalLoad(iJ - 1).FX.GivenValue = UnitConversionTables.ConvertBetweenUnits(ModelAndAnalysis.Model.NodalLoad(iJ - 1).FX.GivenValue, ModelAndAnalysis.QuantityKind.Force, ModelAndAnalysis.Model.Units, newOptions)
                 ModelAndAnalysis.Model.NodalLoad(iJ - 1).FY.GivenValue = UnitConversionTables.ConvertBetweenUnits(ModelAndAnalysis.Model.NodalLoad(iJ - 1).FY.GivenValue, ModelAndAnalysis.QuantityKind.Force, ModelAndAnalysis.Model.Units, newOptions)
             Next iJ
         End If
         If ModelAndAnalysis.Model.Units.DistributedLoad <> newOptions.DistributedLoad Then
             For iJ = 1 To ModelAndAnalysis.Model.NumELEMENTS
-                ModelAndAnalysis.Model.ElementalLoad(iJ - 1).fX.GivenValue = UnitConversionTables.ConvertBetweenUnits(ModelAndAnalysis.Model.ElementalLoad(iJ - 1).fX.GivenValue, ModelAndAnalysis.QuantityKind.Pressure, ModelAndAnalysis.Model.Units, newOptions)
-                ModelAndAnalysis.Model.ElementalLoad(iJ - 1).fY.GivenValue = UnitConversionTables.ConvertBetweenUnits(ModelAndAnalysis.Model.ElementalLoad(iJ - 1).fY.GivenValue, ModelAndAnalysis.QuantityKind.Pressure, ModelAndAnalysis.Model.Units, newOptions)
+                ModelAndAnalysis.Model.ElementalLoad(iJ - 1).ForceX.GivenValue = UnitConversionTables.ConvertBetweenUnits(ModelAndAnalysis.Model.ElementalLoad(iJ - 1).ForceX.GivenValue, ModelAndAnalysis.QuantityKind.DistributedLoad, ModelAndAnalysis.Model.Units, newOptions)
+                ModelAndAnalysis.Model.ElementalLoad(iJ - 1).ForceY.GivenValue = UnitConversionTables.ConvertBetweenUnits(ModelAndAnalysis.Model.ElementalLoad(iJ - 1).ForceY.GivenValue, ModelAndAnalysis.QuantityKind.DistributedLoad, ModelAndAnalysis.Model.Units, newOptions)
             Next iJ
         End If
 
     End Sub
-    Private Sub OkButton_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OkButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ConfirmButton.Click
         If Not AreComboBoxesAcceptable() Then
             ' Leaves the dialog open so the selections can be corrected.
             MsgBox(TextDecoder.DecodeString(-1800172152), MsgBoxStyle.Exclamation, TrussSession.FileName)
@@ -90,8 +90,8 @@ Partial Public Class FrmUnits
         ElseIf Not AnyOfFirstNineUnitsChanged() Then
             ModelAndAnalysis.Model.Units.SectionDims = TrussCombo14.Text
             ModelAndAnalysis.Model.Units.Angle = TrussCombo11.Text
-            ModelAndAnalysis.Model.Units.Length1 = comboboxLength1.Text
-            ModelAndAnalysis.Model.Units.Volume = comboboxVolume.Text
+            ModelAndAnalysis.Model.Units.Length1 = TrussCombo15.Text
+            ModelAndAnalysis.Model.Units.Volume = VolumeBox2.Text
             ModelAndAnalysis.Model.Units.Mass = MassBox.Text
             ModelAndAnalysis.Model.Units.Moment = TrussCombo10.Text
             ModelAndAnalysis.Model.Units.Displacement = TrussCombo12.Text
@@ -110,15 +110,15 @@ Partial Public Class FrmUnits
             NewUnitsOptions.ElasticModulus = TrussCombo02.Text
             NewUnitsOptions.Density = TrussCombo01.Text
             NewUnitsOptions.Stress = TrussCombo03.Text
-            NewUnitsOptions.Area = comboboxArea.Text
+            NewUnitsOptions.Area = TrussCombo04.Text
             NewUnitsOptions.MomentOfInertia = TrussCombo06.Text
             NewUnitsOptions.SectionDims = TrussCombo14.Text
             NewUnitsOptions.Stiffness = TrussCombo09.Text
             NewUnitsOptions.Force = TrussCombo16.Text
             NewUnitsOptions.DistributedLoad = TrussCombo08.Text
             NewUnitsOptions.Angle = TrussCombo11.Text
-            NewUnitsOptions.Length1 = comboboxLength1.Text
-            NewUnitsOptions.Volume = comboboxVolume.Text
+            NewUnitsOptions.Length1 = TrussCombo15.Text
+            NewUnitsOptions.Volume = VolumeBox2.Text
             NewUnitsOptions.Mass = MassBox.Text
             NewUnitsOptions.Moment = TrussCombo10.Text
             NewUnitsOptions.Displacement = TrussCombo12.Text
@@ -222,11 +222,11 @@ Partial Public Class FrmUnits
             ' has already been accepted.
             _initializing = False
             ' The view is redrawn only when coordinate units changed. The display mode is set to
-            ' Normal before animating and painting.
+            ' Model before animating and painting.
             If CooordinationChanged Then
-                TrussSession.Display = TrussSession.ViewMode.Normal
-                ModelRenderer.AnimateView(My.Forms.FrmMain.ModelPictureBox, TrussSession.CurrentInput, False, True, TrussSession.Display)
-                ModelRenderer.PaintToPictureBox(My.Forms.FrmMain.ModelPictureBox, TrussSession.CurrentInput, TrussSession.Display)
+                TrussSession.Display = TrussSession.ViewMode.Model
+                ModelRenderer.AnimateView(My.Forms.FrmMain.PictureBox1, TrussSession.CurrentInput, False, True, TrussSession.Display)
+                ModelRenderer.PaintToPictureBox(My.Forms.FrmMain.PictureBox1, TrussSession.CurrentInput, TrussSession.Display)
             End If
             Me.Dispose()
         End If
@@ -245,7 +245,7 @@ Partial Public Class FrmUnits
     Private Sub MarkLoadComplete(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
         JustLoadedForm = False
     End Sub
-    Private Sub HelpButton_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub HelpButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ResetButton.Click
         Help.ShowHelp(ParentForm, SettingsAccess.GetSettings().App_HelpFile, HelpNavigator.Topic, TextDecoder.DecodeString(-1800175365))
     End Sub
 End Class

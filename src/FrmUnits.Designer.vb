@@ -82,9 +82,9 @@ Partial Class FrmUnits
         FooterLabel2 = New System.Windows.Forms.Label()
         UtilizationBox = New System.Windows.Forms.ComboBox()
         StrainBox = New System.Windows.Forms.ComboBox()
-        ConfirmButton = New System.Windows.Forms.Button()
-        HelpToolTip2 = New System.Windows.Forms.ToolTip(_components)
         CancelButton = New System.Windows.Forms.Button()
+        HelpToolTip2 = New System.Windows.Forms.ToolTip(_components)
+        ConfirmButton = New System.Windows.Forms.Button()
         ResetButton = New System.Windows.Forms.Button()
         CType(Me.TrussNumeric01, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.TrussNumeric02, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -975,28 +975,28 @@ Partial Class FrmUnits
         Me.StrainBox.Size = New System.Drawing.Size(77, 23)
         Me.StrainBox.TabIndex = 196
         '
-        'ConfirmButton
-        '
-        Me.ConfirmButton.DialogResult = System.Windows.Forms.DialogResult.Cancel
-        Me.ConfirmButton.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800238029), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ConfirmButton.Location = New System.Drawing.Point(592, 351)
-        Me.ConfirmButton.Name = TextDecoder.DecodeString(-1800235697)
-        Me.ConfirmButton.Size = New System.Drawing.Size(84, 27)
-        Me.ConfirmButton.TabIndex = 199
-        Me.ConfirmButton.Text = TextDecoder.DecodeString(-1800235681)
-        Me.HelpToolTip2.SetToolTip(Me.ConfirmButton, TextDecoder.DecodeString(-1800172805))
-        Me.ConfirmButton.UseVisualStyleBackColor = True
-        '
         'CancelButton
         '
-        Me.CancelButton.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800237833), 8.25!)
-        Me.CancelButton.Location = New System.Drawing.Point(682, 351)
-        Me.CancelButton.Name = TextDecoder.DecodeString(-1800234831)
+        Me.CancelButton.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.CancelButton.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800238029), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CancelButton.Location = New System.Drawing.Point(592, 351)
+        Me.CancelButton.Name = TextDecoder.DecodeString(-1800235697)
         Me.CancelButton.Size = New System.Drawing.Size(84, 27)
-        Me.CancelButton.TabIndex = 200
-        Me.CancelButton.Text = TextDecoder.DecodeString(-1800236598)
-        Me.HelpToolTip2.SetToolTip(Me.CancelButton, TextDecoder.DecodeString(-1800173030))
+        Me.CancelButton.TabIndex = 199
+        Me.CancelButton.Text = TextDecoder.DecodeString(-1800235681)
+        Me.HelpToolTip2.SetToolTip(Me.CancelButton, TextDecoder.DecodeString(-1800172805))
         Me.CancelButton.UseVisualStyleBackColor = True
+        '
+        'ConfirmButton
+        '
+        Me.ConfirmButton.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800237833), 8.25!)
+        Me.ConfirmButton.Location = New System.Drawing.Point(682, 351)
+        Me.ConfirmButton.Name = TextDecoder.DecodeString(-1800234831)
+        Me.ConfirmButton.Size = New System.Drawing.Size(84, 27)
+        Me.ConfirmButton.TabIndex = 200
+        Me.ConfirmButton.Text = TextDecoder.DecodeString(-1800236598)
+        Me.HelpToolTip2.SetToolTip(Me.ConfirmButton, TextDecoder.DecodeString(-1800173030))
+        Me.ConfirmButton.UseVisualStyleBackColor = True
         '
         'ResetButton
         '
@@ -1013,11 +1013,11 @@ Partial Class FrmUnits
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        MyBase.CancelButton = Me.ConfirmButton
+        MyBase.CancelButton = Me.CancelButton
         Me.ClientSize = New System.Drawing.Size(774, 384)
         Me.Controls.Add(Me.ResetButton)
-        Me.Controls.Add(Me.CancelButton)
         Me.Controls.Add(Me.ConfirmButton)
+        Me.Controls.Add(Me.CancelButton)
         Me.Controls.Add(Me.OptionsPanel2)
         Me.Controls.Add(Me.UnitSystemGroup)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
@@ -1052,4 +1052,53 @@ Partial Class FrmUnits
 
     End Sub
 
+    Friend WithEvents TrussLabel01 As System.Windows.Forms.Label
+    Friend WithEvents TrussLabel02 As System.Windows.Forms.Label
+    Friend WithEvents TrussLabel03 As System.Windows.Forms.Label
+    Friend WithEvents TrussLabel04 As System.Windows.Forms.Label
+    Friend WithEvents TrussLabel05 As System.Windows.Forms.Label
+    Friend WithEvents TrussCombo01 As System.Windows.Forms.ComboBox
+    Friend WithEvents TrussCombo02 As System.Windows.Forms.ComboBox
+    Friend WithEvents TrussCombo03 As System.Windows.Forms.ComboBox
+    Friend WithEvents TrussCombo04 As System.Windows.Forms.ComboBox
+    Friend WithEvents TrussCombo05 As System.Windows.Forms.ComboBox
+    Friend WithEvents TrussCombo06 As System.Windows.Forms.ComboBox
+    Friend WithEvents TrussLabel06 As System.Windows.Forms.Label
+    Friend WithEvents TrussCombo07 As System.Windows.Forms.ComboBox
+    Friend WithEvents TrussLabel07 As System.Windows.Forms.Label
+    Friend WithEvents TrussCombo08 As System.Windows.Forms.ComboBox
+    Friend WithEvents TrussLabel08 As System.Windows.Forms.Label
+    Friend WithEvents TrussCombo09 As System.Windows.Forms.ComboBox
+    Friend WithEvents TrussLabel09 As System.Windows.Forms.Label
+    Friend WithEvents TrussCombo10 As System.Windows.Forms.ComboBox
+    Friend WithEvents TrussLabel10 As System.Windows.Forms.Label
+    Friend WithEvents TrussCombo11 As System.Windows.Forms.ComboBox
+    Friend WithEvents TrussLabel11 As System.Windows.Forms.Label
+    Friend WithEvents TrussCombo12 As System.Windows.Forms.ComboBox
+    Friend WithEvents TrussLabel12 As System.Windows.Forms.Label
+    Friend WithEvents TrussCombo13 As System.Windows.Forms.ComboBox
+    Friend WithEvents TrussLabel13 As System.Windows.Forms.Label
+    Friend WithEvents TrussNumeric01 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrussNumeric02 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrussLabel14 As System.Windows.Forms.Label
+    Friend WithEvents TrussNumeric03 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrussLabel15 As System.Windows.Forms.Label
+    Friend WithEvents TrussNumeric04 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrussNumeric05 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrussLabel16 As System.Windows.Forms.Label
+    Friend WithEvents TrussNumeric06 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrussLabel17 As System.Windows.Forms.Label
+    Friend WithEvents TrussNumeric07 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrussNumeric08 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrussNumeric09 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrussCombo14 As System.Windows.Forms.ComboBox
+    Friend WithEvents TrussLabel18 As System.Windows.Forms.Label
+    Friend WithEvents TrussCombo15 As System.Windows.Forms.ComboBox
+    Friend WithEvents TrussNumeric10 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrussLabel19 As System.Windows.Forms.Label
+    Friend WithEvents TrussCombo16 As System.Windows.Forms.ComboBox
+    Friend WithEvents TrussLabel20 As System.Windows.Forms.Label
+    Friend WithEvents TrussNumeric11 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TrussLabel21 As System.Windows.Forms.Label
+    Friend WithEvents TrussLabel22 As System.Windows.Forms.Label
 End Class
