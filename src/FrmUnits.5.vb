@@ -161,10 +161,9 @@ Partial Public Class FrmUnits
             If ModelAndAnalysis.Model.Units.DistributedLoad <> NewUnitsOptions.DistributedLoad Then
                 ListOfChanges &= TextDecoder.DecodeString(-1800172440)
             End If
-            ' This drops the last two characters of the list. It relies on at least one check
-            ' above having added text; with an empty list, Length - 2 is negative and Substring
-            ' throws.
-            ListOfChanges = ListOfChanges.Substring(0, ListOfChanges.Length - 2)
+            ' This drops the last two characters of the list (none when the hidden texts that make
+            ' it up come out empty).
+            ListOfChanges = ListOfChanges.Substring(0, Math.Max(0, ListOfChanges.Length - 2))
             ListOfChanges &= TextDecoder.DecodeString(-1800238788)
 
             ' An empty model has no values to convert, so the units are saved without asking.
