@@ -5,7 +5,7 @@ Partial Public Class FrmResults
     ''' Only column 2 is painted here: full content plus a 2-pixel right border in the grid colour.
     ''' Handled stops the default painting from drawing over it.
     ''' </summary>
-    Private Sub PaintHighlightedCell(ByVal a As Object, ByVal b As System.Windows.Forms.DataGridViewCellPaintingEventArgs)
+    Private Sub PaintHighlightedCell(ByVal a As Object, ByVal b As System.Windows.Forms.DataGridViewCellPaintingEventArgs) Handles RestraintsGrid.CellPainting
         'this event is used to avoid the messy border between different area of the datagridview
         If RestraintsGrid.Columns(2).Index = b.ColumnIndex Then
             b.Paint(b.CellBounds, DataGridViewPaintParts.All)
@@ -15,13 +15,13 @@ Partial Public Class FrmResults
     End Sub
 
     ''' <summary>
-    ''' Wired to both KeyDown and FormClosed, so a key event raised on the form disposes it as well.
+    ''' Wired to FormClosed: the closed window is disposed.
     ''' </summary>
-    Private Sub HandleCloseClick(ByVal a As Object, ByVal b As System.EventArgs) Handles Me.KeyDown, Me.FormClosed
+    Private Sub HandleCloseClick(ByVal a As Object, ByVal b As System.EventArgs) Handles Me.FormClosed
         MyBase.Dispose()
     End Sub
 
-    Private Sub HandleClearSortFirst(ByVal a As Object, ByVal b As System.EventArgs)
+    Private Sub HandleClearSortFirst(ByVal a As Object, ByVal b As System.EventArgs) Handles SaveButton.Click
         ResetLoadsGridSorting()
 
         ' SortedColumn is Nothing when no column was sorted, so the arrow is cleared only if one
@@ -31,39 +31,39 @@ Partial Public Class FrmResults
         End If
     End Sub
 
-    Private Sub HandleClearSortSecond(ByVal a As Object, ByVal b As System.EventArgs)
+    Private Sub HandleClearSortSecond(ByVal a As Object, ByVal b As System.EventArgs) Handles ExportButton.Click
         ResetForcesGridSorting()
         If ForcesGrid.SortedColumn IsNot Nothing Then
             ForcesGrid.SortedColumn.HeaderCell.SortGlyphDirection = SortOrder.None
         End If
     End Sub
 
-    Private Sub HandleClearSortThird(ByVal a As Object, ByVal b As System.EventArgs)
+    Private Sub HandleClearSortThird(ByVal a As Object, ByVal b As System.EventArgs) Handles SummaryNextButton.Click
         ResetSummaryGridSorting()
         If SummaryGrid.SortedColumn IsNot Nothing Then
             SummaryGrid.SortedColumn.HeaderCell.SortGlyphDirection = SortOrder.None
         End If
     End Sub
 
-    Private Sub HandleClearSortFourth(ByVal a As Object, ByVal b As System.EventArgs)
+    Private Sub HandleClearSortFourth(ByVal a As Object, ByVal b As System.EventArgs) Handles RestraintsNextButton.Click
         ResetRestraintsGridSorting()
         If RestraintsGrid.SortedColumn IsNot Nothing Then
             RestraintsGrid.SortedColumn.HeaderCell.SortGlyphDirection = SortOrder.None
         End If
     End Sub
-    Private Sub HandleHelpTopicOne(ByVal a As Object, ByVal b As System.EventArgs)
+    Private Sub HandleHelpTopicOne(ByVal a As Object, ByVal b As System.EventArgs) Handles TabPageLoads.HelpRequested
         Help.ShowHelp(Me.ParentForm, SettingsAccess.GetSettings().App_HelpFile, HelpNavigator.Topic, TextDecoder.DecodeString(-1800245432))
     End Sub
-    Private Sub HandleHelpTopicTwo(ByVal a As Object, ByVal b As System.EventArgs)
+    Private Sub HandleHelpTopicTwo(ByVal a As Object, ByVal b As System.EventArgs) Handles TabPageForces.HelpRequested
         Help.ShowHelp(Me.ParentForm, SettingsAccess.GetSettings().App_HelpFile, HelpNavigator.Topic, TextDecoder.DecodeString(-1800245397))
     End Sub
-    Private Sub HandleHelpTopicThree(ByVal a As Object, ByVal b As System.EventArgs)
+    Private Sub HandleHelpTopicThree(ByVal a As Object, ByVal b As System.EventArgs) Handles TabPageSummary.HelpRequested
         Help.ShowHelp(Me.ParentForm, SettingsAccess.GetSettings().App_HelpFile, HelpNavigator.Topic, TextDecoder.DecodeString(-1800245385))
     End Sub
-    Private Sub HandleHelpTopicFour(ByVal a As Object, ByVal b As System.EventArgs)
+    Private Sub HandleHelpTopicFour(ByVal a As Object, ByVal b As System.EventArgs) Handles TabPageRestraints.HelpRequested
         Help.ShowHelp(Me.ParentForm, SettingsAccess.GetSettings().App_HelpFile, HelpNavigator.Topic, TextDecoder.DecodeString(-1800245603))
     End Sub
-    Private Sub HandleHelpTopicFive(ByVal a As Object, ByVal b As System.EventArgs)
+    Private Sub HandleHelpTopicFive(ByVal a As Object, ByVal b As System.EventArgs) Handles TabPageDisplacements.HelpRequested
         Help.ShowHelp(Me.ParentForm, SettingsAccess.GetSettings().App_HelpFile, HelpNavigator.Topic, TextDecoder.DecodeString(-1800245596))
     End Sub
     ''' <summary>
@@ -79,12 +79,11 @@ Partial Public Class FrmResults
         Dim Ncr As Double
         Dim d1, d2 As Double
         ' Material and section numbers are 1-based, hence the -1 on every lookup.
-        EcE = ModelAndAnalysis.Model.Material(ModelAndAnalysis.Model.Element(a - 1).Material - 1).E.ConvertToUnits(ModelAndAnalysis.QuantityKind.Posit_Stress_Or_Modulus, ModelAndAnalysis.Model.Units)
-        fy = ModelAndAnalysis.Model.Material(ModelAndAnalysis.Model.Element(a - 1).Material - 1).fy.ConvertToUnits(ModelAndAnalysis.QuantityKind.Posit_Soil_Pressure, ModelAndAnalysis.Model.Units)
-        A1 = ModelAndAnalysis.Model.Section(ModelAndAnalysis.Model.Element(a - 1).Section - 1).Area.ConvertToUnits(ModelAndAnalysis.QuantityKind.Posit_Distributed_Load_Or_Area, ModelAndAnalysis.Model.Units)
-        EI = ModelAndAnalysis.Model.Section(ModelAndAnalysis.Model.Element(a - 1).Section - 1).I.ConvertToUnits(ModelAndAnalysis.QuantityKind.Posit_Inertia, ModelAndAnalysis.Model.Units)
-        L = ModelAndAnalysis.Model.GetElementLength(a)
-        Ncr = ModelAndAnalysis.Model.GetBucklingLoad(a)
+        EcE = ModelAndAnalysis.Model.Material(ModelAndAnalysis.Model.Element(a - 1).Material - 1).ElasticModulus2.ConvertTo(ModelAndAnalysis.QuantityKind.ElasticModulus, ModelAndAnalysis.Model.Units)
+        fy = ModelAndAnalysis.Model.Material(ModelAndAnalysis.Model.Element(a - 1).Material - 1).YieldStress.ConvertTo(ModelAndAnalysis.QuantityKind.Stress, ModelAndAnalysis.Model.Units)
+        A1 = ModelAndAnalysis.Model.Section(ModelAndAnalysis.Model.Element(a - 1).Section - 1).Area.ConvertTo(ModelAndAnalysis.QuantityKind.Area, ModelAndAnalysis.Model.Units)
+        EI = ModelAndAnalysis.Model.Section(ModelAndAnalysis.Model.Element(a - 1).Section - 1).MomentOfInertia2.ConvertTo(ModelAndAnalysis.QuantityKind.MomentOfInertia, ModelAndAnalysis.Model.Units)
+        L = ModelAndAnalysis.Model.ElementLength(a)
 
 
         ' Column 1 of row a-1 is the member's axial force. A negative value means compression.
@@ -105,11 +104,11 @@ Partial Public Class FrmResults
         Dim dLpCR As Double = d2 / Ncr
         ' Yield utilization |σ/fy|. Example: σ=-180, fy=250 gives 0.72.
         Dim dUtil As Double = Math.Abs(d1 / fy)
-        Return {MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(d2, ModelAndAnalysis.QuantityKind.Posit_Force, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Force),
-                MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(d1, ModelAndAnalysis.QuantityKind.Posit_Soil_Pressure, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Stress),
-                MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(dStrain, ModelAndAnalysis.QuantityKind.Posit_Strain, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Strain),
-                MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(dUc, ModelAndAnalysis.QuantityKind.Posit_Displacement, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Displacement),
-                MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(dUe, ModelAndAnalysis.QuantityKind.Posit_Spring_Constant, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Energy)}
+        Return {MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(d2, ModelAndAnalysis.QuantityKind.Force, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Force),
+                MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(d1, ModelAndAnalysis.QuantityKind.Stress, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Stress),
+                MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(dStrain, ModelAndAnalysis.QuantityKind.Strain, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Strain),
+                MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(dUc, ModelAndAnalysis.QuantityKind.Displacement, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Displacement),
+                MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(dUe, ModelAndAnalysis.QuantityKind.Energy, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Energy)}
     End Function
     ''' <summary>
     ''' Returns eight cells for the checks grid, covering buckling and yield utilization of member a
@@ -131,12 +130,11 @@ Partial Public Class FrmResults
         Dim strTensUtil As String = String.Empty
         Dim bTensYieldCheck As Boolean = False
 
-        EcE = ModelAndAnalysis.Model.Material(ModelAndAnalysis.Model.Element(a - 1).Material - 1).E.ConvertToUnits(ModelAndAnalysis.QuantityKind.Posit_Stress_Or_Modulus, ModelAndAnalysis.Model.Units)
-        fy = ModelAndAnalysis.Model.Material(ModelAndAnalysis.Model.Element(a - 1).Material - 1).fy.ConvertToUnits(ModelAndAnalysis.QuantityKind.Posit_Soil_Pressure, ModelAndAnalysis.Model.Units)
-        A1 = ModelAndAnalysis.Model.Section(ModelAndAnalysis.Model.Element(a - 1).Section - 1).Area.ConvertToUnits(ModelAndAnalysis.QuantityKind.Posit_Distributed_Load_Or_Area, ModelAndAnalysis.Model.Units)
-        EI = ModelAndAnalysis.Model.Section(ModelAndAnalysis.Model.Element(a - 1).Section - 1).I.ConvertToUnits(ModelAndAnalysis.QuantityKind.Posit_Inertia, ModelAndAnalysis.Model.Units)
-        L = ModelAndAnalysis.Model.GetElementLength(a)
-        Ncr = ModelAndAnalysis.Model.GetBucklingLoad(a)
+        EcE = ModelAndAnalysis.Model.Material(ModelAndAnalysis.Model.Element(a - 1).Material - 1).ElasticModulus2.ConvertTo(ModelAndAnalysis.QuantityKind.ElasticModulus, ModelAndAnalysis.Model.Units)
+        fy = ModelAndAnalysis.Model.Material(ModelAndAnalysis.Model.Element(a - 1).Material - 1).YieldStress.ConvertTo(ModelAndAnalysis.QuantityKind.Stress, ModelAndAnalysis.Model.Units)
+        A1 = ModelAndAnalysis.Model.Section(ModelAndAnalysis.Model.Element(a - 1).Section - 1).Area.ConvertTo(ModelAndAnalysis.QuantityKind.Area, ModelAndAnalysis.Model.Units)
+        EI = ModelAndAnalysis.Model.Section(ModelAndAnalysis.Model.Element(a - 1).Section - 1).MomentOfInertia2.ConvertTo(ModelAndAnalysis.QuantityKind.MomentOfInertia, ModelAndAnalysis.Model.Units)
+        L = ModelAndAnalysis.Model.ElementLength(a)
 
         d2 = ModelAndAnalysis.Model.RESULTSElementLocalForcesMAT.Item(a - 1, 1)
         d1 = d2 / A1
@@ -147,19 +145,19 @@ Partial Public Class FrmResults
         Dim dLpCR As Double = d2 / Ncr
         Dim dUtil As Double = Math.Abs(d1 / fy)
 
-        Dim strForc As String = MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(d2, ModelAndAnalysis.QuantityKind.Posit_Force, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Force)
+        Dim strForc As String = MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(d2, ModelAndAnalysis.QuantityKind.Force, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Force)
         ' Only compressed members get a buckling load. A zero EI shows the fixed text instead.
         If d2 < 0.0 Then
             If EI = 0 Then
                 strCompForce = TextDecoder.DecodeString(-1800245454)
             Else
-                strCompForce = MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(Ncr, ModelAndAnalysis.QuantityKind.Posit_Force, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Force)
+                strCompForce = MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(Ncr, ModelAndAnalysis.QuantityKind.Force, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Force)
             End If
         Else
             strCompForce = String.Empty
         End If
 
-        Dim strStress As String = MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(d1, ModelAndAnalysis.QuantityKind.Posit_Soil_Pressure, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Stress)
+        Dim strStress As String = MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(d1, ModelAndAnalysis.QuantityKind.Stress, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Stress)
 
         strCompStress = String.Empty
         ' With a zero fy the fixed text replaces the limit. Otherwise the limit takes the stress
@@ -167,9 +165,9 @@ Partial Public Class FrmResults
         If fy = 0 Then
             strCompStress = TextDecoder.DecodeString(-1800245454)
         ElseIf d2 >= 0.0 Then
-            strCompStress = MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(fy, ModelAndAnalysis.QuantityKind.Posit_Soil_Pressure, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Stress)
+            strCompStress = MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(fy, ModelAndAnalysis.QuantityKind.Stress, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Stress)
         Else
-            strCompStress = MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(-fy, ModelAndAnalysis.QuantityKind.Posit_Soil_Pressure, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Stress)
+            strCompStress = MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(-fy, ModelAndAnalysis.QuantityKind.Stress, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Stress)
         End If
 
 
@@ -178,7 +176,7 @@ Partial Public Class FrmResults
         If fy = 0 Then
             strCompUtil = TextDecoder.DecodeString(-1800245454)
         Else
-            strCompUtil = MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(dUtil, ModelAndAnalysis.QuantityKind.Posit_Density, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Utilization)
+            strCompUtil = MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(dUtil, ModelAndAnalysis.QuantityKind.Utilization, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Utilization)
         End If
 
         ' fy > 0 keeps a zero yield stress, whose utilization is infinite, from raising the flag.
@@ -196,7 +194,7 @@ Partial Public Class FrmResults
             If EI = 0 Then
                 strTensUtil = TextDecoder.DecodeString(-1800245454)
             Else
-                strTensUtil = MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(dLpCR, ModelAndAnalysis.QuantityKind.Posit_Density, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Utilization)
+                strTensUtil = MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(dLpCR, ModelAndAnalysis.QuantityKind.Utilization, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Utilization)
             End If
 
             ' EI > 0 keeps a zero-inertia member from being flagged by its infinite ratio.
@@ -215,7 +213,7 @@ Partial Public Class FrmResults
         Return {strForc, strCompForce, strTensUtil,
                 bTensYieldCheck.ToString, strStress, strCompStress, strCompUtil, bCompYieldCheck.ToString}
     End Function
-    Private Sub HandleGridKeyDown(ByVal a As Object, ByVal b As System.Windows.Forms.KeyEventArgs)
+    Private Sub HandleGridKeyDown(ByVal a As Object, ByVal b As System.Windows.Forms.KeyEventArgs) Handles LoadsGrid.KeyDown, ForcesGrid.KeyDown, SummaryGrid.KeyDown, RestraintsGrid.KeyDown
         Dim dGdGv As DataGridView = CType(a, DataGridView)
         If (b.Control) Then
             Select Case b.KeyCode
@@ -228,7 +226,7 @@ Partial Public Class FrmResults
             End Select
         End If
     End Sub
-    Private Sub UpdateCopyMenuState(ByVal a As Object, ByVal b As System.Windows.Forms.DataGridViewCellMouseEventArgs)
+    Private Sub UpdateCopyMenuState(ByVal a As Object, ByVal b As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles LoadsGrid.CellMouseDown, ForcesGrid.CellMouseDown, SummaryGrid.CellMouseDown, RestraintsGrid.CellMouseDown
         Dim dGdGv As DataGridView = CType(a, DataGridView)
         ' Header clicks have index -1. The menu is enabled only when the clicked cell is part of
         ' the selection.
@@ -240,9 +238,14 @@ Partial Public Class FrmResults
         End If
         GridMenu.Enabled = False
     End Sub
-    Private Sub HandleCopyClick(ByVal a As Object, ByVal b As System.EventArgs)
-        ' Copy goes to whichever grid has focus. With none focused nothing is copied.
-        If LoadsGrid.Focused Then
+    Private Sub HandleCopyClick(ByVal a As Object, ByVal b As System.EventArgs) Handles ExportMenuItem.Click
+        ' Copy goes to the grid the menu was opened on (from the tab strip: the grid of the
+        ' selected tab), else to whichever grid has focus. With none nothing is copied.
+        Dim Src As Control = GridMenu.SourceControl
+        If Src Is ResultsTabControl Then Src = ResultsTabControl.SelectedTab.Controls.OfType(Of DataGridView)().FirstOrDefault()
+        If TypeOf Src Is DataGridView Then
+            CopyDgvSelectionToClipboard(CType(Src, DataGridView))
+        ElseIf LoadsGrid.Focused Then
             CopyDgvSelectionToClipboard(LoadsGrid)
         ElseIf ForcesGrid.Focused Then
             CopyDgvSelectionToClipboard(ForcesGrid)
@@ -275,15 +278,16 @@ Partial Public Class FrmResults
         End If
     End Sub
 
-    Private Sub HandleSaveClick(ByVal a As Object, ByVal b As System.EventArgs)
+    Private Sub HandleSaveClick(ByVal a As Object, ByVal b As System.EventArgs) Handles ResetButton.Click
         SaveResultsToFile()
     End Sub
 
     ''' <summary>
-    ''' Ordering is by Val, so "9" sorts before "10" and text like "12.5 kN" counts as 12.5.
+    ''' Ordering is by value in the current culture (else by Val), so "9" sorts before "10" and
+    ''' text like "12.5 kN" counts as 12.5.
     ''' Non-numeric text counts as 0.
     ''' </summary>
-    Public Sub SortAllDGVByValue(ByVal sender As Object, ByVal e As DataGridViewSortCompareEventArgs)
+    Public Sub SortAllDGVByValue(ByVal sender As Object, ByVal e As DataGridViewSortCompareEventArgs) Handles LoadsGrid.SortCompare, ForcesGrid.SortCompare, SummaryGrid.SortCompare, RestraintsGrid.SortCompare
         'sort string column as numeric values
         Dim s1, s2 As String
         Try
@@ -300,8 +304,9 @@ Partial Public Class FrmResults
                 s2 = CStr(e.CellValue2)
             End If
 
-            Dim nVal1 As Double = Val(s1)
-            Dim nVal2 As Double = Val(s2)
+            Dim nVal1, nVal2 As Double
+            If Not Double.TryParse(s1, Globalization.NumberStyles.Any, Nothing, nVal1) Then nVal1 = Val(s1)
+            If Not Double.TryParse(s2, Globalization.NumberStyles.Any, Nothing, nVal2) Then nVal2 = Val(s2)
             If nVal1 = nVal2 Then
                 e.SortResult = 0
             Else
@@ -318,13 +323,13 @@ Partial Public Class FrmResults
             'do nothing
         End Try
     End Sub
-    Private Sub HandleSortAllClick(ByVal a As Object, ByVal b As System.EventArgs)
+    Private Sub HandleSortAllClick(ByVal a As Object, ByVal b As System.EventArgs) Handles ApplyButton.Click
         BuildResultsReport()
 
     End Sub
 
 
-    Private Sub HandleResultsCheckBoxChanged(ByVal a As Object, ByVal b As System.EventArgs)
+    Private Sub HandleResultsCheckBoxChanged(ByVal a As Object, ByVal b As System.EventArgs) Handles CheckOptionOne.CheckedChanged, CheckOptionTwo.CheckedChanged, CheckOptionThree.CheckedChanged, CheckOptionFour.CheckedChanged, CheckOptionFive.CheckedChanged, CheckOptionSix.CheckedChanged, CheckOptionSeven.CheckedChanged, CheckOptionEight.CheckedChanged, CheckOptionNine.CheckedChanged, CheckOptionTen.CheckedChanged, CheckOptionEleven.CheckedChanged, CheckOptionTwelve.CheckedChanged, CheckOptionThirteen.CheckedChanged
         'this handles all the cvheckbox changes also, when the form is loading 
 
         If Not JustLoadedForm Then
@@ -339,44 +344,44 @@ Partial Public Class FrmResults
                 Case TextDecoder.DecodeString(-1800211538)
                     SettingsAccess.GetSettings().Results_ElemResults_Checked = CheckOptionTwo.Checked
                 Case TextDecoder.DecodeString(-1800211535)
-                    SettingsAccess.GetSettings().Results_ElemChecks_Checked = ElementChecksCheckBox.Checked
+                    SettingsAccess.GetSettings().Results_ElemChecks_Checked = CheckOptionTen.Checked
                 Case TextDecoder.DecodeString(-1800211515)
                     SettingsAccess.GetSettings().Results_Model_Checked = CheckOptionFour.Checked
                 Case TextDecoder.DecodeString(-1800211498)
-                    SettingsAccess.GetSettings().Results_ForceDiagram_Checked = ForceDiagramCheckBox.Checked
+                    SettingsAccess.GetSettings().Results_ForceDiagram_Checked = CheckOptionEight.Checked
                 Case TextDecoder.DecodeString(-1800211464)
-                    SettingsAccess.GetSettings().Results_StressDiagram_Checked = StressDiagramCheckBox.Checked
+                    SettingsAccess.GetSettings().Results_StressDiagram_Checked = CheckOptionSeven.Checked
                 Case TextDecoder.DecodeString(-1800211711)
                     SettingsAccess.GetSettings().Results_StrainDiagram_Checked = CheckOptionSix.Checked
                 Case TextDecoder.DecodeString(-1800211670)
-                    SettingsAccess.GetSettings().Results_ForceColorPlot_Checked = ForceColorPlotCheckBox.Checked
+                    SettingsAccess.GetSettings().Results_ForceColorPlot_Checked = CheckOptionTwelve.Checked
                 Case TextDecoder.DecodeString(-1800211662)
-                    SettingsAccess.GetSettings().Results_StressColorPlot_Checked = StressColorPlotCheckBox.Checked
+                    SettingsAccess.GetSettings().Results_StressColorPlot_Checked = CheckOptionEleven.Checked
                 Case TextDecoder.DecodeString(-1800211623)
-                    SettingsAccess.GetSettings().Results_StrainColorPlot_Checked = StrainColorPlotCheckBox.Checked
+                    SettingsAccess.GetSettings().Results_StrainColorPlot_Checked = CheckOptionThirteen.Checked
                 Case TextDecoder.DecodeString(-1800211616)
-                    SettingsAccess.GetSettings().Results_D_Checked = ResultsDCheckBox.Checked
+                    SettingsAccess.GetSettings().Results_D_Checked = CheckOptionFive.Checked
                 Case TextDecoder.DecodeString(-1800211587)
-                    SettingsAccess.GetSettings().Results_FBD_Checked = FbdCheckBox.Checked
+                    SettingsAccess.GetSettings().Results_FBD_Checked = CheckOptionNine.Checked
             End Select
             ViewHelpers.ShowStatusMessage(StatusLabel, TextDecoder.DecodeString(-1800245719), ViewHelpers.HighlightLevel.Ok, 4.0F)
         End If
     End Sub
-    Private Sub HandleAnalysisColorsChanged(ByVal a As Object, ByVal b As System.EventArgs)
+    Private Sub HandleAnalysisColorsChanged(ByVal a As Object, ByVal b As System.EventArgs) Handles RadioOptionOne.CheckedChanged, RadioOptionTwo.CheckedChanged
         ' Skipped while loading, so setting the radio button at load does not rewrite the setting.
         If Not JustLoadedForm Then
             SettingsAccess.GetSettings().Results_AnalysisReportUseColors = RadioOptionTwo.Checked
             ViewHelpers.ShowStatusMessage(StatusLabel, TextDecoder.DecodeString(-1800245719), ViewHelpers.HighlightLevel.Ok, 4.0F)
         End If
     End Sub
-    Private Sub HandleTextBoxKeyDown(ByVal a As Object, ByVal b As System.Windows.Forms.KeyEventArgs)
+    Private Sub HandleTextBoxKeyDown(ByVal a As Object, ByVal b As System.Windows.Forms.KeyEventArgs) Handles ExtremeTextBox.KeyDown
         Dim TtB As TextBox = CType(a, TextBox)
 
         'If the current error is THIS textbox's error, clear it.
-        If InputErrorProvider.GetError(TtB) <> "" Then
+        If ResultsErrorProvider.GetError(TtB) <> "" Then
             'Clear the error.
             TtB.Text = ""
-            InputErrorProvider.SetError(TtB, "")
+            ResultsErrorProvider.SetError(TtB, "")
             TtB.BackColor = Drawing.SystemColors.Window
             b.Handled = True
         End If
@@ -388,7 +393,7 @@ Partial Public Class FrmResults
         End If
     End Sub
 
-    Private Sub ValidateInputRange(sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub ValidateInputRange(sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ExtremeTextBox.Validating
         Dim TtB As TextBox = CType(sender, TextBox)
         ' The valid size is a whole number from 600 to 1400 inclusive. "800" passes, while "800.5"
         ' and "1500" fail.
@@ -400,42 +405,43 @@ Partial Public Class FrmResults
             e.Cancel = True
             TtB.Select(0, TtB.Text.Length)
             'Set the error status and color for this textbox.
-            InputErrorProvider.SetError(TtB, TextDecoder.DecodeString(-1800209444) + CStr(d0) + TextDecoder.DecodeString(-1800209657) + CStr(d4))
+            ResultsErrorProvider.SetError(TtB, TextDecoder.DecodeString(-1800209444) + CStr(d0) + TextDecoder.DecodeString(-1800209657) + CStr(d4))
             TtB.BackColor = Color.LightCoral
             ' While this is set, leaving a field does not rebuild the report.
             ErrorInTxt = True
         End If
     End Sub
 
-    Private Sub HandlePictSizeValidated(sender As Object, ByVal e As System.EventArgs)
+    Private Sub HandlePictSizeValidated(sender As Object, ByVal e As System.EventArgs) Handles ExtremeTextBox.Validated
         Dim TtB As TextBox = CType(sender, TextBox)
         'clear the error and change back color
-        InputErrorProvider.SetError(TtB, String.Empty)
+        ResultsErrorProvider.SetError(TtB, String.Empty)
         TtB.BackColor = Drawing.SystemColors.Window
 
         'Check for a change in value.
         'ValidatedTxtValue is an Integer -> no problem with the following test
-        SettingsAccess.GetSettings().Results_PictSize = CInt(Val(PictSizeBox.Text))
-        If PictSizeBox.Text <> ValidatedTxtValue Then
+        SettingsAccess.GetSettings().Results_PictSize = CInt(Val(ExtremeTextBox.Text))
+        If ExtremeTextBox.Text <> ValidatedTxtValue Then
             ViewHelpers.ShowStatusMessage(StatusLabel, TextDecoder.DecodeString(-1800209779) + CStr(SettingsAccess.GetSettings().Results_PictSize), ViewHelpers.HighlightLevel.Ok, 4.0F)
         End If
         ' Remember this value so the next validation can tell whether it changed.
-        ValidatedTxtValue = CInt(Val(PictSizeBox.Text))
+        ValidatedTxtValue = CInt(Val(ExtremeTextBox.Text))
         ErrorInTxt = False
-        ViewHelpers.ShowStatusMessage(StatusLabel, TextDecoder.DecodeString(-1800245719), ViewHelpers.HighlightLevel.Ok, 4.0F)
+        ' The report is rebuilt once the new size is valid and stored.
+        HandleLeaveValidField(sender, e)
     End Sub
 
-    Private Sub HandleResetFirstClick(ByVal a As Object, ByVal b As System.EventArgs)
+    Private Sub HandleResetFirstClick(ByVal a As Object, ByVal b As System.EventArgs) Handles PlotButton.Click
         ResetLoadsGridSorting()
     End Sub
 
-    Private Sub HandleResetSecondClick(ByVal a As Object, ByVal b As System.EventArgs)
+    Private Sub HandleResetSecondClick(ByVal a As Object, ByVal b As System.EventArgs) Handles ZoomButton.Click
         ResetForcesGridSorting()
     End Sub
-    Private Sub HandleResetThirdClick(ByVal a As Object, ByVal b As System.EventArgs)
+    Private Sub HandleResetThirdClick(ByVal a As Object, ByVal b As System.EventArgs) Handles RefreshButton.Click
         ResetSummaryGridSorting()
     End Sub
-    Private Sub HandleResetFourthClick(ByVal a As Object, ByVal b As System.EventArgs)
+    Private Sub HandleResetFourthClick(ByVal a As Object, ByVal b As System.EventArgs) Handles RestraintsFirstButton.Click
         ResetRestraintsGridSorting()
     End Sub
 
@@ -444,6 +450,99 @@ Partial Public Class FrmResults
         If Not ErrorInTxt Then
             BuildResultsReport()
         End If
+    End Sub
+
+    ''' <summary>
+    ''' The grid fillers: each rebuilds its grid in model order (an unbound grid cannot be unsorted)
+    ''' and clears the sort arrow. Values are in display units, as in the report; row headers hold
+    ''' the node or member labels.
+    ''' </summary>
+    Private Sub ResetLoadsGridSorting()
+        ClearGrid(LoadsGrid)
+        For ix As Integer = 1 To CInt(ModelAndAnalysis.Model.NodeCount())
+            Dim DX As Double = UnitConversionTables.ConvertToDisplayUnits(ModelAndAnalysis.Model.RESULTSNodesDisplacementsMAT.Item(ix - 1, 0), ModelAndAnalysis.QuantityKind.Displacement, ModelAndAnalysis.Model.Units)
+            Dim DY As Double = UnitConversionTables.ConvertToDisplayUnits(ModelAndAnalysis.Model.RESULTSNodesDisplacementsMAT.Item(ix - 1, 1), ModelAndAnalysis.QuantityKind.Displacement, ModelAndAnalysis.Model.Units)
+            Dim Row As DataGridViewRow = AddGridRow(LoadsGrid, ModelAndAnalysis.NodeLabel(ix), MathUtils.FormatFixed(DX, ModelAndAnalysis.Model.Decimals.Displacement),
+                MathUtils.FormatFixed(DY, ModelAndAnalysis.Model.Decimals.Displacement), MathUtils.FormatFixed(Math.Sqrt(DX ^ 2 + DY ^ 2), ModelAndAnalysis.Model.Decimals.Displacement))
+            Row.Cells(0).Style.BackColor = DofColor(ModelAndAnalysis.Model.Constraint(ix - 1).DXCon, ModelAndAnalysis.Model.Spring(ix - 1).KXStif.GivenValue)
+            Row.Cells(1).Style.BackColor = DofColor(ModelAndAnalysis.Model.Constraint(ix - 1).DYCon, ModelAndAnalysis.Model.Spring(ix - 1).KYStif.GivenValue)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Reactions: a row for each node supported in X or Y; a free direction stays blank.
+    ''' </summary>
+    Private Sub ResetForcesGridSorting()
+        ClearGrid(ForcesGrid)
+        For ix As Integer = 1 To CInt(ModelAndAnalysis.Model.NodeCount())
+            Dim SupX As Boolean = ModelAndAnalysis.Model.Constraint(ix - 1).DXCon OrElse ModelAndAnalysis.Model.Spring(ix - 1).KXStif.GivenValue <> 0.0
+            Dim SupY As Boolean = ModelAndAnalysis.Model.Constraint(ix - 1).DYCon OrElse ModelAndAnalysis.Model.Spring(ix - 1).KYStif.GivenValue <> 0.0
+            If SupX OrElse SupY Then
+                Dim FX As Double = UnitConversionTables.ConvertToDisplayUnits(ModelAndAnalysis.Model.RESULTSConstraintSpringReactionsMAT.Item(ix - 1, 0), ModelAndAnalysis.QuantityKind.Force, ModelAndAnalysis.Model.Units)
+                Dim FY As Double = UnitConversionTables.ConvertToDisplayUnits(ModelAndAnalysis.Model.RESULTSConstraintSpringReactionsMAT.Item(ix - 1, 1), ModelAndAnalysis.QuantityKind.Force, ModelAndAnalysis.Model.Units)
+                Dim Row As DataGridViewRow = AddGridRow(ForcesGrid, ModelAndAnalysis.NodeLabel(ix), If(SupX, MathUtils.FormatFixed(FX, ModelAndAnalysis.Model.Decimals.Force), String.Empty),
+                    If(SupY, MathUtils.FormatFixed(FY, ModelAndAnalysis.Model.Decimals.Force), String.Empty), MathUtils.FormatFixed(Math.Sqrt(FX ^ 2 + FY ^ 2), ModelAndAnalysis.Model.Decimals.Force))
+                Row.Cells(0).Style.BackColor = DofColor(ModelAndAnalysis.Model.Constraint(ix - 1).DXCon, ModelAndAnalysis.Model.Spring(ix - 1).KXStif.GivenValue)
+                Row.Cells(1).Style.BackColor = DofColor(ModelAndAnalysis.Model.Constraint(ix - 1).DYCon, ModelAndAnalysis.Model.Spring(ix - 1).KYStif.GivenValue)
+            End If
+        Next
+    End Sub
+
+    Private Sub ResetSummaryGridSorting()
+        ClearGrid(SummaryGrid)
+        For ix As Integer = 1 To CInt(ModelAndAnalysis.Model.NumELEMENTS)
+            AddGridRow(SummaryGrid, ModelAndAnalysis.ElementLabel(ix), FormatElementResults(ix))
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Checks: N, Ncr, N/Ncr | stress, limit, stress/fy; a failed check marks its ratio in Tomato.
+    ''' </summary>
+    Private Sub ResetRestraintsGridSorting()
+        ClearGrid(RestraintsGrid)
+        For ix As Integer = 1 To CInt(ModelAndAnalysis.Model.NumELEMENTS)
+            Dim C() As String = BuildElementUtilizationRow(ix)
+            Dim Row As DataGridViewRow = AddGridRow(RestraintsGrid, ModelAndAnalysis.ElementLabel(ix), C(0), C(1), C(2), C(4), C(5), C(6))
+            Row.Cells(2).Style.BackColor = FailColor(C(3))
+            Row.Cells(5).Style.BackColor = FailColor(C(7))
+        Next
+    End Sub
+
+    Private Sub ClearGrid(ByVal g As DataGridView)
+        g.Rows.Clear()
+        If g.SortedColumn IsNot Nothing Then g.SortedColumn.HeaderCell.SortGlyphDirection = SortOrder.None
+    End Sub
+
+    Private Function AddGridRow(ByVal g As DataGridView, ByVal Label As String, ByVal ParamArray Cells() As String) As DataGridViewRow
+        Dim Row As DataGridViewRow = g.Rows(g.Rows.Add(Cells))
+        Row.HeaderCell.Value = Label
+        Return Row
+    End Function
+
+    ''' <summary>
+    ''' As in the report: a constraint before a spring, nothing for a free direction or when colours
+    ''' are off.
+    ''' </summary>
+    Private Function DofColor(ByVal Constrained As Boolean, ByVal SpringK As Double) As Color
+        If Not SettingsAccess.GetSettings().Results_AnalysisReportUseColors Then Return Color.Empty
+        If Constrained Then Return SettingsAccess.GetSettings().App_ColorConstrainedDOF
+        If SpringK <> 0.0 Then Return SettingsAccess.GetSettings().App_ColorSpringDOF
+        Return Color.Empty
+    End Function
+
+    Private Function FailColor(ByVal Flag As String) As Color
+        If Convert.ToBoolean(Flag) AndAlso SettingsAccess.GetSettings().Results_AnalysisReportUseColors Then Return Color.Tomato
+        Return Color.Empty
+    End Function
+
+    ''' <summary>
+    ''' Puts the selected cells, with their row and column headers, on the clipboard as text
+    ''' (tab-separated, for a spreadsheet) and as HTML.
+    ''' </summary>
+    Private Sub CopyDgvSelectionToClipboard(ByVal g As DataGridView)
+        g.ClipboardCopyMode = DataGridViewClipboardCopyMode.EnableAlwaysIncludeHeaderText
+        Dim Content As DataObject = g.GetClipboardContent()
+        If Content IsNot Nothing Then Clipboard.SetDataObject(Content, True)
     End Sub
 
 End Class

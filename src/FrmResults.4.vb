@@ -52,7 +52,7 @@ Partial Public Class FrmResults
             If CheckOptionTwo.Checked = True Then
                 AddElementsToRichTextBox(RTB, ElemFontSize, HeaderFontSize)
             End If
-            If CheckElemChecks.Checked = True Then
+            If CheckOptionTen.Checked = True Then
                 AddElementChecksToRichTextBox(RTB, ElemFontSize, HeaderFontSize)
             End If
             RTB.AppendText(TextDecoder.DecodeString(-1800238318))
@@ -63,7 +63,7 @@ Partial Public Class FrmResults
             Dim DesiredSize As Integer
             ' ModelBounds(0) is taken as the lower corner and ModelBounds(1) as the upper one. DX
             ' and DY are the model's extents.
-            Dim ModelBounds() As MathGeometry.TwoDPoint = ModelAndAnalysis.Model.ApproxModelSize()
+            Dim ModelBounds() As MathGeometry.TwoDPoint = ModelAndAnalysis.Model.BoundingBox()
             ModelSize = ModelBounds(0)
             DX = (ModelBounds(1).X - ModelSize.X)
             DY = (ModelBounds(1).Y - ModelSize.Y)
@@ -121,6 +121,7 @@ Partial Public Class FrmResults
                     Continue For
                 End If
                 ModelRenderer.AnimateView(PictureBox1, SelColl, False, False, CType(i, TrussSession.ViewMode))
+                If TrussSession.DrawBuffer Is Nothing Then Continue For
                 ' The image reaches the RichTextBox through the clipboard, so any content the user
                 ' had there is replaced and then cleared.
                 Clipboard.SetImage(TrussSession.DrawBuffer)
@@ -132,13 +133,14 @@ Partial Public Class FrmResults
             'Pictures for the report <--
             NotesBox.Rtf = RTB.Rtf
             RTB.Dispose()
-            Cursor.Current = Cursors.Default
             StatusLabel.Visible = False
         Catch ex As Exception
             MsgBox(TextDecoder.DecodeString(-1800248369) & ex.Message, vbCritical)
             ViewHelpers.ShowStatusMessage(StatusLabel, TextDecoder.DecodeString(-1800248565) & ex.Message, ViewHelpers.HighlightLevel.Critical, 4.0F)
+        Finally
+            Cursor.Current = Cursors.Default
         End Try
-        If ModelAndAnalysis.Model.CountElements() > CLng(10) Then
+        If ModelAndAnalysis.Model.NumELEMENTS > CLng(10) Then
             MyBase.Dispose()
         End If
     End Sub
@@ -157,17 +159,18 @@ Partial Public Class FrmResults
         CheckOptionThree.Checked = SettingsAccess.GetSettings().Results_Displacements_Checked
         CheckOptionOne.Checked = SettingsAccess.GetSettings().Results_ConstrReactions_Checked
         CheckOptionTwo.Checked = SettingsAccess.GetSettings().Results_ElemResults_Checked
-        CheckElemChecks.Checked = SettingsAccess.GetSettings().Results_ElemChecks_Checked
+        CheckOptionTen.Checked = SettingsAccess.GetSettings().Results_ElemChecks_Checked
         CheckOptionFour.Checked = SettingsAccess.GetSettings().Results_Model_Checked
-        CheckForceDiagram.Checked = SettingsAccess.GetSettings().Results_ForceDiagram_Checked
-        CheckStressDiagram.Checked = SettingsAccess.GetSettings().Results_StressDiagram_Checked
+        CheckOptionEight.Checked = SettingsAccess.GetSettings().Results_ForceDiagram_Checked
+        CheckOptionSeven.Checked = SettingsAccess.GetSettings().Results_StressDiagram_Checked
         CheckOptionSix.Checked = SettingsAccess.GetSettings().Results_StrainDiagram_Checked
-        CheckForceColorPlot.Checked = SettingsAccess.GetSettings().Results_ForceColorPlot_Checked
-        CheckStressColorPlot.Checked = SettingsAccess.GetSettings().Results_StressColorPlot_Checked
-        CheckStrainColorPlot.Checked = SettingsAccess.GetSettings().Results_StrainColorPlot_Checked
-        CheckDeformedShape.Checked = SettingsAccess.GetSettings().Results_D_Checked
-        CheckFreeBody.Checked = SettingsAccess.GetSettings().Results_FBD_Checked
-        PictSizeBox.Text = CStr(SettingsAccess.GetSettings().Results_PictSize)
+        CheckOptionTwelve.Checked = SettingsAccess.GetSettings().Results_ForceColorPlot_Checked
+        CheckOptionEleven.Checked = SettingsAccess.GetSettings().Results_StressColorPlot_Checked
+        CheckOptionThirteen.Checked = SettingsAccess.GetSettings().Results_StrainColorPlot_Checked
+        CheckOptionFive.Checked = SettingsAccess.GetSettings().Results_D_Checked
+        CheckOptionNine.Checked = SettingsAccess.GetSettings().Results_FBD_Checked
+        ExtremeTextBox.Text = CStr(SettingsAccess.GetSettings().Results_PictSize)
+        ValidatedTxtValue = SettingsAccess.GetSettings().Results_PictSize
     End Sub
     Private Sub OnFormLoad(a As Object, b As EventArgs) Handles MyBase.Load
         Me.Text = TrussSession.FileName & TextDecoder.DecodeString(-1800248543)
@@ -189,23 +192,28 @@ Partial Public Class FrmResults
         ElemCol3Text = SummaryGrid.Columns(3).HeaderText
         ElemCol4Text = SummaryGrid.Columns(4).HeaderText
 
-        ElemChecksCol0Text = ChecksGrid.Columns(0).HeaderText
-        ElemChecksCol1Text = ChecksGrid.Columns(1).HeaderText
-        ElemChecksCol2Text = ChecksGrid.Columns(2).HeaderText
-        ElemChecksCol3Text = ChecksGrid.Columns(3).HeaderText
-        ElemChecksCol4Text = ChecksGrid.Columns(4).HeaderText
-        ElemChecksCol5Text = ChecksGrid.Columns(5).HeaderText
+        ElemChecksCol0Text = RestraintsGrid.Columns(0).HeaderText
+        ElemChecksCol1Text = RestraintsGrid.Columns(1).HeaderText
+        ElemChecksCol2Text = RestraintsGrid.Columns(2).HeaderText
+        ElemChecksCol3Text = RestraintsGrid.Columns(3).HeaderText
+        ElemChecksCol4Text = RestraintsGrid.Columns(4).HeaderText
+        ElemChecksCol5Text = RestraintsGrid.Columns(5).HeaderText
+
+        ' The grids are filled in model order.
+        ResetLoadsGridSorting()
+        ResetForcesGridSorting()
+        ResetSummaryGridSorting()
+        ResetRestraintsGridSorting()
 
         ' Cleared only after the captions are read, so BuildResultsReport does nothing while
         ' settings are copied into the controls above.
         JustLoadedForm = False
-        If ModelAndAnalysis.Model.CountElements() > CLng(10) Then
-            My.Forms.FrmPreferences.Dispose()
+        If ModelAndAnalysis.Model.NumELEMENTS > CLng(10) Then
+            My.Forms.FrmMain.Dispose()
         End If
     End Sub
     Private Overloads Sub OnFormClosed(a As Object, b As FormClosedEventArgs) Handles Me.FormClosed
-        My.Forms.FrmPreferences.ApplySettingsToControls(7)
-        MyBase.Dispose()
+        My.Forms.FrmMain.ApplySettingsToControls(6)
     End Sub
 #End Region
 

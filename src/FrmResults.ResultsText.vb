@@ -36,11 +36,11 @@ Partial Public Class FrmResults
         ' The first pass only measures. It must format with the same conversion and decimals as
         ' the second pass, or the measured width will not match the printed cells.
         MaxTextLength = 0
-        For ix = 1 To CInt(ModelAndAnalysis.Model.NumNODES)
+        For ix = 1 To CInt(ModelAndAnalysis.Model.NodeCount())
             ' Node numbers run from 1 to NumNODES, and the result arrays are zero-based, hence ix
             ' - 1. Column 0 holds X and column 1 holds Y.
-            DX = UnitConversionTables.ConvertToDisplayUnits(ModelAndAnalysis.Model.RESULTSNodesDisplacementsMAT(ix - 1, 0), ModelAndAnalysis.QuantityKind.Displacement, ModelAndAnalysis.Model.Units)
-            DY = UnitConversionTables.ConvertToDisplayUnits(ModelAndAnalysis.Model.RESULTSNodesDisplacementsMAT(ix - 1, 1), ModelAndAnalysis.QuantityKind.Displacement, ModelAndAnalysis.Model.Units)
+            DX = UnitConversionTables.ConvertToDisplayUnits(ModelAndAnalysis.Model.RESULTSNodesDisplacementsMAT.Item(ix - 1, 0), ModelAndAnalysis.QuantityKind.Displacement, ModelAndAnalysis.Model.Units)
+            DY = UnitConversionTables.ConvertToDisplayUnits(ModelAndAnalysis.Model.RESULTSNodesDisplacementsMAT.Item(ix - 1, 1), ModelAndAnalysis.QuantityKind.Displacement, ModelAndAnalysis.Model.Units)
             ' The resultant is taken after conversion, so it is already in display units. For
             ' example, DX = 3 and DY = 4 give 5.
             Dim resultant As Double = Math.Sqrt(Math.Pow(DX, 2) + Math.Pow(DY, 2))
@@ -61,9 +61,9 @@ Partial Public Class FrmResults
                     (TextDecoder.DecodeString(-1800248934) & TextHelpers.WrapIfNotEmpty(ModelAndAnalysis.Model.Units.Displacement)).PadLeft(ColLength) & _
                     (TextDecoder.DecodeString(-1800248917) & TextHelpers.WrapIfNotEmpty(ModelAndAnalysis.Model.Units.Displacement)).PadLeft(ColLength)
         TextHelpers.AppendStyledText(MyRichTextBox, RowText, BoldUnderlineMainFont, ColorText, ColorBack, HorizontalAlignment.Left, True)
-        For ix = 1 To CInt(ModelAndAnalysis.Model.NumNODES)
-            DX = UnitConversionTables.ConvertToDisplayUnits(ModelAndAnalysis.Model.RESULTSNodesDisplacementsMAT(ix - 1, 0), ModelAndAnalysis.QuantityKind.Displacement, ModelAndAnalysis.Model.Units)
-            DY = UnitConversionTables.ConvertToDisplayUnits(ModelAndAnalysis.Model.RESULTSNodesDisplacementsMAT(ix - 1, 1), ModelAndAnalysis.QuantityKind.Displacement, ModelAndAnalysis.Model.Units)
+        For ix = 1 To CInt(ModelAndAnalysis.Model.NodeCount())
+            DX = UnitConversionTables.ConvertToDisplayUnits(ModelAndAnalysis.Model.RESULTSNodesDisplacementsMAT.Item(ix - 1, 0), ModelAndAnalysis.QuantityKind.Displacement, ModelAndAnalysis.Model.Units)
+            DY = UnitConversionTables.ConvertToDisplayUnits(ModelAndAnalysis.Model.RESULTSNodesDisplacementsMAT.Item(ix - 1, 1), ModelAndAnalysis.QuantityKind.Displacement, ModelAndAnalysis.Model.Units)
             Dim resultant As Double = Math.Sqrt(Math.Pow(DX, 2) + Math.Pow(DY, 2))
             RowText = ModelAndAnalysis.NodeLabel(ix)
             Dim TextX As String = MathUtils.FormatFixed(DX, ModelAndAnalysis.Model.Decimals.Displacement)
@@ -129,7 +129,7 @@ Partial Public Class FrmResults
                                                    SmallFont, ColorText, ColorFore, HorizontalAlignment.Left, False)
             MyRichTextBox.AppendText(TextDecoder.DecodeString(-1800238318))
         End If
-        If ModelAndAnalysis.Model.NumNODES > 10 Then
+        If ModelAndAnalysis.Model.NodeCount() > 10 Then
             Debugger.Break()
         End If
     End Sub
@@ -164,9 +164,9 @@ Partial Public Class FrmResults
         MaxTextLength = 0
         ' The width pass measures every node, including nodes whose rows are skipped later.
         ' Columns can therefore be wider than the printed values need.
-        For ix = 1 To CInt(ModelAndAnalysis.Model.NumNODES)
-            Dim FX As Double = UnitConversionTables.ConvertToDisplayUnits(ModelAndAnalysis.Model.RESULTSConstraintSpringReactionsMAT(ix - 1, 0), ModelAndAnalysis.QuantityKind.Force, ModelAndAnalysis.Model.Units)
-            Dim FY As Double = UnitConversionTables.ConvertToDisplayUnits(ModelAndAnalysis.Model.RESULTSConstraintSpringReactionsMAT(ix - 1, 1), ModelAndAnalysis.QuantityKind.Force, ModelAndAnalysis.Model.Units)
+        For ix = 1 To CInt(ModelAndAnalysis.Model.NodeCount())
+            Dim FX As Double = UnitConversionTables.ConvertToDisplayUnits(ModelAndAnalysis.Model.RESULTSConstraintSpringReactionsMAT.Item(ix - 1, 0), ModelAndAnalysis.QuantityKind.Force, ModelAndAnalysis.Model.Units)
+            Dim FY As Double = UnitConversionTables.ConvertToDisplayUnits(ModelAndAnalysis.Model.RESULTSConstraintSpringReactionsMAT.Item(ix - 1, 1), ModelAndAnalysis.QuantityKind.Force, ModelAndAnalysis.Model.Units)
             ' The resultant is computed in display units, for example FX = 6 and FY = 8 give 10.
             Dim resultant As Double = Math.Sqrt(Math.Pow(FX, 2) + Math.Pow(FY, 2))
             TextStrX = MathUtils.FormatFixed(FX, ModelAndAnalysis.Model.Decimals.Force)
@@ -181,9 +181,9 @@ Partial Public Class FrmResults
                    (TextDecoder.DecodeString(-1800248981) & TextHelpers.WrapIfNotEmpty(ModelAndAnalysis.Model.Units.Force)).PadLeft(ColLength) & _
                    (TextDecoder.DecodeString(-1800248987) & TextHelpers.WrapIfNotEmpty(ModelAndAnalysis.Model.Units.Force)).PadLeft(ColLength)
         TextHelpers.AppendStyledText(MyRichTextBox, RowText, BoldUnderlineMainFont, ColorText, ColorBack, HorizontalAlignment.Left, True)
-        For ix = 1 To CInt(ModelAndAnalysis.Model.NumNODES)
-            Dim FX As Double = UnitConversionTables.ConvertToDisplayUnits(ModelAndAnalysis.Model.RESULTSConstraintSpringReactionsMAT(ix - 1, 0), ModelAndAnalysis.QuantityKind.Force, ModelAndAnalysis.Model.Units)
-            Dim FY As Double = UnitConversionTables.ConvertToDisplayUnits(ModelAndAnalysis.Model.RESULTSConstraintSpringReactionsMAT(ix - 1, 1), ModelAndAnalysis.QuantityKind.Force, ModelAndAnalysis.Model.Units)
+        For ix = 1 To CInt(ModelAndAnalysis.Model.NodeCount())
+            Dim FX As Double = UnitConversionTables.ConvertToDisplayUnits(ModelAndAnalysis.Model.RESULTSConstraintSpringReactionsMAT.Item(ix - 1, 0), ModelAndAnalysis.QuantityKind.Force, ModelAndAnalysis.Model.Units)
+            Dim FY As Double = UnitConversionTables.ConvertToDisplayUnits(ModelAndAnalysis.Model.RESULTSConstraintSpringReactionsMAT.Item(ix - 1, 1), ModelAndAnalysis.QuantityKind.Force, ModelAndAnalysis.Model.Units)
             Dim resultant As Double = Math.Sqrt(Math.Pow(FX, 2) + Math.Pow(FY, 2))
             RowText = ModelAndAnalysis.NodeLabel(ix)
             ' A component is printed only for a direction that is constrained or has a nonzero
@@ -258,7 +258,7 @@ Partial Public Class FrmResults
         End If
         ' This line break is written whether or not the legend was shown.
         MyRichTextBox.AppendText(TextDecoder.DecodeString(-1800238318))
-        If ModelAndAnalysis.Model.NumNODES > 10 Then
+        If ModelAndAnalysis.Model.NodeCount() > 10 Then
             Debugger.Break()
         End If
     End Sub
@@ -328,7 +328,7 @@ Partial Public Class FrmResults
             TextHelpers.AppendStyledText(MyRichTextBox, TextEnergy.PadLeft(ColLength), MainFontFF, ColorText, ColorBack, HorizontalAlignment.Left, False)
         Next
         MyRichTextBox.AppendText(TextDecoder.DecodeString(-1800238318))
-        If ModelAndAnalysis.Model.NumNODES > 10 Then
+        If ModelAndAnalysis.Model.NodeCount() > 10 Then
             MyBase.Dispose()
         End If
     End Sub

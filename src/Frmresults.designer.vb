@@ -1,6 +1,18 @@
 Partial Class FrmResults
     Inherits System.Windows.Forms.Form
 
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso _components IsNot Nothing Then
+                _components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
     'Примечание: следующая процедура является обязательной для Конструктора форм Windows.
     'Для ее изменения используйте Конструктор форм Windows.  
     'Не изменяйте ее в редакторе исходного кода.
@@ -163,6 +175,7 @@ Partial Class FrmResults
         '
         Me.SummaryCloseButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.SummaryCloseButton.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.SummaryCloseButton.CausesValidation = False
         Me.SummaryCloseButton.Location = New System.Drawing.Point(627, 416)
         Me.SummaryCloseButton.Name = "btclose5"
         Me.SummaryCloseButton.Size = New System.Drawing.Size(83, 27)
@@ -376,6 +389,7 @@ Partial Class FrmResults
         '
         Me.PrintButton2.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.PrintButton2.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.PrintButton2.CausesValidation = False
         Me.PrintButton2.Location = New System.Drawing.Point(627, 416)
         Me.PrintButton2.Name = "PrintButton2"
         Me.PrintButton2.Size = New System.Drawing.Size(83, 27)
@@ -559,6 +573,7 @@ Partial Class FrmResults
         '
         Me.ForcesCloseButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.ForcesCloseButton.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.ForcesCloseButton.CausesValidation = False
         Me.ForcesCloseButton.Location = New System.Drawing.Point(627, 416)
         Me.ForcesCloseButton.Name = "BtnclosedispTab"
         Me.ForcesCloseButton.Size = New System.Drawing.Size(83, 27)
@@ -705,6 +720,7 @@ Partial Class FrmResults
         '
         Me.RestraintsCloseButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.RestraintsCloseButton.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.RestraintsCloseButton.CausesValidation = False
         Me.RestraintsCloseButton.Location = New System.Drawing.Point(617, 416)
         Me.RestraintsCloseButton.Name = "Btnreactclose"
         Me.RestraintsCloseButton.Size = New System.Drawing.Size(83, 27)
@@ -1009,6 +1025,7 @@ Partial Class FrmResults
         '
         Me.OptionsCloseButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.OptionsCloseButton.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.OptionsCloseButton.CausesValidation = False
         Me.OptionsCloseButton.Location = New System.Drawing.Point(635, 416)
         Me.OptionsCloseButton.Name = "OptionsCloseButton"
         Me.OptionsCloseButton.Size = New System.Drawing.Size(83, 27)
@@ -1356,5 +1373,58 @@ Partial Class FrmResults
         Me.ResumeLayout(False)
 
     End Sub
+    Friend WithEvents SummaryCloseButton As Button
+    Friend WithEvents SummaryTotalLabel As Label
+    Friend WithEvents SummaryCaptionLabel As Label
+    Friend WithEvents SummaryHeaderLabel As Label
+    Friend WithEvents SummaryElementPicture As PictureBox
+    Friend WithEvents SummaryTrussPicture As PictureBox
+    Friend WithEvents SummaryNextButton As Button
+    Friend WithEvents ElementIdColumn As DataGridViewTextBoxColumn
+    Friend WithEvents PhaseNameColumn As DataGridViewTextBoxColumn
+    Friend WithEvents YoungModulusColumn As DataGridViewTextBoxColumn
+    Friend WithEvents AreaColumn As DataGridViewTextBoxColumn
+    Friend WithEvents InertiaColumn As DataGridViewTextBoxColumn
+    Friend WithEvents LoadsHeaderLabel As Label
+    Friend WithEvents LoadXColumn As DataGridViewTextBoxColumn
+    Friend WithEvents LoadYColumn As DataGridViewTextBoxColumn
+    Friend WithEvents LoadNodeColumn As DataGridViewTextBoxColumn
+    Friend WithEvents ForcesCloseButton As Button
+    Friend WithEvents ForcesHeaderLabel As Label
+    Friend WithEvents ForcesPicture As PictureBox
+    Friend WithEvents TabPageRestraints As TabPage
+    Friend WithEvents RestraintsCloseButton As Button
+    Friend WithEvents RestraintsTotalLabel As Label
+    Friend WithEvents RestraintsCaptionLabel As Label
+    Friend WithEvents RestraintsHeaderLabel As Label
+    Friend WithEvents RestraintsMaxPicture As PictureBox
+    Friend WithEvents RestraintsPicture As PictureBox
+    Friend WithEvents RestraintsFirstButton As Button
+    Friend WithEvents RestraintsNextButton As Button
+    Friend WithEvents RestraintsGrid As DataGridView
+    Friend WithEvents RestraintElementColumn As DataGridViewTextBoxColumn
+    Friend WithEvents RestraintAttachedColumn As DataGridViewTextBoxColumn
+    Friend WithEvents RestraintIdColumn As DataGridViewTextBoxColumn
+    Friend WithEvents RestraintPhaseColumn As DataGridViewTextBoxColumn
+    Friend WithEvents RestraintAxisColumn As DataGridViewTextBoxColumn
+    Friend WithEvents RestraintForceColumn As DataGridViewTextBoxColumn
+    Friend WithEvents CheckOptionThirteen As CheckBox
+    Friend WithEvents SectionLabel3 As Label
+    Friend WithEvents CheckOptionEleven As CheckBox
+    Friend WithEvents SectionLabel2 As Label
+    Friend WithEvents SectionLabel1 As Label
+    Friend WithEvents CheckOptionTwelve As CheckBox
+    Friend WithEvents ShowTabsLabel As Label
+    Friend WithEvents OptionsCloseButton As Button
+    Friend WithEvents CheckOptionTen As CheckBox
+    Friend WithEvents ApplyButton As Button
+    Friend WithEvents ExtremeLabel As Label
+    Friend WithEvents ExtremeTextBox As TextBox
+    Friend WithEvents CheckOptionNine As CheckBox
+    Friend WithEvents ResultsErrorProvider As ErrorProvider
+    Friend WithEvents ResultsHelpProvider As HelpProvider
+    Friend WithEvents DisplacementYColumn As DataGridViewTextBoxColumn
+    Friend WithEvents DisplacementXColumn As DataGridViewTextBoxColumn
+    Friend WithEvents AxialForceColumn As DataGridViewTextBoxColumn
 
 End Class
