@@ -8,7 +8,7 @@ Public NotInheritable Class ChoiceDialog
         '''
         ''' Add any initialization after the InitializeComponent() call.
         '''
-        Me.Text = TrussSession.AppTitle
+        Me.Text = TrussSession.FileName
         Me.TitleLabel.Text = title
         Me.MessageLabel.Text = message
         ' These captions always replace the designer's; okText labels the button that returns OK.

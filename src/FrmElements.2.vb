@@ -11,8 +11,8 @@ Partial Public Class FrmElements
         Dim Col As DataGridViewColumn
 
         'Coloca os Cabeçalhos da Tabela
-        LblCoordinatesNodeX.Text = Model.Units.Coordinates
-        LblCoordinatesNodeY.Text = Model.Units.Coordinates
+        LblNodalPitchY.Text = Model.Units.Coordinates
+        LblNodalPitchX.Text = Model.Units.Coordinates
         With DataGridView1
             'LENGTH - COMPRIMENTO
             Col = .Columns(4)
@@ -46,11 +46,11 @@ Partial Public Class FrmElements
             Me.DataGridView1.ClearSelection()
             Me.DataGridView1.Rows(TrussSession.ElapsedTicks - 1).Selected = True
             Me.DataGridView1.CurrentCell = Me.DataGridView1.Rows(TrussSession.ElapsedTicks - 1).Cells(0)
-            ViewHelpers.ShowStatusMessage(LblStatus, "Member " & CStr(TrussSession.ElapsedTicks) & " is created.", ViewHelpers.HighlightLevel.Info, 4)
+            ViewHelpers.ShowStatusMessage(Label20, "Member " & CStr(TrussSession.ElapsedTicks) & " is selected.", ViewHelpers.HighlightLevel.Info, 4)
         Else
-            Me.ActiveControl = Text_Box_NodeJ
+            Me.ActiveControl = TextBox1
         End If
-        Combo_Box_Type.SelectedIndex = 0
+        ComboBox5.SelectedIndex = 0
         ' Reset so the next opening of the dialog does not reselect the same member.
         TrussSession.ElapsedTicks = Nothing
         UpdateNavigationButtons()
@@ -65,7 +65,7 @@ Partial Public Class FrmElements
         Me.Dispose()
     End Sub
 
-    Private Sub OnDisposeRequested(sender As Object, e As EventArgs)
+    Private Sub OnDisposeRequested(sender As Object, e As EventArgs) Handles BtnESC.Click
         My.Forms.FrmMain.SetToolStripItems()
         My.Forms.FrmMain.InfoPanelClear()
         Me.Dispose()
@@ -74,14 +74,14 @@ Partial Public Class FrmElements
 
     'EDITAR CÉLULAS
 
-    Private Sub OnDeleteElementsClick(sender As Object, e As EventArgs)
+    Private Sub OnDeleteElementsClick(sender As Object, e As EventArgs) Handles BtnOKSavePreferences.Click
         DeleteSelectedElements()
         DrawSelectedElements()
         ViewHelpers.RecordModelChange()
         UpdateNavigationButtons()
     End Sub
 
-    Private Sub OnCellBeginEdit(sender As Object, e As DataGridViewCellCancelEventArgs)
+    Private Sub OnCellBeginEdit(sender As Object, e As DataGridViewCellCancelEventArgs) Handles DataGridView1.CellBeginEdit
         Dim rowIndex As Integer = e.RowIndex
         Dim colIndex As Integer = e.ColumnIndex
         ' Stores the cell's value before editing as the baseline OnCellValueChanged compares
@@ -89,7 +89,7 @@ Partial Public Class FrmElements
         _currentElementName = DataGridView1.Item(colIndex, rowIndex).Value
     End Sub
 
-    Private Sub OnCellValidating(sender As Object, e As DataGridViewCellValidatingEventArgs)
+    Private Sub OnCellValidating(sender As Object, e As DataGridViewCellValidatingEventArgs) Handles DataGridView1.CellValidating
         Dim newContent As String
         Dim rowIndex As Integer = e.RowIndex
         Dim colIndex As Integer = e.ColumnIndex
@@ -121,19 +121,19 @@ Partial Public Class FrmElements
                             DataGridView1.Rows(e.RowIndex).ErrorText = "invalid  integer"
                             e.Cancel = True
                             Exit Sub
-                        ElseIf Val(newContent) > Model.NumNodes() Then
-                            DataGridView1.Rows(e.RowIndex).ErrorText = "invalid node (number>" & Model.NumNodes() & ")"
+                        ElseIf Val(newContent) > Model.NodeCount() Then
+                            DataGridView1.Rows(e.RowIndex).ErrorText = "invalid node (number>" & Model.NodeCount() & ")"
                             e.Cancel = True
                             Exit Sub
                         End If
                     Else
                         'decimal
                         If TextHelpers.ParseIndex(newContent) <= 0 Then
-                            DataGridView1.Rows(e.RowIndex).ErrorText = "invalid node (0<number<=" & Model.NumNodes() & ")"
+                            DataGridView1.Rows(e.RowIndex).ErrorText = "invalid node (0<number<=" & Model.NodeCount() & ")"
                             e.Cancel = True
                             Exit Sub
-                        ElseIf TextHelpers.ParseIndex(newContent) > Model.NumNodes() Then
-                            DataGridView1.Rows(e.RowIndex).ErrorText = "invalid node (number>" & NodeLabel(Model.NumNodes()) & ")"
+                        ElseIf TextHelpers.ParseIndex(newContent) > Model.NodeCount() Then
+                            DataGridView1.Rows(e.RowIndex).ErrorText = "invalid node (number>" & NodeLabel(Model.NodeCount()) & ")"
                             e.Cancel = True
                             Exit Sub
                         End If
@@ -154,9 +154,11 @@ Partial Public Class FrmElements
         End Select
     End Sub
 
-    Private Sub OnCellValueChanged(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub OnCellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellValueChanged
         Dim rowIndex As Integer = e.RowIndex
         Dim colIndex As Integer = e.ColumnIndex
+        ' Only the editable columns 0 to 3 are edits; writes made by code are not.
+        If _loading OrElse colIndex > 3 OrElse rowIndex < 0 Then Exit Sub
         Dim NewCell As Object = DataGridView1.Item(colIndex, rowIndex).Value
         If _currentElementName = NewCell Then
         Else  'limpando as linhas caso seja digitado algum número errado e não seja validado (exemplo: digitar caracteres no lugar de números)
@@ -177,6 +179,7 @@ Partial Public Class FrmElements
             End If
 
             'voltando a cor original da linha
+            _loading = True
             DataGridView1.Item(colIndex, rowIndex).Style.BackColor = Color.Aquamarine
             Select Case colIndex
                 Case 0
@@ -209,7 +212,7 @@ Partial Public Class FrmElements
                         ' way.
                         If (Model.Element(IndexRow).NodeI = NodeJ And Model.Element(IndexRow).NodeJ = NodeI) Or
                             (Model.Element(IndexRow).NodeI = NodeI And Model.Element(IndexRow).NodeJ = NodeJ) Then
-                            ViewHelpers.ShowStatusMessage(LblStatus, "Member " & ElementLabel(IndexRow + 1) & " already has the nodes " & NodeLabel(NodeJ) & "-" & NodeLabel(NodeI), ViewHelpers.HighlightLevel.Warning, 4)
+                            ViewHelpers.ShowStatusMessage(Label20, "Member " & ElementLabel(IndexRow + 1) & " already has the nodes " & NodeLabel(NodeJ) & "-" & NodeLabel(NodeI), ViewHelpers.HighlightLevel.Warning, 4)
                             Exit For
                         End If
                     Next
@@ -224,7 +227,7 @@ Partial Public Class FrmElements
                         ' and J-I, count as the same member.
                         If Model.Element(IndexRow).NodeI = NodeJ And Model.Element(IndexRow).NodeJ = NodeI Or
                             Model.Element(IndexRow).NodeI = NodeI And Model.Element(IndexRow).NodeJ = NodeJ Then
-                            ViewHelpers.ShowStatusMessage(LblStatus, "Member " & ElementLabel(IndexRow + 1) & " already has the nodes " & NodeLabel(NodeJ) & "-" & NodeLabel(NodeI), ViewHelpers.HighlightLevel.Warning, 4)
+                            ViewHelpers.ShowStatusMessage(Label20, "Member " & ElementLabel(IndexRow + 1) & " already has the nodes " & NodeLabel(NodeJ) & "-" & NodeLabel(NodeI), ViewHelpers.HighlightLevel.Warning, 4)
                             Exit For
                         End If
                     Next
@@ -236,16 +239,16 @@ Partial Public Class FrmElements
             Dim SectionIndex As Long = Model.Element(rowIndex).Section
             ' Material and section indices are 1-based in the element, hence the -1 into the
             ' 0-based lists.
-            Dim Emod As Double = Model.Material(MaterialIndex - 1).E.ClassConvUnits(QuantityKind.Pressure, Model.Units)
-            Dim gamma As Double = Model.Material(MaterialIndex - 1).d.ClassConvUnits(QuantityKind.UnitWeigth, Model.Units)
-            Dim pUy As Double = Model.Material(MaterialIndex - 1).fy.ClassConvUnits(QuantityKind.Stress, Model.Units)
-            Dim A As Double = Model.Section(SectionIndex - 1).Area.ClassConvUnits(QuantityKind.Area, Model.Units)
-            Dim Ix As Double = Model.Section(SectionIndex - 1).I.ClassConvUnits(QuantityKind.Inertia, Model.Units)
+            Dim Emod As Double = Model.Material(MaterialIndex - 1).ElasticModulus2.ConvertTo(QuantityKind.ElasticModulus, Model.Units)
+            Dim gamma As Double = Model.Material(MaterialIndex - 1).Density2.ConvertTo(QuantityKind.Density, Model.Units)
+            Dim pUy As Double = Model.Material(MaterialIndex - 1).YieldStress.ConvertTo(QuantityKind.Stress, Model.Units)
+            Dim A As Double = Model.Section(SectionIndex - 1).Area.ConvertTo(QuantityKind.Area, Model.Units)
+            Dim Ix As Double = Model.Section(SectionIndex - 1).MomentOfInertia2.ConvertTo(QuantityKind.MomentOfInertia, Model.Units)
 
             '-------------CÁLCULOS-------------
 
-            Dim L As Double = Model.CalcElementL(rowIndex + 1)
-            Dim LC As Double = Model.CalcElementLength(rowIndex + 1)
+            Dim L As Double = Model.ElementLength(rowIndex + 1)
+            Dim LC As Double = Model.ElementLengthInUnits(rowIndex + 1)
             ' Volume, mass and buckling use L from CalcElementL, while the Length column shows LC
             ' from CalcElementLength.
             Dim Vol As Double = L * A
@@ -264,7 +267,7 @@ Partial Public Class FrmElements
 
             Dim nForceC As Double = UnitConversionTables.ConvertToDisplayUnits(nForce, QuantityKind.Stress, Model.Units)
             Dim pcrC As Double = UnitConversionTables.ConvertToDisplayUnits(pcrStress, QuantityKind.Stress, Model.Units)
-            Dim gamma_RadC As Double = Model.CalcElementAngle(rowIndex + 1)   'LOCAL x GLOBAL
+            Dim gamma_RadC As Double = Model.ElementVectorLengthInUnits(rowIndex + 1)   'LOCAL x GLOBAL
 
 
             ' Columns 4 to 9 hold length, angle, volume, mass, axial capacity and buckling load,
@@ -277,12 +280,13 @@ Partial Public Class FrmElements
             DataGridView1.Item(9, rowIndex).Value = MathUtils.FormatFixed(BkForceC, Model.Decimals.Force)
             ' A zero length is only warned about and coloured; the member stays in the model.
             If LC = 0 Then
-                ViewHelpers.ShowStatusMessage(LblStatus, "the member length is 0", ViewHelpers.HighlightLevel.Warning, 4)
+                ViewHelpers.ShowStatusMessage(Label20, "the member length is 0", ViewHelpers.HighlightLevel.Warning, 4)
                 DataGridView1.Item(4, rowIndex).Style.BackColor = Color.Tomato
             Else
                 DataGridView1.Item(4, rowIndex).Style.BackColor = Color.LightGray
             End If
-            ModelRenderer.PaintToPictureBox(My.Forms.FrmMain.PicModel, TrussSession.CurrentInput, TrussSession.Display)
+            _loading = False
+            ModelRenderer.PaintToPictureBox(My.Forms.FrmMain.PictureBox1, TrussSession.CurrentInput, TrussSession.Display)
             ' The change is recorded after the model and the drawing are updated, so the stored
             ' state includes this edit. UpdateNavigationButtons runs after it so undo and redo
             ' reflect the new history.
@@ -292,13 +296,13 @@ Partial Public Class FrmElements
     End Sub
 
 
-    Private Sub OnElementsKeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub OnElementsKeyDown(sender As Object, e As KeyEventArgs) Handles DataGridView1.KeyDown
         If e.Control Then
             Select Case e.KeyCode
                 Case Keys.A
                     DataGridView1.SelectAll()
                 Case Keys.C
-                    ViewHelpers.ShowStatusMessage(LblStatus, "under development", ViewHelpers.HighlightLevel.Info, 4)
+                    ViewHelpers.ShowStatusMessage(Label20, "under development", ViewHelpers.HighlightLevel.Info, 4)
             End Select
         ElseIf e.Control = False Then
             If e.KeyCode = Keys.Delete Then
@@ -315,13 +319,13 @@ Partial Public Class FrmElements
                 ' Ctrl+Z and Ctrl+Y act only while the matching toolbar button is enabled, so the
                 ' keys follow the same history limits. e.Handled is set only when a step was
                 ' taken.
-                If Toolbar_Undo.Enabled Then
+                If BtnGridDel.Enabled Then
                     AppUtilities.MoveToPreviousModel()
                     CloseIfModelEmpty()
                     e.Handled = True
                 End If
             ElseIf e.KeyCode = Keys.Y Then
-                If Toolbar_Redo.Enabled Then
+                If BtnGridMinus.Enabled Then
                     AppUtilities.MoveToNextModel()
                     CloseIfModelEmpty()
                     e.Handled = True
@@ -330,98 +334,98 @@ Partial Public Class FrmElements
         End If
     End Sub
 
-    Private Sub OnAddElementClick(sender As Object, e As EventArgs)
+    Private Sub OnAddElementClick(sender As Object, e As EventArgs) Handles BtnCancelLoadPreferences.Click
         Dim MaxDig As String
         ' MaxDig is the highest node number in the display form chosen by the settings. It is used
         ' only in the error messages.
         If SettingsAccess.GetSettings().DrawModel_NodABCNumbering Then
-            MaxDig = NodeLabel(Model.NumNodes())
+            MaxDig = NodeLabel(Model.NodeCount())
         Else
-            MaxDig = Model.NumNodes()
+            MaxDig = Model.NodeCount()
         End If
 
-        If Me.Text_Box_NodeJ.Text = String.Empty Then
-            ViewHelpers.ShowStatusMessage(LblStatus, "node J field must not be empty", ViewHelpers.HighlightLevel.Error, 4)
+        If Me.TextBox1.Text = String.Empty Then
+            ViewHelpers.ShowStatusMessage(Label20, "node J field must not be empty", ViewHelpers.HighlightLevel.Error, 4)
             Exit Sub
-        ElseIf Not TextHelpers.MatchesAnyPattern(Me.Text_Box_NodeJ.Text) Then
-            ViewHelpers.ShowStatusMessage(LblStatus, "invalid number (node J)", ViewHelpers.HighlightLevel.Error, 4)
+        ElseIf Not TextHelpers.MatchesAnyPattern(Me.TextBox1.Text) Then
+            ViewHelpers.ShowStatusMessage(Label20, "invalid number (node J)", ViewHelpers.HighlightLevel.Error, 4)
             Exit Sub
         Else
             Dim NodeJ As Long
             ' Node J is accepted in letter form through ToColumnIndex or in numeric form through
             ' Val. The first failed check shows a status message and adds nothing.
-            If TextHelpers.MatchesSecondPattern(Me.Text_Box_NodeJ.Text) Then
-                NodeJ = TextHelpers.ToColumnIndex(Me.Text_Box_NodeJ.Text)
+            If TextHelpers.MatchesSecondPattern(Me.TextBox1.Text) Then
+                NodeJ = TextHelpers.ToColumnIndex(Me.TextBox1.Text)
                 If NodeJ <= 0 Then
-                    ViewHelpers.ShowStatusMessage(LblStatus, "invalid number (node J)", ViewHelpers.HighlightLevel.Error, 4)
+                    ViewHelpers.ShowStatusMessage(Label20, "invalid number (node J)", ViewHelpers.HighlightLevel.Error, 4)
                     Exit Sub
-                ElseIf NodeJ > Model.NumNodes() Then
-                    ViewHelpers.ShowStatusMessage(LblStatus, "invalid node (node J>" & MaxDig & ")", ViewHelpers.HighlightLevel.Error, 4)
+                ElseIf NodeJ > Model.NodeCount() Then
+                    ViewHelpers.ShowStatusMessage(Label20, "invalid node (node J>" & MaxDig & ")", ViewHelpers.HighlightLevel.Error, 4)
                     Exit Sub
                 End If
             End If
-            If TextHelpers.MatchesFirstPattern(Me.Text_Box_NodeJ.Text) Then
-                NodeJ = CLng(Val(Me.Text_Box_NodeJ.Text))
+            If TextHelpers.MatchesFirstPattern(Me.TextBox1.Text) Then
+                NodeJ = CLng(Val(Me.TextBox1.Text))
                 ' Zero and negative are tested before the whole-number test, so "-1.5" is reported
                 ' as negative.
-                If Val(Me.Text_Box_NodeJ.Text) = 0 Then
-                    ViewHelpers.ShowStatusMessage(LblStatus, "invalid number (node J)", ViewHelpers.HighlightLevel.Error, 4)
+                If Val(Me.TextBox1.Text) = 0 Then
+                    ViewHelpers.ShowStatusMessage(Label20, "invalid number (node J)", ViewHelpers.HighlightLevel.Error, 4)
                     Exit Sub
-                ElseIf Val(Me.Text_Box_NodeJ.Text) < 0 Then
-                    ViewHelpers.ShowStatusMessage(LblStatus, "negative number is not allowed (node J)", ViewHelpers.HighlightLevel.Error, 4)
+                ElseIf Val(Me.TextBox1.Text) < 0 Then
+                    ViewHelpers.ShowStatusMessage(Label20, "negative number is not allowed (node J)", ViewHelpers.HighlightLevel.Error, 4)
                     Exit Sub
-                ElseIf Val(Me.Text_Box_NodeJ.Text) <> Int(Val(Me.Text_Box_NodeJ.Text)) Then
-                    ViewHelpers.ShowStatusMessage(LblStatus, "number is not an integer (node J)", ViewHelpers.HighlightLevel.Error, 4)
+                ElseIf Val(Me.TextBox1.Text) <> Int(Val(Me.TextBox1.Text)) Then
+                    ViewHelpers.ShowStatusMessage(Label20, "number is not an integer (node J)", ViewHelpers.HighlightLevel.Error, 4)
                     Exit Sub
-                ElseIf Val(Me.Text_Box_NodeJ.Text) > Model.NumNodes() Then
-                    ViewHelpers.ShowStatusMessage(LblStatus, "invalid node (node J>" & MaxDig & ")", ViewHelpers.HighlightLevel.Error, 4)
+                ElseIf Val(Me.TextBox1.Text) > Model.NodeCount() Then
+                    ViewHelpers.ShowStatusMessage(Label20, "invalid node (node J>" & MaxDig & ")", ViewHelpers.HighlightLevel.Error, 4)
                     Exit Sub
                 End If
             End If
 
-            If Me.Text_Box_NodeI.Text = String.Empty Then
-                ViewHelpers.ShowStatusMessage(LblStatus, "node I field must not be empty", ViewHelpers.HighlightLevel.Error, 4)
+            If Me.TextBox2.Text = String.Empty Then
+                ViewHelpers.ShowStatusMessage(Label20, "node I field must not be empty", ViewHelpers.HighlightLevel.Error, 4)
                 Exit Sub
-            ElseIf Not TextHelpers.MatchesAnyPattern(Me.Text_Box_NodeI.Text) Then
-                ViewHelpers.ShowStatusMessage(LblStatus, "invalid number (node I)", ViewHelpers.HighlightLevel.Error, 4)
+            ElseIf Not TextHelpers.MatchesAnyPattern(Me.TextBox2.Text) Then
+                ViewHelpers.ShowStatusMessage(Label20, "invalid number (node I)", ViewHelpers.HighlightLevel.Error, 4)
                 Exit Sub
             Else
                 Dim NodeI As Long
-                If TextHelpers.MatchesSecondPattern(Me.Text_Box_NodeI.Text) Then
-                    NodeI = TextHelpers.ToColumnIndex(Me.Text_Box_NodeI.Text)
+                If TextHelpers.MatchesSecondPattern(Me.TextBox2.Text) Then
+                    NodeI = TextHelpers.ToColumnIndex(Me.TextBox2.Text)
                     If NodeI <= 0 Then
-                        ViewHelpers.ShowStatusMessage(LblStatus, "invalid number (node I)", ViewHelpers.HighlightLevel.Error, 4)
+                        ViewHelpers.ShowStatusMessage(Label20, "invalid number (node I)", ViewHelpers.HighlightLevel.Error, 4)
                         Exit Sub
-                    ElseIf NodeI > Model.NumNodes() Then
-                        ViewHelpers.ShowStatusMessage(LblStatus, "invalid node (node I>" & MaxDig & ")", ViewHelpers.HighlightLevel.Error, 4)
+                    ElseIf NodeI > Model.NodeCount() Then
+                        ViewHelpers.ShowStatusMessage(Label20, "invalid node (node I>" & MaxDig & ")", ViewHelpers.HighlightLevel.Error, 4)
                         Exit Sub
                     End If
                 End If
-                If TextHelpers.MatchesFirstPattern(Me.Text_Box_NodeI.Text) Then
-                    NodeI = CLng(Val(Me.Text_Box_NodeI.Text))
-                    If Val(Me.Text_Box_NodeI.Text) = 0 Then
-                        ViewHelpers.ShowStatusMessage(LblStatus, "invalid number (node I)", ViewHelpers.HighlightLevel.Error, 4)
+                If TextHelpers.MatchesFirstPattern(Me.TextBox2.Text) Then
+                    NodeI = CLng(Val(Me.TextBox2.Text))
+                    If Val(Me.TextBox2.Text) = 0 Then
+                        ViewHelpers.ShowStatusMessage(Label20, "invalid number (node I)", ViewHelpers.HighlightLevel.Error, 4)
                         Exit Sub
-                    ElseIf Val(Me.Text_Box_NodeI.Text) < 0 Then
-                        ViewHelpers.ShowStatusMessage(LblStatus, "negative number is not allowed (node I)", ViewHelpers.HighlightLevel.Error, 4)
+                    ElseIf Val(Me.TextBox2.Text) < 0 Then
+                        ViewHelpers.ShowStatusMessage(Label20, "negative number is not allowed (node I)", ViewHelpers.HighlightLevel.Error, 4)
                         Exit Sub
-                    ElseIf Val(Me.Text_Box_NodeI.Text) <> Int(Val(Me.Text_Box_NodeI.Text)) Then
-                        ViewHelpers.ShowStatusMessage(LblStatus, "number is not an integer (node I)", ViewHelpers.HighlightLevel.Error, 4)
+                    ElseIf Val(Me.TextBox2.Text) <> Int(Val(Me.TextBox2.Text)) Then
+                        ViewHelpers.ShowStatusMessage(Label20, "number is not an integer (node I)", ViewHelpers.HighlightLevel.Error, 4)
                         Exit Sub
-                    ElseIf Val(Me.Text_Box_NodeI.Text) > Model.NumNodes() Then
-                        ViewHelpers.ShowStatusMessage(LblStatus, "invalid node (node I>" & MaxDig & ")", ViewHelpers.HighlightLevel.Error, 4)
+                    ElseIf Val(Me.TextBox2.Text) > Model.NodeCount() Then
+                        ViewHelpers.ShowStatusMessage(Label20, "invalid node (node I>" & MaxDig & ")", ViewHelpers.HighlightLevel.Error, 4)
                         Exit Sub
                     End If
                 End If
 
                 If NodeI = NodeJ Then
-                    ViewHelpers.ShowStatusMessage(LblStatus, "Node I and J must be different", ViewHelpers.HighlightLevel.Error, 4)
+                    ViewHelpers.ShowStatusMessage(Label20, "Node I and J must be different", ViewHelpers.HighlightLevel.Error, 4)
                     Exit Sub
                 Else
                     ' SelectedIndex is 0-based; the model's material and section indices are
                     ' 1-based.
-                    Dim MaterialIndex As Long = Me.Combo_Box_Material.SelectedIndex + 1
-                    Dim SectionIndex As Long = Me.Combo_Box_Section.SelectedIndex + 1
+                    Dim MaterialIndex As Long = Me.ComboBox1.SelectedIndex + 1
+                    Dim SectionIndex As Long = Me.ComboBox2.SelectedIndex + 1
                     ' i and j feed only the duplicate check below. It compares both orientations
                     ' and only warns, so the member is still created.
                     Dim i As Long = NodeJ
@@ -430,13 +434,14 @@ Partial Public Class FrmElements
                     For indexE As Integer = 0 To Model.NumELEMENTS - 1
                         If (Model.Element(indexE).NodeI = i AndAlso Model.Element(indexE).NodeJ = j) OrElse
                     (Model.Element(indexE).NodeI = j And Model.Element(indexE).NodeJ = i) Then
-                            ViewHelpers.ShowStatusMessage(LblStatus, "Member " & ElementLabel(indexE + 1) & " already has the nodes " & NodeLabel(i) & "-" & NodeLabel(j), ViewHelpers.HighlightLevel.Warning, 4)
+                            ViewHelpers.ShowStatusMessage(Label20, "Member " & ElementLabel(indexE + 1) & " already has the nodes " & NodeLabel(i) & "-" & NodeLabel(j), ViewHelpers.HighlightLevel.Warning, 4)
                             Exit For
                         End If
                     Next
-                    ' The value from Text_Box_NodeJ is passed first and shown in column 2, the
+                    ' The value from TextBox1 is passed first and shown in column 2, the
                     ' column whose edits set Element.NodeI.
-                    Model.CreateTrussElement(MaterialIndex, SectionIndex, NodeJ, NodeI) 'cria membro automaticamente
+                    Model.AddElement(MaterialIndex, SectionIndex, NodeJ, NodeI) 'cria membro automaticamente
+                    _loading = True
                     DataGridView1.Rows.Add(New Object() {String.Empty, String.Empty, NodeLetterLabel(NodeJ), NodeLetterLabel(NodeI), String.Empty, String.Empty, String.Empty, String.Empty, String.Empty})
 
                     ' Grid row n matches model element n, both 0-based, so the new element's row
@@ -459,16 +464,16 @@ Partial Public Class FrmElements
 
                     Dim ElementMaterial As Long = Model.Element(ColIndex).Material
                     Dim ElementSection As Long = Model.Element(ColIndex).Section
-                    Dim Emod As Double = Model.Material(ElementMaterial - 1).E.ClassConvUnits(QuantityKind.Pressure, Model.Units)
-                    Dim gamma As Double = Model.Material(ElementMaterial - 1).d.ClassConvUnits(QuantityKind.UnitWeigth, Model.Units)
-                    Dim pUy As Double = Model.Material(ElementMaterial - 1).fy.ClassConvUnits(QuantityKind.Stress, Model.Units)
-                    Dim A As Double = Model.Section(ElementSection - 1).Area.ClassConvUnits(QuantityKind.Area, Model.Units)
-                    Dim Ix As Double = Model.Section(ElementSection - 1).I.ClassConvUnits(QuantityKind.Inertia, Model.Units)
+                    Dim Emod As Double = Model.Material(ElementMaterial - 1).ElasticModulus2.ConvertTo(QuantityKind.ElasticModulus, Model.Units)
+                    Dim gamma As Double = Model.Material(ElementMaterial - 1).Density2.ConvertTo(QuantityKind.Density, Model.Units)
+                    Dim pUy As Double = Model.Material(ElementMaterial - 1).YieldStress.ConvertTo(QuantityKind.Stress, Model.Units)
+                    Dim A As Double = Model.Section(ElementSection - 1).Area.ConvertTo(QuantityKind.Area, Model.Units)
+                    Dim Ix As Double = Model.Section(ElementSection - 1).MomentOfInertia2.ConvertTo(QuantityKind.MomentOfInertia, Model.Units)
 
                     '-------------CÁLCULOS-------------
 
-                    Dim L As Double = Model.CalcElementL(ColIndex + 1)
-                    Dim LC As Double = Model.CalcElementLength(ColIndex + 1)
+                    Dim L As Double = Model.ElementLength(ColIndex + 1)
+                    Dim LC As Double = Model.ElementLengthInUnits(ColIndex + 1)
                     Dim Vol As Double = L * A
                     Dim Mass As Double = Vol * gamma
                     Dim nForce As Double = pUy
@@ -483,7 +488,7 @@ Partial Public Class FrmElements
 
                     Dim nForceC As Double = UnitConversionTables.ConvertToDisplayUnits(nForce, QuantityKind.Stress, Model.Units)
                     Dim pcrC As Double = UnitConversionTables.ConvertToDisplayUnits(pcrStress, QuantityKind.Stress, Model.Units)
-                    Dim gamma_RadC As Double = Model.CalcElementAngle(ColIndex + 1)   'LOCAL x GLOBAL
+                    Dim gamma_RadC As Double = Model.ElementVectorLengthInUnits(ColIndex + 1)   'LOCAL x GLOBAL
 
                     '----------------------------------
 
@@ -499,14 +504,14 @@ Partial Public Class FrmElements
                     DataGridView1.Rows(ColIndex).HeaderCell.Value = ElementLabel(Model.NumELEMENTS)
                     DataGridView1.Rows(ColIndex).HeaderCell.Style.Font = New Font(DefaultFont, FontStyle.Bold)
 
-                    ModelRenderer.PaintToPictureBox(My.Forms.FrmMain.PicModel, TrussSession.CurrentInput, TrussSession.Display)
+                    ModelRenderer.PaintToPictureBox(My.Forms.FrmMain.PictureBox1, TrussSession.CurrentInput, TrussSession.Display)
                     DrawSelectedElements()
                     ViewHelpers.RecordModelChange()
                     UpdateNavigationButtons()
                     ' The fields are cleared and focus returns to node J for the next entry.
-                    Text_Box_NodeJ.Text = String.Empty
-                    Text_Box_NodeI.Text = String.Empty
-                    Text_Box_NodeJ.Focus()
+                    TextBox1.Text = String.Empty
+                    TextBox2.Text = String.Empty
+                    TextBox1.Focus()
 
                     ' Aquamarine marks the editable columns 0 to 3. Column 4 is coloured
                     ' separately: red for zero length, grey otherwise.
@@ -514,12 +519,13 @@ Partial Public Class FrmElements
                         DataGridView1.Item(IndexCell, ColIndex).Style.BackColor = Color.Aquamarine
                     Next
                     If L = 0 Then
-                        ViewHelpers.ShowStatusMessage(LblStatus, "the member length is 0", ViewHelpers.HighlightLevel.Warning, 4)
+                        ViewHelpers.ShowStatusMessage(Label20, "the member length is 0", ViewHelpers.HighlightLevel.Warning, 4)
                         DataGridView1.Item(4, ColIndex).Style.BackColor = Color.Tomato
                     Else
                         DataGridView1.Item(4, ColIndex).Style.BackColor = Color.LightGray
                     End If
                     DataGridView1.CurrentCell = DataGridView1.Rows(ColIndex).Cells(0)
+                    _loading = False
                 End If
             End If
         End If

@@ -9,29 +9,29 @@ Partial Public Class FrmElements
 '--------------------------------------------------------------------------------------------------
 	Private Sub HandleCellMouseDown(
 		ByVal sender As Object,
-		ByVal e As DataGridViewCellMouseEventArgs)
+		ByVal e As DataGridViewCellMouseEventArgs) Handles DataGridView1.CellMouseDown
 
 		' The first two columns open the editor as soon as the cell is entered; other columns wait
 		' for a keystroke or F2.
 		If e.ColumnIndex = 0 OrElse e.ColumnIndex = 1 Then
-			dgvElements.EditMode = DataGridViewEditMode.EditOnEnter
+			DataGridView1.EditMode = DataGridViewEditMode.EditOnEnter
 		Else
-			dgvElements.EditMode = DataGridViewEditMode.EditOnKeystrokeOrF2
+			DataGridView1.EditMode = DataGridViewEditMode.EditOnKeystrokeOrF2
 		End If
 
 		' ======================================
 		If e.RowIndex <> -1 AndAlso e.ColumnIndex <> -1 AndAlso
-			dgvElements.SelectedCells.Contains(dgvElements.Rows(e.RowIndex).Cells(e.ColumnIndex)) Then
-			mnuEdCut.Enabled = True
+			DataGridView1.SelectedCells.Contains(DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex)) Then
+			ReloadToolStripMenuItem.Enabled = True
 		Else
-			mnuEdCut.Enabled = False
+			ReloadToolStripMenuItem.Enabled = False
 		End If
 
 		' ======================================
 		If GetSelectedElementNumbers() Is Nothing Then
-			mnuEdAdd.Enabled = False
+			EditToolStripMenuItem1.Enabled = False
 		Else
-			mnuEdAdd.Enabled = True
+			EditToolStripMenuItem1.Enabled = True
 		End If
 
 	End Sub
@@ -41,7 +41,7 @@ Partial Public Class FrmElements
 	Private Sub HandleEditingControlShowing(
 		ByVal sender As Object,
 		ByVal e As DataGridViewEditingControlShowingEventArgs
-		)
+		) Handles DataGridView1.EditingControlShowing
 
 		' The highlight marks the cell being edited, and typed text is forced to upper case.
 		e.CellStyle.BackColor = Color.Yellow
@@ -57,9 +57,9 @@ Partial Public Class FrmElements
 '--------------------------------------------------------------------------------------------------
 	Private Sub ClearRowError(
 		ByVal sender As Object,
-		ByVal e As DataGridViewCellEventArgs)
+		ByVal e As DataGridViewCellEventArgs) Handles DataGridView1.CellEndEdit
 
-		dgvElements.Rows(e.RowIndex).ErrorText = String.Empty
+		DataGridView1.Rows(e.RowIndex).ErrorText = String.Empty
 
 	End Sub
 ' ----------------------------------------------------------------------------------------
@@ -68,7 +68,7 @@ Partial Public Class FrmElements
 	Private Sub ReplaceCommaWithPeriod(
 		ByVal sender As Object,
 		ByVal e As EventArgs
-		)
+		) Handles TextBox5.TextChanged, TextBox4.TextChanged
 
 		Dim tb = DirectCast(sender, TextBox)
 
@@ -89,15 +89,15 @@ Partial Public Class FrmElements
 	Private Sub HandleKeyDown(
 		ByVal sender As Object,
 		ByVal e As KeyEventArgs
-		)
+		) Handles TextBox1.KeyDown, TextBox2.KeyDown, TextBox4.KeyDown, TextBox5.KeyDown
 
 		Dim tb = DirectCast(sender, TextBox)
 
 		' While an error is shown, the next key clears the box and its error, so the user starts
 		' over.
-		If epNodes.GetError(tb) <> String.Empty Then
+		If ErrorProvider1.GetError(tb) <> String.Empty Then
 			tb.Text = String.Empty
-			epNodes.SetError(tb, String.Empty)
+			ErrorProvider1.SetError(tb, String.Empty)
 			tb.BackColor = SystemColors.Window
 			e.Handled = True
 		End If
@@ -116,7 +116,7 @@ Partial Public Class FrmElements
 	Private Sub ValidateNumericInput(
 		ByVal sender As Object,
 		ByVal e As System.ComponentModel.CancelEventArgs
-		)
+		) Handles TextBox1.Validating, TextBox2.Validating
 
 		Dim tb = DirectCast(sender, TextBox)
 		Dim Cancel As Boolean
@@ -148,7 +148,7 @@ ErrorExit:
 			' replace it.
 			e.Cancel = True
 			tb.Select(0, tb.Text.Length)
-			epNodes.SetError(tb, "Invalid numeric value must not be Zero.")
+			ErrorProvider1.SetError(tb, "Invalid numeric value must not be Zero.")
 			tb.BackColor = Color.LightCoral
 		End If
 
@@ -159,11 +159,11 @@ ErrorExit:
 	Private Sub ClearTextBoxError(
 		ByVal sender As Object,
 		ByVal e As EventArgs
-		)
+		) Handles TextBox1.Validated, TextBox2.Validated
 
 		Dim tb = DirectCast(sender, TextBox)
 		' Both the error icon and the red background are reset, matching what validation sets.
-		epNodes.SetError(tb, String.Empty)
+		ErrorProvider1.SetError(tb, String.Empty)
 		tb.BackColor = SystemColors.Window
 
 	End Sub
@@ -173,7 +173,7 @@ ErrorExit:
 	Private Sub CopySelectionClick(
 		ByVal sender As Object,
 		ByVal e As EventArgs
-		)
+		) Handles ReloadToolStripMenuItem.Click
 
 		CopyDgvSelectionToClipboard()
 
@@ -184,19 +184,19 @@ ErrorExit:
 	Private Sub ShowHelpClick(
 		ByVal sender As Object,
 		ByVal e As EventArgs
-		)
+		) Handles BtnMirrorExtremes.Click
 
 		Help.ShowHelp(
 			DirectCast(ParentForm, Control),
 			SettingsAccess.GetSettings().App_HelpFile,
 			HelpNavigator.Topic,
-			CStr(hbHelp.GetHelpKeyword(Me))
+			CStr(HelpProvider.GetHelpKeyword(Me))
 		)
 	End Sub
 '--------------------------------------------------------------------------------------------------
 ' Menu Edit Delete
 '--------------------------------------------------------------------------------------------------
-	Private Sub DeleteSelectedClick(sender As Object, e As EventArgs)
+	Private Sub DeleteSelectedClick(sender As Object, e As EventArgs) Handles EditToolStripMenuItem1.Click
 
 		' The elements are removed before the change is recorded and the navigation buttons are
 		' updated, so both see the reduced model.
@@ -211,7 +211,7 @@ ErrorExit:
 	Private Sub CopyElementsWithOffset(
 		ByVal sender As Object,
 		ByVal e As EventArgs
-		)
+		) Handles BtnGridPlus.Click
 
 		Dim rows() As Object = CType(GetSelectedElementNumbers(), Object())
 		Dim iI, iJ As Long
@@ -219,7 +219,7 @@ ErrorExit:
 
 		' If there is no rows
 		If GetSelectedElementNumbers() Is Nothing Then
-			ViewHelpers.ShowStatusMessage(GetStatusLabel(), "No element to copy!", ViewHelpers.HighlightLevel.Warning, 4.0F)
+			ViewHelpers.ShowStatusMessage(Label20, "No element to copy!", ViewHelpers.HighlightLevel.Warning, 4.0F)
 			Exit Sub
 		End If
 		' ----------------------------------------------------------------------
@@ -233,15 +233,15 @@ ErrorExit:
 
 		nCount = rows.Length
 		
-		tX = Val(txtAddDX.Text)
-		tY = Val(txtAddDY.Text)
+		tX = Val(TextBox5.Text)
+		tY = Val(TextBox4.Text)
 		' A zero offset would put every moved or copied end on its own node, so it is refused.
 		If tX = 0 AndAlso tY = 0 Then
-			ViewHelpers.ShowStatusMessage(GetStatusLabel(), "No specified Translation!", ViewHelpers.HighlightLevel.Warning, 4.0F)
+			ViewHelpers.ShowStatusMessage(Label20, "No specified Translation!", ViewHelpers.HighlightLevel.Warning, 4.0F)
 			Exit Sub
 		End If
 		' ========================================================================
-		If mRadioAddOne.Checked Then
+		If RadioButton1.Checked Then
 			For r = 1 To nCount
 				' Selected values are 1-based element numbers, while the model arrays are 0-based.
 				i = CInt(rows(r - 1))
@@ -258,16 +258,16 @@ ErrorExit:
 
 				' A result of 0 means no node exists at the translated point, so a new node must
 				' be added there; any other value is an existing node that is reused.
-				Ni = ModelAndAnalysis.Model.NodeNumberAtLocation(tI, 0)
-				Nj = ModelAndAnalysis.Model.NodeNumberAtLocation(tJ, 0)
+				Ni = ModelAndAnalysis.Model.FindNode(tI, 0)
+				Nj = ModelAndAnalysis.Model.FindNode(tJ, 0)
 
 				If Ni = 0 Then
 					If Nj = 0 Then
 						' **************************************************Both Nodes New Node
-						ModelAndAnalysis.Model.AddOrUpdateNode(ModelAndAnalysis.Model.Node(iI - 1).X.GivenValue + tX, ModelAndAnalysis.Model.Node(iI - 1).Y.GivenValue + tY)
-						ModelAndAnalysis.Model.AddOrUpdateNode(ModelAndAnalysis.Model.Node(iJ - 1).X.GivenValue + tX, ModelAndAnalysis.Model.Node(iJ - 1).Y.GivenValue + tY)
-						newNi = ModelAndAnalysis.Model.LastNodeNumber() - 1
-						newNJ = ModelAndAnalysis.Model.LastNodeNumber()
+						ModelAndAnalysis.Model.AddNode(ModelAndAnalysis.Model.Node(iI - 1).X.GivenValue + tX, ModelAndAnalysis.Model.Node(iI - 1).Y.GivenValue + tY)
+						ModelAndAnalysis.Model.AddNode(ModelAndAnalysis.Model.Node(iJ - 1).X.GivenValue + tX, ModelAndAnalysis.Model.Node(iJ - 1).Y.GivenValue + tY)
+						newNi = ModelAndAnalysis.Model.NodeCount() - 1
+						newNJ = ModelAndAnalysis.Model.NodeCount()
 						ModelAndAnalysis.Model.Element(i - 1).NodeI = newNi
 						ModelAndAnalysis.Model.Element(i - 1).NodeJ = newNJ
 						lI = newNi
@@ -287,8 +287,8 @@ ErrorExit:
 					lJ = Nj
 				ElseIf Ni <> 0 AndAlso Nj = 0 Then
 					' ************************************************J New Node
-					ModelAndAnalysis.Model.AddOrUpdateNode(ModelAndAnalysis.Model.Node(iJ - 1).X.GivenValue + tX, ModelAndAnalysis.Model.Node(iJ - 1).Y.GivenValue + tY)
-					newNJ = ModelAndAnalysis.Model.LastNodeNumber()
+					ModelAndAnalysis.Model.AddNode(ModelAndAnalysis.Model.Node(iJ - 1).X.GivenValue + tX, ModelAndAnalysis.Model.Node(iJ - 1).Y.GivenValue + tY)
+					newNJ = ModelAndAnalysis.Model.NodeCount()
 					' =======================================================
 					ModelAndAnalysis.Model.Element(i - 1).NodeI = Ni
 					ModelAndAnalysis.Model.Element(i - 1).NodeJ = newNJ
@@ -297,8 +297,8 @@ ErrorExit:
 					'***************************************************
 				ElseIf Ni = 0 AndAlso Nj <> 0 Then
 					' ==================================================
-					ModelAndAnalysis.Model.AddOrUpdateNode(ModelAndAnalysis.Model.Node(iI - 1).X.GivenValue + tX, ModelAndAnalysis.Model.Node(iI - 1).Y.GivenValue + tY)
-					newNi = ModelAndAnalysis.Model.LastNodeNumber()
+					ModelAndAnalysis.Model.AddNode(ModelAndAnalysis.Model.Node(iI - 1).X.GivenValue + tX, ModelAndAnalysis.Model.Node(iI - 1).Y.GivenValue + tY)
+					newNi = ModelAndAnalysis.Model.NodeCount()
 					' ==================================================
 					ModelAndAnalysis.Model.Element(i - 1).NodeI = newNi
 					ModelAndAnalysis.Model.Element(i - 1).NodeJ = Nj
@@ -313,7 +313,7 @@ ErrorExit:
 				' from the old node entries. When both old nodes are special constraints, nothing
 				' is transferred and both stay.
 				Select Case True
-					Case ModelAndAnalysis.Model.IsNodeSpecialConstraint(iI) = False AndAlso ModelAndAnalysis.Model.IsNodeSpecialConstraint(iJ) = False
+					Case ModelAndAnalysis.Model.IsNodeConnected(iI) = False AndAlso ModelAndAnalysis.Model.IsNodeConnected(iJ) = False
 						ModelAndAnalysis.Model.NodalLoad(lI - 1).FX.GivenValue += ModelAndAnalysis.Model.NodalLoad(iI - 1).FX.GivenValue
 						ModelAndAnalysis.Model.NodalLoad(lI - 1).FY.GivenValue += ModelAndAnalysis.Model.NodalLoad(iI - 1).FY.GivenValue
 
@@ -334,7 +334,7 @@ ErrorExit:
 
 						Dim nodes1() As Long = New Long() {iI, iJ}
 						ModelAndAnalysis.Model.RemoveNodes(nodes1)
-					Case ModelAndAnalysis.Model.IsNodeSpecialConstraint(iI) = False AndAlso ModelAndAnalysis.Model.IsNodeSpecialConstraint(iJ) = True
+					Case ModelAndAnalysis.Model.IsNodeConnected(iI) = False AndAlso ModelAndAnalysis.Model.IsNodeConnected(iJ) = True
 						ModelAndAnalysis.Model.NodalLoad(lI - 1).FX.GivenValue += ModelAndAnalysis.Model.NodalLoad(iI - 1).FX.GivenValue
 						ModelAndAnalysis.Model.NodalLoad(lI - 1).FY.GivenValue += ModelAndAnalysis.Model.NodalLoad(iI - 1).FY.GivenValue
 
@@ -345,7 +345,7 @@ ErrorExit:
 						ModelAndAnalysis.Model.Constraint(lI - 1).DYCon = ModelAndAnalysis.Model.Constraint(lI - 1).DYCon Or ModelAndAnalysis.Model.Constraint(iI - 1).DYCon
 
 						ModelAndAnalysis.Model.RemoveNode(iI, False)
-					Case ModelAndAnalysis.Model.IsNodeSpecialConstraint(iI) = True AndAlso ModelAndAnalysis.Model.IsNodeSpecialConstraint(iJ) = False
+					Case ModelAndAnalysis.Model.IsNodeConnected(iI) = True AndAlso ModelAndAnalysis.Model.IsNodeConnected(iJ) = False
 						ModelAndAnalysis.Model.NodalLoad(lJ - 1).FX.GivenValue += ModelAndAnalysis.Model.NodalLoad(iJ - 1).FX.GivenValue
 						ModelAndAnalysis.Model.NodalLoad(lJ - 1).FY.GivenValue += ModelAndAnalysis.Model.NodalLoad(iJ - 1).FY.GivenValue
 
@@ -359,18 +359,18 @@ ErrorExit:
 				End Select
 			Next	' For i
 
-			UpdateMemberLabels()
+			LoadElementsGrid()
 
 			' The moved rows are selected again after CurrentCell is set, so they stay
 			' highlighted.
-			dgvElements.CurrentCell = dgvElements.Rows(CInt(rows(nCount - 1) - 1)).Cells(0)
+			DataGridView1.CurrentCell = DataGridView1.Rows(CInt(rows(nCount - 1) - 1)).Cells(0)
 			For r = 1 To rows.Length
-				dgvElements.Rows(CInt(rows(r - 1) - 1)).Selected = True
+				DataGridView1.Rows(CInt(rows(r - 1) - 1)).Selected = True
 			Next
 		End If
 		' ========================================================================
-		If mRadioAddMulti.Checked Then
-			Dim nTimes As Integer = CInt(numRepeatition.Value)
+		If RadioButton2.Checked Then
+			Dim nTimes As Integer = CInt(NumSpacingY.Value)
 			Dim PX As Double = tX
 			Dim PY As Double = tY
 
@@ -397,29 +397,29 @@ ErrorExit:
 					tJ.X = ModelAndAnalysis.Model.Node(iJ - 1).X.GivenValue + tX
 					tJ.Y = ModelAndAnalysis.Model.Node(iJ - 1).Y.GivenValue + tY
 
-					Ni = ModelAndAnalysis.Model.NodeNumberAtLocation(tI, 0)
-					Nj = ModelAndAnalysis.Model.NodeNumberAtLocation(tJ, 0)
+					Ni = ModelAndAnalysis.Model.FindNode(tI, 0)
+					Nj = ModelAndAnalysis.Model.FindNode(tJ, 0)
 
 					If Ni = 0 AndAlso Nj = 0 Then
 						' ****************************************************  New Element 2Nodes
-						ModelAndAnalysis.Model.AddOrUpdateNode(ModelAndAnalysis.Model.Node(iI - 1).X.GivenValue + tX, ModelAndAnalysis.Model.Node(iI - 1).Y.GivenValue + tY)
-						ModelAndAnalysis.Model.AddOrUpdateNode(ModelAndAnalysis.Model.Node(iJ - 1).X.GivenValue + tX, ModelAndAnalysis.Model.Node(iJ - 1).Y.GivenValue + tY)
-						newNi = ModelAndAnalysis.Model.LastNodeNumber() - 1
-						newNJ = ModelAndAnalysis.Model.LastNodeNumber()
+						ModelAndAnalysis.Model.AddNode(ModelAndAnalysis.Model.Node(iI - 1).X.GivenValue + tX, ModelAndAnalysis.Model.Node(iI - 1).Y.GivenValue + tY)
+						ModelAndAnalysis.Model.AddNode(ModelAndAnalysis.Model.Node(iJ - 1).X.GivenValue + tX, ModelAndAnalysis.Model.Node(iJ - 1).Y.GivenValue + tY)
+						newNi = ModelAndAnalysis.Model.NodeCount() - 1
+						newNJ = ModelAndAnalysis.Model.NodeCount()
 						' A new element is added with the source's material and section; the
 						' original element is left in place.
-						ModelAndAnalysis.Model.AddOrUpdateElement(Material, Section, newNi, newNJ)
+						ModelAndAnalysis.Model.AddElement(Material, Section, newNi, newNJ)
 						' -------------------------------------------------------------------------
-						If ModelAndAnalysis.Model.IsNodeSpecialConstraint(iI) AndAlso ModelAndAnalysis.Model.IsNodeSpecialConstraint(iJ) Then
+						If ModelAndAnalysis.Model.IsNodeConnected(iI) AndAlso ModelAndAnalysis.Model.IsNodeConnected(iJ) Then
 							' You cannot move both nodes if NOT ALLOWED
 						Else
-							If ModelAndAnalysis.Model.IsNodeSpecialConstraint(iI) AndAlso ModelAndAnalysis.Model.IsNodeSpecialConstraint(iJ) = False Then
+							If ModelAndAnalysis.Model.IsNodeConnected(iI) AndAlso ModelAndAnalysis.Model.IsNodeConnected(iJ) = False Then
 								' The i is slave but the J node can move!
 								ModelAndAnalysis.Model.RemoveNode(iJ, False)
-							ElseIf ModelAndAnalysis.Model.IsNodeSpecialConstraint(iI) = False AndAlso ModelAndAnalysis.Model.IsNodeSpecialConstraint(iJ) Then
+							ElseIf ModelAndAnalysis.Model.IsNodeConnected(iI) = False AndAlso ModelAndAnalysis.Model.IsNodeConnected(iJ) Then
 								' The J is slave but the i node can move!
 								ModelAndAnalysis.Model.RemoveNode(iI, False)
-							ElseIf ModelAndAnalysis.Model.IsNodeSpecialConstraint(iI) = False AndAlso ModelAndAnalysis.Model.IsNodeSpecialConstraint(iJ) Then
+							ElseIf ModelAndAnalysis.Model.IsNodeConnected(iI) = False AndAlso ModelAndAnalysis.Model.IsNodeConnected(iJ) Then
 								Dim arrNodes() As Long = New Long() {iI, iJ}
 								ModelAndAnalysis.Model.RemoveNodes(arrNodes)
 							End If
@@ -428,47 +428,47 @@ ErrorExit:
 
 					If Ni <> 0 AndAlso Nj <> 0 Then
 						' *****************************************************All New Element
-						ModelAndAnalysis.Model.AddOrUpdateElement(Material, Section, Ni, Nj)
+						ModelAndAnalysis.Model.AddElement(Material, Section, Ni, Nj)
 					ElseIf Ni <> 0 AndAlso Nj = 0 Then
 						' ************************************************J New Node
-						ModelAndAnalysis.Model.AddOrUpdateNode(ModelAndAnalysis.Model.Node(iJ - 1).X.GivenValue + tX, ModelAndAnalysis.Model.Node(iJ - 1).Y.GivenValue + tY)
-						Dim JN As Long = ModelAndAnalysis.Model.LastNodeNumber()
-						ModelAndAnalysis.Model.AddOrUpdateElement(Material, Section, Ni, JN)
+						ModelAndAnalysis.Model.AddNode(ModelAndAnalysis.Model.Node(iJ - 1).X.GivenValue + tX, ModelAndAnalysis.Model.Node(iJ - 1).Y.GivenValue + tY)
+						Dim JN As Long = ModelAndAnalysis.Model.NodeCount()
+						ModelAndAnalysis.Model.AddElement(Material, Section, Ni, JN)
 					ElseIf Ni = 0 AndAlso Nj <> 0 Then
 						' ==================================================I Node Result New Node
-						ModelAndAnalysis.Model.AddOrUpdateNode(ModelAndAnalysis.Model.Node(iI - 1).X.GivenValue + tX, ModelAndAnalysis.Model.Node(iI - 1).Y.GivenValue + tY)
-						Dim [iN] As Long = ModelAndAnalysis.Model.LastNodeNumber()
-						ModelAndAnalysis.Model.AddOrUpdateElement(Material, Section, [iN], Nj)
+						ModelAndAnalysis.Model.AddNode(ModelAndAnalysis.Model.Node(iI - 1).X.GivenValue + tX, ModelAndAnalysis.Model.Node(iI - 1).Y.GivenValue + tY)
+						Dim [iN] As Long = ModelAndAnalysis.Model.NodeCount()
+						ModelAndAnalysis.Model.AddElement(Material, Section, [iN], Nj)
 					End If
 
-					If mRadioFullCopy.Checked Then
+					If CheckSpacingNumbers.Checked Then
 						' The last element is the copy just added, so its elemental load is taken
 						' from the source element i.
-						ModelAndAnalysis.Model.ElementalLoad(ModelAndAnalysis.Model.NumELEMENTS - 1).fX.GivenValue = ModelAndAnalysis.Model.ElementalLoad(i - 1).fX.GivenValue
-						ModelAndAnalysis.Model.ElementalLoad(ModelAndAnalysis.Model.NumELEMENTS - 1).fY.GivenValue = ModelAndAnalysis.Model.ElementalLoad(i - 1).fY.GivenValue
+						ModelAndAnalysis.Model.ElementalLoad(ModelAndAnalysis.Model.NumELEMENTS - 1).ForceX.GivenValue = ModelAndAnalysis.Model.ElementalLoad(i - 1).ForceX.GivenValue
+						ModelAndAnalysis.Model.ElementalLoad(ModelAndAnalysis.Model.NumELEMENTS - 1).ForceY.GivenValue = ModelAndAnalysis.Model.ElementalLoad(i - 1).ForceY.GivenValue
 					End If
 
 				Next	' r = 1 To RowCount
 			Next
 
-			UpdateMemberLabels()	
-			dgvElements.CurrentCell = dgvElements.Rows(ModelAndAnalysis.Model.NumELEMENTS - 1).Cells(0)
+			LoadElementsGrid()	
+			DataGridView1.CurrentCell = DataGridView1.Rows(ModelAndAnalysis.Model.NumELEMENTS - 1).Cells(0)
 			For nAdd = 1 To nCount
 				Dim Add = rows(nAdd - 1)
-				dgvElements.Rows(CInt(Add - 1)).Selected = True
+				DataGridView1.Rows(CInt(Add - 1)).Selected = True
 			Next
 
 			' The newest nTotal elements are the copies; with 20 elements after copying 2 elements
 			' 3 times, nTotal is 6 and rows 15 to 20 are selected.
-			nTotal = CLng(nCount * numRepeatition.Value)
+			nTotal = CLng(nCount * NumSpacingY.Value)
 			For nMulti = 1 To nTotal
 				NewNodeNum = ModelAndAnalysis.Model.NumELEMENTS - nTotal + nMulti
-				dgvElements.Rows(NewNodeNum - 1).Selected = True
+				DataGridView1.Rows(NewNodeNum - 1).Selected = True
 			Next
 		End If
 
 		' =========================================
-		ModelRenderer.PaintToPictureBox(My.Forms.FrmMain.picModel, TrussSession.CurrentInput, TrussSession.Display)
+		ModelRenderer.PaintToPictureBox(My.Forms.FrmMain.PictureBox1, TrussSession.CurrentInput, TrussSession.Display)
 		DrawSelectedElements()
 		ViewHelpers.RecordModelChange()
 		UpdateNavigationButtons()
@@ -479,38 +479,38 @@ ErrorExit:
 	Private Sub DeselectByFilter(
 		ByVal sender As Object,
 		ByVal e As EventArgs
-		)
+		) Handles BtnCopy.Click
 
-		Dim D1 As Integer = cboElMakeMat.SelectedIndex
-		Dim D2 As Integer = cboElMakeSect.SelectedIndex
+		Dim D1 As Integer = ComboBox3.SelectedIndex
+		Dim D2 As Integer = ComboBox4.SelectedIndex
 		Dim i As Integer
 		' ---------------------------------- 
-		If (chkElMakeMat.Checked Or chkElMakeSec.Checked) = False Then Return
+		If (CheckBox1.Checked Or CheckBox2.Checked) = False Then Return
 		' ----------------------------------
-		If chkElMakeMat.Checked AndAlso chkElMakeSec.Checked = False Then
+		If CheckBox1.Checked AndAlso CheckBox2.Checked = False Then
 			For i = 0 To ModelAndAnalysis.Model.NumELEMENTS - 1
 				' Combo indices start at 0 while material and section numbers start at 1, hence
 				' the +1. Element i is shown in row i.
 				If (ModelAndAnalysis.Model.Element(i).Material = D1 + 1) Then
 					' Only matching rows are deselected; every other row keeps its state.
-					dgvElements.Rows(i).Selected = False
+					DataGridView1.Rows(i).Selected = False
 				End If
 			Next
 		End If
 		' ----------------------------------------------------------------------------------
-		If chkElMakeMat.Checked = False AndAlso chkElMakeSec.Checked Then
+		If CheckBox1.Checked = False AndAlso CheckBox2.Checked Then
 			For i = 0 To ModelAndAnalysis.Model.NumELEMENTS - 1
 				If (ModelAndAnalysis.Model.Element(i).Section = D2 + 1) Then
-					dgvElements.Rows(i).Selected = False
+					DataGridView1.Rows(i).Selected = False
 				End If
 			Next
 		End If
 		' ----------------------------------------------------------------------------------
-		If chkElMakeMat.Checked AndAlso chkElMakeSec.Checked Then
+		If CheckBox1.Checked AndAlso CheckBox2.Checked Then
 			For i = 0 To ModelAndAnalysis.Model.NumELEMENTS - 1
 				' With both boxes checked, an element must match both material and section.
 				If (ModelAndAnalysis.Model.Element(i).Material = D1 + 1 AndAlso ModelAndAnalysis.Model.Element(i).Section = D2 + 1) Then
-					dgvElements.Rows(i).Selected = False
+					DataGridView1.Rows(i).Selected = False
 				End If
 			Next
 		End If
@@ -521,38 +521,38 @@ ErrorExit:
 	Private Sub SelectByFilter(
 		ByVal sender As Object,
 		ByVal e As EventArgs
-		)
+		) Handles BtnPaste.Click
 
-		Dim D1 As Integer = cboElMakeMat.SelectedIndex
-		Dim D2 As Integer = cboElMakeSect.SelectedIndex
+		Dim D1 As Integer = ComboBox3.SelectedIndex
+		Dim D2 As Integer = ComboBox4.SelectedIndex
 		Dim i As Integer
 
 		' With neither filter checked there is nothing to match, so the selection is left
 		' unchanged.
-		If (chkElMakeMat.Checked Or chkElMakeSec.Checked) = False Then Return
+		If (CheckBox1.Checked Or CheckBox2.Checked) = False Then Return
 	
-		If chkElMakeMat.Checked AndAlso chkElMakeSec.Checked = False Then
+		If CheckBox1.Checked AndAlso CheckBox2.Checked = False Then
 			For i = 0 To ModelAndAnalysis.Model.NumELEMENTS - 1
 				If (ModelAndAnalysis.Model.Element(i).Material = D1 + 1) Then
 					' Matching rows are added to the current selection, which is not cleared
 					' first.
-					dgvElements.Rows(i).Selected = True
+					DataGridView1.Rows(i).Selected = True
 				End If
 			Next
 		End If
 	
-		If chkElMakeMat.Checked = False AndAlso chkElMakeSec.Checked Then
+		If CheckBox1.Checked = False AndAlso CheckBox2.Checked Then
 			For i = 0 To ModelAndAnalysis.Model.NumELEMENTS - 1
 				If (ModelAndAnalysis.Model.Element(i).Section = D2 + 1) Then
-					dgvElements.Rows(i).Selected = True
+					DataGridView1.Rows(i).Selected = True
 				End If
 			Next
 		End If
 	
-		If chkElMakeMat.Checked AndAlso chkElMakeSec.Checked Then
+		If CheckBox1.Checked AndAlso CheckBox2.Checked Then
 			For i = 0 To ModelAndAnalysis.Model.NumELEMENTS - 1
 				If (ModelAndAnalysis.Model.Element(i).Material = D1 + 1 AndAlso ModelAndAnalysis.Model.Element(i).Section = D2 + 1) Then
-					dgvElements.Rows(i).Selected = True
+					DataGridView1.Rows(i).Selected = True
 				End If
 			Next
 		End If
@@ -562,10 +562,10 @@ ErrorExit:
 '--------------------------------------------------------------------------------------------------
 ' Handles the Unselect Event handler 
 '--------------------------------------------------------------------------------------------------
-	Private Sub ClearSelectionClick(sender As Object, e As EventArgs)
+	Private Sub ClearSelectionClick(sender As Object, e As EventArgs) Handles BtnRotateLeft.Click
 
 		' The drawing is redone so the model view stops highlighting the elements.
-		dgvElements.ClearSelection()
+		DataGridView1.ClearSelection()
 		DrawSelectedElements()
 		ViewHelpers.RecordModelChange()
 		UpdateNavigationButtons()

@@ -4,16 +4,16 @@ Imports PeltaTra.ModelAndAnalysis
 Partial Public Class FrmElements
     Inherits Form
 
-    Private Sub MirrorSelectedElements(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub MirrorSelectedElements(ByVal sender As Object, ByVal e As EventArgs) Handles BtnGridAdd.Click
         '' Modify Elements
         ''''''
         ' If list is empty, get out...
         Dim SelectedElements() As Object
-        SelectedElements = GetSelectedElements()
-        If GetSelectedElements() Is Nothing Then
+        SelectedElements = GetSelectedElementNumbers()
+        If GetSelectedElementNumbers() Is Nothing Then
             ' Returning here happens before the model copy and any writes, so an empty selection
             ' leaves the model untouched.
-            ViewHelpers.ShowStatusMessage(GetStatusLabel(), "Empty selection", ViewHelpers.HighlightLevel.Warning, 4) : Return
+            ViewHelpers.ShowStatusMessage(Label20, "Empty selection", ViewHelpers.HighlightLevel.Warning, 4) : Return
         End If
         '
         Dim NumSelectedElements As Integer = SelectedElements.Length
@@ -57,10 +57,10 @@ Partial Public Class FrmElements
             MinY = Min(YMaxI, YMaxJ)
             MaxNodeNum = Max(NodeI, NodeJ)
             MinNodeNum = Min(NodeI, NodeJ)
-            Select Case SortByComboBox.Text
+            Select Case ComboBox5.Text
 
                 Case "X(i)"
-                    If AscendingOption.Checked Then
+                    If RadioButton3.Checked Then
                         ' Ascending uses the smaller end of the bar and descending uses the larger
                         ' end, so a bar sorts by the extreme nearest the start of the order.
                         SortValues(i - 1) = MinX
@@ -72,7 +72,7 @@ Partial Public Class FrmElements
                     End If
 
                 Case "Y(i)"
-                    If AscendingOption.Checked Then
+                    If RadioButton3.Checked Then
                         SortValues(i - 1) = MinY
                     Else
                         SortValues(i - 1) = -MaxY
@@ -81,49 +81,49 @@ Partial Public Class FrmElements
                 ' The index sort keys on node numbers, not element numbers. Elements are ranked by
                 ' their lowest or highest end node.
                 Case "Index"
-                    If AscendingOption.Checked Then
+                    If RadioButton3.Checked Then
                         SortValues(i - 1) = MinNodeNum
                     Else
                         SortValues(i - 1) = -MaxNodeNum
                     End If
 
                 Case "Node i"
-                    If AscendingOption.Checked Then
+                    If RadioButton3.Checked Then
                         SortValues(i - 1) = NodeI
                     Else
                         SortValues(i - 1) = -NodeI
                     End If
 
                 Case TextDecoder.Lookup(-1800225686)
-                    If AscendingOption.Checked Then
+                    If RadioButton3.Checked Then
                         SortValues(i - 1) = XMaxI
                     Else
                         SortValues(i - 1) = -XMaxI
                     End If
 
                 Case TextDecoder.Lookup(-1800225676)
-                    If AscendingOption.Checked Then
+                    If RadioButton3.Checked Then
                         SortValues(i - 1) = YMaxI
                     Else
                         SortValues(i - 1) = -YMaxI
                     End If
 
                 Case "Node j"
-                    If AscendingOption.Checked Then
+                    If RadioButton3.Checked Then
                         SortValues(i - 1) = NodeJ
                     Else
                         SortValues(i - 1) = -NodeJ
                     End If
 
                 Case TextDecoder.Lookup(-1800224840)
-                    If AscendingOption.Checked Then
+                    If RadioButton3.Checked Then
                         SortValues(i - 1) = XMaxJ
                     Else
                         SortValues(i - 1) = -XMaxJ
                     End If
 
                 Case TextDecoder.Lookup(-1800224828)
-                    If AscendingOption.Checked Then
+                    If RadioButton3.Checked Then
                         SortValues(i - 1) = YMaxJ
                     Else
                         SortValues(i - 1) = -YMaxJ
@@ -167,16 +167,16 @@ Partial Public Class FrmElements
             CurrNodeIndex = ElementNumbers(i - 1)
             NewNodeIndex = SelectedElements(i - 1)
             ''
-            ModelAndAnalysis.Model.ElementalLoad(NewNodeIndex - 1).fX.GivenValue = CreateStruct.ElementalLoad(CurrNodeIndex - 1).fX.GivenValue
-            ModelAndAnalysis.Model.ElementalLoad(NewNodeIndex - 1).fY.GivenValue = CreateStruct.ElementalLoad(CurrNodeIndex - 1).fY.GivenValue
+            ModelAndAnalysis.Model.ElementalLoad(NewNodeIndex - 1).ForceX.GivenValue = CreateStruct.ElementalLoad(CurrNodeIndex - 1).ForceX.GivenValue
+            ModelAndAnalysis.Model.ElementalLoad(NewNodeIndex - 1).ForceY.GivenValue = CreateStruct.ElementalLoad(CurrNodeIndex - 1).ForceY.GivenValue
         Next
         ''^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^
 
         ''
-        FillList()
+        LoadElementsGrid()
         '
         ' Keep last one highlighted (current)
-        FormTable.CurrentCell = FormTable.Rows(SelectedElements(NumSelectedElements - 1) - 1).Cells(0)
+        DataGridView1.CurrentCell = DataGridView1.Rows(SelectedElements(NumSelectedElements - 1) - 1).Cells(0)
         '
         ' Keep multiple list selections, after list modification
         For i = 1 To NumSelectedElements
@@ -184,7 +184,7 @@ Partial Public Class FrmElements
             RowIndex = SelectedElements(i - 1)
             ' FillList rebuilds the rows, so the same row positions are selected again. They now
             ' show the reordered data.
-            FormTable.Rows(RowIndex - 1).Selected = True
+            DataGridView1.Rows(RowIndex - 1).Selected = True
         Next
         '' Repaint Model Area
         ModelRenderer.PaintToPictureBox(My.Forms.FrmMain.PictureBox1, TrussSession.CurrentInput, TrussSession.Display)
@@ -196,27 +196,27 @@ Partial Public Class FrmElements
         UpdateNavigationButtons()
     End Sub
 
-    Private Sub SelectAllElements(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub SelectAllElements(ByVal sender As Object, ByVal e As EventArgs) Handles BtnRotateRight.Click
         '' Select all
         '''''''''''''
         '
-        FormTable.SelectAll()
+        DataGridView1.SelectAll()
         '' Draw selected elements
         DrawSelectedElements()
     End Sub
 
-    Private Sub SetChildControlsEnabled(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub SetChildControlsEnabled(ByVal sender As Object, ByVal e As EventArgs) Handles RadioButton2.CheckedChanged
         ' Both dependent controls follow the check box state.
-        If EnableCheckBox.Checked Then
-            DependentControl1.Enabled = True
-            DependentControl2.Enabled = True
+        If RadioButton2.Checked Then
+            NumSpacingY.Enabled = True
+            CheckSpacingNumbers.Enabled = True
         Else
-            DependentControl1.Enabled = False
-            DependentControl2.Enabled = False
+            NumSpacingY.Enabled = False
+            CheckSpacingNumbers.Enabled = False
         End If
     End Sub
 
-    Private Sub RefreshDrawing(ByVal sender As Object, ByVal e As MouseEventArgs)
+    Private Sub RefreshDrawing(ByVal sender As Object, ByVal e As MouseEventArgs) Handles DataGridView1.MouseUp
         ' Draw selected elements
         DrawSelectedElements()
     End Sub
@@ -233,18 +233,18 @@ Partial Public Class FrmElements
         ''
         '' Refill list and update navigation buttons
         ''''''''''''''''''''''''''''''''''''''''''''
-        FillList()
+        LoadElementsGrid()
         UpdateNavigationButtons()
     End Sub
 
-    Private Sub HandleSectionsEdited(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub HandleSectionsEdited(ByVal sender As Object, ByVal e As EventArgs) Handles BtnGridDel.Click
         ' Steps back one saved model state. The restored state may lack sections or materials, so
         ' the form checks whether it must close.
         AppUtilities.MoveToPreviousModel()
         CloseIfModelEmpty()
     End Sub
 
-    Private Sub HandleMaterialsEdited(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub HandleMaterialsEdited(ByVal sender As Object, ByVal e As EventArgs) Handles BtnGridMinus.Click
         ' Steps forward one saved model state, followed by the same emptiness check.
         AppUtilities.MoveToNextModel()
         CloseIfModelEmpty()
@@ -253,13 +253,13 @@ Partial Public Class FrmElements
     Private Sub DrawSelectedElements()
         '' Draw selected Elements based upon selected table rows
         ''''''''''''''''''''''''''''''''''''''''''''''''
-        Dim w() As Object = GetSelectedElements()
+        Dim w() As Object = GetSelectedElementNumbers()
         '
         ' Restore Model view and draw un-transformed model on it 
         ModelRenderer.PaintToPictureBox(My.Forms.FrmMain.PictureBox1, TrussSession.CurrentInput, TrussSession.Display)
         ' The plain model is repainted before this check, so old highlights are cleared even when
         ' nothing is selected.
-        If GetSelectedElements() Is Nothing Then Return
+        If GetSelectedElementNumbers() Is Nothing Then Return
         ''
         Dim NumSelectedElements As Integer
         NumSelectedElements = w.Length
@@ -288,11 +288,11 @@ Partial Public Class FrmElements
             '
             Dim XMaxI, YMaxI As Double
             Dim XMaxJ, YMaxJ As Double
-            XMaxI = GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(NodeI - 1).X.GivenValue, TrussSession.CurrentInput.Viewport)
-            YMaxI = GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(NodeI - 1).Y.GivenValue, TrussSession.CurrentInput.Viewport, My.Forms.FrmMain.PictureBox1.Height)
+            XMaxI = GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(NodeI - 1).X.GivenValue, TrussSession.CurrentInput.Load)
+            YMaxI = GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(NodeI - 1).Y.GivenValue, TrussSession.CurrentInput.Load, My.Forms.FrmMain.PictureBox1.Height)
             '
-            XMaxJ = GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(NodeJ - 1).X.GivenValue, TrussSession.CurrentInput.Viewport)
-            YMaxJ = GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(NodeJ - 1).Y.GivenValue, TrussSession.CurrentInput.Viewport, My.Forms.FrmMain.PictureBox1.Height)
+            XMaxJ = GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(NodeJ - 1).X.GivenValue, TrussSession.CurrentInput.Load)
+            YMaxJ = GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(NodeJ - 1).Y.GivenValue, TrussSession.CurrentInput.Load, My.Forms.FrmMain.PictureBox1.Height)
             '
             Dim MaxX, MinX, MaxY, MinY As Double
             MaxX = Max(XMaxI, XMaxJ)
@@ -305,14 +305,14 @@ Partial Public Class FrmElements
         Next
     End Sub
 
-    Private Sub ResetCountDefaults(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ResetCountDefaults(ByVal sender As Object, ByVal e As EventArgs) Handles NumSpacingX.Leave
         ' State update
         ''''''''''''''
-        If CopyCountUpDown.Controls(1).Text = String.Empty Then
+        If NumSpacingX.Controls(1).Text = String.Empty Then
             ' An empty edit box gets the placeholder text back and a count of 2. That is the
             ' smallest count for which the subdivision adds elements.
-            CopyCountUpDown.Controls(1).Text = "Select ..."
-            CopyCountUpDown.Value = CDec(2)
+            NumSpacingX.Controls(1).Text = "Select ..."
+            NumSpacingX.Value = CDec(2)
         End If
     End Sub
 
@@ -321,25 +321,25 @@ Partial Public Class FrmElements
         '' Navigation buttons
         ''''''''''''''''''''''
         If TrussSession.ZoomLevel >= 1 Then
-            PreviousButton.Enabled = True
+            BtnGridDel.Enabled = True
         Else
-            PreviousButton.Enabled = False
+            BtnGridDel.Enabled = False
         End If
         '
         If TrussSession.ZoomLevel < (TrussSession.Models.Length - 1) Then
-            NextButton.Enabled = True
+            BtnGridMinus.Enabled = True
         Else
-            NextButton.Enabled = False
+            BtnGridMinus.Enabled = False
         End If
     End Sub
 
-    Private Sub CopyElementsRepeated(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub CopyElementsRepeated(ByVal sender As Object, ByVal e As EventArgs) Handles BtnNodeMinus.Click
         '' Subdivide Selected Elements
         '''''''''''''''''''''''''''''
         Dim w() As Object
-        w = GetSelectedElements()
+        w = GetSelectedElementNumbers()
         If w Is Nothing Then
-            ViewHelpers.ShowStatusMessage(GetStatusLabel(), "Empty selection", ViewHelpers.HighlightLevel.Warning, 4) : Return
+            ViewHelpers.ShowStatusMessage(Label20, "Empty selection", ViewHelpers.HighlightLevel.Warning, 4) : Return
         End If
         ''
         Dim NumSelectedElements As Long
@@ -347,14 +347,14 @@ Partial Public Class FrmElements
         ''
         Dim RowsStep As Integer
         ' The Decimal value is converted to Integer and taken as the number of pieces per element.
-        RowsStep = CopyCountUpDown.Value
+        RowsStep = NumSpacingX.Value
         ''
         Dim i As Integer
         For i = 1 To NumSelectedElements
             ModelAndAnalysis.Model.SubdivideElement(w(i - 1), RowsStep)
         Next
         ''
-        TrussSession.Display = TrussSession.ViewMode.Normal
+        TrussSession.Display = TrussSession.ViewMode.Model
         ''
         My.Forms.FrmMain.SetStatusBarItems()
         My.Forms.FrmMain.SetToolStripItems()
@@ -363,16 +363,16 @@ Partial Public Class FrmElements
         ''''''''''''''''''''''
         ModelRenderer.PaintToPictureBox(My.Forms.FrmMain.PictureBox1, TrussSession.CurrentInput, TrussSession.Display)
         ''
-        FillList()
+        LoadElementsGrid()
         '
         ' Keep last added selected
-        FormTable.CurrentCell = FormTable.Rows(CInt(ModelAndAnalysis.Model.NumELEMENTS - 1)).Cells(0)
+        DataGridView1.CurrentCell = DataGridView1.Rows(CInt(ModelAndAnalysis.Model.NumELEMENTS - 1)).Cells(0)
         '
         ' Keep multiple list selections, after list modification
         Dim DuplicatedElements As Object
         For i = 1 To NumSelectedElements
             DuplicatedElements = w(i - 1)
-            FormTable.Rows(DuplicatedElements - 1).Selected = True
+            DataGridView1.Rows(DuplicatedElements - 1).Selected = True
         Next
         ' Remember newly inserted elements
         Dim NumNewElements As Long
@@ -384,7 +384,7 @@ Partial Public Class FrmElements
             ' This selects the last NumNewElements rows of the table. For example, with 10
             ' elements and 4 new ones, rows 7 to 10 are selected.
             NewRowIndex = ModelAndAnalysis.Model.NumELEMENTS - NumNewElements + j
-            FormTable.Rows(NewRowIndex - 1).Selected = True
+            DataGridView1.Rows(NewRowIndex - 1).Selected = True
         Next
         ''
         ViewHelpers.RecordModelChange()
@@ -396,18 +396,111 @@ Partial Public Class FrmElements
         DrawSelectedElements()
     End Sub
 
-    Private Sub PaintHighlightedCells(ByVal sender As Object, ByVal e As DataGridViewCellPaintingEventArgs)
+    Private Sub PaintHighlightedCells(ByVal sender As Object, ByVal e As DataGridViewCellPaintingEventArgs) Handles DataGridView1.CellPainting
         ' Handle painting of select columns. 
         ' Mark cell background and border using the DatagridView selection background color 
         ' and the borders the same color as cell styles SelectionBackColor.
-        If FormTable.Columns(3).Index = e.ColumnIndex OrElse FormTable.Columns(7).Index = e.ColumnIndex Then
+        If DataGridView1.Columns(3).Index = e.ColumnIndex OrElse DataGridView1.Columns(7).Index = e.ColumnIndex Then
             e.Paint(e.CellBounds, DataGridViewPaintParts.Background Or DataGridViewPaintParts.Border Or DataGridViewPaintParts.ContentForeground Or DataGridViewPaintParts.ErrorIcon Or DataGridViewPaintParts.Focus Or DataGridViewPaintParts.SelectionBackground)
             ' The border widths are left 0, top 0, right 3 and bottom 0, which gives a 3-pixel
             ' grid-colored rule on the right edge of the cell.
-            ControlPaint.DrawBorder(e.Graphics, e.CellBounds, FormTable.GridColor, 0, ButtonBorderStyle.Solid, FormTable.GridColor, 0, ButtonBorderStyle.Solid, FormTable.GridColor, 3, ButtonBorderStyle.Solid, FormTable.GridColor, 0, ButtonBorderStyle.Solid)
+            ControlPaint.DrawBorder(e.Graphics, e.CellBounds, DataGridView1.GridColor, 0, ButtonBorderStyle.Solid, DataGridView1.GridColor, 0, ButtonBorderStyle.Solid, DataGridView1.GridColor, 3, ButtonBorderStyle.Solid, DataGridView1.GridColor, 0, ButtonBorderStyle.Solid)
             ' Setting Handled stops the grid from painting over this custom border.
             e.Handled = True
         End If
+    End Sub
+
+    Private Const sp As String = ","
+    Private Const sTab As String = "{TAB}"
+
+    ''' <summary>
+    ''' Refills the material and section choices and the grid, one row per member (row r is
+    ''' member r + 1), the way OnAddElementClick builds a row.
+    ''' </summary>
+    Private Sub LoadElementsGrid()
+        _loading = True
+        FillChoices(ComboBox1, Model.Material, Model.NumMATERIALS, Model.DefaultMaterial)
+        FillChoices(ComboBox3, Model.Material, Model.NumMATERIALS, Model.DefaultMaterial)
+        FillChoices(ComboBox2, Model.Section, Model.NumSECTIONS, Model.DefaultSection)
+        FillChoices(ComboBox4, Model.Section, Model.NumSECTIONS, Model.DefaultSection)
+        DataGridView1.Rows.Clear()
+        For r As Integer = 0 To CInt(Model.NumELEMENTS) - 1
+            Dim El As ModelStructure.ElementStructure = Model.Element(r)
+            DataGridView1.Rows.Add(New Object() {Nothing, Nothing, NodeLetterLabel(El.NodeI), NodeLetterLabel(El.NodeJ)})
+            Dim Row As DataGridViewRow = DataGridView1.Rows(r)
+            Dim MatCell As DataGridViewComboBoxCell = Row.Cells(0)
+            MatCell.Items.AddRange(ComboBox1.Items.Cast(Of Object)().ToArray())
+            MatCell.Value = MatCell.Items(CInt(El.Material) - 1)
+            Dim SecCell As DataGridViewComboBoxCell = Row.Cells(1)
+            SecCell.Items.AddRange(ComboBox2.Items.Cast(Of Object)().ToArray())
+            SecCell.Value = SecCell.Items(CInt(El.Section) - 1)
+
+            Dim A As Double = Model.Section(CInt(El.Section) - 1).Area.ConvertTo(QuantityKind.Area, Model.Units)
+            Dim Ix As Double = Model.Section(CInt(El.Section) - 1).MomentOfInertia2.ConvertTo(QuantityKind.MomentOfInertia, Model.Units)
+            Dim Emod As Double = Model.Material(CInt(El.Material) - 1).ElasticModulus2.ConvertTo(QuantityKind.ElasticModulus, Model.Units)
+            Dim gamma As Double = Model.Material(CInt(El.Material) - 1).Density2.ConvertTo(QuantityKind.Density, Model.Units)
+            Dim pUy As Double = Model.Material(CInt(El.Material) - 1).YieldStress.ConvertTo(QuantityKind.Stress, Model.Units)
+            Dim L As Double = Model.ElementLength(r + 1)
+            Row.Cells(4).Value = MathUtils.FormatFixed(Model.ElementLengthInUnits(r + 1), Model.Decimals.Length1)
+            Row.Cells(5).Value = MathUtils.FormatFixed(Model.ElementVectorLengthInUnits(r + 1), Model.Decimals.Angle)
+            Row.Cells(6).Value = MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(L * A, QuantityKind.Volume, Model.Units), Model.Decimals.Volume)
+            Row.Cells(7).Value = MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(L * A * gamma, QuantityKind.Mass, Model.Units), Model.Decimals.Mass)
+            Row.Cells(8).Value = MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(pUy * A, QuantityKind.Force, Model.Units), Model.Decimals.Force)
+            Row.Cells(9).Value = MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits((PI ^ 2) * Emod * Ix / (L ^ 2), QuantityKind.Force, Model.Units), Model.Decimals.Force)
+            For IndexCell As Integer = 0 To 3
+                Row.Cells(IndexCell).Style.BackColor = Color.Aquamarine
+            Next
+            Row.Cells(4).Style.BackColor = If(L = 0, Color.Tomato, Color.LightGray)
+            Row.HeaderCell.Value = ElementLabel(r + 1)
+            Row.HeaderCell.Style.Font = New Font(DefaultFont, FontStyle.Bold)
+        Next
+        _loading = False
+    End Sub
+
+    ''' <summary>
+    ''' Items "n: Name" for the first Count entries. The current choice is kept while it still
+    ''' exists, otherwise the 1-based Preferred entry is chosen, otherwise the first.
+    ''' </summary>
+    Private Shared Sub FillChoices(ByVal Box As ComboBox, ByVal Entries As Array, ByVal Count As Long, ByVal Preferred As Long)
+        Dim Keep As Integer = Box.SelectedIndex
+        Box.Items.Clear()
+        For n As Integer = 1 To CInt(Count)
+            Box.Items.Add(n & ": " & CObj(Entries.GetValue(n - 1)).Name)
+        Next
+        If Keep < 0 OrElse Keep >= Count Then Keep = CInt(If(Preferred >= 1 AndAlso Preferred <= Count, Preferred - 1, 0))
+        If Count > 0 Then Box.SelectedIndex = Keep
+    End Sub
+
+    ''' <summary>
+    ''' 1-based numbers of the members whose rows hold selected cells, ascending; Nothing when
+    ''' none is selected.
+    ''' </summary>
+    Private Function GetSelectedElementNumbers() As Object()
+        Dim Numbers As New SortedSet(Of Integer)
+        For Each Cell As DataGridViewCell In DataGridView1.SelectedCells
+            Numbers.Add(Cell.RowIndex + 1)
+        Next
+        For Each Row As DataGridViewRow In DataGridView1.SelectedRows
+            Numbers.Add(Row.Index + 1)
+        Next
+        If Numbers.Count = 0 Then Return Nothing
+        Return Numbers.Cast(Of Object)().ToArray()
+    End Function
+
+    Private Sub DeleteSelectedElements()
+        Dim w() As Object = GetSelectedElementNumbers()
+        If w Is Nothing Then Return
+        ' Highest first, because RemoveElement renumbers the members above the one removed.
+        For i As Integer = w.Length - 1 To 0 Step -1
+            ModelAndAnalysis.Model.RemoveElement(CLng(w(i)))
+        Next
+        LoadElementsGrid()
+        ModelRenderer.PaintToPictureBox(My.Forms.FrmMain.PictureBox1, TrussSession.CurrentInput, TrussSession.Display)
+    End Sub
+
+    Private Sub CopyDgvSelectionToClipboard()
+        Dim Content As DataObject = DataGridView1.GetClipboardContent()
+        If Content IsNot Nothing Then Clipboard.SetDataObject(Content)
     End Sub
 
 End Class

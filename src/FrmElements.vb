@@ -40,7 +40,7 @@ Partial Public Class FrmElements
     Private _addLoadButton As Button
     Private _loadsLabel As Label
     Private _validationProvider As ErrorProvider
-    Private _helpProvider As HelpProvider
+    Private _helpProviderField As HelpProvider
     Private _removeButton As Button
     Private _copyMenuItem As ToolStripMenuItem
     Private _widthLabel As Label
@@ -95,6 +95,8 @@ Partial Public Class FrmElements
     ''' handle Nothing as well as empty.
     ''' </summary>
     Private _currentElementName As String
+    ' True while the grid is written by code, so OnCellValueChanged does not take it for an edit.
+    Private _loading As Boolean
 #End Region
 
     ''' <summary>
@@ -103,6 +105,7 @@ Partial Public Class FrmElements
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        Me.CancelButton = BtnESC
     End Sub
 
 End Class

@@ -57,10 +57,10 @@ Public Class FrmImportMatSec
             Exit Sub
         End If
 
-        TrussSession.Display = TrussSession.ViewMode.None
-        TrussSession.CurrentLoad = TrussSession.ToolMode.None
+        TrussSession.Display = TrussSession.ViewMode.Model
+        TrussSession.CurrentLoad = TrussSession.ToolMode.Normal
 
-        My.Forms.FrmMain.DrawingPanel.Cursor = Cursors.Cross
+        My.Forms.FrmMain.PictureBox1.Cursor = Cursors.Cross
 
         'how many materials were in the database file ?
         Dim NumberOfMatsFromDB As Integer = CInt(MY_MODELS_DATA_FROM_DATABASE.NumMATERIALS) 'Check if the database have materials
@@ -254,7 +254,7 @@ Public Class FrmImportMatSec
                         ModelAndAnalysis.Model.Section(CInt(ModelAndAnalysis.Model.NumSECTIONS - NumberOfSectsFromDB + i - 1)).MomentOfInertia2.GivenValue = MY_MODELS_DATA_FROM_DATABASE.Section(i - 1).MomentOfInertia2.GivenValue
                     Else
                         ModelAndAnalysis.Model.Section(CInt(ModelAndAnalysis.Model.NumSECTIONS - NumberOfSectsFromDB + i - 1)).Area.GivenValue = UnitConversionTables.ConvertBetweenUnits(MY_MODELS_DATA_FROM_DATABASE.Section(i - 1).Area.GivenValue, ModelAndAnalysis.QuantityKind.AREA, MY_MODELS_DATA_FROM_DATABASE.Units, ModelAndAnalysis.Model.Units)
-                        ModelAndAnalysis.Model.Section(CInt(ModelAndAnalysis.Model.NumSECTIONS - NumberOfSectsFromDB + i - 1)).MomentOfInertia2.GivenValue = UnitConversionTables.ConvertBetweenUnits(MY_MODELS_DATA_FROM_DATABASE.Section(i - 1).MomentOfInertia2.GivenValue, ModelAndAnalysis.QuantityKind.MOMEMTOFINERTIA, MY_MODELS_DATA_FROM_DATABASE.Units, ModelAndAnalysis.Model.Units)
+                        ModelAndAnalysis.Model.Section(CInt(ModelAndAnalysis.Model.NumSECTIONS - NumberOfSectsFromDB + i - 1)).MomentOfInertia2.GivenValue = UnitConversionTables.ConvertBetweenUnits(MY_MODELS_DATA_FROM_DATABASE.Section(i - 1).MomentOfInertia2.GivenValue, ModelAndAnalysis.QuantityKind.MomentOfInertia, MY_MODELS_DATA_FROM_DATABASE.Units, ModelAndAnalysis.Model.Units)
                     End If
                 Next
 
@@ -269,7 +269,7 @@ Public Class FrmImportMatSec
                         SectMoI = MY_MODELS_DATA_FROM_DATABASE.Section(sectnb - 1).MomentOfInertia2.GivenValue
                     Else
                         SectArea = UnitConversionTables.ConvertBetweenUnits(MY_MODELS_DATA_FROM_DATABASE.Section(sectnb - 1).Area.GivenValue, ModelAndAnalysis.QuantityKind.AREA, MY_MODELS_DATA_FROM_DATABASE.Units, ModelAndAnalysis.Model.Units)
-                        SectMoI = UnitConversionTables.ConvertBetweenUnits(MY_MODELS_DATA_FROM_DATABASE.Section(sectnb - 1).MomentOfInertia2.GivenValue, ModelAndAnalysis.QuantityKind.MOMEMTOFINERTIA, MY_MODELS_DATA_FROM_DATABASE.Units, ModelAndAnalysis.Model.Units)
+                        SectMoI = UnitConversionTables.ConvertBetweenUnits(MY_MODELS_DATA_FROM_DATABASE.Section(sectnb - 1).MomentOfInertia2.GivenValue, ModelAndAnalysis.QuantityKind.MomentOfInertia, MY_MODELS_DATA_FROM_DATABASE.Units, ModelAndAnalysis.Model.Units)
                     End If
 
                     Dim IsSection As Boolean = False
@@ -329,6 +329,8 @@ Public Class FrmImportMatSec
             strMessage = strMessage & "The number of Sections in the Model: " & SectNoTotal & vbCrLf
         End If
         MsgBox(strMessage, MsgBoxStyle.Information, TrussSession.FileName)
+        ' Dispose raises no FormClosing, so the import is recorded for undo here.
+        ViewHelpers.RecordModelChange()
 
         ' The dialog is disposed only after the report, on every path except the Cancel answer
         ' above.
