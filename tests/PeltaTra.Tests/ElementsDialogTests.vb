@@ -1,7 +1,11 @@
+Imports System.Drawing
 Imports System.IO
 Imports System.Reflection
 Imports PeltaTra.ModelAndAnalysis
 
+' The dialogs work on the one global model and session, so these tests must not run beside
+' other tests that change them.
+<Collection("Session")>
 Public Class ElementsDialogTests
 
     ' Nodes 1 (0,0), 2 (4,0), 3 (4,3); member 1 = 1-2; one material, one section; the dialog
