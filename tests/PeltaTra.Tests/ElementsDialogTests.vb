@@ -11,6 +11,7 @@ Public Class ElementsDialogTests
     ' Nodes 1 (0,0), 2 (4,0), 3 (4,3); member 1 = 1-2; one material, one section; the dialog
     ' open on it with an undo history of one state.
     Private Shared Function OpenDialog() As FrmElements
+        UnitConversionTables.LoadUnitTables()
         Model = New ModelStructure
         Model.Reset()
         Model.AddMaterial("Steel", 210000, 7850, 235)
@@ -28,7 +29,8 @@ Public Class ElementsDialogTests
     End Function
 
     Private Shared Sub Run(f As Form, handler As String, Optional e As EventArgs = Nothing)
-        f.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f, If(e, EventArgs.Empty)})
+        Dim m = f.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance)
+        m.Invoke(f, If(m.GetParameters().Length = 0, Nothing, {f, If(e, EventArgs.Empty)}))
     End Sub
 
     Private Shared Sub SelectRows(f As FrmElements, ParamArray rows() As Integer)
@@ -92,9 +94,10 @@ Public Class ElementsDialogTests
     <InlineData(3, "C", False)>
     Public Sub GridRefusesNodesThatAreEqualMissingOrNotWhole(col As Integer, text As String, refused As Boolean)
         Using f = OpenDialog()
-            Dim e As New DataGridViewCellValidatingEventArgs(col, 0, text)
-            Run(f, "OnCellValidating", e)
-            Assert.Equal(refused, e.Cancel)
+            f.DataGridView1.CurrentCell = f.DataGridView1.Item(col, 0)
+            f.DataGridView1.BeginEdit(True)
+            f.DataGridView1.EditingControl.Text = text
+            Assert.Equal(refused, Not f.DataGridView1.EndEdit())
         End Using
     End Sub
 
@@ -187,7 +190,7 @@ Public Class ElementsDialogTests
         Dim units = {"Coordinates 2", "Acceleration 2", "ElasticModulus 2", "Density 2", "Stress 2", "Area 6", "MomentOfInertia 8",
             "SectionDims 4", "Stiffness 2", "Force 2", "DistributedLoad 2", "Angle 3", "Length 2", "Volume 5", "Mass 2", "Moment 2",
             "Displacement 5", "Energy 2", "Strain 5", "Utilization 3"}
-        Dim lines As New List(Of String) From {"Produced with TRUSSES 2D v4.00", "db", My.Application.Info.ProductName, "-", "ObmeVex Truss 2D v1,0", "-", "-"}
+        Dim lines As New List(Of String) From {"Produced with TRUSSES 2D v4.00", "db", "PeltaTra", "-", "ObmeVex Truss 2D v1,0", "-", "-"}
         lines.AddRange(units)
         lines.AddRange({"", "BaseAcceleration", "0", "0", "", "Materials", "2", "Steel", "Timber", "1 210000 7850 235", "2 11000 420 24",
             "", "Sections", "2", "IPE100", "RHS", "1 10.3 171", "2 7.09 24.6"})
@@ -223,6 +226,7 @@ Public Class ElementsDialogTests
 
     <Fact>
     Public Sub ImportAppendsMaterialsAndSectionsOnceAndIsRecorded()
+        UnitConversionTables.LoadUnitTables()
         Model = New ModelStructure
         Model.Reset()
         Model.AddMaterial("Steel", 210000, 7850, 235)
