@@ -887,15 +887,15 @@ Partial Module ModelAndAnalysis
         End Function
 
         ''' <summary>
-        ''' Length from coordinates converted with the global Model.Units.
+        ''' Length from coordinates converted with the model's Units.
         ''' </summary>
         Public Function ElementLength(ByVal El As Long) As Double
             Dim D1 As Long = Element(El - 1).NodeI
             Dim D2 As Long = Element(El - 1).NodeJ
-            Dim X1 As Double = Node(D1 - 1).X.ConvertTo(QuantityKind.Coordinates, Model.Units)
-            Dim Y1 As Double = Node(D1 - 1).Y.ConvertTo(QuantityKind.Coordinates, Model.Units)
-            Dim X2 As Double = Node(D2 - 1).X.ConvertTo(QuantityKind.Coordinates, Model.Units)
-            Dim Y2 As Double = Node(D2 - 1).Y.ConvertTo(QuantityKind.Coordinates, Model.Units)
+            Dim X1 As Double = Node(D1 - 1).X.ConvertTo(QuantityKind.Coordinates, Units)
+            Dim Y1 As Double = Node(D1 - 1).Y.ConvertTo(QuantityKind.Coordinates, Units)
+            Dim X2 As Double = Node(D2 - 1).X.ConvertTo(QuantityKind.Coordinates, Units)
+            Dim Y2 As Double = Node(D2 - 1).Y.ConvertTo(QuantityKind.Coordinates, Units)
             Return Math.Sqrt((X1 - X2) ^ 2 + (Y1 - Y2) ^ 2)
         End Function
 
@@ -1298,15 +1298,15 @@ Partial Module ModelAndAnalysis
         ''' <summary>
         ''' Permutes rows and columns together: entry (J, I) of the result is entry (rr(J) - 1,
         ''' rr(I) - 1) of BB, with rr holding 1-based DOF numbers. Example: with rr = 3, 4, 1, 2
-        ''' the result's (0, 0) is BB(2, 2). The loop bounds come from the global Model.NumDOFs,
-        ''' so BB and rr need at least that many rows.
+        ''' the result's (0, 0) is BB(2, 2). The loop bounds come from NumDOFs, so BB and rr
+        ''' need at least that many rows.
         ''' </summary>
         Public Function RearrangeMatrix(ByVal BB As Matrix1, ByVal rr As Matrix1) As Matrix1
             Dim I1, J1 As Integer
             Dim sizee As Long = BB.Rows ' Obtain the number of rows of the matrix
             Dim D1 As New Matrix1(CInt(sizee), -1)
-            For J1 = 0 To CInt(Model.NumDOFs - 1)
-                For I1 = 0 To CInt(Model.NumDOFs - 1)
+            For J1 = 0 To CInt(NumDOFs - 1)
+                For I1 = 0 To CInt(NumDOFs - 1)
                     D1.Item(J1, I1) = BB.Item(CInt(rr.Item(J1, 0) - 1), CInt(rr.Item(I1, 0) - 1))
                 Next I1
             Next J1
@@ -1315,12 +1315,12 @@ Partial Module ModelAndAnalysis
 
         ''' <summary>
         ''' Row J of the result is row rr(J) - 1 of vv. It uses the same 1-based convention and
-        ''' the same global loop bound as RearrangeMatrix.
+        ''' the same loop bound as RearrangeMatrix.
         ''' </summary>
         Public Function ReorderVector(ByVal vv As Matrix1, ByVal rr As Matrix1) As Matrix1
             Dim sizee As Long = vv.Rows
             Dim D1 As New Matrix1(CInt(sizee), 1)
-            For J1 As Integer = 0 To CInt(Model.NumDOFs - 1)
+            For J1 As Integer = 0 To CInt(NumDOFs - 1)
                 D1.Item(J1, 0) = vv.Item(CInt(rr.Item(J1, 0) - 1), 0)
             Next J1
             Return D1
@@ -1701,6 +1701,100 @@ Partial Module ModelAndAnalysis
                 End With
             End Function
         End Structure
+
+        ''' <summary>
+        ''' Linear analysis of the model. Assembles the global stiffness matrix (members EA/L in
+        ''' global axes, springs on the diagonal) and the equivalent nodal forces of the member
+        ''' loads (distributed loads plus density times area times the base acceleration, stored
+        ''' as the fixed-end reactions -wL/2 that SolveDisplacements subtracts), solves the free
+        ''' DOFs and fills the three RESULTS matrices in metric base units: node displacements
+        ''' (ux, uy), member forces (column 1 = axial force N, tension positive, column 0 = -N)
+        ''' and reactions acting on the structure (constraints plus springs, -k u). Analyzed is
+        ''' set only when Kff could be solved; a singular model leaves it False.
+        ''' </summary>
+        Public Sub AnalyseLinear()
+            Analyzed = False
+            NumDOFs = DOFsPerNode * NodeCount()
+            StiffnessMAT = New Matrix1(CInt(NumDOFs))
+            EquivalentForcesVEC = New Matrix1(CInt(NumDOFs), 1)
+            DOFsRearrangedOrderVEC = New Matrix1(CInt(NumDOFs), 1)
+            Dim Cs(NumELEMENTS), Sn(NumELEMENTS), EAL(NumELEMENTS) As Double
+            For El As Long = 1 To NumELEMENTS
+                Dim NI As Long = Element(El - 1).NodeI
+                Dim NJ As Long = Element(El - 1).NodeJ
+                Dim L As Double = ElementLength(El)
+                Dim E As Double = Material(Element(El - 1).Material - 1).ElasticModulus2.ConvertTo(QuantityKind.ElasticModulus, Units)
+                Dim A As Double = Section(Element(El - 1).Section - 1).Area.ConvertTo(QuantityKind.Area, Units)
+                Dim Dens As Double = Material(Element(El - 1).Material - 1).Density2.ConvertTo(QuantityKind.Density, Units)
+                Cs(El) = (Node(NJ - 1).X.ConvertTo(QuantityKind.Coordinates, Units) - Node(NI - 1).X.ConvertTo(QuantityKind.Coordinates, Units)) / L
+                Sn(El) = (Node(NJ - 1).Y.ConvertTo(QuantityKind.Coordinates, Units) - Node(NI - 1).Y.ConvertTo(QuantityKind.Coordinates, Units)) / L
+                EAL(El) = E * A / L
+                Dim Dofs() As Long = {DofIndex(NI, 1), DofIndex(NI, 2), DofIndex(NJ, 1), DofIndex(NJ, 2)}
+                Dim T() As Double = {-Cs(El), -Sn(El), Cs(El), Sn(El)}
+                For R As Integer = 0 To 3
+                    For C As Integer = 0 To 3
+                        StiffnessMAT.Item(CInt(Dofs(R) - 1), CInt(Dofs(C) - 1)) += EAL(El) * T(R) * T(C)
+                    Next C
+                Next R
+                Dim Wx As Double = ElementalLoad(El - 1).ForceX.ConvertTo(QuantityKind.DistributedLoad, Units) + Dens * A * AccelerationX.ConvertTo(QuantityKind.Acceleration, Units)
+                Dim Wy As Double = ElementalLoad(El - 1).ForceY.ConvertTo(QuantityKind.DistributedLoad, Units) + Dens * A * AccelerationY.ConvertTo(QuantityKind.Acceleration, Units)
+                Dim FixedEnd As New Matrix1(4, 1)
+                FixedEnd.Item(0, 0) = -Wx * L / 2
+                FixedEnd.Item(1, 0) = -Wy * L / 2
+                FixedEnd.Item(2, 0) = -Wx * L / 2
+                FixedEnd.Item(3, 0) = -Wy * L / 2
+                AddEquivalentForces(FixedEnd, NI, NJ)
+            Next El
+            For N As Long = 1 To NodeCount()
+                StiffnessMAT.Item(CInt(DofIndex(N, 1) - 1), CInt(DofIndex(N, 1) - 1)) += Spring(N - 1).KXStif.ConvertTo(QuantityKind.Stiffness, Units)
+                StiffnessMAT.Item(CInt(DofIndex(N, 2) - 1), CInt(DofIndex(N, 2) - 1)) += Spring(N - 1).KYStif.ConvertTo(QuantityKind.Stiffness, Units)
+            Next N
+
+            RearrangeDofs()
+            Dim Nf As Long = UnknownDisplacementsNUM
+            StiffnessMATRearranged = RearrangeMatrix(StiffnessMAT, DOFsRearrangedOrderVEC)
+            KffMAT = StiffnessMATRearranged.Submatrix(1, 1, Nf, Nf)
+            KsfMAT = StiffnessMATRearranged.Submatrix(Nf + 1, 1, NumDOFs, Nf)
+            SolveDisplacements()
+            Dim Uf As Matrix1 = MathMatrix.Solve(KffMAT, FreeDisplacements)
+            If Uf.Item Is Nothing Then Exit Sub ' singular: the model is a mechanism
+
+            ' Scatter: free DOFs get their solved displacement, constrained DOFs stay at 0, and
+            ' the constrained reactions are Ksf uf minus the net load at those DOFs.
+            Dim U(NumDOFs), Rc(NumDOFs) As Double
+            For K As Long = 1 To NumDOFs
+                Dim Dof As Long = CLng(DOFsRearrangedOrderVEC.Item(CInt(K - 1), 0))
+                If K <= Nf Then
+                    U(Dof) = Uf.Item(CInt(K - 1), 0)
+                Else
+                    Rc(Dof) = -SupportReactions.Item(CInt(K - Nf - 1), 0)
+                    For J As Long = 1 To Nf
+                        Rc(Dof) += KsfMAT.Item(CInt(K - Nf - 1), CInt(J - 1)) * Uf.Item(CInt(J - 1), 0)
+                    Next J
+                End If
+            Next K
+
+            RESULTSNodesDisplacementsMAT = New Matrix1(CInt(NodeCount()), 2)
+            RESULTSConstraintSpringReactionsMAT = New Matrix1(CInt(NodeCount()), 2)
+            For N As Long = 1 To NodeCount()
+                Dim Ux As Double = U(DofIndex(N, 1))
+                Dim Uy As Double = U(DofIndex(N, 2))
+                RESULTSNodesDisplacementsMAT.Item(CInt(N - 1), 0) = Ux
+                RESULTSNodesDisplacementsMAT.Item(CInt(N - 1), 1) = Uy
+                RESULTSConstraintSpringReactionsMAT.Item(CInt(N - 1), 0) = Rc(DofIndex(N, 1)) - Spring(N - 1).KXStif.ConvertTo(QuantityKind.Stiffness, Units) * Ux
+                RESULTSConstraintSpringReactionsMAT.Item(CInt(N - 1), 1) = Rc(DofIndex(N, 2)) - Spring(N - 1).KYStif.ConvertTo(QuantityKind.Stiffness, Units) * Uy
+            Next N
+
+            RESULTSElementLocalForcesMAT = New Matrix1(CInt(NumELEMENTS), 2)
+            For El As Long = 1 To NumELEMENTS
+                Dim NI As Long = Element(El - 1).NodeI
+                Dim NJ As Long = Element(El - 1).NodeJ
+                Dim Axial As Double = EAL(El) * ((U(DofIndex(NJ, 1)) - U(DofIndex(NI, 1))) * Cs(El) + (U(DofIndex(NJ, 2)) - U(DofIndex(NI, 2))) * Sn(El))
+                RESULTSElementLocalForcesMAT.Item(CInt(El - 1), 1) = Axial
+                RESULTSElementLocalForcesMAT.Item(CInt(El - 1), 0) = -Axial
+            Next El
+            Analyzed = True
+        End Sub
 
     End Class
 
