@@ -247,12 +247,12 @@ Partial Public Class FrmMain
                 Case Keys.Y
                     ' Undo and redo follow the menu items' enabled state, so the keys never step
                     ' beyond what the menus allow.
-                    If ToolStripMenuItemRedo.Enabled Then
+                    If CmsRedo.Enabled Then
                         AppUtilities.MoveToNextModel()
                     End If
                     b.Handled = True
                 Case Keys.Z
-                    If ToolStripMenuItemUndo.Enabled Then
+                    If CmsUndo.Enabled Then
                         AppUtilities.MoveToPreviousModel()
                     End If
                     b.Handled = True

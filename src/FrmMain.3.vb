@@ -161,9 +161,9 @@ Partial Public Class FrmMain
             ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
             ' The back button is disabled once the earliest stored view is shown.
             If TrussSession.SelectedIndex = 0 Then
-                GetStepBackButton().Enabled = False
+                tsbUndo.Enabled = False
             Else
-                GetStepBackButton().Enabled = True
+                tsbUndo.Enabled = True
             End If
         End If
     End Sub
@@ -603,9 +603,9 @@ Partial Public Class FrmMain
         End If
         'display the snap to node label
         If SettingsAccess.GetSettings().DrawGeneral_SnapToNodeOption Then
-            GetSnapToNodeLabel().ForeColor = System.Drawing.SystemColors.ControlText
+            tsbSnapToNode.ForeColor = System.Drawing.SystemColors.ControlText
         Else
-            GetSnapToNodeLabel().ForeColor = System.Drawing.SystemColors.InactiveCaption
+            tsbSnapToNode.ForeColor = System.Drawing.SystemColors.InactiveCaption
         End If
         'display the Unit
         GetUnitsLabel().Text = TextDecoder.DecodeString(-1800216609) & ModelAndAnalysis.Model.Units.DetermineUnit()
@@ -677,10 +677,10 @@ Partial Public Class FrmMain
     Private Sub ToggleSnapMenu(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If SettingsAccess.GetSettings().DrawGeneral_SnapModeOption Then
             Me.GetSnapLabel().ForeColor = System.Drawing.SystemColors.InactiveCaption
-            Me.GetThirdOptionCheckBox().Checked = False
+            Me.cb_DrawGeneral_SnapModeOption.Checked = False
         Else
             Me.GetSnapLabel().ForeColor = System.Drawing.SystemColors.ControlText
-            GetThirdOptionCheckBox().Checked = True
+            cb_DrawGeneral_SnapModeOption.Checked = True
         End If
     End Sub
 

@@ -15,10 +15,10 @@ Partial Public Class FrmMain
 
     Private Sub ToggleSnapToNode(sender As System.Object, e As System.EventArgs)
         If SettingsAccess.GetSettings().DrawGeneral_SnapToNodeOption = True Then
-            Me.lblStatus_GridText.ForeColor = SystemColors.InactiveCaption
+            Me.tsbSnapToNode.ForeColor = SystemColors.InactiveCaption
             Me.GetFourthOptionCheckBox.Checked = False
         Else
-            Me.lblStatus_GridText.ForeColor = SystemColors.ControlText
+            Me.tsbSnapToNode.ForeColor = SystemColors.ControlText
             Me.GetFourthOptionCheckBox.Checked = True
         End If
     End Sub

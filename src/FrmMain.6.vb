@@ -30,9 +30,9 @@ Partial Public Class FrmMain
         If TrussSession.CurrentLoad = TrussSession.ToolMode.Pan OrElse TrussSession.CurrentLoad = TrussSession.ToolMode.Zoom OrElse TrussSession.CurrentLoad = TrussSession.ToolMode.ZoomWindow Then
             ' Pan and zoom tools get the view menu; every other tool gets the model menu, which is
             ' filled below.
-            GetDrawingCanvas().ContextMenuStrip = GetContextMenuStrip()
+            GetDrawingCanvas().ContextMenuStrip = contextMenuStrip2
         Else
-            GetDrawingCanvas().ContextMenuStrip = GetModelContextMenuStrip()
+            GetDrawingCanvas().ContextMenuStrip = ModelContextMenuStrip
         End If
 
         'gives a node number
@@ -132,9 +132,9 @@ Partial Public Class FrmMain
 
         ' With nothing picked, the model menu is disabled rather than shown empty.
         If _isSelecting = False AndAlso _elementModeActive = False Then
-            GetModelContextMenuStrip().Enabled = False
+            ModelContextMenuStrip.Enabled = False
         Else
-            GetModelContextMenuStrip().Enabled = True
+            ModelContextMenuStrip.Enabled = True
 
         End If
 
@@ -428,11 +428,11 @@ Partial Public Class FrmMain
     ''' </summary>
     Private Sub SyncPanelToggleButton()
         If GetMainSplitContainer().Panel2Collapsed = False Then
-            GetBrowseButton().Image = GetImageList().Images(1)
-            GetCheckBox22().Checked = True
+            tsbShowOptions.Image = imageList3.Images(1)
+            checkBox22.Checked = True
         Else
-            GetBrowseButton().Image = GetImageList().Images(0)
-            GetCheckBox22().Checked = False
+            tsbShowOptions.Image = imageList3.Images(0)
+            checkBox22.Checked = False
         End If
 
     End Sub

@@ -166,129 +166,129 @@ Partial Public Class FrmMain
             GetSecondOptionCheckBox().Checked = SettingsAccess.GetSettings().DrawGeneral_ShowGrid
             ' Grid size is written to a text box's Text, so it is shown in its string form. The
             ' same applies to the snap size below and to the report picture size on tab 6.
-            GetPathTextBox().Text = SettingsAccess.GetSettings().DrawGeneral_GridSize
-            GetSnapModeCheckBox().Checked = SettingsAccess.GetSettings().DrawGeneral_SnapModeOption
-            GetLengthTextBox().Text = SettingsAccess.GetSettings().DrawGeneral_SnapSize
+            tb_DrawGeneral_GridSize.Text = SettingsAccess.GetSettings().DrawGeneral_GridSize
+            cb_DrawGeneral_SnapModeOption.Checked = SettingsAccess.GetSettings().DrawGeneral_SnapModeOption
+            tb_DrawGeneral_SnapSize.Text = SettingsAccess.GetSettings().DrawGeneral_SnapSize
             GetFourthOptionCheckBox().Checked = SettingsAccess.GetSettings().DrawGeneral_SnapToNodeOption
-            GetShowInfoPanelCheckBox().Checked = SettingsAccess.GetSettings().Program_ShowInfoPanel
-            GetPanelShowNodePropsCheckBox().Checked = SettingsAccess.GetSettings().DrawGeneral_PanelShowNodeProperties
-            GetPanelShowElemPropsCheckBox().Checked = SettingsAccess.GetSettings().DrawGeneral_PanelShowElementProperties
-            GetShowTruss2DIconCheckBox().Checked = SettingsAccess.GetSettings().DrawGeneral_ShowTruss2DIcon
-            GetAllowCheckForUpdatesCheckBox().Checked = SettingsAccess.GetSettings().Program_AllowToCheckForUpdates
+            cb_Program_ShowInfoPanel.Checked = SettingsAccess.GetSettings().Program_ShowInfoPanel
+            cb_DrawGeneral_PanelShowNodeProperties.Checked = SettingsAccess.GetSettings().DrawGeneral_PanelShowNodeProperties
+            cb_DrawGeneral_PanelShowElementProperties.Checked = SettingsAccess.GetSettings().DrawGeneral_PanelShowElementProperties
+            cb_DrawGeneral_ShowTruss2DIcon.Checked = SettingsAccess.GetSettings().DrawGeneral_ShowTruss2DIcon
+            cb_Program_AllowToCheckForUpdates.Checked = SettingsAccess.GetSettings().Program_AllowToCheckForUpdates
         End If
         If TabID = 2 Or TabID = 0 Then
-            GetCheckBox24().Checked = SettingsAccess.GetSettings().DrawModel_NodShowNodes
-            GetCheckBox23().Checked = SettingsAccess.GetSettings().DrawModel_NodShowNum
-            GetAbcNodesCheckBox().Checked = SettingsAccess.GetSettings().DrawModel_NodABCNumbering
-            GetConstraintsCheckBox().Checked = SettingsAccess.GetSettings().DrawModel_NodShowConstraints
-            GetCheckBox21().Checked = SettingsAccess.GetSettings().DrawModel_NodShowXCoord
-            GetYCoordCheckBox().Checked = SettingsAccess.GetSettings().DrawModel_NodShowYCoord
-            GetCheckBox20().Checked = SettingsAccess.GetSettings().DrawModel_NodShowSprings
-            GetSpringValuesCheckBox().Checked = SettingsAccess.GetSettings().DrawModel_NodShowSpringValues
+            cb_DrawModel_NodShowNodes.Checked = SettingsAccess.GetSettings().DrawModel_NodShowNodes
+            cb_DrawModel_NodShowNum.Checked = SettingsAccess.GetSettings().DrawModel_NodShowNum
+            cb_DrawModel_NodABCNumbering.Checked = SettingsAccess.GetSettings().DrawModel_NodABCNumbering
+            cb_DrawModel_NodShowConstraints.Checked = SettingsAccess.GetSettings().DrawModel_NodShowConstraints
+            cb_DrawModel_NodShowXCoord.Checked = SettingsAccess.GetSettings().DrawModel_NodShowXCoord
+            cb_DrawModel_NodShowYCoord.Checked = SettingsAccess.GetSettings().DrawModel_NodShowYCoord
+            cb_DrawModel_NodShowSprings.Checked = SettingsAccess.GetSettings().DrawModel_NodShowSprings
+            cb_DrawModel_NodShowSpringValues.Checked = SettingsAccess.GetSettings().DrawModel_NodShowSpringValues
 
-            GetCheckBox17().Checked = SettingsAccess.GetSettings().DrawModel_EleShowLines
-            GetCheckBox16().Checked = SettingsAccess.GetSettings().DrawModel_EleShowNum
-            GetAbcElementsCheckBox().Checked = SettingsAccess.GetSettings().DrawModel_EleABCNumbering
-            GetCheckBox14().Checked = SettingsAccess.GetSettings().DrawModel_EleShowOrientation
-            GetShowMaterialsCheckBox().Checked = SettingsAccess.GetSettings().DrawModel_EleShowMaterials
-            GetShowSectionsCheckBox().Checked = SettingsAccess.GetSettings().DrawModel_EleShowSections
-            GetCheckBox11().Checked = SettingsAccess.GetSettings().DrawModel_EleShowLengths
-            GetCheckBox15().Checked = SettingsAccess.GetSettings().DrawModel_EleShowAngles
-            GetElementWidthSpinner().Value = SettingsAccess.GetSettings().DrawModel_EleWidth
+            cb_DrawModel_EleShowLines.Checked = SettingsAccess.GetSettings().DrawModel_EleShowLines
+            cb_DrawModel_EleShowNum.Checked = SettingsAccess.GetSettings().DrawModel_EleShowNum
+            cb_DrawModel_EleABCNumbering.Checked = SettingsAccess.GetSettings().DrawModel_EleABCNumbering
+            cb_DrawModel_EleShowOrientation.Checked = SettingsAccess.GetSettings().DrawModel_EleShowOrientation
+            cb_DrawModel_EleShowMaterials.Checked = SettingsAccess.GetSettings().DrawModel_EleShowMaterials
+            cb_DrawModel_EleShowSections.Checked = SettingsAccess.GetSettings().DrawModel_EleShowSections
+            cb_DrawModel_EleShowLengths.Checked = SettingsAccess.GetSettings().DrawModel_EleShowLengths
+            cb_DrawModel_EleShowAngles.Checked = SettingsAccess.GetSettings().DrawModel_EleShowAngles
+            nud_DrawModel_EleWidth.Value = SettingsAccess.GetSettings().DrawModel_EleWidth
 
-            GetCheckBox09().Checked = SettingsAccess.GetSettings().DrawModel_LoadsShowNodal
-            GetNodalLoadValuesCheckBox().Checked = SettingsAccess.GetSettings().DrawModel_LoadsShowNodalValues
+            cb_DrawModel_LoadsShowNodal.Checked = SettingsAccess.GetSettings().DrawModel_LoadsShowNodal
+            cb_DrawModel_LoadsShowNodalValues.Checked = SettingsAccess.GetSettings().DrawModel_LoadsShowNodalValues
 
             ' The two buttons always get opposite values, so exactly one is checked after this
             ' pair. The result does not depend on which assignment runs first.
-            GetNodalResultantModeButton().Checked = SettingsAccess.GetSettings().DrawModel_LoadsResultantForcesOption
-            GetSecondRadioButton().Checked = Not SettingsAccess.GetSettings().DrawModel_LoadsResultantForcesOption
+            cb_DrawModel_LoadsResultantForces.Checked = SettingsAccess.GetSettings().DrawModel_LoadsResultantForcesOption
+            rb_DrawModel_LoadsComponents.Checked = Not SettingsAccess.GetSettings().DrawModel_LoadsResultantForcesOption
 
-            GetCheckBox08().Checked = SettingsAccess.GetSettings().DrawModel_LoadsShowElemental
-            GetCheckBox06().Checked = SettingsAccess.GetSettings().DrawModel_LoadsShowElementalValues
+            cb_DrawModel_LoadsShowElemental.Checked = SettingsAccess.GetSettings().DrawModel_LoadsShowElemental
+            cb_DrawModel_LoadsShowElementalValues.Checked = SettingsAccess.GetSettings().DrawModel_LoadsShowElementalValues
 
             ' Acceleration vectors and values are written in the opposite order to their reset.
             ' Order within a block has no effect, because each control reads a different setting.
-            GetCheckBox04().Checked = SettingsAccess.GetSettings().DrawModel_AccelShowVectors
-            GetAccelValuesCheckBox().Checked = SettingsAccess.GetSettings().DrawModel_AccelShowValues
-            GetShowUnitsCheckBox().Checked = SettingsAccess.GetSettings().DrawModel_ShowUnitsOnDrawing
+            cb_DrawModel_AccelShowVectors.Checked = SettingsAccess.GetSettings().DrawModel_AccelShowVectors
+            cb_DrawModel_AccelShowValues.Checked = SettingsAccess.GetSettings().DrawModel_AccelShowValues
+            cb_DrawModel_ShowUnitsOnDrawing.Checked = SettingsAccess.GetSettings().DrawModel_ShowUnitsOnDrawing
         End If
         If TabID = 3 Or TabID = 0 Then
-            GetCheckBox36().Checked = SettingsAccess.GetSettings().DrawDiagrams_ShowNodalValues
-            GetCheckBox35().Checked = SettingsAccess.GetSettings().DrawDiagrams_ShowIntermediateValues
-            GetCheckBox34().Checked = SettingsAccess.GetSettings().DrawDiagrams_ShowIntermediateLines
-            GetCheckBox33().Checked = SettingsAccess.GetSettings().DrawDiagrams_ShowFill
+            cb_DrawDiagrams_ShowNodalValues.Checked = SettingsAccess.GetSettings().DrawDiagrams_ShowNodalValues
+            cb_DrawDiagrams_ShowIntermediateValues.Checked = SettingsAccess.GetSettings().DrawDiagrams_ShowIntermediateValues
+            cb_DrawDiagrams_ShowIntermediateLines.Checked = SettingsAccess.GetSettings().DrawDiagrams_ShowIntermediateLines
+            cb_DrawDiagrams_ShowFill.Checked = SettingsAccess.GetSettings().DrawDiagrams_ShowFill
             ' Same complementary pair for the positive-direction choice. RadioButton31 shows the
             ' setting as stored and RadioButton30 shows its negation.
-            GetRadioButton31().Checked = SettingsAccess.GetSettings().DrawDiagrams_ALLPositiveDirectionBottomFiber
-            GetRadioButton30().Checked = Not SettingsAccess.GetSettings().DrawDiagrams_ALLPositiveDirectionBottomFiber
+            rb_DrawDiagrams_Shear_Bending_Axial.Checked = SettingsAccess.GetSettings().DrawDiagrams_ALLPositiveDirectionBottomFiber
+            rb_DrawDiagrams_Shear_Bending_Combined.Checked = Not SettingsAccess.GetSettings().DrawDiagrams_ALLPositiveDirectionBottomFiber
 
-            GetPlotOnDeformedCheckBox().Checked = SettingsAccess.GetSettings().ColorPlots_PlotOnDeformed
-            GetPlotValuesCheckBox().Checked = SettingsAccess.GetSettings().ColorPlots_PlotDrawValues
-            GetPlotLineWidthSpinner().Value = SettingsAccess.GetSettings().ColorPlots_LineWidth
+            cb_ColorPlots_PlotOnDeformed.Checked = SettingsAccess.GetSettings().ColorPlots_PlotOnDeformed
+            cb_ColorPlots_PlotDrawValues.Checked = SettingsAccess.GetSettings().ColorPlots_PlotDrawValues
+            nud_ColorPlots_LineWidth.Value = SettingsAccess.GetSettings().ColorPlots_LineWidth
         End If
         If TabID = 4 Or TabID = 0 Then
-            GetPicture09().BackColor = SettingsAccess.GetSettings().ColorsGeneral_Axes
-            GetPicture10().BackColor = SettingsAccess.GetSettings().ColorsGeneral_Grid
-            GetPicture08().BackColor = SettingsAccess.GetSettings().ColorsGeneral_Background
-            GetPicture03().BackColor = SettingsAccess.GetSettings().ColorsModel_Acceleration
-            GetPicture07().BackColor = SettingsAccess.GetSettings().ColorsModel_ElementalLoads
-            GetPicture05().BackColor = SettingsAccess.GetSettings().ColorsModel_Elements
-            GetPicture06().BackColor = SettingsAccess.GetSettings().ColorsModel_NodalLoads
-            GetNodesColorPicture().BackColor = SettingsAccess.GetSettings().ColorsModel_Nodes
+            pictureBoxColorsGeneralAxes.BackColor = SettingsAccess.GetSettings().ColorsGeneral_Axes
+            pictureBoxColorsGeneralGrid.BackColor = SettingsAccess.GetSettings().ColorsGeneral_Grid
+            pictureBoxColorsGeneralBackground.BackColor = SettingsAccess.GetSettings().ColorsGeneral_Background
+            pictureBoxColorsModelAcceleration.BackColor = SettingsAccess.GetSettings().ColorsModel_Acceleration
+            pictureBoxColorsModelElementalLoads.BackColor = SettingsAccess.GetSettings().ColorsModel_ElementalLoads
+            pictureBoxColorsModelLines.BackColor = SettingsAccess.GetSettings().ColorsModel_Elements
+            pictureBoxColorsModelNodalLoads.BackColor = SettingsAccess.GetSettings().ColorsModel_NodalLoads
+            pictureBoxColorsModelNodes.BackColor = SettingsAccess.GetSettings().ColorsModel_Nodes
 
-            GetPictureBox03().BackColor = SettingsAccess.GetSettings().ColorsGUI_ActiveElement
-            GetPictureBox04().BackColor = SettingsAccess.GetSettings().ColorsGUI_ActiveNode
-            GetPictureBox07().BackColor = SettingsAccess.GetSettings().ColorsGUI_CursorValues
-            GetPictureBox02().BackColor = SettingsAccess.GetSettings().ColorsGUI_SnapRectangle
-            GetPictureBox08().BackColor = SettingsAccess.GetSettings().ColorsGUI_ZoomWindow
+            pictureBoxColorsGUIActiveElement.BackColor = SettingsAccess.GetSettings().ColorsGUI_ActiveElement
+            pictureBoxColorsGUIActiveNode.BackColor = SettingsAccess.GetSettings().ColorsGUI_ActiveNode
+            pictureBoxColorsGUICursorValues.BackColor = SettingsAccess.GetSettings().ColorsGUI_CursorValues
+            pictureBoxColorsGUISelectRectangle.BackColor = SettingsAccess.GetSettings().ColorsGUI_SnapRectangle
+            pictureBoxColorsGUIZoomWindow.BackColor = SettingsAccess.GetSettings().ColorsGUI_ZoomWindow
 
-            GetPictureBox41().BackColor = SettingsAccess.GetSettings().Colors_Tension
-            GetPicture02().BackColor = SettingsAccess.GetSettings().Colors_ZeroTension
-            GetPicture01().BackColor = SettingsAccess.GetSettings().Colors_Compression
-            GetNumericUpDown40().Value = SettingsAccess.GetSettings().ColorsDiagrams_FillTransparency
-            GetPictureBox01().BackColor = SettingsAccess.GetSettings().ColorsD_DeformedModel
-            GetPictureBox06().BackColor = SettingsAccess.GetSettings().ColorsF_SupportReactions
-            GetPictureBox05().BackColor = SettingsAccess.GetSettings().ColorsF_EquilibriumCalculations
+            pictureBoxColorsDiagramsTension.BackColor = SettingsAccess.GetSettings().Colors_Tension
+            pictureBoxColorsDiagramsZeroTension.BackColor = SettingsAccess.GetSettings().Colors_ZeroTension
+            pictureBoxColorsDiagramsCompression.BackColor = SettingsAccess.GetSettings().Colors_Compression
+            numericUpDownFillTransparency.Value = SettingsAccess.GetSettings().ColorsDiagrams_FillTransparency
+            pictureBoxColorsDeformedModel.BackColor = SettingsAccess.GetSettings().ColorsD_DeformedModel
+            pictureBoxColorsFSupportReactions.BackColor = SettingsAccess.GetSettings().ColorsF_SupportReactions
+            pictureBoxColorsFEquilibriumCalculations.BackColor = SettingsAccess.GetSettings().ColorsF_EquilibriumCalculations
         End If
         If TabID = 5 Or TabID = 0 Then
-            GetSpinner02().Value = SettingsAccess.GetSettings().FontSize_PictureTitle
-            GetSpinner01().Value = SettingsAccess.GetSettings().FontSize_Axes
-            GetSpinner04().Value = SettingsAccess.GetSettings().FontSize_Nodes
-            GetElementsFontSpinner().Value = SettingsAccess.GetSettings().FontSize_Elements
-            GetNodalLoadsFontSpinner().Value = SettingsAccess.GetSettings().FontSize_NodalLoads
-            GetElementalLoadsFontSpinner().Value = SettingsAccess.GetSettings().FontSize_ElementalLoads
-            GetSpinner06().Value = SettingsAccess.GetSettings().FontSize_Acceleration
-            GetSpinner03().Value = SettingsAccess.GetSettings().FontSize_DiagramsNodalValues
-            GetNumericUpDown04().Value = SettingsAccess.GetSettings().FontSize_DiagramsIntermediateValues
-            GetNumericUpDown06().Value = SettingsAccess.GetSettings().FontSize_CursorPositions
-            GetCursorValuesFontSpinner().Value = SettingsAccess.GetSettings().FontSize_CursorValues
+            numericUpDownPictureTitle.Value = SettingsAccess.GetSettings().FontSize_PictureTitle
+            numericUpDownAxes.Value = SettingsAccess.GetSettings().FontSize_Axes
+            numericUpDownNodes.Value = SettingsAccess.GetSettings().FontSize_Nodes
+            numericUpDownElements.Value = SettingsAccess.GetSettings().FontSize_Elements
+            numericUpDownNodalLoads.Value = SettingsAccess.GetSettings().FontSize_NodalLoads
+            numericUpDownElementalLoads.Value = SettingsAccess.GetSettings().FontSize_ElementalLoads
+            numericUpDownAcceleration.Value = SettingsAccess.GetSettings().FontSize_Acceleration
+            numericUpDownDiagramsNodalValues.Value = SettingsAccess.GetSettings().FontSize_DiagramsNodalValues
+            numericUpDownDiagramsIntermediateValues.Value = SettingsAccess.GetSettings().FontSize_DiagramsIntermediateValues
+            numericUpDownCursorPositions.Value = SettingsAccess.GetSettings().FontSize_CursorPositions
+            numericUpDownCursorValues.Value = SettingsAccess.GetSettings().FontSize_CursorValues
 
-            GetSupportReactionsFontSpinner().Value = SettingsAccess.GetSettings().FontSize_FSupportReactions
-            GetNumericUpDown07().Value = SettingsAccess.GetSettings().FontSize_FElementEndForces
-            GetNumericUpDown05().Value = SettingsAccess.GetSettings().FontSize_FEquilibriumCalculations
-            GetElemValuesFontSpinner().Value = SettingsAccess.GetSettings().FontSize_ColorPlotsElemValues
-            GetMinMaxValuesFontSpinner().Value = SettingsAccess.GetSettings().FontSize_ColorPlotsMinMaxValues
+            numericUpDownFSupportReactions.Value = SettingsAccess.GetSettings().FontSize_FSupportReactions
+            numericUpDownElementEndForces.Value = SettingsAccess.GetSettings().FontSize_FElementEndForces
+            numericUpDownFEquilibriumCalculations.Value = SettingsAccess.GetSettings().FontSize_FEquilibriumCalculations
+            numericUpDownColorPlotsElemValues.Value = SettingsAccess.GetSettings().FontSize_ColorPlotsElemValues
+            numericUpDownColorPlotsMinMaxValues.Value = SettingsAccess.GetSettings().FontSize_ColorPlotsMinMaxValues
         End If
         If TabID = 6 Or TabID = 0 Then
-            GetReportDisplacementsCheckBox().Checked = SettingsAccess.GetSettings().Results_Displacements_Checked
-            GetReportReactionsCheckBox().Checked = SettingsAccess.GetSettings().Results_ConstrReactions_Checked
-            GetReportElemResultsCheckBox().Checked = SettingsAccess.GetSettings().Results_ElemResults_Checked
-            GetReportElemChecksCheckBox().Checked = SettingsAccess.GetSettings().Results_ElemChecks_Checked
-            GetReportModelCheckBox().Checked = SettingsAccess.GetSettings().Results_Model_Checked
-            GetReportDeformedCheckBox().Checked = SettingsAccess.GetSettings().Results_D_Checked
-            GetReportFreeBodyCheckBox().Checked = SettingsAccess.GetSettings().Results_FBD_Checked
-            GetReportForceDiagramCheckBox().Checked = SettingsAccess.GetSettings().Results_ForceDiagram_Checked
-            GetReportStressDiagramCheckBox().Checked = SettingsAccess.GetSettings().Results_StressDiagram_Checked
-            GetReportStrainDiagramCheckBox().Checked = SettingsAccess.GetSettings().Results_StrainDiagram_Checked
-            GetReportForceColorPlotCheckBox().Checked = SettingsAccess.GetSettings().Results_ForceColorPlot_Checked
-            GetReportStressColorPlotCheckBox().Checked = SettingsAccess.GetSettings().Results_StressColorPlot_Checked
-            GetReportStrainColorPlotCheckBox().Checked = SettingsAccess.GetSettings().Results_StrainColorPlot_Checked
+            checkBoxResults_Screen_Displacements.Checked = SettingsAccess.GetSettings().Results_Displacements_Checked
+            checkBoxResults_Screen_ConstrReactions.Checked = SettingsAccess.GetSettings().Results_ConstrReactions_Checked
+            checkBoxResults_Screen_ElemResults.Checked = SettingsAccess.GetSettings().Results_ElemResults_Checked
+            checkBoxResults_Screen_ElemChecks.Checked = SettingsAccess.GetSettings().Results_ElemChecks_Checked
+            checkBoxResults_Screen_Model.Checked = SettingsAccess.GetSettings().Results_Model_Checked
+            checkBoxResults_Report_D.Checked = SettingsAccess.GetSettings().Results_D_Checked
+            checkBoxResults_Report_FBD.Checked = SettingsAccess.GetSettings().Results_FBD_Checked
+            checkBoxResults_Screen_ForceDiagram.Checked = SettingsAccess.GetSettings().Results_ForceDiagram_Checked
+            checkBoxResults_Screen_StressDiagram.Checked = SettingsAccess.GetSettings().Results_StressDiagram_Checked
+            checkBoxResults_Screen_StrainDiagram.Checked = SettingsAccess.GetSettings().Results_StrainDiagram_Checked
+            checkBoxResults_Screen_FcolorPlot.Checked = SettingsAccess.GetSettings().Results_ForceColorPlot_Checked
+            checkBoxResults_Screen_SigmaColorPlot.Checked = SettingsAccess.GetSettings().Results_StressColorPlot_Checked
+            checkBoxResults_Screen_StrainColorPlot.Checked = SettingsAccess.GetSettings().Results_StrainColorPlot_Checked
             ' The use-colours and no-colours buttons get opposite values, so the report colour
             ' choice always shows exactly one selection.
-            GetReportUseColorsButton().Checked = SettingsAccess.GetSettings().Results_AnalysisReportUseColors
-            GetReportNoColorsButton().Checked = Not SettingsAccess.GetSettings().Results_AnalysisReportUseColors
-            GetReportPictureSizeTextBox().Text = SettingsAccess.GetSettings().Results_PictSize
+            rb_Results_UseColors.Checked = SettingsAccess.GetSettings().Results_AnalysisReportUseColors
+            rb_Results_NoColors.Checked = Not SettingsAccess.GetSettings().Results_AnalysisReportUseColors
+            nud_Results_PictSize.Text = SettingsAccess.GetSettings().Results_PictSize
         End If
         ' Lowered only after every selected tab has been written. From here on, control changes
         ' are no longer marked as coming from this method.
@@ -304,7 +304,7 @@ Partial Public Class FrmMain
         UpdateInfoPanelVisibility()
         ' Repaints the main picture box from the current session input and display after the
         ' reset. Anything it draws from the general settings then reads the restored values.
-        ModelRenderer.PaintToPictureBox(GetMainPictureBox(), TrussSession.CurrentInput, TrussSession.Display)
+        ModelRenderer.PaintToPictureBox(PictureBox1, TrussSession.CurrentInput, TrussSession.Display)
         SetStatusBarItems()
     End Sub
 End Class

@@ -171,11 +171,11 @@ Partial Public Class FrmMain
         Select Case _textBox.Name
             Case FrmSettingsDefaults.tb_DrawGeneral_GridSize_Name
                 ' The stored value comes from a round trip through Val, not the text as typed.
-                SettingsAccess.GetSettings().DrawGeneral_GridSize = CStr(Val(GetPathTextBox().Text))
+                SettingsAccess.GetSettings().DrawGeneral_GridSize = CStr(Val(tb_DrawGeneral_GridSize.Text))
                 ViewHelpers.ShowStatusMessage(GetStatusLabel(), TextDecoder.DecodeString(-1800209571) & SettingsAccess.GetSettings().DrawGeneral_GridSize, _
                                               ViewHelpers.HighlightLevel.Info, 4.0F)
             Case FrmSettingsDefaults.tb_DrawGeneral_SnapSize_Name
-                SettingsAccess.GetSettings().DrawGeneral_SnapSize = CStr(Val(GetLengthTextBox().Text))
+                SettingsAccess.GetSettings().DrawGeneral_SnapSize = CStr(Val(tb_DrawGeneral_SnapSize.Text))
                 ViewHelpers.ShowStatusMessage(GetStatusLabel(), TextDecoder.DecodeString(-1800209563) & SettingsAccess.GetSettings().DrawGeneral_SnapSize, _
                                               ViewHelpers.HighlightLevel.Info, 4.0F)
             Case FrmSettingsDefaults.tb_Results_PictSize_Name
@@ -215,43 +215,43 @@ Partial Public Class FrmMain
 
                 'model
                 Case FrmSettingsDefaults.cb_DrawModel_NodShowNodes_Name
-                    SettingsAccess.GetSettings().DrawModel_NodShowNodes = GetCheckBox24().Checked
+                    SettingsAccess.GetSettings().DrawModel_NodShowNodes = cb_DrawModel_NodShowNodes.Checked
                 Case FrmSettingsDefaults.cb_DrawModel_NodShowNum_Name
-                    SettingsAccess.GetSettings().DrawModel_NodShowNum = GetCheckBox23().Checked
+                    SettingsAccess.GetSettings().DrawModel_NodShowNum = cb_DrawModel_NodShowNum.Checked
                 Case FrmSettingsDefaults.cb_DrawModel_NodShowConstraints_Name
                     SettingsAccess.GetSettings().DrawModel_NodShowConstraints = cb_DrawModel_NodShowConstraints.Checked
                 Case FrmSettingsDefaults.cb_DrawModel_NodShowXCoord_Name
-                    SettingsAccess.GetSettings().DrawModel_NodShowXCoord = GetCheckBox21().Checked
+                    SettingsAccess.GetSettings().DrawModel_NodShowXCoord = cb_DrawModel_NodShowXCoord.Checked
                 Case FrmSettingsDefaults.cb_DrawModel_NodShowYCoord_Name
                     SettingsAccess.GetSettings().DrawModel_NodShowYCoord = cb_DrawModel_NodShowYCoord.Checked
                 Case FrmSettingsDefaults.cb_DrawModel_NodShowSprings_Name
-                    SettingsAccess.GetSettings().DrawModel_NodShowSprings = GetCheckBox20().Checked
+                    SettingsAccess.GetSettings().DrawModel_NodShowSprings = cb_DrawModel_NodShowSprings.Checked
                 Case FrmSettingsDefaults.cb_DrawModel_NodShowSpringValues_Name
                     SettingsAccess.GetSettings().DrawModel_NodShowSpringValues = cb_DrawModel_NodShowSpringValues.Checked
                 Case FrmSettingsDefaults.cb_DrawModel_EleShowLines_Name
-                    SettingsAccess.GetSettings().DrawModel_EleShowLines = GetCheckBox17().Checked
+                    SettingsAccess.GetSettings().DrawModel_EleShowLines = cb_DrawModel_EleShowLines.Checked
                 Case FrmSettingsDefaults.cb_DrawModel_EleShowNum_Name
-                    SettingsAccess.GetSettings().DrawModel_EleShowNum = GetCheckBox16().Checked
+                    SettingsAccess.GetSettings().DrawModel_EleShowNum = cb_DrawModel_EleShowNum.Checked
                 Case FrmSettingsDefaults.cb_DrawModel_EleShowAngles_Name
-                    SettingsAccess.GetSettings().DrawModel_EleShowAngles = GetCheckBox15().Checked
+                    SettingsAccess.GetSettings().DrawModel_EleShowAngles = cb_DrawModel_EleShowAngles.Checked
                 Case FrmSettingsDefaults.cb_DrawModel_EleShowOrientation_Name
-                    SettingsAccess.GetSettings().DrawModel_EleShowOrientation = GetCheckBox14().Checked
+                    SettingsAccess.GetSettings().DrawModel_EleShowOrientation = cb_DrawModel_EleShowOrientation.Checked
                 Case FrmSettingsDefaults.cb_DrawModel_EleShowMaterials_Name
                     SettingsAccess.GetSettings().DrawModel_EleShowMaterials = cb_DrawModel_EleShowMaterials.Checked
                 Case FrmSettingsDefaults.cb_DrawModel_EleShowSections_Name
                     SettingsAccess.GetSettings().DrawModel_EleShowSections = cb_DrawModel_EleShowSections.Checked
                 Case FrmSettingsDefaults.cb_DrawModel_EleShowLengths_Name
-                    SettingsAccess.GetSettings().DrawModel_EleShowLengths = GetCheckBox11().Checked
+                    SettingsAccess.GetSettings().DrawModel_EleShowLengths = cb_DrawModel_EleShowLengths.Checked
                 Case FrmSettingsDefaults.cb_DrawModel_LoadsShowNodal_Name
-                    SettingsAccess.GetSettings().DrawModel_LoadsShowNodal = GetCheckBox09().Checked
+                    SettingsAccess.GetSettings().DrawModel_LoadsShowNodal = cb_DrawModel_LoadsShowNodal.Checked
                 Case FrmSettingsDefaults.cb_DrawModel_LoadsShowNodalValues_Name
                     SettingsAccess.GetSettings().DrawModel_LoadsShowNodalValues = cb_DrawModel_LoadsShowNodalValues.Checked
                 Case FrmSettingsDefaults.cb_DrawModel_LoadsShowElemental_Name
-                    SettingsAccess.GetSettings().DrawModel_LoadsShowElemental = GetCheckBox08().Checked
+                    SettingsAccess.GetSettings().DrawModel_LoadsShowElemental = cb_DrawModel_LoadsShowElemental.Checked
                 Case FrmSettingsDefaults.cb_DrawModel_LoadsShowElementalValues_Name
-                    SettingsAccess.GetSettings().DrawModel_LoadsShowElementalValues = GetCheckBox06().Checked
+                    SettingsAccess.GetSettings().DrawModel_LoadsShowElementalValues = cb_DrawModel_LoadsShowElementalValues.Checked
                 Case FrmSettingsDefaults.cb_DrawModel_AccelShowVectors_Name
-                    SettingsAccess.GetSettings().DrawModel_AccelShowVectors = GetCheckBox04().Checked
+                    SettingsAccess.GetSettings().DrawModel_AccelShowVectors = cb_DrawModel_AccelShowVectors.Checked
                 Case FrmSettingsDefaults.cb_DrawModel_AccelShowValues_Name
                     SettingsAccess.GetSettings().DrawModel_AccelShowValues = cb_DrawModel_AccelShowValues.Checked
                 Case FrmSettingsDefaults.cb_DrawModel_NodABCNumbering_Name
@@ -330,13 +330,13 @@ Partial Public Class FrmMain
             ' The checkbox name selects the diagram or colour plot setting to update.
             Select Case DirectCast(sender, CheckBox).Name
                 Case FrmSettingsDefaults.cb_DrawDiagrams_ShowNodalValues_Name
-                    SettingsAccess.GetSettings().DrawDiagrams_ShowNodalValues = GetCheckBox36().Checked
+                    SettingsAccess.GetSettings().DrawDiagrams_ShowNodalValues = cb_DrawDiagrams_ShowNodalValues.Checked
                 Case FrmSettingsDefaults.cb_DrawDiagrams_ShowIntermediateValues_Name
-                    SettingsAccess.GetSettings().DrawDiagrams_ShowIntermediateValues = GetCheckBox35().Checked
+                    SettingsAccess.GetSettings().DrawDiagrams_ShowIntermediateValues = cb_DrawDiagrams_ShowIntermediateValues.Checked
                 Case FrmSettingsDefaults.cb_DrawDiagrams_ShowIntermediateLines_Name
-                    SettingsAccess.GetSettings().DrawDiagrams_ShowIntermediateLines = GetCheckBox34().Checked
+                    SettingsAccess.GetSettings().DrawDiagrams_ShowIntermediateLines = cb_DrawDiagrams_ShowIntermediateLines.Checked
                 Case FrmSettingsDefaults.cb_DrawDiagrams_ShowFill_Name
-                    SettingsAccess.GetSettings().DrawDiagrams_ShowFill = GetCheckBox33().Checked
+                    SettingsAccess.GetSettings().DrawDiagrams_ShowFill = cb_DrawDiagrams_ShowFill.Checked
                 Case FrmSettingsDefaults.cb_ColorPlots_PlotOnDeformed_Name
                     SettingsAccess.GetSettings().ColorPlots_PlotOnDeformed = cb_ColorPlots_PlotOnDeformed.Checked
                 Case FrmSettingsDefaults.cb_ColorPlots_PlotDrawValues_Name
@@ -363,24 +363,24 @@ Partial Public Class FrmMain
             Case pc_FrmMain_ToolStripView.rb_DrawDiagrams_Shear_Bending_Axial_Name, _
             pc_FrmMain_ToolStripView.rb_DrawDiagrams_Shear_Bending_Combined_Name
 
-                If GetRadioButton31().Checked Then
+                If rb_DrawDiagrams_Shear_Bending_Axial.Checked Then
                     _pictureIndex = 1
                 Else
                     _pictureIndex = 2
                 End If
                 ' _pictureIndex is 1 or 2, so the image list is read at index 0 or 1.
-                GetPictureBox29().Image = GetImageList01().Images(_pictureIndex - 1)
+                pictureBoxDiagramSign.Image = imageList2.Images(_pictureIndex - 1)
 
         End Select
 
         ' Switching between the two radio buttons raises CheckedChanged on both. Each call writes
-        ' the same value, taken from GetRadioButton31.
+        ' the same value, taken from rb_DrawDiagrams_Shear_Bending_Axial.
         If Not Me.DoNotUpdateSettingsFromControls Then
             Select Case _rb.Name
                 Case pc_FrmMain_ToolStripView.rb_DrawDiagrams_Shear_Bending_Axial_Name, _
                       pc_FrmMain_ToolStripView.rb_DrawDiagrams_Shear_Bending_Combined_Name
                     SettingsAccess.GetSettings().DrawDiagrams_ALLPositiveDirectionBottomFiber = _
-                        GetRadioButton31().Checked
+                        rb_DrawDiagrams_Shear_Bending_Axial.Checked
             End Select
             Call ModelRenderer.PaintToPictureBox(GetDrawingPictureBox(), TrussSession.CurrentInput, TrussSession.Display)
         End If

@@ -149,22 +149,22 @@ Partial Public Class FrmMain
 
         ' DownButton lowers each control by its Increment and stops at Minimum. Controls already
         ' at Minimum keep their value and raise no change event.
-        GetSpinner02().DownButton()
-        GetSpinner01().DownButton()
-        GetSpinner04().DownButton()
-        GetSpinner05().DownButton()
-        GetSpinner07().DownButton()
-        GetSpinner08().DownButton()
-        GetSpinner06().DownButton()
-        GetSpinner03().DownButton()
-        GetNumericUpDown04().DownButton()
-        GetNumericUpDown06().DownButton()
-        GetNumericUpDown01().DownButton()
-        GetNumericUpDown02().DownButton()
-        GetNumericUpDown07().DownButton()
-        GetNumericUpDown05().DownButton()
-        GetNumericUpDown03().DownButton()
-        GetNumericUpDown08().DownButton()
+        numericUpDownPictureTitle.DownButton()
+        numericUpDownAxes.DownButton()
+        numericUpDownNodes.DownButton()
+        numericUpDownElements.DownButton()
+        numericUpDownNodalLoads.DownButton()
+        numericUpDownElementalLoads.DownButton()
+        numericUpDownAcceleration.DownButton()
+        numericUpDownDiagramsNodalValues.DownButton()
+        numericUpDownDiagramsIntermediateValues.DownButton()
+        numericUpDownCursorPositions.DownButton()
+        numericUpDownCursorValues.DownButton()
+        numericUpDownFSupportReactions.DownButton()
+        numericUpDownElementEndForces.DownButton()
+        numericUpDownFEquilibriumCalculations.DownButton()
+        numericUpDownColorPlotsElemValues.DownButton()
+        numericUpDownColorPlotsMinMaxValues.DownButton()
 
         ' The flag must be cleared before the single repaint below, or later edits made one at a
         ' time would never repaint.
@@ -178,22 +178,22 @@ Partial Public Class FrmMain
         _isDrawing = True
 
         ' UpButton raises each control by its Increment and stops at Maximum.
-        GetSpinner02().UpButton()
-        GetSpinner01().UpButton()
-        GetSpinner04().UpButton()
-        GetSpinner05().UpButton()
-        GetSpinner07().UpButton()
-        GetSpinner08().UpButton()
-        GetSpinner06().UpButton()
-        GetSpinner03().UpButton()
-        GetNumericUpDown04().UpButton()
-        GetNumericUpDown06().UpButton()
-        GetNumericUpDown01().UpButton()
-        GetNumericUpDown02().UpButton()
-        GetNumericUpDown07().UpButton()
-        GetNumericUpDown05().UpButton()
-        GetNumericUpDown03().UpButton()
-        GetNumericUpDown08().UpButton()
+        numericUpDownPictureTitle.UpButton()
+        numericUpDownAxes.UpButton()
+        numericUpDownNodes.UpButton()
+        numericUpDownElements.UpButton()
+        numericUpDownNodalLoads.UpButton()
+        numericUpDownElementalLoads.UpButton()
+        numericUpDownAcceleration.UpButton()
+        numericUpDownDiagramsNodalValues.UpButton()
+        numericUpDownDiagramsIntermediateValues.UpButton()
+        numericUpDownCursorPositions.UpButton()
+        numericUpDownCursorValues.UpButton()
+        numericUpDownFSupportReactions.UpButton()
+        numericUpDownElementEndForces.UpButton()
+        numericUpDownFEquilibriumCalculations.UpButton()
+        numericUpDownColorPlotsElemValues.UpButton()
+        numericUpDownColorPlotsMinMaxValues.UpButton()
 
         _isDrawing = False
         ModelRenderer.PaintToPictureBox(GetModelPictureBox(), TrussSession.CurrentInput, TrussSession.Display)
@@ -271,7 +271,7 @@ Partial Public Class FrmMain
 
         ' The checkbox is read through its getter rather than through sender, so this handler only
         ' works for that one control.
-        SettingsAccess.GetSettings().Results_AnalysisReportUseColors = GetReportUseColorsCheckBox().Checked
+        SettingsAccess.GetSettings().Results_AnalysisReportUseColors = rb_Results_UseColors.Checked
 
         ModelRenderer.PaintToPictureBox(GetModelPictureBox(), TrussSession.CurrentInput, TrussSession.Display)
     End Sub
@@ -285,19 +285,19 @@ Partial Public Class FrmMain
         ' the getter must refer to the same checkbox. The canvas repaints even for the report-only
         ' boxes.
         Select Case control.Name
-            Case "checkBoxResults_Screen_Displacements" : SettingsAccess.GetSettings().Results_Displacements_Checked = GetDisplacementsCheckBox().Checked
-            Case "checkBoxResults_Screen_ConstrReactions" : SettingsAccess.GetSettings().Results_ConstrReactions_Checked = GetConstrReactionsCheckBox().Checked
-            Case "checkBoxResults_Screen_ElemResults" : SettingsAccess.GetSettings().Results_ElemResults_Checked = GetElemResultsCheckBox().Checked
-            Case "checkBoxResults_Screen_ElemChecks" : SettingsAccess.GetSettings().Results_ElemChecks_Checked = GetElemChecksCheckBox().Checked
-            Case "checkBoxResults_Screen_Model" : SettingsAccess.GetSettings().Results_Model_Checked = GetModelCheckBox().Checked
-            Case "checkBoxResults_Screen_ForceDiagram" : SettingsAccess.GetSettings().Results_ForceDiagram_Checked = GetForceDiagramCheckBox().Checked
-            Case "checkBoxResults_Screen_StressDiagram" : SettingsAccess.GetSettings().Results_StressDiagram_Checked = GetStressDiagramCheckBox().Checked
-            Case "checkBoxResults_Screen_StrainDiagram" : SettingsAccess.GetSettings().Results_StrainDiagram_Checked = GetStrainDiagramCheckBox().Checked
-            Case "checkBoxResults_Screen_FcolorPlot" : SettingsAccess.GetSettings().Results_ForceColorPlot_Checked = GetForceColorPlotCheckBox().Checked
-            Case "checkBoxResults_Screen_SigmaColorPlot" : SettingsAccess.GetSettings().Results_StressColorPlot_Checked = GetStressColorPlotCheckBox().Checked
-            Case "checkBoxResults_Screen_StrainColorPlot" : SettingsAccess.GetSettings().Results_StrainColorPlot_Checked = GetStrainColorPlotCheckBox().Checked
-            Case "checkBoxResults_Report_D" : SettingsAccess.GetSettings().Results_D_Checked = GetDCheckBox().Checked
-            Case "checkBoxResults_Report_FBD" : SettingsAccess.GetSettings().Results_FBD_Checked = GetFbdCheckBox().Checked
+            Case "checkBoxResults_Screen_Displacements" : SettingsAccess.GetSettings().Results_Displacements_Checked = checkBoxResults_Screen_Displacements.Checked
+            Case "checkBoxResults_Screen_ConstrReactions" : SettingsAccess.GetSettings().Results_ConstrReactions_Checked = checkBoxResults_Screen_ConstrReactions.Checked
+            Case "checkBoxResults_Screen_ElemResults" : SettingsAccess.GetSettings().Results_ElemResults_Checked = checkBoxResults_Screen_ElemResults.Checked
+            Case "checkBoxResults_Screen_ElemChecks" : SettingsAccess.GetSettings().Results_ElemChecks_Checked = checkBoxResults_Screen_ElemChecks.Checked
+            Case "checkBoxResults_Screen_Model" : SettingsAccess.GetSettings().Results_Model_Checked = checkBoxResults_Screen_Model.Checked
+            Case "checkBoxResults_Screen_ForceDiagram" : SettingsAccess.GetSettings().Results_ForceDiagram_Checked = checkBoxResults_Screen_ForceDiagram.Checked
+            Case "checkBoxResults_Screen_StressDiagram" : SettingsAccess.GetSettings().Results_StressDiagram_Checked = checkBoxResults_Screen_StressDiagram.Checked
+            Case "checkBoxResults_Screen_StrainDiagram" : SettingsAccess.GetSettings().Results_StrainDiagram_Checked = checkBoxResults_Screen_StrainDiagram.Checked
+            Case "checkBoxResults_Screen_FcolorPlot" : SettingsAccess.GetSettings().Results_ForceColorPlot_Checked = checkBoxResults_Screen_FcolorPlot.Checked
+            Case "checkBoxResults_Screen_SigmaColorPlot" : SettingsAccess.GetSettings().Results_StressColorPlot_Checked = checkBoxResults_Screen_SigmaColorPlot.Checked
+            Case "checkBoxResults_Screen_StrainColorPlot" : SettingsAccess.GetSettings().Results_StrainColorPlot_Checked = checkBoxResults_Screen_StrainColorPlot.Checked
+            Case "checkBoxResults_Report_D" : SettingsAccess.GetSettings().Results_D_Checked = checkBoxResults_Report_D.Checked
+            Case "checkBoxResults_Report_FBD" : SettingsAccess.GetSettings().Results_FBD_Checked = checkBoxResults_Report_FBD.Checked
         End Select
 
         ModelRenderer.PaintToPictureBox(GetModelPictureBox(), TrussSession.CurrentInput, TrussSession.Display)

@@ -82,208 +82,208 @@ Partial Public Class FrmMain
 #End Region
 
 #Region "Controls"
-    Private _components As IContainer
-    Private _mainMenu As MenuStrip
-    Private _fileMenu As ToolStripMenuItem
-    Private _editMenu As ToolStripMenuItem
-    Private _viewMenu As ToolStripMenuItem
-    Private _toolsMenu As ToolStripMenuItem
-    Private _helpMenu As ToolStripMenuItem
-    Private _separator1 As ToolStripSeparator
-    Private _menuItem1 As ToolStripMenuItem
-    Private _separator2 As ToolStripSeparator
-    Private _menuItem2 As ToolStripMenuItem
-    Private _menuItem3 As ToolStripMenuItem
-    Private _menuItem4 As ToolStripMenuItem
-    Private _menuItem5 As ToolStripMenuItem
-    Private _menuItem6 As ToolStripMenuItem
-    Private _menuItem7 As ToolStripMenuItem
-    Private _menuItem8 As ToolStripMenuItem
-    Private _menuItem9 As ToolStripMenuItem
-    Private _menuItem10 As ToolStripMenuItem
-    Private _menuItem11 As ToolStripMenuItem
-    Private _menuItem12 As ToolStripMenuItem
-    Private _separator3 As ToolStripSeparator
-    Private _menuItem13 As ToolStripMenuItem
-    Private _menuItem14 As ToolStripMenuItem
-    Private _menuItem15 As ToolStripMenuItem
-    Private _separator4 As ToolStripSeparator
-    Private _menuItem16 As ToolStripMenuItem
-    Private _menuItem17 As ToolStripMenuItem
-    Private _menuItem18 As ToolStripMenuItem
-    Private _menuItem19 As ToolStripMenuItem
-    Private _separator5 As ToolStripSeparator
-    Private _menuItem20 As ToolStripMenuItem
-    Private _toolStrip As ToolStrip
-    Private _toolButton1 As ToolStripButton
-    Private _toolButton2 As ToolStripButton
-    Private _toolButton3 As ToolStripButton
-    Private _separator6 As ToolStripSeparator
-    Private _toolButton4 As ToolStripButton
-    Private _toolButton5 As ToolStripButton
-    Private _toolButton6 As ToolStripButton
-    Private _toolButton7 As ToolStripButton
-    Private _toolButton8 As ToolStripButton
-    Private _separator7 As ToolStripSeparator
-    Private _toolButton9 As ToolStripButton
-    Private _toolButton10 As ToolStripButton
-    Private _toolButton11 As ToolStripButton
-    Private _toolButton12 As ToolStripButton
-    Private _separator8 As ToolStripSeparator
-    Private _toolButton13 As ToolStripButton
-    Private _toolButton14 As ToolStripButton
-    Private _separator9 As ToolStripSeparator
-    Private _toolButton15 As ToolStripButton
-    Private _toolButton16 As ToolStripButton
-    Private _toolButton17 As ToolStripButton
-    Private _toolButton18 As ToolStripButton
-    Private _separator10 As ToolStripSeparator
-    Private _toolButton19 As ToolStripButton
-    Private _separator11 As ToolStripSeparator
-    Private _toolButton20 As ToolStripButton
-    Private _statusStrip As StatusStrip
-    Private _openFileDialog As OpenFileDialog
-    Private _button1 As Button
-    Private _button2 As Button
-    Private _separator12 As ToolStripSeparator
-    Private _imageList1 As ImageList
-    Private _statusLabel1 As ToolStripStatusLabel
-    Private _statusLabel2 As ToolStripStatusLabel
-    Private _label1 As Label
-    Private _statusLabel3 As ToolStripStatusLabel
-    Private _statusLabel4 As ToolStripStatusLabel
-    Private _toolButton21 As ToolStripButton
-    Private _toolButton22 As ToolStripButton
-    Private _separator13 As ToolStripSeparator
-    Private _menuItem21 As ToolStripMenuItem
-    Private _button3 As Button
-    Private _button4 As Button
-    Private _button5 As Button
-    Private _statusLabel5 As ToolStripStatusLabel
-    Private _pictureBox1 As PictureBox
-    Private _statusLabel6 As ToolStripStatusLabel
-    Private _errorProvider As ErrorProvider
-    Private _label2 As Label
-    Private _contextMenuStrip1 As ContextMenuStrip
-    Private _button11 As Button
-    Private _groupBox3 As GroupBox
-    Private _checkBox5 As CheckBox
-    Private _checkBox6 As CheckBox
-    Private _groupBox4 As GroupBox
-    Private _checkBox7 As CheckBox
-    Private _checkBox8 As CheckBox
-    Private _checkBox9 As CheckBox
-    Private _checkBox10 As CheckBox
-    Private _groupBox5 As GroupBox
-    Private _checkBox11 As CheckBox
-    Private _checkBox12 As CheckBox
-    Private _checkBox13 As CheckBox
-    Private _checkBox14 As CheckBox
-    Private _checkBox15 As CheckBox
-    Private _checkBox16 As CheckBox
-    Private _checkBox17 As CheckBox
-    Private _groupBox6 As GroupBox
-    Private _checkBox18 As CheckBox
-    Private _checkBox19 As CheckBox
-    Private _checkBox20 As CheckBox
-    Private _checkBox21 As CheckBox
-    Private _checkBox22 As CheckBox
-    Private _checkBox23 As CheckBox
-    Private _tabPage3 As TabPage
-    Private _button12 As Button
-    Private _button13 As Button
-    Private _groupBox7 As GroupBox
-    Private _pictureBox2 As PictureBox
-    Private _radioButton3 As RadioButton
-    Private _radioButton4 As RadioButton
-    Private _groupBox8 As GroupBox
-    Private _checkBox24 As CheckBox
-    Private _checkBox25 As CheckBox
-    Private _checkBox26 As CheckBox
-    Private _checkBox27 As CheckBox
-    Private _tabPage4 As TabPage
-    Private _button14 As Button
-    Private _groupBox9 As GroupBox
-    Private _numericUpDown1 As NumericUpDown
-    Private _label38 As Label
-    Private _separator21 As ToolStripSeparator
-    Private _menuItem32 As ToolStripMenuItem
-    Private _menuItem33 As ToolStripMenuItem
-    Private _menuItem34 As ToolStripMenuItem
-    Private _menuItem35 As ToolStripMenuItem
-    Private _menuItem36 As ToolStripMenuItem
-    Private _menuItem37 As ToolStripMenuItem
-    Private _menuItem38 As ToolStripMenuItem
-    Private _menuItem39 As ToolStripMenuItem
-    Private _menuItem40 As ToolStripMenuItem
-    Private _menuItem41 As ToolStripMenuItem
-    Private _menuItem42 As ToolStripMenuItem
-    Private _menuItem43 As ToolStripMenuItem
-    Private _menuItem44 As ToolStripMenuItem
-    Private _menuItem45 As ToolStripMenuItem
-    Private _imageList4 As ImageList
-    Private _checkBox28 As CheckBox
-    Private _menuItem46 As ToolStripMenuItem
-    Private _menuItem47 As ToolStripMenuItem
-    Private _checkBox29 As CheckBox
-    Private _checkBox30 As CheckBox
-    Private _checkBox31 As CheckBox
-    Private _checkBox32 As CheckBox
-    Private _checkBox33 As CheckBox
-    Private _checkBox34 As CheckBox
-    Private _checkBox35 As CheckBox
-    Private _checkBox36 As CheckBox
-    Private _checkBox37 As CheckBox
-    Private _textBox3 As TextBox
-    Private _label39 As Label
-    Private _menuItem48 As ToolStripMenuItem
-    Private _checkBox38 As CheckBox
-    Private _checkBox39 As CheckBox
-    Private _panel As Panel
-    Private _label40 As Label
-    Private _button21 As Button
-    Private _label41 As Label
-    Private _label42 As Label
-    Private _checkBox40 As CheckBox
-    Private _checkBox41 As CheckBox
-    Private _checkBox42 As CheckBox
-    Private _toolButton25 As ToolStripButton
-    Private _menuItem49 As ToolStripMenuItem
-    Private _toolComboBox As ToolStripComboBox
-    Private _separator22 As ToolStripSeparator
-    Private _toolButton26 As ToolStripButton
-    Private _separator23 As ToolStripSeparator
-    Private _menuItem50 As ToolStripMenuItem
-    Private _statusLabel7 As ToolStripStatusLabel
-    Private _statusLabel8 As ToolStripStatusLabel
-    Private _statusLabel9 As ToolStripStatusLabel
-    Private _checkBox43 As CheckBox
-    Private _imageList5 As ImageList
-    Private _checkBox44 As CheckBox
-    Private _groupBox19 As GroupBox
-    Private _checkBox45 As CheckBox
-    Private _label43 As Label
-    Private _checkBox46 As CheckBox
-    Private _label44 As Label
-    Private _label45 As Label
-    Private _checkBox47 As CheckBox
-    Private _groupBox20 As GroupBox
-    Private _numericUpDown16 As NumericUpDown
-    Private _label46 As Label
-    Private _numericUpDown17 As NumericUpDown
-    Private _label47 As Label
-    Private _groupBox21 As GroupBox
-    Private _checkBox48 As CheckBox
-    Private _numericUpDown18 As NumericUpDown
-    Private _label48 As Label
-    Private _button22 As Button
-    Private _button23 As Button
-    Private _numericUpDown19 As NumericUpDown
-    Private _label49 As Label
-    Private _checkBox49 As CheckBox
-    Private _groupBox22 As GroupBox
-    Private _checkBox50 As CheckBox
-    Private _checkBox51 As CheckBox
+    Private components As IContainer
+    Friend WithEvents mainMenu As MenuStrip
+    Friend WithEvents fileMenu As ToolStripMenuItem
+    Friend WithEvents editMenu As ToolStripMenuItem
+    Friend WithEvents viewMenu As ToolStripMenuItem
+    Friend WithEvents toolsMenu As ToolStripMenuItem
+    Friend WithEvents helpMenu As ToolStripMenuItem
+    Friend WithEvents separator1 As ToolStripSeparator
+    Friend WithEvents mnuNew As ToolStripMenuItem
+    Friend WithEvents separator2 As ToolStripSeparator
+    Friend WithEvents mnuOpen As ToolStripMenuItem
+    Friend WithEvents mnuOpenExamples As ToolStripMenuItem
+    Friend WithEvents mnuSave As ToolStripMenuItem
+    Friend WithEvents mnuSaveAs As ToolStripMenuItem
+    Friend WithEvents mnuExportImage As ToolStripMenuItem
+    Friend WithEvents mnuCopyDrawing As ToolStripMenuItem
+    Friend WithEvents mnuExit As ToolStripMenuItem
+    Friend WithEvents mnuCleanModel As ToolStripMenuItem
+    Friend WithEvents mnuDefaultMaterial As ToolStripMenuItem
+    Friend WithEvents mnuDefaultSection As ToolStripMenuItem
+    Friend WithEvents mnuUnits As ToolStripMenuItem
+    Friend WithEvents separator3 As ToolStripSeparator
+    Friend WithEvents mnuPreferences As ToolStripMenuItem
+    Friend WithEvents mnuRedraw As ToolStripMenuItem
+    Friend WithEvents mnuRefresh As ToolStripMenuItem
+    Friend WithEvents separator4 As ToolStripSeparator
+    Friend WithEvents mnuZoomExtents As ToolStripMenuItem
+    Friend WithEvents mnuPreviousView As ToolStripMenuItem
+    Friend WithEvents mnuShowInfoPanel As ToolStripMenuItem
+    Friend WithEvents mnuShowOptionsPanel As ToolStripMenuItem
+    Friend WithEvents separator5 As ToolStripSeparator
+    Friend WithEvents mnuAxes As ToolStripMenuItem
+    Friend WithEvents toolStrip As ToolStrip
+    Friend WithEvents tsbNew As ToolStripButton
+    Friend WithEvents tsbOpen As ToolStripButton
+    Friend WithEvents tsbSave As ToolStripButton
+    Friend WithEvents separator6 As ToolStripSeparator
+    Friend WithEvents tsbCopy As ToolStripButton
+    Friend WithEvents tsbRedraw As ToolStripButton
+    Friend WithEvents tsbZoomExtents As ToolStripButton
+    Friend WithEvents tsbUndo As ToolStripButton
+    Friend WithEvents tsbPointer As ToolStripButton
+    Friend WithEvents separator7 As ToolStripSeparator
+    Friend WithEvents tsbPan As ToolStripButton
+    Friend WithEvents tsbZoom As ToolStripButton
+    Friend WithEvents tsbZoomWindow As ToolStripButton
+    Friend WithEvents TSBtnNodes As ToolStripButton
+    Friend WithEvents separator8 As ToolStripSeparator
+    Friend WithEvents TSBtnElems As ToolStripButton
+    Friend WithEvents TSBtnSprings As ToolStripButton
+    Friend WithEvents separator9 As ToolStripSeparator
+    Friend WithEvents tsbLoads As ToolStripButton
+    Friend WithEvents TSBtnEditElementMaterialSection As ToolStripButton
+    Friend WithEvents TSBtnAnalysisChoice As ToolStripButton
+    Friend WithEvents TSBtnAnalyze As ToolStripButton
+    Friend WithEvents separator10 As ToolStripSeparator
+    Friend WithEvents TSBtnFindWorstCase As ToolStripButton
+    Friend WithEvents separator11 As ToolStripSeparator
+    Friend WithEvents TSBtnAnalysisResultsTables As ToolStripButton
+    Friend WithEvents statusStrip As StatusStrip
+    Friend WithEvents OpenFileDialog1 As OpenFileDialog
+    Friend WithEvents ButtonIncreaseCursorSize As Button
+    Friend WithEvents ButtonDecreaseCursorSize As Button
+    Friend WithEvents separator12 As ToolStripSeparator
+    Friend WithEvents imageList1 As ImageList
+    Friend WithEvents CurrentFileWithoutPath As ToolStripStatusLabel
+    Friend WithEvents LabelMouseCoordinates As ToolStripStatusLabel
+    Friend WithEvents StatusLabel As Label
+    Friend WithEvents lblStatusUnits As ToolStripStatusLabel
+    Friend WithEvents lblStatusMaterial As ToolStripStatusLabel
+    Friend WithEvents TSBtnDeformations As ToolStripButton
+    Friend WithEvents TSBtnForcesAndMoments As ToolStripButton
+    Friend WithEvents separator13 As ToolStripSeparator
+    Friend WithEvents mnuGrid As ToolStripMenuItem
+    Friend WithEvents button3 As Button
+    Friend WithEvents button4 As Button
+    Friend WithEvents button5 As Button
+    Friend WithEvents lblStatusSection As ToolStripStatusLabel
+    Friend WithEvents PictureBox1 As PictureBox
+    Friend WithEvents lblStatusAxes As ToolStripStatusLabel
+    Friend WithEvents ErrorProvider1 As ErrorProvider
+    Friend WithEvents LabelObjectSelectedInfo As Label
+    Friend WithEvents ModelContextMenuStrip As ContextMenuStrip
+    Friend WithEvents button11 As Button
+    Friend WithEvents groupBox3 As GroupBox
+    Friend WithEvents cb_DrawModel_AccelShowValues As CheckBox
+    Friend WithEvents cb_DrawModel_NodShowNodes As CheckBox
+    Friend WithEvents groupBox4 As GroupBox
+    Friend WithEvents cb_DrawModel_ShowUnitsOnDrawing As CheckBox
+    Friend WithEvents cb_DrawModel_NodShowNum As CheckBox
+    Friend WithEvents cb_DrawModel_NodShowXCoord As CheckBox
+    Friend WithEvents cb_ColorPlots_PlotOnDeformed As CheckBox
+    Friend WithEvents groupBox5 As GroupBox
+    Friend WithEvents cb_DrawModel_NodShowSprings As CheckBox
+    Friend WithEvents cb_ColorPlots_PlotDrawValues As CheckBox
+    Friend WithEvents cb_DrawModel_EleShowLines As CheckBox
+    Friend WithEvents cb_DrawModel_EleShowNum As CheckBox
+    Friend WithEvents cb_DrawModel_EleShowOrientation As CheckBox
+    Friend WithEvents cb_DrawModel_EleShowLengths As CheckBox
+    Friend WithEvents cb_DrawModel_EleShowAngles As CheckBox
+    Friend WithEvents groupBox6 As GroupBox
+    Friend WithEvents cb_DrawModel_LoadsShowNodal As CheckBox
+    Friend WithEvents cb_DrawModel_LoadsShowElemental As CheckBox
+    Friend WithEvents cb_DrawModel_LoadsShowElementalValues As CheckBox
+    Friend WithEvents cb_DrawModel_AccelShowVectors As CheckBox
+    Friend WithEvents checkBox22 As CheckBox
+    Friend WithEvents checkBoxResults_Screen_SigmaColorPlot As CheckBox
+    Friend WithEvents tabPage3 As TabPage
+    Friend WithEvents button12 As Button
+    Friend WithEvents button13 As Button
+    Friend WithEvents groupBox7 As GroupBox
+    Friend WithEvents pictureBoxDiagramSign As PictureBox
+    Friend WithEvents rb_DrawDiagrams_Shear_Bending_Axial As RadioButton
+    Friend WithEvents rb_DrawDiagrams_Shear_Bending_Combined As RadioButton
+    Friend WithEvents groupBox8 As GroupBox
+    Friend WithEvents checkBoxResults_Screen_StrainColorPlot As CheckBox
+    Friend WithEvents cb_DrawModel_NodABCNumbering As CheckBox
+    Friend WithEvents cb_DrawModel_NodShowConstraints As CheckBox
+    Friend WithEvents cb_DrawModel_NodShowYCoord As CheckBox
+    Friend WithEvents tabPage4 As TabPage
+    Friend WithEvents button14 As Button
+    Friend WithEvents groupBox9 As GroupBox
+    Friend WithEvents numericUpDownFillTransparency As NumericUpDown
+    Friend WithEvents label38 As Label
+    Friend WithEvents NodeElementSeparator As ToolStripSeparator
+    Friend WithEvents NodeMenuItem1 As ToolStripMenuItem
+    Friend WithEvents NodeMenuItem2 As ToolStripMenuItem
+    Friend WithEvents NodeMenuItem3 As ToolStripMenuItem
+    Friend WithEvents NodeMenuItem4 As ToolStripMenuItem
+    Friend WithEvents NodeMenuItem5 As ToolStripMenuItem
+    Friend WithEvents NodeMenuItem6 As ToolStripMenuItem
+    Friend WithEvents ElementMenuItem1 As ToolStripMenuItem
+    Friend WithEvents ElementMenuItem2 As ToolStripMenuItem
+    Friend WithEvents ElementMenuItem3 As ToolStripMenuItem
+    Friend WithEvents ElementMenuItem4 As ToolStripMenuItem
+    Friend WithEvents ElementMenuItem5 As ToolStripMenuItem
+    Friend WithEvents ElementMenuItem6 As ToolStripMenuItem
+    Friend WithEvents ElementMenuItem7 As ToolStripMenuItem
+    Friend WithEvents mnuElements As ToolStripMenuItem
+    Friend WithEvents SupportImages As ImageList
+    Friend WithEvents cb_DrawModel_NodShowSpringValues As CheckBox
+    Friend WithEvents mnuNodalLoads As ToolStripMenuItem
+    Friend WithEvents mnuMemberLoads As ToolStripMenuItem
+    Friend WithEvents cb_DrawModel_EleABCNumbering As CheckBox
+    Friend WithEvents cb_DrawModel_EleShowMaterials As CheckBox
+    Friend WithEvents cb_DrawModel_EleShowSections As CheckBox
+    Friend WithEvents cb_DrawModel_LoadsShowNodalValues As CheckBox
+    Friend WithEvents cb_DrawDiagrams_ShowNodalValues As CheckBox
+    Friend WithEvents cb_DrawDiagrams_ShowIntermediateValues As CheckBox
+    Friend WithEvents cb_DrawDiagrams_ShowIntermediateLines As CheckBox
+    Friend WithEvents cb_DrawDiagrams_ShowFill As CheckBox
+    Friend WithEvents checkBoxResults_Screen_Displacements As CheckBox
+    Friend WithEvents nud_Results_PictSize As TextBox
+    Friend WithEvents label39 As Label
+    Friend WithEvents mnuLoads As ToolStripMenuItem
+    Friend WithEvents checkBoxResults_Screen_ConstrReactions As CheckBox
+    Friend WithEvents checkBoxResults_Screen_ElemResults As CheckBox
+    Friend WithEvents InfoPanel As Panel
+    Friend WithEvents lblInfoPanel_Number As Label
+    Friend WithEvents btnInfoPanelClose As Button
+    Friend WithEvents lblInfoPanel_X_Y_Condition As Label
+    Friend WithEvents lblInfoPanel_Spring_Load As Label
+    Friend WithEvents checkBoxResults_Screen_ElemChecks As CheckBox
+    Friend WithEvents checkBoxResults_Screen_Model As CheckBox
+    Friend WithEvents checkBoxResults_Screen_ForceDiagram As CheckBox
+    Friend WithEvents TSBtnReactions As ToolStripButton
+    Friend WithEvents mnuSupports As ToolStripMenuItem
+    Friend WithEvents viewComboBox As ToolStripComboBox
+    Friend WithEvents separator22 As ToolStripSeparator
+    Friend WithEvents tsbShowOptions As ToolStripButton
+    Friend WithEvents separator23 As ToolStripSeparator
+    Friend WithEvents mnuAnalysis As ToolStripMenuItem
+    Friend WithEvents tsbGrid As ToolStripStatusLabel
+    Friend WithEvents tsbSnapToGrid As ToolStripStatusLabel
+    Friend WithEvents tsbSnapToNode As ToolStripStatusLabel
+    Friend WithEvents checkBoxResults_Screen_StressDiagram As CheckBox
+    Friend WithEvents imageList5 As ImageList
+    Friend WithEvents checkBoxResults_Screen_StrainDiagram As CheckBox
+    Friend WithEvents groupBox19 As GroupBox
+    Friend WithEvents checkBoxResults_Screen_FcolorPlot As CheckBox
+    Friend WithEvents label43 As Label
+    Friend WithEvents cb_Program_AllowToCheckForUpdates As CheckBox
+    Friend WithEvents label44 As Label
+    Friend WithEvents label45 As Label
+    Friend WithEvents cb_DrawGeneral_ShowTruss2DIcon As CheckBox
+    Friend WithEvents groupBox20 As GroupBox
+    Friend WithEvents numericUpDownColorPlotsElemValues As NumericUpDown
+    Friend WithEvents label46 As Label
+    Friend WithEvents numericUpDownColorPlotsMinMaxValues As NumericUpDown
+    Friend WithEvents label47 As Label
+    Friend WithEvents groupBox21 As GroupBox
+    Friend WithEvents cb_DrawGeneral_PanelShowElementProperties As CheckBox
+    Friend WithEvents nud_DrawModel_EleWidth As NumericUpDown
+    Friend WithEvents label48 As Label
+    Friend WithEvents button22 As Button
+    Friend WithEvents button23 As Button
+    Friend WithEvents nud_ColorPlots_LineWidth As NumericUpDown
+    Friend WithEvents label49 As Label
+    Friend WithEvents cb_DrawGeneral_PanelShowNodeProperties As CheckBox
+    Friend WithEvents groupBox22 As GroupBox
+    Friend WithEvents cb_Program_ShowInfoPanel As CheckBox
+    Friend WithEvents checkBox51 As CheckBox
 #End Region
 
     ''' <summary>
@@ -299,7 +299,7 @@ Partial Public Class FrmMain
         DoNotUpdateSettingsFromControls = False
         ' The startup message uses the same Info level as the registration welcome, but passes 10
         ' where the registration welcome passes 6.
-        ViewHelpers.ShowStatusMessage(LblCommand, TextDecoder.DecodeString(-1800218396) & My.Application.Info.Title & TextDecoder.DecodeString(-1800218599), ViewHelpers.HighlightLevel.Info, 10.0F)
+        ViewHelpers.ShowStatusMessage(StatusLabel, TextDecoder.DecodeString(-1800218396) & My.Application.Info.Title & TextDecoder.DecodeString(-1800218599), ViewHelpers.HighlightLevel.Info, 10.0F)
         ' Until a file is opened or saved, the session file name is built from the application
         ' title.
         TrussSession.FileName = My.Application.Info.Title & TextDecoder.DecodeString(-1800218554)
@@ -328,7 +328,7 @@ Partial Public Class FrmMain
     ''' An empty registration name still shows the message, as "Welcome " alone.
     ''' </summary>
     Public Sub ShowRegistrationWelcome()
-        ViewHelpers.ShowStatusMessage(LblCommand, "Welcome " & My.Settings.Registration_RegistrationName, ViewHelpers.HighlightLevel.Info, 6.0F)
+        ViewHelpers.ShowStatusMessage(StatusLabel, "Welcome " & My.Settings.Registration_RegistrationName, ViewHelpers.HighlightLevel.Info, 6.0F)
     End Sub
 
     ''' <summary>
@@ -346,7 +346,7 @@ Partial Public Class FrmMain
 
     ''' <summary>
     ''' Recomputes the enabled state and tooltip of the commands from four inputs: material,
-    ''' section, node and element counts; TrussModel.Analyzed; and the position
+    ''' section, node and element counts; ModelAndAnalysis.Model.Analyzed; and the position
     ''' TrussSession.ZoomLevel holds in TrussSession.Models. Call it after any of these changes, or
     ''' the toolbar and menus show stale states.
     ''' </summary>
@@ -354,7 +354,7 @@ Partial Public Class FrmMain
 
         ' Analysis choice and worst-case search need both materials and sections. If either count
         ' is zero, both commands are disabled.
-        If ModelAndAnalysis.TrussModel.NumMATERIALS = 0 OrElse ModelAndAnalysis.TrussModel.NumSECTIONS = 0 Then
+        If ModelAndAnalysis.Model.NumMATERIALS = 0 OrElse ModelAndAnalysis.Model.NumSECTIONS = 0 Then
             Me.TSBtnAnalysisChoice.Enabled = False
             Me.TSBtnAnalysisChoice.ToolTipText = "Create or open a file to define Materials and Sections, they are needed to compute the other data"
             Me.TSBtnFindWorstCase.Enabled = False
@@ -367,7 +367,7 @@ Partial Public Class FrmMain
         ' Node editing, the node context command and supports all depend on at least one node
         ' existing. They switch together, so one of them can't be enabled while the others are
         ' off.
-        If ModelAndAnalysis.TrussModel.GetNumNodes() = 0 Then
+        If ModelAndAnalysis.Model.NodeCount() = 0 Then
             Me.TSBtnNodes.Enabled = False
             Me.TSBtnNodes.ToolTipText = "Create or open a file to show or define Nodes"
             EditNodeToolStripMenuItem.Enabled = False
@@ -384,7 +384,7 @@ Partial Public Class FrmMain
         End If
 
         ' Element editing and the element material/section editor need at least one element.
-        If ModelAndAnalysis.TrussModel.NumELEMENTS = 0 Then
+        If ModelAndAnalysis.Model.NumELEMENTS = 0 Then
             Me.TSBtnElems.Enabled = False
             Me.TSBtnEditElementMaterialSection.Enabled = False
             TSBtnElems.ToolTipText = "Create or open a file and define Elements to model the structure"
@@ -394,31 +394,31 @@ Partial Public Class FrmMain
             TSBtnElems.ToolTipText = "Define or modify Elements disposition and value of Thermal Loads"
         End If
 
-        ' Every command in this block takes its state from TrussModel.Analyzed alone, so they all
+        ' Every command in this block takes its state from ModelAndAnalysis.Model.Analyzed alone, so they all
         ' change together when the flag flips.
-        Me.TSBtnAnalyze.Enabled = TrussModel.Analyzed
-        Me.TSBtnAnalysisResultsTables.Enabled = TrussModel.Analyzed
-        Me.CmsFindWorstCase.Enabled = TrussModel.Analyzed
-        Me.CmsHideUnhideDisplay.Enabled = TrussModel.Analyzed
-        Me.GetRunToolButton().Enabled = TrussModel.Analyzed
-        Me.CmsVisualizeLinearInteractions.Enabled = TrussModel.Analyzed
-        Me.CmsVisualizeLinearization.Enabled = TrussModel.Analyzed
-        Me.TSBtnDeformations.Enabled = TrussModel.Analyzed
-        Me.TSBtnForcesAndMoments.Enabled = TrussModel.Analyzed
-        Me.TSBtnReactions.Enabled = TrussModel.Analyzed
-        Me.GetStopMenuItem().Enabled = TrussModel.Analyzed
-        Me.GetViewMenuItem().Enabled = TrussModel.Analyzed
-        Me.VisualizeStressesToolStripMenuItem.Enabled = TrussModel.Analyzed
+        Me.TSBtnAnalyze.Enabled = ModelAndAnalysis.Model.Analyzed
+        Me.TSBtnAnalysisResultsTables.Enabled = ModelAndAnalysis.Model.Analyzed
+        Me.CmsFindWorstCase.Enabled = ModelAndAnalysis.Model.Analyzed
+        Me.CmsHideUnhideDisplay.Enabled = ModelAndAnalysis.Model.Analyzed
+        Me.tsbInteraction.Enabled = ModelAndAnalysis.Model.Analyzed
+        Me.CmsVisualizeLinearInteractions.Enabled = ModelAndAnalysis.Model.Analyzed
+        Me.CmsVisualizeLinearization.Enabled = ModelAndAnalysis.Model.Analyzed
+        Me.TSBtnDeformations.Enabled = ModelAndAnalysis.Model.Analyzed
+        Me.TSBtnForcesAndMoments.Enabled = ModelAndAnalysis.Model.Analyzed
+        Me.TSBtnReactions.Enabled = ModelAndAnalysis.Model.Analyzed
+        Me.mnuStop.Enabled = ModelAndAnalysis.Model.Analyzed
+        Me.mnuViewResults.Enabled = ModelAndAnalysis.Model.Analyzed
+        Me.VisualizeStressesToolStripMenuItem.Enabled = ModelAndAnalysis.Model.Analyzed
 
         ' The tooltips below follow the same flag as the enabled states above. Disabled items
         ' explain what is missing, enabled items describe the action. Items without a tooltip here
         ' keep whatever text they already had.
-        If TrussModel.Analyzed = False Then
+        If ModelAndAnalysis.Model.Analyzed = False Then
             Me.TSBtnAnalyze.ToolTipText = "Analyze the Structure"
             Me.TSBtnAnalysisResultsTables.ToolTipText = "Need to Analyze the Structure before working on Results"
             Me.CmsFindWorstCase.ToolTipText = "Need to Analyze the Structure before calculating worst Element and Load Combination"
             Me.CmsHideUnhideDisplay.ToolTipText = "Need to Analyze the Structure before changing what to show on screen"
-            Me.GetRunToolButton().ToolTipText = "Need to Analyze the Structure before drawing interaction of results"
+            Me.tsbInteraction.ToolTipText = "Need to Analyze the Structure before drawing interaction of results"
             Me.CmsVisualizeLinearInteractions.ToolTipText = "Need to Analyze the Structure before Drawing linear interaction of results"
             Me.CmsVisualizeLinearization.ToolTipText = "Need to Analyze the Structure before drawing Element stress/strain linearization"
         Else
@@ -426,7 +426,7 @@ Partial Public Class FrmMain
             Me.TSBtnAnalysisResultsTables.ToolTipText = "Manage Results with spreadsheet tables (easy copy to Excel, Pdf)"
             Me.CmsFindWorstCase.ToolTipText = TextDecoder.DecodeString(-1800217537)
             Me.CmsHideUnhideDisplay.ToolTipText = "Show or hide Structure, Deformed shape, Reactions, etc."
-            Me.GetRunToolButton().ToolTipText = "Draw interaction of results"
+            Me.tsbInteraction.ToolTipText = "Draw interaction of results"
             Me.CmsVisualizeLinearInteractions.ToolTipText = "Draw linear interaction of results"
             Me.CmsVisualizeLinearization.ToolTipText = "Draw Element stress/strain linearization"
         End If

@@ -17,7 +17,7 @@ Namespace My
 
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
         Protected Overrides Sub OnCreateMainForm()
-            Me.MainForm = My.Forms.PowerTools2D
+            Me.MainForm = My.Forms.FrmMain
         End Sub
 
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()>
