@@ -926,8 +926,10 @@ Partial Class FrmMain
         Me.splitContainer.Panel2.Controls.Add(Me.tabControl)
         Me.splitContainer.Name = "splitContainer"
         Me.splitContainer.Dock = DockStyle.Fill
+        Me.splitContainer.Location = New System.Drawing.Point(0, 49)
+        Me.splitContainer.Size = New System.Drawing.Size(1000, 609)
+        Me.splitContainer.SplitterDistance = 660
         Me.splitContainer.FixedPanel = FixedPanel.Panel2
-        Me.splitContainer.SplitterDistance = 640
         'InfoPanel
         Me.InfoPanel.Controls.Add(Me.lblInfoPanel_Number)
         Me.InfoPanel.Controls.Add(Me.lblInfoPanel_X_Y_Condition)
