@@ -799,6 +799,7 @@ Partial Class FrmMain
         Me.viewComboBox.Name = "viewComboBox"
         Me.viewComboBox.DropDownStyle = ComboBoxStyle.DropDownList
         Me.viewComboBox.Items.AddRange(New Object() {"Force", "Stress", "Strain"})
+        Me.viewComboBox.SelectedIndex = 0
         'tsbInteraction
         Me.tsbInteraction.Name = "tsbInteraction"
         Me.tsbInteraction.Text = "Interaction"
