@@ -28,6 +28,7 @@ Partial Public Class FrmMain
         Me.Icon = LocalizedResources.GetIconSecondary()
         ' assign the size, location, windowstate
         Me.Size = My.Settings.HiddenMainForm_Size
+        _cachedSize = Me.Size
         Me.Location = CType(My.Settings.HiddenMainForm_Location, Point)
         Me.WindowState = My.Settings.HiddenMainForm_WindowState
         ' a minimized start is shown maximized
@@ -65,7 +66,7 @@ Partial Public Class FrmMain
         If My.Settings.Program_AllowToCheckForUpdates AndAlso Not _closeRequested Then
 
             Dim WebFilesInfo() As String = ModelFileIO.FetchRemoteInfoLines()
-            If WebFilesInfo Is Nothing Then
+            If WebFilesInfo Is Nothing OrElse WebFilesInfo.Length < 4 Then
                 ' do nothing there was an error reading, don't check for update but go ahead with normal stuff
             Else
 
@@ -264,7 +265,7 @@ Partial Public Class FrmMain
         Select Case b.KeyValue
             Case 27 ' ESCAPE KEY
                 ' Escape always returns to the pointer tool.
-                TrussSession.CurrentLoad = TrussSession.ToolMode.Pointer
+                TrussSession.CurrentLoad = TrussSession.ToolMode.Normal
                 Me.PictureBoxDisplay.Cursor = Cursors.Cross
                 b.Handled = True
             Case 114 ' F3
@@ -447,9 +448,9 @@ Partial Public Class FrmMain
         Dim MaxValue0 As Double
         Dim MaxValue1 As Double
         Dim MaxValue2 As Double
-        If TrussSession.Display <> TrussSession.ViewMode.Geometry Then
+        If TrussSession.Display <> TrussSession.ViewMode.Model Then
             ModelAndAnalysis.Model.ElementMaxStressesInUnits()
-            ' Elements 0, 1 and 2 are used for the axial, stress and utilization views in that
+            ' Elements 0, 1 and 2 are used for the axial, stress and strain views in that
             ' order.
             MaxValue0 = ModelAndAnalysis.Model.ElementMaxStressesInUnits()(0)
             MaxValue1 = ModelAndAnalysis.Model.ElementMaxStressesInUnits()(1)
@@ -457,63 +458,63 @@ Partial Public Class FrmMain
         End If
 
         Select Case TrussSession.Display
-            Case TrussSession.ViewMode.Geometry, TrussSession.ViewMode.Loads
+            Case TrussSession.ViewMode.Model, TrussSession.ViewMode.Reactions
                 ' For geometry and loads the step is 30 divided by the cell width. The default
                 ' width of 80 gives 0.375. Max keeps the scale from going below 0.
-                TrussSession.CurrentInput.Picsetup.msg_NPScaleCol = Math.Max(0, _
-                TrussSession.CurrentInput.Picsetup.msg_NPScaleCol + direction * 30 / TrussSession.CurrentInput.gridviewsize.mn_GridCellWidth)
+                TrussSession.CurrentInput.Support.SymbolSize = Math.Max(0, _
+                TrussSession.CurrentInput.Support.SymbolSize + direction * 30 / TrussSession.CurrentInput.Load.Scale)
 
             Case TrussSession.ViewMode.AxialForces
                 ' A maximum of 0 skips the change, because the step divides by it. For example, 15
                 ' / 80 / 200 = 0.0009375 per click.
                 If direction = 1 AndAlso MaxValue0 <> 0 Then ' if increasing and some element exists
-                    TrussSession.CurrentInput.Picsetup.msg_PLoadScaleCol = Math.Max(0, _
-                    TrussSession.CurrentInput.Picsetup.msg_PLoadScaleCol + direction * 15 / TrussSession.CurrentInput.gridviewsize.mn_GridCellWidth / MaxValue0)
+                    TrussSession.CurrentInput.Support.ForceScale = Math.Max(0, _
+                    TrussSession.CurrentInput.Support.ForceScale + direction * 15 / TrussSession.CurrentInput.Load.Scale / MaxValue0)
                 ElseIf direction = -1 AndAlso MaxValue0 <> 0 Then
                     ' The decrease is a plain step only while the largest value, drawn at this
                     ' scale, is shorter than the diagonal. Otherwise the scale is set so that it
                     ' equals the diagonal. For example, 1000 / 80 / 200 = 0.0625.
-                    If MaxValue0 * TrussSession.CurrentInput.gridviewsize.mn_GridCellWidth * TrussSession.CurrentInput.Picsetup.msg_PLoadScaleCol < PictureRator Then
-                        TrussSession.CurrentInput.Picsetup.msg_PLoadScaleCol = Math.Max(0, _
-                        TrussSession.CurrentInput.Picsetup.msg_PLoadScaleCol + direction * 15 / TrussSession.CurrentInput.gridviewsize.mn_GridCellWidth / MaxValue0)
+                    If MaxValue0 * TrussSession.CurrentInput.Load.Scale * TrussSession.CurrentInput.Support.ForceScale < PictureRator Then
+                        TrussSession.CurrentInput.Support.ForceScale = Math.Max(0, _
+                        TrussSession.CurrentInput.Support.ForceScale + direction * 15 / TrussSession.CurrentInput.Load.Scale / MaxValue0)
                     Else ' fit to the picture
-                        TrussSession.CurrentInput.Picsetup.msg_PLoadScaleCol = (PictureRator / TrussSession.CurrentInput.gridviewsize.mn_GridCellWidth) / MaxValue0
+                        TrussSession.CurrentInput.Support.ForceScale = (PictureRator / TrussSession.CurrentInput.Load.Scale) / MaxValue0
                     End If
                 End If
 
-            Case TrussSession.ViewMode.Stresses
+            Case TrussSession.ViewMode.AxialStresses
                 If direction = 1 AndAlso MaxValue1 <> 0 Then ' if increasing and some element exists
-                    TrussSession.CurrentInput.Picsetup.msg_QDLoadScaleCol = Math.Max(0, _
-                    TrussSession.CurrentInput.Picsetup.msg_QDLoadScaleCol + direction * 15 / TrussSession.CurrentInput.gridviewsize.mn_GridCellWidth / MaxValue1)
+                    TrussSession.CurrentInput.Support.StressScale = Math.Max(0, _
+                    TrussSession.CurrentInput.Support.StressScale + direction * 15 / TrussSession.CurrentInput.Load.Scale / MaxValue1)
                 ElseIf direction = -1 AndAlso MaxValue1 <> 0 Then
-                    If MaxValue1 * TrussSession.CurrentInput.gridviewsize.mn_GridCellWidth * TrussSession.CurrentInput.Picsetup.msg_QDLoadScaleCol < PictureRator Then
-                        TrussSession.CurrentInput.Picsetup.msg_QDLoadScaleCol = Math.Max(0, _
-                        TrussSession.CurrentInput.Picsetup.msg_QDLoadScaleCol + direction * 15 / TrussSession.CurrentInput.gridviewsize.mn_GridCellWidth / MaxValue1)
+                    If MaxValue1 * TrussSession.CurrentInput.Load.Scale * TrussSession.CurrentInput.Support.StressScale < PictureRator Then
+                        TrussSession.CurrentInput.Support.StressScale = Math.Max(0, _
+                        TrussSession.CurrentInput.Support.StressScale + direction * 15 / TrussSession.CurrentInput.Load.Scale / MaxValue1)
                     Else ' fit to the picture
-                        TrussSession.CurrentInput.Picsetup.msg_QDLoadScaleCol = (PictureRator / TrussSession.CurrentInput.gridviewsize.mn_GridCellWidth) / MaxValue1
+                        TrussSession.CurrentInput.Support.StressScale = (PictureRator / TrussSession.CurrentInput.Load.Scale) / MaxValue1
                     End If
                 End If
 
-            Case TrussSession.ViewMode.Utilization
+            Case TrussSession.ViewMode.AxialStrains
                 If direction = 1 AndAlso MaxValue2 <> 0 Then ' if increasing and some element exists
-                    TrussSession.CurrentInput.Picsetup.msg_MomentLoadScaleCol = Math.Max(0, _
-                    TrussSession.CurrentInput.Picsetup.msg_MomentLoadScaleCol + direction * 15 / TrussSession.CurrentInput.gridviewsize.mn_GridCellWidth / MaxValue2)
+                    TrussSession.CurrentInput.Support.StrainScale = Math.Max(0, _
+                    TrussSession.CurrentInput.Support.StrainScale + direction * 15 / TrussSession.CurrentInput.Load.Scale / MaxValue2)
                 ElseIf direction = -1 AndAlso MaxValue2 <> 0 Then
-                    If MaxValue2 * TrussSession.CurrentInput.gridviewsize.mn_GridCellWidth * TrussSession.CurrentInput.Picsetup.msg_MomentLoadScaleCol < PictureRator Then
-                        TrussSession.CurrentInput.Picsetup.msg_MomentLoadScaleCol = Math.Max(0, _
-                        TrussSession.CurrentInput.Picsetup.msg_MomentLoadScaleCol + direction * 15 / TrussSession.CurrentInput.gridviewsize.mn_GridCellWidth / MaxValue2)
+                    If MaxValue2 * TrussSession.CurrentInput.Load.Scale * TrussSession.CurrentInput.Support.StrainScale < PictureRator Then
+                        TrussSession.CurrentInput.Support.StrainScale = Math.Max(0, _
+                        TrussSession.CurrentInput.Support.StrainScale + direction * 15 / TrussSession.CurrentInput.Load.Scale / MaxValue2)
                     Else ' fit to the picture
-                        TrussSession.CurrentInput.Picsetup.msg_MomentLoadScaleCol = (PictureRator / TrussSession.CurrentInput.gridviewsize.mn_GridCellWidth) / MaxValue2
+                        TrussSession.CurrentInput.Support.StrainScale = (PictureRator / TrussSession.CurrentInput.Load.Scale) / MaxValue2
                     End If
                 End If
 
-            Case TrussSession.ViewMode.Deformed, TrussSession.ViewMode.DeformedAnimated, TrussSession.ViewMode.DisplacementsX, TrussSession.ViewMode.DisplacementsY
+            Case TrussSession.ViewMode.Deformed, TrussSession.ViewMode.ColorForces, TrussSession.ViewMode.ColorStresses, TrussSession.ViewMode.ColorStrains
                 Dim NewDisplacementToCheck As Double = ModelAndAnalysis.Model.MaxDisplacementInAltUnits()
 
                 ' A displacement of 0 leaves the scale unchanged, because the step divides by it.
                 If NewDisplacementToCheck <> 0 Then
-                    TrussSession.CurrentInput.Picsetup.msg_JLoadAndCraneScaleCol = Math.Max( _
-                    0, TrussSession.CurrentInput.Picsetup.msg_JLoadAndCraneScaleCol + direction * 15 / TrussSession.CurrentInput.gridviewsize.mn_GridCellWidth / NewDisplacementToCheck)
+                    TrussSession.CurrentInput.Support.DisplacementScale = Math.Max( _
+                    0, TrussSession.CurrentInput.Support.DisplacementScale + direction * 15 / TrussSession.CurrentInput.Load.Scale / NewDisplacementToCheck)
                 End If
 
         End Select
@@ -522,15 +523,15 @@ Partial Public Class FrmMain
 
     Public Sub LoadDefaultPictureScaleSettings()
         ' The scale steps in HandleScaleButtonClick divide by this width, so it must stay nonzero.
-        TrussSession.CurrentInput.gridviewsize.mn_GridCellWidth = 80
-        TrussSession.CurrentInput.gridviewsize.mn_DrawAreaHalfWidthInCell = 100
+        TrussSession.CurrentInput.Load.Scale = 80
+        TrussSession.CurrentInput.Load.OffsetX = 100
         ' The existing rule holds: this value is negative.
-        TrussSession.CurrentInput.gridviewsize.mn_DrawAreaTopYInCell = -100 ' always -ve
-        TrussSession.CurrentInput.Picsetup.msg_NPScaleCol = 2
-        TrussSession.CurrentInput.Picsetup.msg_PLoadScaleCol = 0.3
-        TrussSession.CurrentInput.Picsetup.msg_QDLoadScaleCol = 0.3
-        TrussSession.CurrentInput.Picsetup.msg_MomentLoadScaleCol = 0.3
-        TrussSession.CurrentInput.Picsetup.msg_JLoadAndCraneScaleCol = 0.3
+        TrussSession.CurrentInput.Load.OffsetY = -100 ' always -ve
+        TrussSession.CurrentInput.Support.SymbolSize = 2
+        TrussSession.CurrentInput.Support.ForceScale = 0.3
+        TrussSession.CurrentInput.Support.StressScale = 0.3
+        TrussSession.CurrentInput.Support.StrainScale = 0.3
+        TrussSession.CurrentInput.Support.DisplacementScale = 0.3
     End Sub
 
     Private Sub CopyDrawingToClipboard()
@@ -570,7 +571,7 @@ Partial Public Class FrmMain
     Private Sub OpenLoadCaseEditor(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' run the edit form that reloads the form with latest data
         TrussSession.StartTicks = _selectedIndex
-        My.Forms.frmNodeProperty.ShowDialog()
+        My.Forms.DialogNodes.ShowDialog()
     End Sub
     Private Sub ApplyLoadCaseChange(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' The model is changed first, then repainted, then the change is recorded.
@@ -583,7 +584,7 @@ Partial Public Class FrmMain
     Private Sub OpenNodeEditor(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' run the edit form that reloads the form with latest data
         TrussSession.StartTicks = _selectedIndex
-        My.Forms.frmBarProperty.ShowDialog()
+        My.Forms.DialogNodeLoads.ShowDialog()
     End Sub
 
     Private Sub ApplyNodeChange(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -594,7 +595,7 @@ Partial Public Class FrmMain
     Private Sub OpenMemberEditor(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' run the edit form that reloads the form with latest data
         TrussSession.ElapsedTicks = _dragMode
-        My.Forms.frmBracing.ShowDialog()
+        My.Forms.FrmElements.ShowDialog()
     End Sub
 
     Private Sub ApplyMemberChange(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -612,7 +613,7 @@ Partial Public Class FrmMain
     Private Sub OpenMaterialEditor(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' run the edit form that reloads the form with latest data
         TrussSession.ElapsedTicks = _dragMode
-        My.Forms.frmMaterial.ShowDialog()
+        My.Forms.DialogElementLoads.ShowDialog()
     End Sub
 
     Private Sub ApplyMaterialChange(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -639,4 +640,13 @@ Partial Public Class FrmMain
         CopyDrawingToClipboard()
     End Sub
 
+    ' Texts the code names but does not hold; they stay empty.
+    Private Const SharedCol_Untitled As String = ""
+    Private Const SharedCol_UpdateAvailable As String = ""
+    Private Const SharedCol_VisitWebsite As String = ""
+    Private Const SharedCol_ExitNow As String = ""
+    Private Const SharedCol_UpdateError As String = ""
+    Private Const TextFileComment_28 As String = ""
+    Private Const TextFileComment_29_ErrorMessage As String = ""
+    Private Shared ReadOnly FileSep As String = IO.Path.DirectorySeparatorChar
 End Class

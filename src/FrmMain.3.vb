@@ -36,23 +36,23 @@ Partial Public Class FrmMain
             ' A Display value not listed here leaves PicType empty, so the proposed name has no
             ' view suffix.
             Select Case CurrentPicType
-                Case TrussSession.ViewMode.Input
+                Case TrussSession.ViewMode.Model
                     PicType = TextDecoder.DecodeString(-1800219849)
-                Case TrussSession.ViewMode.DeformedShape
-                    PicType = TextDecoder.DecodeString(-1800219813)
-                Case TrussSession.ViewMode.Displacements
-                    PicType = TextDecoder.DecodeString(-1800219807)
-                Case TrussSession.ViewMode.Reactions
-                    PicType = TextDecoder.DecodeString(-1800220018)
                 Case TrussSession.ViewMode.AxialForces
+                    PicType = TextDecoder.DecodeString(-1800219813)
+                Case TrussSession.ViewMode.AxialStresses
+                    PicType = TextDecoder.DecodeString(-1800219807)
+                Case TrussSession.ViewMode.AxialStrains
+                    PicType = TextDecoder.DecodeString(-1800220018)
+                Case TrussSession.ViewMode.ColorForces
                     PicType = TextDecoder.DecodeString(-1800219989)
-                Case TrussSession.ViewMode.Stresses
+                Case TrussSession.ViewMode.ColorStresses
                     PicType = TextDecoder.DecodeString(-1800219978)
-                Case TrussSession.ViewMode.Strains
+                Case TrussSession.ViewMode.ColorStrains
                     PicType = TextDecoder.DecodeString(-1800219952)
-                Case TrussSession.ViewMode.ForceDiagram
+                Case TrussSession.ViewMode.Deformed
                     PicType = TextDecoder.DecodeString(-1800219918)
-                Case TrussSession.ViewMode.Utilization
+                Case TrussSession.ViewMode.Reactions
                     PicType = TextDecoder.DecodeString(-1800216693)
             End Select
             DiagS.FileName = InitialFileName & PicType
@@ -106,9 +106,9 @@ Partial Public Class FrmMain
     ''' tool cursor is loaded from a resource in this form's assembly.
     ''' </summary>
     Private Sub ToggleAddNodeTool(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If TrussSession.CurrentLoad <> TrussSession.ToolMode.AddNode Then
+        If TrussSession.CurrentLoad <> TrussSession.ToolMode.Pan Then
             'Reset the mouse operation variable
-            TrussSession.CurrentLoad = TrussSession.ToolMode.AddNode
+            TrussSession.CurrentLoad = TrussSession.ToolMode.Pan
             GetCanvas().Cursor = New Cursor(Me.GetType(), TextDecoder.DecodeString(-1800219251))
             ViewHelpers.ShowStatusMessage(GetStatusLabel(), TextDecoder.DecodeString(-1800219233), ViewHelpers.HighlightLevel.Info, 4)
         Else
@@ -121,9 +121,9 @@ Partial Public Class FrmMain
     ''' Same toggle as the add-node tool, for adding members.
     ''' </summary>
     Private Sub ToggleAddElementTool(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If TrussSession.CurrentLoad <> TrussSession.ToolMode.AddElement Then
+        If TrussSession.CurrentLoad <> TrussSession.ToolMode.Zoom Then
             'Reset the mouse operation variable
-            TrussSession.CurrentLoad = TrussSession.ToolMode.AddElement
+            TrussSession.CurrentLoad = TrussSession.ToolMode.Zoom
             GetCanvas().Cursor = New Cursor(Me.GetType(), TextDecoder.DecodeString(-1800219199))
             ViewHelpers.ShowStatusMessage(GetStatusLabel(), TextDecoder.DecodeString(-1800219182), ViewHelpers.HighlightLevel.Info, 4)
         Else
@@ -136,9 +136,9 @@ Partial Public Class FrmMain
     ''' Same toggle as the add-node tool, for adding supports.
     ''' </summary>
     Private Sub ToggleAddSupportTool(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If TrussSession.CurrentLoad <> TrussSession.ToolMode.AddSupport Then
+        If TrussSession.CurrentLoad <> TrussSession.ToolMode.ZoomWindow Then
             'Reset the mouse operation variable
-            TrussSession.CurrentLoad = TrussSession.ToolMode.AddSupport
+            TrussSession.CurrentLoad = TrussSession.ToolMode.ZoomWindow
             GetCanvas().Cursor = New Cursor(Me.GetType(), TextDecoder.DecodeString(-1800219366))
             ViewHelpers.ShowStatusMessage(GetStatusLabel(), TextDecoder.DecodeString(-1800219347), ViewHelpers.HighlightLevel.Info, 4)
         Else
@@ -154,10 +154,10 @@ Partial Public Class FrmMain
     Private Sub StepBackView(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If TrussSession.SelectedIndex <> 0 Then
             TrussSession.SelectedIndex = TrussSession.SelectedIndex - 1
-            TrussSession.CurrentInput.Mapping.Scale = TrussSession.PlotPoints(TrussSession.SelectedIndex, 0)
+            TrussSession.CurrentInput.Load.Scale = TrussSession.PlotPoints(TrussSession.SelectedIndex, 0)
             ' CInt rounds halves to even, so offset 12.5 becomes 12 and 13.5 becomes 14.
-            TrussSession.CurrentInput.Mapping.OffsetX = CInt(TrussSession.PlotPoints(TrussSession.SelectedIndex, 1))
-            TrussSession.CurrentInput.Mapping.OffsetY = CInt(TrussSession.PlotPoints(TrussSession.SelectedIndex, 2))
+            TrussSession.CurrentInput.Load.OffsetX = CInt(TrussSession.PlotPoints(TrussSession.SelectedIndex, 1))
+            TrussSession.CurrentInput.Load.OffsetY = CInt(TrussSession.PlotPoints(TrussSession.SelectedIndex, 2))
             ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
             ' The back button is disabled once the earliest stored view is shown.
             If TrussSession.SelectedIndex = 0 Then
@@ -182,7 +182,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub ShowOptionsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        My.Forms.DialogOptions.ShowDialog()
+        My.Forms.FrmUnits.ShowDialog()
     End Sub
 
     ''' <summary>
@@ -193,22 +193,22 @@ Partial Public Class FrmMain
     ''' </summary>
     Private Sub ShowPrimaryResultsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim Yes As System.Windows.Forms.DialogResult
-        TrussSession.Display = TrussSession.ViewMode.Input
-        If ModelAndAnalysis.Model.HasData() Then
+        TrussSession.Display = TrussSession.ViewMode.Model
+        If Not ModelAndAnalysis.Model.IsEmpty() Then
             If TrussSession.ShowGrid = False Then
                 Yes = ConfirmSaveChanges()
                 If Yes = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
                 If Yes = System.Windows.Forms.DialogResult.No Then
-                    My.Forms.DialogPrimaryResults.ShowDialog()
+                    My.Forms.FrmResults.ShowDialog()
                 ElseIf Yes = System.Windows.Forms.DialogResult.Yes Then
-                    My.Forms.DialogOptions.ShowDialog()
-                    My.Forms.DialogPrimaryResults.ShowDialog()
+                    My.Forms.FrmUnits.ShowDialog()
+                    My.Forms.FrmResults.ShowDialog()
                 End If
             Else
-                My.Forms.DialogPrimaryResults.ShowDialog()
+                My.Forms.FrmResults.ShowDialog()
             End If
         Else
-            My.Forms.DialogPrimaryResults.ShowDialog()
+            My.Forms.FrmResults.ShowDialog()
         End If
     End Sub
 
@@ -217,22 +217,22 @@ Partial Public Class FrmMain
     ''' </summary>
     Private Sub ShowSecondaryResultsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim Yes As System.Windows.Forms.DialogResult
-        TrussSession.Display = TrussSession.ViewMode.Input
-        If ModelAndAnalysis.Model.HasData() Then
+        TrussSession.Display = TrussSession.ViewMode.Model
+        If Not ModelAndAnalysis.Model.IsEmpty() Then
             If TrussSession.ShowGrid = False Then
                 Yes = ConfirmSaveChanges()
                 If Yes = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
                 If Yes = System.Windows.Forms.DialogResult.No Then
-                    My.Forms.DialogSecondaryResults.ShowDialog()
+                    My.Forms.FrmResults.ShowDialog()
                 ElseIf Yes = System.Windows.Forms.DialogResult.Yes Then
-                    My.Forms.DialogOptions.ShowDialog()
-                    My.Forms.DialogSecondaryResults.ShowDialog()
+                    My.Forms.FrmUnits.ShowDialog()
+                    My.Forms.FrmResults.ShowDialog()
                 End If
             Else
-                My.Forms.DialogSecondaryResults.ShowDialog()
+                My.Forms.FrmResults.ShowDialog()
             End If
         Else
-            My.Forms.DialogSecondaryResults.ShowDialog()
+            My.Forms.FrmResults.ShowDialog()
         End If
     End Sub
 
@@ -241,22 +241,22 @@ Partial Public Class FrmMain
     ''' </summary>
     Private Sub ShowTertiaryResultsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim Yes As System.Windows.Forms.DialogResult
-        TrussSession.Display = TrussSession.ViewMode.Input
-        If ModelAndAnalysis.Model.HasData() Then
+        TrussSession.Display = TrussSession.ViewMode.Model
+        If Not ModelAndAnalysis.Model.IsEmpty() Then
             If TrussSession.ShowGrid = False Then
                 Yes = ConfirmSaveChanges()
                 If Yes = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
                 If Yes = System.Windows.Forms.DialogResult.No Then
-                    My.Forms.DialogTertiaryResults.ShowDialog()
+                    My.Forms.FrmResults.ShowDialog()
                 ElseIf Yes = System.Windows.Forms.DialogResult.Yes Then
-                    My.Forms.DialogOptions.ShowDialog()
-                    My.Forms.DialogTertiaryResults.ShowDialog()
+                    My.Forms.FrmUnits.ShowDialog()
+                    My.Forms.FrmResults.ShowDialog()
                 End If
             Else
-                My.Forms.DialogTertiaryResults.ShowDialog()
+                My.Forms.FrmResults.ShowDialog()
             End If
         Else
-            My.Forms.DialogTertiaryResults.ShowDialog()
+            My.Forms.FrmResults.ShowDialog()
         End If
     End Sub
 
@@ -277,8 +277,8 @@ Partial Public Class FrmMain
             ViewHelpers.ShowStatusMessage(GetStatusLabel(), TextDecoder.DecodeString(-1800219470), ViewHelpers.HighlightLevel.Warning, 4)
             Exit Sub
         End If
-        TrussSession.Display = TrussSession.ViewMode.Input
-        My.Forms.DialogElements.ShowDialog()
+        TrussSession.Display = TrussSession.ViewMode.Model
+        My.Forms.FrmElements.ShowDialog()
     End Sub
 
     ''' <summary>
@@ -289,7 +289,7 @@ Partial Public Class FrmMain
             ViewHelpers.ShowStatusMessage(GetStatusLabel(), TextDecoder.DecodeString(-1800217645), ViewHelpers.HighlightLevel.Warning, 4)
             Exit Sub
         End If
-        TrussSession.Display = TrussSession.ViewMode.Input
+        TrussSession.Display = TrussSession.ViewMode.Model
         My.Forms.DialogNodeLoads.ShowDialog()
     End Sub
 
@@ -301,7 +301,7 @@ Partial Public Class FrmMain
             ViewHelpers.ShowStatusMessage(GetStatusLabel(), TextDecoder.DecodeString(-1800217966), ViewHelpers.HighlightLevel.Warning, 4)
             Exit Sub
         End If
-        TrussSession.Display = TrussSession.ViewMode.Input
+        TrussSession.Display = TrussSession.ViewMode.Model
         My.Forms.DialogElementLoads.ShowDialog()
     End Sub
 
@@ -310,22 +310,22 @@ Partial Public Class FrmMain
     ''' </summary>
     Private Sub ShowReportDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim Yes As System.Windows.Forms.DialogResult
-        TrussSession.Display = TrussSession.ViewMode.Input
-        If ModelAndAnalysis.Model.HasData() Then
+        TrussSession.Display = TrussSession.ViewMode.Model
+        If Not ModelAndAnalysis.Model.IsEmpty() Then
             If TrussSession.ShowGrid = False Then
                 Yes = ConfirmSaveChanges()
                 If Yes = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
                 If Yes = System.Windows.Forms.DialogResult.No Then
-                    My.Forms.DialogReport.ShowDialog()
+                    My.Forms.FrmResults.ShowDialog()
                 ElseIf Yes = System.Windows.Forms.DialogResult.Yes Then
-                    My.Forms.DialogOptions.ShowDialog()
-                    My.Forms.DialogReport.ShowDialog()
+                    My.Forms.FrmUnits.ShowDialog()
+                    My.Forms.FrmResults.ShowDialog()
                 End If
             Else
-                My.Forms.DialogReport.ShowDialog()
+                My.Forms.FrmResults.ShowDialog()
             End If
         Else
-            My.Forms.DialogReport.ShowDialog()
+            My.Forms.FrmResults.ShowDialog()
         End If
     End Sub
 
@@ -353,7 +353,7 @@ Partial Public Class FrmMain
         ' This first pass only detects a zero-length member; nothing is deleted until the user
         ' confirms.
         For ZeroIndex = 1 To CInt(ModelAndAnalysis.Model.NumELEMENTS)
-            If ModelAndAnalysis.Model.GetElementLength(ZeroIndex) = 0 Then
+            If ModelAndAnalysis.Model.ElementLength(ZeroIndex) = 0 Then
                 HasZeroLength = True
                 Exit For
             End If
@@ -369,8 +369,8 @@ Partial Public Class FrmMain
                 ' the old 5 (now 4), and pass three sets the flag at index 4.
                 Do While HasZeroLength
                     For ElemIndex = 1 To CInt(ModelAndAnalysis.Model.NumELEMENTS)
-                        If ModelAndAnalysis.Model.GetElementLength(ElemIndex) = 0 Then
-                            ModelAndAnalysis.Model.DeleteElement(ElemIndex)
+                        If ModelAndAnalysis.Model.ElementLength(ElemIndex) = 0 Then
+                            ModelAndAnalysis.Model.RemoveElement(ElemIndex)
                             Exit For
                         End If
                         If ElemIndex = ModelAndAnalysis.Model.NumELEMENTS Then
@@ -403,9 +403,9 @@ Partial Public Class FrmMain
                 ' canvas surface, so the next repaint of the control wipes it.
                 Dim NodeBrush As New SolidBrush(Color.FromArgb(60, SettingsAccess.GetSettings().ColorsGUI_ActiveNode))
                 Dim NodePen As New Pen(SettingsAccess.GetSettings().ColorsGUI_ActiveNode, 3)
-                px = CInt(GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(CInt(FreeNodes(CInt(k - 1)) - 1)).X.GivenValue, TrussSession.CurrentInput.Mapping))
+                px = CInt(GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(CInt(FreeNodes(CInt(k - 1)) - 1)).X.GivenValue, TrussSession.CurrentInput.Load))
                 ' The Y mapping also needs the canvas height, unlike X.
-                py = CInt(GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(CInt(FreeNodes(CInt(k - 1)) - 1)).Y.GivenValue, TrussSession.CurrentInput.Mapping, GetCanvas().Height))
+                py = CInt(GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(CInt(FreeNodes(CInt(k - 1)) - 1)).Y.GivenValue, TrussSession.CurrentInput.Load, GetCanvas().Height))
                 GetCanvas().CreateGraphics().FillEllipse(NodeBrush, px - 16, py - 16, 32, 32)
                 GetCanvas().CreateGraphics().DrawEllipse(NodePen, px - 16, py - 16, 32, 32)
             Next
@@ -422,7 +422,7 @@ Partial Public Class FrmMain
                 Do While HasFreeNodes
                     For NodeIndex = 1 To CInt(ModelAndAnalysis.Model.NodeCount())
                         If Not ModelAndAnalysis.Model.IsNodeConnected(NodeIndex) Then
-                            ModelAndAnalysis.Model.DeleteNode(NodeIndex, False)
+                            ModelAndAnalysis.Model.RemoveNode(NodeIndex, False)
                             Exit For
                         End If
                         If NodeIndex = ModelAndAnalysis.Model.NodeCount() Then
@@ -436,11 +436,11 @@ Partial Public Class FrmMain
             End If
         End If
         ' Also reached when nothing was found, so the model is updated even with no deletions.
-        ModelAndAnalysis.Model.UpdateModel()
+        ViewHelpers.RecordModelChange()
     End Sub
 
     Private Sub RedrawCurrentView(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        TrussSession.Display = TrussSession.ViewMode.Input
+        TrussSession.Display = TrussSession.ViewMode.Model
         ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
     End Sub
 
@@ -451,13 +451,13 @@ Partial Public Class FrmMain
     Private Sub ChangeViewModeOne(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Select Case GetViewComboBox().SelectedIndex
             Case 0
-                TrussSession.Display = TrussSession.ViewMode.DeformedShape
+                TrussSession.Display = TrussSession.ViewMode.AxialForces
                 ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
             Case 1
-                TrussSession.Display = TrussSession.ViewMode.Displacements
+                TrussSession.Display = TrussSession.ViewMode.AxialStresses
                 ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
             Case 2
-                TrussSession.Display = TrussSession.ViewMode.Reactions
+                TrussSession.Display = TrussSession.ViewMode.AxialStrains
                 ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
         End Select
     End Sub
@@ -469,22 +469,22 @@ Partial Public Class FrmMain
     Private Sub ChangeViewModeTwo(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Select Case GetViewComboBox().SelectedIndex
             Case 0
-                TrussSession.Display = TrussSession.ViewMode.AxialForces
+                TrussSession.Display = TrussSession.ViewMode.ColorForces
             Case 1
-                TrussSession.Display = TrussSession.ViewMode.Stresses
+                TrussSession.Display = TrussSession.ViewMode.ColorStresses
             Case 2
-                TrussSession.Display = TrussSession.ViewMode.Strains
+                TrussSession.Display = TrussSession.ViewMode.ColorStrains
         End Select
         ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
     End Sub
 
     Private Sub SetViewModeSeven(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        TrussSession.Display = TrussSession.ViewMode.ForceDiagram
+        TrussSession.Display = TrussSession.ViewMode.Deformed
         ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
     End Sub
 
     Private Sub SetViewModeEight(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        TrussSession.Display = TrussSession.ViewMode.Utilization
+        TrussSession.Display = TrussSession.ViewMode.Reactions
         ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
     End Sub
 
@@ -537,7 +537,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub ShowAboutDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        My.Forms.DialogAbout.ShowDialog()
+        My.Forms.FrmAbout.ShowDialog()
     End Sub
 
     ''' <summary>
@@ -546,31 +546,31 @@ Partial Public Class FrmMain
     ''' in its own group, so the second block cannot also match.
     ''' </summary>
     Private Sub SyncViewModeWithSelection(ByVal Sender As System.Object, ByVal e As System.EventArgs)
-        If TrussSession.Display = TrussSession.ViewMode.DeformedShape OrElse TrussSession.Display = TrussSession.ViewMode.Displacements _
-                OrElse TrussSession.Display = TrussSession.ViewMode.Reactions Then
-            Select Case GetViewComboBox().SelectedIndex
-                Case 0
-                    TrussSession.Display = TrussSession.ViewMode.DeformedShape
-                    ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
-                Case 1
-                    TrussSession.Display = TrussSession.ViewMode.Displacements
-                    ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
-                Case 2
-                    TrussSession.Display = TrussSession.ViewMode.Reactions
-                    ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
-            End Select
-        End If
-        If TrussSession.Display = TrussSession.ViewMode.AxialForces OrElse TrussSession.Display = TrussSession.ViewMode.Stresses _
-                OrElse TrussSession.Display = TrussSession.ViewMode.Strains Then
+        If TrussSession.Display = TrussSession.ViewMode.AxialForces OrElse TrussSession.Display = TrussSession.ViewMode.AxialStresses _
+                OrElse TrussSession.Display = TrussSession.ViewMode.AxialStrains Then
             Select Case GetViewComboBox().SelectedIndex
                 Case 0
                     TrussSession.Display = TrussSession.ViewMode.AxialForces
                     ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
                 Case 1
-                    TrussSession.Display = TrussSession.ViewMode.Stresses
+                    TrussSession.Display = TrussSession.ViewMode.AxialStresses
                     ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
                 Case 2
-                    TrussSession.Display = TrussSession.ViewMode.Strains
+                    TrussSession.Display = TrussSession.ViewMode.AxialStrains
+                    ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
+            End Select
+        End If
+        If TrussSession.Display = TrussSession.ViewMode.ColorForces OrElse TrussSession.Display = TrussSession.ViewMode.ColorStresses _
+                OrElse TrussSession.Display = TrussSession.ViewMode.ColorStrains Then
+            Select Case GetViewComboBox().SelectedIndex
+                Case 0
+                    TrussSession.Display = TrussSession.ViewMode.ColorForces
+                    ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
+                Case 1
+                    TrussSession.Display = TrussSession.ViewMode.ColorStresses
+                    ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
+                Case 2
+                    TrussSession.Display = TrussSession.ViewMode.ColorStrains
                     ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
             End Select
         End If
@@ -608,7 +608,7 @@ Partial Public Class FrmMain
             GetSnapToNodeLabel().ForeColor = System.Drawing.SystemColors.InactiveCaption
         End If
         'display the Unit
-        GetUnitsLabel().Text = TextDecoder.DecodeString(-1800216609) & ModelAndAnalysis.Model.Units.DetermineUnit()
+        GetUnitsLabel().Text = TextDecoder.DecodeString(-1800216609) & ModelAndAnalysis.Model.Units.PresetName()
         'display the default section and material
         'Material button
         If ModelAndAnalysis.Model.NumMATERIALS > 0 And ModelAndAnalysis.Model.DefaultMaterial < 1 Then ModelAndAnalysis.Model.DefaultMaterial = 1

@@ -164,8 +164,8 @@ Partial Public Class FrmMain
     Public Sub PrepareForNewFileOpenFile()
         ' Sets up the screen for normal modeling after a file is created or opened
         ModelAndAnalysis.Model.Analyzed = False
-        TrussSession.Display = TrussSession.ViewMode.Modeling
-        TrussSession.CurrentLoad = TrussSession.ToolMode.None
+        TrussSession.Display = TrussSession.ViewMode.Model
+        TrussSession.CurrentLoad = TrussSession.ToolMode.Normal
         Me.PictureBox1.Cursor = Cursors.Cross
         ViewHelpers.PushModel()
         ViewHelpers.ResetHistory()
@@ -203,7 +203,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub ToggleInfoPanel(sender As System.Object, e As System.EventArgs)
-        mnuShowInfoPanel.Checked = False
+        mnuShowInfoPanel.Checked = Not SettingsAccess.GetSettings().Program_ShowInfoPanel
         SettingsAccess.GetSettings().Program_ShowInfoPanel = mnuShowInfoPanel.Checked
         UpdateInfoPanelVisibility()        ' Render the InfoPanel
     End Sub
@@ -392,24 +392,24 @@ Partial Public Class FrmMain
         IElement = ModelAndAnalysis.Model.Element(CInt(ElementNumber - 1)).Material
         ' The _Orig values keep the user's given units for display. The converted values feed the
         ' calculations below.
-        ElasticModulus_Orig = ModelAndAnalysis.Model.Material(CInt(IElement - 1)).E.GivenValue
-        ElasticModulus = ModelAndAnalysis.Model.Material(CInt(IElement - 1)).E.GivenValue_ConvertedIfNecessary(ModelAndAnalysis.QuantityKind.ElasticModulus, ModelAndAnalysis.Model.Units)
-        Density_Orig = ModelAndAnalysis.Model.Material(CInt(IElement - 1)).Density.GivenValue
-        Density = ModelAndAnalysis.Model.Material(CInt(IElement - 1)).Density.GivenValue_ConvertedIfNecessary(ModelAndAnalysis.QuantityKind.Density, ModelAndAnalysis.Model.Units)
-        YieldStress_Orig = ModelAndAnalysis.Model.Material(CInt(IElement - 1)).fy.GivenValue
-        YieldStress = ModelAndAnalysis.Model.Material(CInt(IElement - 1)).fy.GivenValue_ConvertedIfNecessary(ModelAndAnalysis.QuantityKind.Stress, ModelAndAnalysis.Model.Units)
+        ElasticModulus_Orig = ModelAndAnalysis.Model.Material(CInt(IElement - 1)).ElasticModulus2.GivenValue
+        ElasticModulus = ModelAndAnalysis.Model.Material(CInt(IElement - 1)).ElasticModulus2.ConvertTo(ModelAndAnalysis.QuantityKind.ElasticModulus, ModelAndAnalysis.Model.Units)
+        Density_Orig = ModelAndAnalysis.Model.Material(CInt(IElement - 1)).Density2.GivenValue
+        Density = ModelAndAnalysis.Model.Material(CInt(IElement - 1)).Density2.ConvertTo(ModelAndAnalysis.QuantityKind.Density, ModelAndAnalysis.Model.Units)
+        YieldStress_Orig = ModelAndAnalysis.Model.Material(CInt(IElement - 1)).YieldStress.GivenValue
+        YieldStress = ModelAndAnalysis.Model.Material(CInt(IElement - 1)).YieldStress.ConvertTo(ModelAndAnalysis.QuantityKind.Stress, ModelAndAnalysis.Model.Units)
         ' SectionNum is 1-based like the material number, hence the -1 when indexing.
         SectionNum = ModelAndAnalysis.Model.Element(CInt(ElementNumber - 1)).Section
         SectionCoef_Orig = ModelAndAnalysis.Model.Section(CInt(SectionNum - 1)).Area.GivenValue
-        SectionCoef = ModelAndAnalysis.Model.Section(CInt(SectionNum - 1)).Area.GivenValue_ConvertedIfNecessary(ModelAndAnalysis.QuantityKind.Area, ModelAndAnalysis.Model.Units)
-        Inertia_Orig = ModelAndAnalysis.Model.Section(CInt(SectionNum - 1)).I.GivenValue
-        Inertia = ModelAndAnalysis.Model.Section(CInt(SectionNum - 1)).I.GivenValue_ConvertedIfNecessary(ModelAndAnalysis.QuantityKind.MomentOfInertia, ModelAndAnalysis.Model.Units)
+        SectionCoef = ModelAndAnalysis.Model.Section(CInt(SectionNum - 1)).Area.ConvertTo(ModelAndAnalysis.QuantityKind.Area, ModelAndAnalysis.Model.Units)
+        Inertia_Orig = ModelAndAnalysis.Model.Section(CInt(SectionNum - 1)).MomentOfInertia2.GivenValue
+        Inertia = ModelAndAnalysis.Model.Section(CInt(SectionNum - 1)).MomentOfInertia2.ConvertTo(ModelAndAnalysis.QuantityKind.MomentOfInertia, ModelAndAnalysis.Model.Units)
 
         ' Calculate secondary values. must do this before we can calculate tertiary values
-        ptINode.X = ModelAndAnalysis.Model.Node(CInt(INode - 1)).X.GivenValue_ConvertedIfNecessary(ModelAndAnalysis.QuantityKind.Coordinates, ModelAndAnalysis.Model.Units)
-        ptINode.Y = ModelAndAnalysis.Model.Node(CInt(INode - 1)).Y.GivenValue_ConvertedIfNecessary(ModelAndAnalysis.QuantityKind.Coordinates, ModelAndAnalysis.Model.Units)
-        ptJNode.X = ModelAndAnalysis.Model.Node(CInt(JNode - 1)).X.GivenValue_ConvertedIfNecessary(ModelAndAnalysis.QuantityKind.Coordinates, ModelAndAnalysis.Model.Units)
-        ptJNode.Y = ModelAndAnalysis.Model.Node(CInt(JNode - 1)).Y.GivenValue_ConvertedIfNecessary(ModelAndAnalysis.QuantityKind.Coordinates, ModelAndAnalysis.Model.Units)
+        ptINode.X = ModelAndAnalysis.Model.Node(CInt(INode - 1)).X.ConvertTo(ModelAndAnalysis.QuantityKind.Coordinates, ModelAndAnalysis.Model.Units)
+        ptINode.Y = ModelAndAnalysis.Model.Node(CInt(INode - 1)).Y.ConvertTo(ModelAndAnalysis.QuantityKind.Coordinates, ModelAndAnalysis.Model.Units)
+        ptJNode.X = ModelAndAnalysis.Model.Node(CInt(JNode - 1)).X.ConvertTo(ModelAndAnalysis.QuantityKind.Coordinates, ModelAndAnalysis.Model.Units)
+        ptJNode.Y = ModelAndAnalysis.Model.Node(CInt(JNode - 1)).Y.ConvertTo(ModelAndAnalysis.QuantityKind.Coordinates, ModelAndAnalysis.Model.Units)
         ' The length comes from the converted coordinates, so later products use consistent units.
         ' Only the displayed Length is converted back to display units.
         Length_Orig = Math.Sqrt((ptINode.X - ptJNode.X) ^ 2 + (ptINode.Y - ptJNode.Y) ^ 2)

@@ -79,22 +79,24 @@ Partial Public Class FrmMain
         ' The rectangle is normalized with Min and Abs, so dragging in any direction gives a
         ' positive width and height. Exit Sub skips every other overlay while the zoom window is
         ' shown.
-        If Me._isDragging2 AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.EXPANDVIEWYX Then
+        If Me._isDragging2 AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.ZoomWindow Then
             Dim rectX As Integer = Math.Min(Me._pressX, Me._lastPoint.X)
             Dim rectY As Integer = Math.Min(Me._pressY, Me._lastPoint.Y)
             Dim rectWidth As Integer = Math.Abs(Me._lastPoint.X - Me._pressX)
             Dim rectHeight As Integer = Math.Abs(Me._lastPoint.Y - Me._pressY)
             Me._zoomWindowPen.Color = SettingsAccess.GetSettings().ColorsGUI_ZoomWindow
             e.Graphics.DrawRectangle(Me._zoomWindowPen, rectX, rectY, rectWidth, rectHeight)
+            TrussSession.DrawContext.Dispose()
+            TrussSession.DrawBuffer.Dispose()
             Exit Sub
         Else
 
             ' Both indices are 1-based, and the code below reads Node(_selectedIndex - 1) and
             ' Element(_dragMode - 1), so they must stay within the model counts.
-            If Me._selectedIndex <= ModelAndAnalysis.Model.Maximum() AndAlso Me._dragMode <= ModelAndAnalysis.Model.NumELEMENTS Then
+            If Me._selectedIndex <= ModelAndAnalysis.Model.NodeCount() AndAlso Me._dragMode <= ModelAndAnalysis.Model.NumELEMENTS Then
 
 
-                If Me._isSelecting AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.NONE AndAlso TrussSession.Display = TrussSession.ViewMode.DRAWK_NODES Then
+                If Me._isSelecting AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Normal AndAlso TrussSession.Display = TrussSession.ViewMode.Model Then
 
                     Dim nodePen As New Pen(SettingsAccess.GetSettings().ColorsGUI_ActiveNode, 3)
                     Dim nodeBrush As New SolidBrush(SettingsAccess.GetSettings().ColorsGUI_ActiveNode)
@@ -103,17 +105,17 @@ Partial Public Class FrmMain
 
                     ' The 32 px circle is centred on the node by subtracting 16 from each device
                     ' coordinate.
-                    e.Graphics.FillEllipse(nodeFillBrush, CInt(GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(Me._selectedIndex - 1).X.GivenValue, TrussSession.CurrentInput.Transform) - 16), CInt(GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(Me._selectedIndex - 1).Y.GivenValue, TrussSession.CurrentInput.Transform, PicDrawing.Height) - 16), 32, 32)
-                    e.Graphics.DrawEllipse(nodePen, CInt(GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(Me._selectedIndex - 1).X.GivenValue, TrussSession.CurrentInput.Transform) - 16), CInt(GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(Me._selectedIndex - 1).Y.GivenValue, TrussSession.CurrentInput.Transform, PicDrawing.Height) - 16), 32, 32)
+                    e.Graphics.FillEllipse(nodeFillBrush, CInt(GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(Me._selectedIndex - 1).X.GivenValue, TrussSession.CurrentInput.Load) - 16), CInt(GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(Me._selectedIndex - 1).Y.GivenValue, TrussSession.CurrentInput.Load, PicDrawing.Height) - 16), 32, 32)
+                    e.Graphics.DrawEllipse(nodePen, CInt(GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(Me._selectedIndex - 1).X.GivenValue, TrussSession.CurrentInput.Load) - 16), CInt(GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(Me._selectedIndex - 1).Y.GivenValue, TrussSession.CurrentInput.Load, PicDrawing.Height) - 16), 32, 32)
 
                     Dim nodeLabel As String = ModelAndAnalysis.NodeLabel(Me._selectedIndex)
 
-                    e.Graphics.DrawString(nodeLabel, nodeFont, nodeBrush, CInt(GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(Me._selectedIndex - 1).X.GivenValue, TrussSession.CurrentInput.Transform) - 16), CInt(GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(Me._selectedIndex - 1).Y.GivenValue, TrussSession.CurrentInput.Transform, PicDrawing.Height) - 16), Me._labelFormat)
+                    e.Graphics.DrawString(nodeLabel, nodeFont, nodeBrush, CInt(GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(Me._selectedIndex - 1).X.GivenValue, TrussSession.CurrentInput.Load) - 16), CInt(GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(Me._selectedIndex - 1).Y.GivenValue, TrussSession.CurrentInput.Load, PicDrawing.Height) - 16), Me._labelFormat)
 
                 End If
 
 
-                If SettingsAccess.GetSettings().DrawGeneral_SnapModeOption AndAlso Me._isSelecting = False AndAlso TrussSession.Display = TrussSession.ViewMode.DRAWK_NODES AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.NONE Then
+                If SettingsAccess.GetSettings().DrawGeneral_SnapModeOption AndAlso Me._isSelecting = False AndAlso TrussSession.Display = TrussSession.ViewMode.Model AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Normal Then
 
                     Me._snapPen.Color = SettingsAccess.GetSettings().ColorsGUI_SnapRectangle
                     ' The 12 px square is centred on the snap point.
@@ -122,7 +124,7 @@ Partial Public Class FrmMain
                 End If
 
 
-                If Me._isDrawing2 AndAlso Me._elementDrawingActive = False AndAlso TrussSession.Display = TrussSession.ViewMode.DRAWK_NODES Then
+                If Me._isDrawing2 AndAlso Me._elementDrawingActive = False AndAlso TrussSession.Display = TrussSession.ViewMode.Model Then
 
                     Dim lengthFont As Font = New Font(TextDecoder.DecodeString(-1800213878), Convert.ToSingle(SettingsAccess.GetSettings().FontSize_Elements))
                     lineDX = Me._lineEndX - Me._lineStartX
@@ -147,7 +149,7 @@ Partial Public Class FrmMain
 
                     Select Case TrussSession.Display
 
-                        Case TrussSession.ViewMode.DRAWKMOUSEOVER, TrussSession.ViewMode.DRAWKF, TrussSession.ViewMode.DRAWKM
+                        Case TrussSession.ViewMode.AxialForces, TrussSession.ViewMode.AxialStresses, TrussSession.ViewMode.AxialStrains
                             If Val(Me._axialForce) >= 0 Then
                                 Me._arrowOutlinePen.Color = SettingsAccess.GetSettings().Colors_Tension
                                 Me._arrowPen.Color = SettingsAccess.GetSettings().Colors_Tension
@@ -162,14 +164,14 @@ Partial Public Class FrmMain
                             Me._arrowPen.StartCap = LineCap.RoundAnchor
                             Me._arrowPen.EndCap = LineCap.RoundAnchor
 
-                        Case TrussSession.ViewMode.DRAWKDEFORMEDMODEL
+                        Case TrussSession.ViewMode.Deformed
                             Me._arrowOutlinePen.Color = SettingsAccess.GetSettings().ColorsD_DeformedModel
                             Me._arrowPen.Color = SettingsAccess.GetSettings().ColorsD_DeformedModel
                             Me._arrowPen.Width = 1.5
                             Me._arrowPen.StartCap = LineCap.RoundAnchor
                             Me._arrowPen.EndCap = LineCap.ArrowAnchor
 
-                        Case TrussSession.ViewMode.DRAWKFORCES
+                        Case TrussSession.ViewMode.Reactions
                             Me._arrowOutlinePen.Color = SettingsAccess.GetSettings().ColorsModel_Elements
                             Me._arrowPen.Color = SettingsAccess.GetSettings().ColorsModel_Elements
                             Me._arrowPen.Width = 1.5
@@ -183,7 +185,7 @@ Partial Public Class FrmMain
 
                 ' Cursor value labels appear only when no tool is active and the view is not node
                 ' drawing.
-                If TrussSession.CurrentLoad = TrussSession.ToolMode.NONE AndAlso TrussSession.Display <> TrussSession.ViewMode.DRAWK_NODES Then
+                If TrussSession.CurrentLoad = TrussSession.ToolMode.Normal AndAlso TrussSession.Display <> TrussSession.ViewMode.Model Then
 
                     If Me._elementModeActive AndAlso Me._cursorLabelText <> String.Empty Then
 
@@ -237,12 +239,12 @@ Partial Public Class FrmMain
 
 
                         Select Case TrussSession.Display
-                            Case TrussSession.ViewMode.DRAWKMOUSEOVER, TrussSession.ViewMode.DRAWKF, TrussSession.ViewMode.DRAWKM, TrussSession.ViewMode.DRAWKAXIALFORCE, TrussSession.ViewMode.DRAWKSTRESS, TrussSession.ViewMode.DRAWKSTRAIN, TrussSession.ViewMode.DRAWKDEFORMEDMODEL, TrussSession.ViewMode.DRAWKFORCES
+                            Case TrussSession.ViewMode.AxialForces, TrussSession.ViewMode.AxialStresses, TrussSession.ViewMode.AxialStrains, TrussSession.ViewMode.ColorForces, TrussSession.ViewMode.ColorStresses, TrussSession.ViewMode.ColorStrains, TrussSession.ViewMode.Deformed, TrussSession.ViewMode.Reactions
                                 e.Graphics.FillRectangle(backgroundBrush, CInt(Me._cursorPoint.X + (alignX * textSize.Width) + offsetX), CInt(Me._cursorPoint.Y + (alignY * textSize.Height)) + offsetY, textSize.Width, CInt(textSize.Height))
                                 e.Graphics.DrawString(cursorValueText, cursorValueFont, Me._cursorValueBrush, Me._cursorPoint.X + offsetX, Me._cursorPoint.Y + offsetY, cursorFormat)
                         End Select
 
-                        If TrussSession.Display = TrussSession.ViewMode.DRAWKFORCES Then
+                        If TrussSession.Display = TrussSession.ViewMode.Reactions Then
                             Dim equilibriumBrush As SolidBrush = New SolidBrush(SettingsAccess.GetSettings().ColorsF_EquilibriumCalculations)
                             Dim equilibriumFont As Font = New Font(TextDecoder.DecodeString(-1800213878), Convert.ToSingle(SettingsAccess.GetSettings().FontSize_FEquilibriumCalculations))
                             e.Graphics.DrawString(Me._equilibriumText, equilibriumFont, equilibriumBrush, Me._currentPoint.X, Me._currentPoint.Y, equilibriumFormat)
@@ -293,38 +295,38 @@ Partial Public Class FrmMain
                 End If
 
 
-                If Me._elementModeActive AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.NONE Then
+                If Me._elementModeActive AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Normal Then
 
                     nodeI = ModelAndAnalysis.Model.Element(Me._dragMode - 1).NodeI
                     nodeJ = ModelAndAnalysis.Model.Element(Me._dragMode - 1).NodeJ
                     Dim startPoint As TwoDPoint
-                    startPoint.X = GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(nodeI - 1).X.GivenValue, TrussSession.CurrentInput.Transform)
-                    startPoint.Y = GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(nodeI - 1).Y.GivenValue, TrussSession.CurrentInput.Transform, PicDrawing.Height)
+                    startPoint.X = GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(nodeI - 1).X.GivenValue, TrussSession.CurrentInput.Load)
+                    startPoint.Y = GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(nodeI - 1).Y.GivenValue, TrussSession.CurrentInput.Load, PicDrawing.Height)
                     Dim endPoint As TwoDPoint
-                    endPoint.X = GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(nodeJ - 1).X.GivenValue, TrussSession.CurrentInput.Transform)
-                    endPoint.Y = GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(nodeJ - 1).Y.GivenValue, TrussSession.CurrentInput.Transform, PicDrawing.Height)
+                    endPoint.X = GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(nodeJ - 1).X.GivenValue, TrussSession.CurrentInput.Load)
+                    endPoint.Y = GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(nodeJ - 1).Y.GivenValue, TrussSession.CurrentInput.Load, PicDrawing.Height)
 
                     ' Most modes use a partly transparent highlight (alpha 180). The result plots
                     ' replace it with the opaque plot colour.
                     highlightPen = New Pen(Color.FromArgb(255, SettingsAccess.GetSettings().ColorsModel_Elements), 6)
 
                     Select Case TrussSession.Display
-                        Case TrussSession.ViewMode.DRAWK_NODES
+                        Case TrussSession.ViewMode.Model
                             highlightPen.Color = Color.FromArgb(180, SettingsAccess.GetSettings().ColorsGUI_ActiveElement)
-                        Case TrussSession.ViewMode.DRAWKMOUSEOVER, TrussSession.ViewMode.DRAWKF, TrussSession.ViewMode.DRAWKM
+                        Case TrussSession.ViewMode.AxialForces, TrussSession.ViewMode.AxialStresses, TrussSession.ViewMode.AxialStrains
                             highlightPen.Color = Color.FromArgb(180, SettingsAccess.GetSettings().ColorsModel_Elements)
-                        Case TrussSession.ViewMode.DRAWKAXIALFORCE, TrussSession.ViewMode.DRAWKSTRESS, TrussSession.ViewMode.DRAWKSTRAIN
-                            elementResults = ModelAndAnalysis.Model.ElementResults(Me._dragMode)
+                        Case TrussSession.ViewMode.ColorForces, TrussSession.ViewMode.ColorStresses, TrussSession.ViewMode.ColorStrains
+                            elementResults = ModelAndAnalysis.Model.ElementAxialStressesInUnits(Me._dragMode)
                             Select Case TrussSession.Display
-                                Case TrussSession.ViewMode.DRAWKAXIALFORCE
+                                Case TrussSession.ViewMode.ColorForces
                                     plotColor = ModelRenderer.ElementColor(Me._dragMode, 4)
                                     valueText = MathUtils.FormatFixed(elementResults(0), ModelAndAnalysis.Model.Decimals.Force)
                                     If SettingsAccess.GetSettings().DrawModel_ShowUnitsOnDrawing Then valueText &= TextHelpers.PrefixIfNotEmpty(ModelAndAnalysis.Model.Units.Force)
-                                Case TrussSession.ViewMode.DRAWKSTRESS
+                                Case TrussSession.ViewMode.ColorStresses
                                     plotColor = ModelRenderer.ElementColor(Me._dragMode, 5)
                                     valueText = MathUtils.FormatFixed(elementResults(1), ModelAndAnalysis.Model.Decimals.Stress)
                                     If SettingsAccess.GetSettings().DrawModel_ShowUnitsOnDrawing Then valueText &= TextHelpers.PrefixIfNotEmpty(ModelAndAnalysis.Model.Units.Stress)
-                                Case TrussSession.ViewMode.DRAWKSTRAIN
+                                Case TrussSession.ViewMode.ColorStrains
                                     plotColor = ModelRenderer.ElementColor(Me._dragMode, 6)
                                     valueText = MathUtils.FormatFixed(elementResults(2), ModelAndAnalysis.Model.Decimals.Strain)
                                     If SettingsAccess.GetSettings().DrawModel_ShowUnitsOnDrawing Then valueText &= TextHelpers.PrefixIfNotEmpty(ModelAndAnalysis.Model.Units.Strain)
@@ -357,7 +359,7 @@ Partial Public Class FrmMain
                             e.Graphics.FillRectangle(backgroundBrush, CInt(scaleBottom.X - 30 - plotTextSize.Width), CInt(scaleLevel - (plotTextSize.Height / 2)), CInt(plotTextSize.Width), CInt(plotTextSize.Height))
                             GeometryDrawing.DrawRotatedTextDirect(e.Graphics, plotValueFont, plotBrush, scaleBottom.X - 30, scaleLevel, valueText, 0, Nothing, plotFormat, 0, 0)
 
-                        Case TrussSession.ViewMode.DRAWKFORCES
+                        Case TrussSession.ViewMode.Reactions
 
                             endForceI = UnitConversionTables.ConvertToDisplayUnits(ModelAndAnalysis.Model.RESULTSElementLocalForcesMAT.Item(Me._dragMode - 1, 0), ModelAndAnalysis.QuantityKind.Force, ModelAndAnalysis.Model.Units)
                             endForceJ = UnitConversionTables.ConvertToDisplayUnits(ModelAndAnalysis.Model.RESULTSElementLocalForcesMAT.Item(Me._dragMode - 1, 1), ModelAndAnalysis.QuantityKind.Force, ModelAndAnalysis.Model.Units)
@@ -379,7 +381,7 @@ Partial Public Class FrmMain
 
                     e.Graphics.DrawLine(highlightPen, CType(startPoint, PointF), CType(endPoint, PointF))
 
-                    If TrussSession.Display = TrussSession.ViewMode.DRAWKFORCES Then
+                    If TrussSession.Display = TrussSession.ViewMode.Reactions Then
                         Dim endForcePen As New Pen(highlightPen.Color)
                         endForcePen.Width = 3.5
                         endForceFont = New Font(TextDecoder.DecodeString(-1800213878), CSng(SettingsAccess.GetSettings().FontSize_FElementEndForces), FontStyle.Bold)
@@ -396,12 +398,12 @@ Partial Public Class FrmMain
                         ' The arrow sizes are fractions of the model span (0.5, 0.1 and 0.06),
                         ' converted to device pixels, so they scale with the zoom. For a span of
                         ' 10 these are 5, 1 and 0.6 model units before conversion.
-                        maxArrowLength = CInt(GeometryDrawing.ToDeviceLength(0.5 * TrussSession.CurrentInput.ModelBounds.Span, TrussSession.CurrentInput.Transform))
-                        arrowHeadLength = CInt(GeometryDrawing.ToDeviceLength(0.1 * TrussSession.CurrentInput.ModelBounds.Span, TrussSession.CurrentInput.Transform))
-                        arrowHeadWidth = CInt(GeometryDrawing.ToDeviceLength(0.06 * TrussSession.CurrentInput.ModelBounds.Span, TrussSession.CurrentInput.Transform))
+                        maxArrowLength = CInt(GeometryDrawing.ToDeviceLength(0.5 * TrussSession.CurrentInput.Support.SymbolSize, TrussSession.CurrentInput.Load))
+                        arrowHeadLength = CInt(GeometryDrawing.ToDeviceLength(0.1 * TrussSession.CurrentInput.Support.SymbolSize, TrussSession.CurrentInput.Load))
+                        arrowHeadWidth = CInt(GeometryDrawing.ToDeviceLength(0.06 * TrussSession.CurrentInput.Support.SymbolSize, TrussSession.CurrentInput.Load))
                         ' The alpha is forced to 255 and the RGB of the force colour is kept.
                         arrowFillBrush.Color = Color.FromArgb(255, arrowFillBrush.Color.R, arrowFillBrush.Color.G, arrowFillBrush.Color.B)
-                        maxForce = ModelAndAnalysis.Model.Maximum(True)
+                        maxForce = ModelAndAnalysis.Model.MaxForceMagnitude(True)
                         forceText = String.Empty
                         startNode.X = ModelAndAnalysis.Model.Node(nodeI - 1).X.GivenValue
                         startNode.Y = ModelAndAnalysis.Model.Node(nodeI - 1).Y.GivenValue
@@ -437,13 +439,13 @@ Partial Public Class FrmMain
                                 Case Else : offsetI = 18
                             End Select
 
-                            GeometryDrawing.DrawMemberArrow(e.Graphics, TrussSession.CurrentInput.Transform, arrowPen, arrowOutline, startNode.X, startNode.Y, offsetI, 0, elementAngle + arrowAngle, CInt(arrowLength), arrowHeadLength, arrowHeadWidth, True, arrowFillBrush, True)
+                            GeometryDrawing.DrawMemberArrow(e.Graphics, TrussSession.CurrentInput.Load, arrowPen, arrowOutline, startNode.X, startNode.Y, offsetI, 0, elementAngle + arrowAngle, CInt(arrowLength), arrowHeadLength, arrowHeadWidth, True, arrowFillBrush, True)
                             forceText = MathUtils.FormatFixed(Math.Abs(endForceI), ModelAndAnalysis.Model.Decimals.Force)
                             If SettingsAccess.GetSettings().DrawModel_ShowUnitsOnDrawing Then forceText &= TextHelpers.PrefixIfNotEmpty(ModelAndAnalysis.Model.Units.Force)
                             ' The label always sits arrowLength + 18 px back, whatever the sign.
                             ' It shows the absolute value, and the direction is carried by the
                             ' arrow.
-                            GeometryDrawing.DrawRotatedLabel(e.Graphics, TrussSession.CurrentInput.Transform, endForceFont, endForceBrush, startNode.X, startNode.Y, forceText, elementAngle, Nothing, GeometryDrawing.GetAngleStringFormat(180), CInt(-(arrowLength + 18)), 0)
+                            GeometryDrawing.DrawRotatedLabel(e.Graphics, TrussSession.CurrentInput.Load, endForceFont, endForceBrush, startNode.X, startNode.Y, forceText, elementAngle, Nothing, GeometryDrawing.GetAngleStringFormat(180), CInt(-(arrowLength + 18)), 0)
                         End If
 
                         If endForceJ <> 0 AndAlso Math.Abs(endForceJ) > 0.0000000001 Then
@@ -464,10 +466,10 @@ Partial Public Class FrmMain
                                 Case Else : offsetJ = CInt(-(arrowLength + 18))
                             End Select
 
-                            GeometryDrawing.DrawMemberArrow(e.Graphics, TrussSession.CurrentInput.Transform, arrowPen, arrowOutline, endNode.X, endNode.Y, offsetJ, 0, elementAngle + arrowAngle, CInt(arrowLength), arrowHeadLength, arrowHeadWidth, True, arrowFillBrush, True)
+                            GeometryDrawing.DrawMemberArrow(e.Graphics, TrussSession.CurrentInput.Load, arrowPen, arrowOutline, endNode.X, endNode.Y, offsetJ, 0, elementAngle + arrowAngle, CInt(arrowLength), arrowHeadLength, arrowHeadWidth, True, arrowFillBrush, True)
                             forceText = MathUtils.FormatFixed(Math.Abs(endForceJ), ModelAndAnalysis.Model.Decimals.Force)
                             If SettingsAccess.GetSettings().DrawModel_ShowUnitsOnDrawing Then forceText &= TextHelpers.PrefixIfNotEmpty(ModelAndAnalysis.Model.Units.Force)
-                            GeometryDrawing.DrawRotatedLabel(e.Graphics, TrussSession.CurrentInput.Transform, endForceFont, endForceBrush, endNode.X, endNode.Y, forceText, elementAngle, Nothing, GeometryDrawing.GetAngleStringFormat(0), CInt(arrowLength + 18), 0)
+                            GeometryDrawing.DrawRotatedLabel(e.Graphics, TrussSession.CurrentInput.Load, endForceFont, endForceBrush, endNode.X, endNode.Y, forceText, elementAngle, Nothing, GeometryDrawing.GetAngleStringFormat(0), CInt(arrowLength + 18), 0)
                         End If
 
                     End If
@@ -514,19 +516,19 @@ Partial Public Class FrmMain
         If Me._isPanning Then
             ' The model point under the cursor is captured before zooming so it can be held fixed
             ' afterwards.
-            modelX = GeometryDrawing.FromDeviceX(mouseX, TrussSession.CurrentInput.Transform)
-            Dim modelY As Double = GeometryDrawing.FromDeviceY(mouseY, TrussSession.CurrentInput.Transform, PicDrawing.Height)
+            modelX = GeometryDrawing.FromDeviceX(mouseX, TrussSession.CurrentInput.Load)
+            Dim modelY As Double = GeometryDrawing.FromDeviceY(mouseY, TrussSession.CurrentInput.Load, PicDrawing.Height)
             ' One wheel notch (delta 120) multiplies the zoom by 1.18, and -120 multiplies it by
             ' 0.82. Clamping comes before the offsets are recomputed, so the offsets match the
             ' zoom actually applied.
-            TrussSession.CurrentInput.Transform.Zoom *= (1.0F + (e.Delta * 0.0015F))
+            TrussSession.CurrentInput.Load.Scale *= (1.0F + (e.Delta * 0.0015F))
             ModelRenderer.ClampViewScales(TrussSession.CurrentInput)
-            newX = GeometryDrawing.ToDeviceLong(modelX, TrussSession.CurrentInput.Transform)
-            newY = GeometryDrawing.ToDeviceYLong(modelY, TrussSession.CurrentInput.Transform, PicDrawing.Height)
+            newX = GeometryDrawing.ToDeviceLong(modelX, TrussSession.CurrentInput.Load)
+            newY = GeometryDrawing.ToDeviceYLong(modelY, TrussSession.CurrentInput.Load, PicDrawing.Height)
             ' Shifting the offset by the pixel drift puts the same model point back under the
             ' cursor.
-            TrussSession.CurrentInput.Transform.OffsetX += (newX - mouseX)
-            TrussSession.CurrentInput.Transform.OffsetY += (newY - mouseY)
+            TrussSession.CurrentInput.Load.OffsetX += (newX - mouseX)
+            TrussSession.CurrentInput.Load.OffsetY += (newY - mouseY)
             ModelRenderer.PaintToPictureBox(PicDrawing, TrussSession.CurrentInput, TrussSession.Display)
         End If
 

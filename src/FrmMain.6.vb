@@ -8,8 +8,8 @@ Partial Public Class FrmMain
         Dim abcelementnumber, abcnodenumber As String
         Dim mousex As Integer = e.X
         Dim mousey As Integer = e.Y
-        Dim mousex1 As Double = GeometryDrawing.FromDeviceX(mousex, TrussSession.CurrentInput.Mapping)
-        Dim mousey1 As Double = GeometryDrawing.FromDeviceY(mousey, TrussSession.CurrentInput.Mapping, GetDrawingCanvas().Height)
+        Dim mousex1 As Double = GeometryDrawing.FromDeviceX(mousex, TrussSession.CurrentInput.Load)
+        Dim mousey1 As Double = GeometryDrawing.FromDeviceY(mousey, TrussSession.CurrentInput.Load, GetDrawingCanvas().Height)
         ' Stored before any early exit, because mouse-up compares this press point with _lastPoint
         ' to decide whether to zoom to a window.
         _pressX = mousex
@@ -36,7 +36,7 @@ Partial Public Class FrmMain
         End If
 
         'gives a node number
-        If _isSelecting = True AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Draw AndAlso TrussSession.Display = TrussSession.ViewMode.Model Then
+        If _isSelecting = True AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Normal AndAlso TrussSession.Display = TrussSession.ViewMode.Model Then
             ' Node items are shown only when a node is picked in Draw tool and Model view.
             GetNodeMenuItem1().Visible = True
             GetNodeMenuItem2().Visible = True
@@ -50,7 +50,7 @@ Partial Public Class FrmMain
             End If
             ' The sixth item exists only for fixed nodes, and the fifth item's text depends on the
             ' same test.
-            If ModelAndAnalysis.Model.IsNodeFixed(CLng(_selectedIndex)) = True Then
+            If ModelAndAnalysis.Model.HasNodalLoad(CLng(_selectedIndex)) = True Then
                 GetNodeMenuItem6().Visible = True
             Else
                 GetNodeMenuItem6().Visible = False
@@ -60,7 +60,7 @@ Partial Public Class FrmMain
             GetNodeMenuItem2().Text = TextDecoder.DecodeString(-1800214401) & abcnodenumber & TextDecoder.DecodeString(-1800213853)
             GetNodeMenuItem3().Text = TextDecoder.DecodeString(-1800213840) & abcnodenumber
             GetNodeMenuItem4().Text = TextDecoder.DecodeString(-1800213819) & abcnodenumber
-            If ModelAndAnalysis.Model.IsNodeFixed(CLng(_selectedIndex)) = True Then
+            If ModelAndAnalysis.Model.HasNodalLoad(CLng(_selectedIndex)) = True Then
                 GetNodeMenuItem5().Text = TextDecoder.DecodeString(-1800213819) & abcnodenumber & TextDecoder.DecodeString(-1800213853)
                 GetNodeMenuItem6().Text = TextDecoder.DecodeString(-1800213784) & abcnodenumber
             Else
@@ -77,7 +77,7 @@ Partial Public Class FrmMain
         End If
 
         'gives an element number
-        If _elementModeActive = True AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Draw AndAlso TrussSession.Display = TrussSession.ViewMode.Model Then
+        If _elementModeActive = True AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Normal AndAlso TrussSession.Display = TrussSession.ViewMode.Model Then
             GetElementMenuItem1().Visible = True
             GetElementMenuItem2().Visible = True
             GetElementMenuItem3().Visible = True
@@ -94,7 +94,7 @@ Partial Public Class FrmMain
 
             ' The seventh item exists only for elements that carry a load, and the sixth item's
             ' text depends on the same test.
-            If ModelAndAnalysis.Model.ElementHasLoad(CLng(_dragMode)) = True Then
+            If ModelAndAnalysis.Model.HasElementalLoad(CLng(_dragMode)) = True Then
                 GetElementMenuItem7().Visible = True
             Else
                 GetElementMenuItem7().Visible = False
@@ -106,7 +106,7 @@ Partial Public Class FrmMain
             GetElementMenuItem4().Text = TextDecoder.DecodeString(-1800213954) & abcelementnumber
             GetElementMenuItem5().Text = TextDecoder.DecodeString(-1800213921) & abcelementnumber
 
-            If ModelAndAnalysis.Model.ElementHasLoad(CLng(_dragMode)) = True Then
+            If ModelAndAnalysis.Model.HasElementalLoad(CLng(_dragMode)) = True Then
                 GetElementMenuItem6().Text = TextDecoder.DecodeString(-1800213921) & abcelementnumber & TextDecoder.DecodeString(-1800213853)
                 GetElementMenuItem7().Text = TextDecoder.DecodeString(-1800213913) & abcelementnumber
             Else
@@ -124,7 +124,7 @@ Partial Public Class FrmMain
         End If
 
         ' The separator is needed only when both node and element items are shown.
-        If _isSelecting = True AndAlso _elementModeActive = True AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Draw AndAlso TrussSession.Display = TrussSession.ViewMode.Model Then
+        If _isSelecting = True AndAlso _elementModeActive = True AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Normal AndAlso TrussSession.Display = TrussSession.ViewMode.Model Then
             GetNodeElementSeparator().Visible = True
         Else
             GetNodeElementSeparator().Visible = False
@@ -148,8 +148,8 @@ Partial Public Class FrmMain
            (e.Button = Windows.Forms.MouseButtons.Left AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Pan) Then
             ' The pan anchor adds the current pan offset to the device position. Exiting here
             ' skips snapping, drawing and SetToolStripItems for a pan press.
-            _mouseX = TrussSession.CurrentInput.Mapping.PanX + mousex
-            _mouseY = TrussSession.CurrentInput.Mapping.PanY + mousey
+            _mouseX = TrussSession.CurrentInput.Load.OffsetX + mousex
+            _mouseY = TrussSession.CurrentInput.Load.OffsetY + mousey
             Exit Sub
         End If
 
@@ -162,11 +162,11 @@ Partial Public Class FrmMain
 
         'try to draw an element at left mouse button down
         If e.Button = Windows.Forms.MouseButtons.Left AndAlso
-                TrussSession.CurrentLoad = TrussSession.ToolMode.Draw AndAlso
+                TrussSession.CurrentLoad = TrussSession.ToolMode.Normal AndAlso
                 TrussSession.Display = TrussSession.ViewMode.Model Then
             ' With overlapping elements and the grid hidden, no drawing starts. No shows the grid,
             ' and every answer leaves the handler.
-            If ModelAndAnalysis.Model.HasOverlappingElements() = True AndAlso TrussSession.ShowGrid = False Then
+            If ModelAndAnalysis.Model.HasDefaultUnits() = True AndAlso TrussSession.ShowGrid = False Then
                 Dim se As DialogResult
                 se = ConfirmSaveChanges()
 
@@ -177,7 +177,7 @@ Partial Public Class FrmMain
                 If se <> DialogResult.Yes Then
                     Exit Sub
                 End If
-                My.Forms.FrmShoDontDrawShared.ShowDialog()
+                My.Forms.FrmUnits.ShowDialog()
                 Exit Sub
             Else
                 _isDrawing2 = True
@@ -185,8 +185,8 @@ Partial Public Class FrmMain
             If _isSelecting = True Then
                 ' _selectedIndex is a one-based node number while Node() is zero-based, hence the
                 ' minus one. _lineStartX and _gridSpacing receive the start's device X and Y.
-                _lineStartX = CInt(GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(_selectedIndex - 1).X.GivenValue, TrussSession.CurrentInput.Mapping))
-                _gridSpacing = CInt(GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(_selectedIndex - 1).Y.GivenValue, TrussSession.CurrentInput.Mapping, GetDrawingCanvas().Height))
+                _lineStartX = CInt(GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(_selectedIndex - 1).X.GivenValue, TrussSession.CurrentInput.Load))
+                _gridSpacing = CInt(GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(_selectedIndex - 1).Y.GivenValue, TrussSession.CurrentInput.Load, GetDrawingCanvas().Height))
                 _dragStartX = ModelAndAnalysis.Model.Node((_selectedIndex - 1)).X.GivenValue
                 _dragStartY = ModelAndAnalysis.Model.Node((_selectedIndex - 1)).Y.GivenValue
                 _nodeHitIndex = _selectedIndex
@@ -199,8 +199,8 @@ Partial Public Class FrmMain
                     _dragStartY = cretempy
                     ' The start node is created at this press, and its index is read back from the
                     ' model right away, before any other point is created.
-                    ModelAndAnalysis.Model.CreatePointAtUnits(cretempx, cretempy)
-                    _nodeHitIndex = CInt(ModelAndAnalysis.Model.PointAtUnitsReturn())
+                    ModelAndAnalysis.Model.AddNode(cretempx, cretempy)
+                    _nodeHitIndex = CInt(ModelAndAnalysis.Model.NodeCount())
 
                     ' True marks that this press created the start node rather than picking an
                     ' existing one.
@@ -210,8 +210,8 @@ Partial Public Class FrmMain
                     _gridSpacing = e.Y
                     _dragStartX = mousex1
                     _dragStartY = mousey1
-                    ModelAndAnalysis.Model.CreatePointAtUnits(mousex1, mousey1)
-                    _nodeHitIndex = CInt(ModelAndAnalysis.Model.PointAtUnitsReturn())
+                    ModelAndAnalysis.Model.AddNode(mousex1, mousey1)
+                    _nodeHitIndex = CInt(ModelAndAnalysis.Model.NodeCount())
                     _elementDrawingActive = True
                 End If
                 ' Records the node created for the start point.
@@ -233,8 +233,8 @@ Partial Public Class FrmMain
 
         mousex3 = e.X
         mousey3 = e.Y
-        Dim mousex1 As Double = GeometryDrawing.FromDeviceX(mousex3, TrussSession.CurrentInput.Mapping)
-        Dim mousey1 As Double = GeometryDrawing.FromDeviceY(mousey3, TrussSession.CurrentInput.Mapping, GetDrawingCanvas().Height)
+        Dim mousex1 As Double = GeometryDrawing.FromDeviceX(mousex3, TrussSession.CurrentInput.Load)
+        Dim mousey1 As Double = GeometryDrawing.FromDeviceY(mousey3, TrussSession.CurrentInput.Load, GetDrawingCanvas().Height)
 
 
         If _isDragging2 = True AndAlso e.Button = System.Windows.Forms.MouseButtons.Left AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.ZoomWindow Then
@@ -246,11 +246,11 @@ Partial Public Class FrmMain
             ' on to the drawing code below.
             If _pressX <> _lastPoint.X OrElse _pressY <> _lastPoint.Y Then
                 Dim mousepoint As MathGeometry.TwoDPoint
-                mousepoint.X = GeometryDrawing.FromDeviceX(_pressX, TrussSession.CurrentInput.Mapping)
-                mousepoint.Y = GeometryDrawing.FromDeviceY(_pressY, TrussSession.CurrentInput.Mapping, GetDrawingCanvas().Height)
+                mousepoint.X = GeometryDrawing.FromDeviceX(_pressX, TrussSession.CurrentInput.Load)
+                mousepoint.Y = GeometryDrawing.FromDeviceY(_pressY, TrussSession.CurrentInput.Load, GetDrawingCanvas().Height)
                 Dim snapfullstartpoint As MathGeometry.TwoDPoint
-                snapfullstartpoint.X = GeometryDrawing.FromDeviceX(_lastPoint.X, TrussSession.CurrentInput.Mapping)
-                snapfullstartpoint.Y = GeometryDrawing.FromDeviceY(_lastPoint.Y, TrussSession.CurrentInput.Mapping, GetDrawingCanvas().Height)
+                snapfullstartpoint.X = GeometryDrawing.FromDeviceX(_lastPoint.X, TrussSession.CurrentInput.Load)
+                snapfullstartpoint.Y = GeometryDrawing.FromDeviceY(_lastPoint.Y, TrussSession.CurrentInput.Load, GetDrawingCanvas().Height)
                 ModelRenderer.AnimateZoomToBounds(GetDrawingCanvas(), TrussSession.CurrentInput, mousepoint, snapfullstartpoint, TrussSession.ViewMode.Model, False, True)
                 Exit Sub
             End If
@@ -262,19 +262,17 @@ Partial Public Class FrmMain
             ' the next press reads as the start of a snapped line.
             crenewempoinx = SnapToGrid(mousex1)
             crenewempointy = SnapToGrid(mousey1)
-            _snapX = CInt(GeometryDrawing.ToDeviceLong(crenewempoinx, TrussSession.CurrentInput.Mapping))
-            _snapY = CInt(GeometryDrawing.ToDeviceYLong(crenewempointy, TrussSession.CurrentInput.Mapping, GetDrawingCanvas().Height))
+            _snapX = CInt(GeometryDrawing.ToDeviceLong(crenewempoinx, TrussSession.CurrentInput.Load))
+            _snapY = CInt(GeometryDrawing.ToDeviceYLong(crenewempointy, TrussSession.CurrentInput.Load, GetDrawingCanvas().Height))
         End If
 
         ' Runs on every release, whatever the button, before the drawing checks.
         Call ViewHelpers.RecordHistory()
 
         If e.Button = Windows.Forms.MouseButtons.Left Then
-            ' An element is completed only when the press started on an existing node
-            ' (_elementDrawingActive False) and the node under the cursor at release differs from
-            ' the start node (_nodeHitIndex <> _selectedIndex); otherwise no element is added
-            ' below.
-            If _elementDrawingActive = True OrElse _nodeHitIndex = _selectedIndex Then
+            ' No element is added when the release is on the start node itself
+            ' (_nodeHitIndex = _selectedIndex); a release elsewhere completes it.
+            If _isSelecting = True AndAlso _nodeHitIndex = _selectedIndex Then
                 _isDrawing2 = False
             End If
             If _isDrawing2 = True Then
@@ -292,15 +290,15 @@ Partial Public Class FrmMain
                         matodef3 = 235
                         If ModelAndAnalysis.Model.IsSIUnits() = False Then
                             matodef1 = UnitConversionTables.ConvertBetweenUnits(matodef1,
-                                                                   ModelAndAnalysis.QuantityKind.WHATForce,
+                                                                   ModelAndAnalysis.QuantityKind.ElasticModulus,
                                                                    ModelAndAnalysis.ImperialUnits,
                                                                    ModelAndAnalysis.Model.Units)
                             matodef2 = UnitConversionTables.ConvertBetweenUnits(matodef2,
-                                                                   ModelAndAnalysis.QuantityKind.WHATMass,
+                                                                   ModelAndAnalysis.QuantityKind.Density,
                                                                    ModelAndAnalysis.ImperialUnits,
                                                                    ModelAndAnalysis.Model.Units)
                             matodef3 = UnitConversionTables.ConvertBetweenUnits(matodef3,
-                                                                   ModelAndAnalysis.QuantityKind.WHATStress,
+                                                                   ModelAndAnalysis.QuantityKind.Stress,
                                                                    ModelAndAnalysis.ImperialUnits,
                                                                    ModelAndAnalysis.Model.Units)
                         End If
@@ -313,7 +311,7 @@ Partial Public Class FrmMain
                     End If
 
                     If se = DialogResult.No Then
-                        My.Forms.FrmDefaultMaterialList.ShowDialog()
+                        My.Forms.FrmImportMatSec.ShowDialog()
                     End If
 
                     ' Cancel abandons the element; the start node created at the press stays in
@@ -334,11 +332,11 @@ Partial Public Class FrmMain
                         secdef2 = 1943
 
                         If ModelAndAnalysis.Model.IsSIUnits() = False Then
-                            secdef1 = UnitConversionTables.ConvertBetweenUnits(secdef1, ModelAndAnalysis.QuantityKind.WHATArea,
+                            secdef1 = UnitConversionTables.ConvertBetweenUnits(secdef1, ModelAndAnalysis.QuantityKind.Area,
                                                                   ModelAndAnalysis.ImperialUnits,
                                                                   ModelAndAnalysis.Model.Units)
                             secdef2 = UnitConversionTables.ConvertBetweenUnits(secdef2,
-                                                                  ModelAndAnalysis.QuantityKind.WHATMomANDSECModulus,
+                                                                  ModelAndAnalysis.QuantityKind.MomentOfInertia,
                                                                   ModelAndAnalysis.ImperialUnits,
                                                                   ModelAndAnalysis.Model.Units)
                         End If
@@ -350,7 +348,7 @@ Partial Public Class FrmMain
                     End If
 
                     If se = DialogResult.No Then
-                        My.Forms.FrmDefaultMaterialList.ShowDialog()
+                        My.Forms.FrmImportMatSec.ShowDialog()
                     End If
 
                     If se = DialogResult.Cancel Then
@@ -395,14 +393,14 @@ Partial Public Class FrmMain
                 ' model coordinates.
                 If _isSelecting = False Then
                     If SettingsAccess.GetSettings().DrawGeneral_SnapModeOption = True Then
-                        ModelAndAnalysis.Model.CreatePointAtUnits(crenewempoinx, crenewempointy)
+                        ModelAndAnalysis.Model.AddNode(crenewempoinx, crenewempointy)
                     Else
-                        ModelAndAnalysis.Model.CreatePointAtUnits(mousex1, mousey1)
+                        ModelAndAnalysis.Model.AddNode(mousex1, mousey1)
                     End If
 
                     ' The end index is read back right after the point is created, before anything
                     ' else can add one.
-                    ModelAndAnalysis.Model.AddElement(ModelAndAnalysis.Model.DefaultMaterial, ModelAndAnalysis.Model.DefaultSection, CLng(_nodeHitIndex), ModelAndAnalysis.Model.PointAtUnitsReturn())
+                    ModelAndAnalysis.Model.AddElement(ModelAndAnalysis.Model.DefaultMaterial, ModelAndAnalysis.Model.DefaultSection, CLng(_nodeHitIndex), ModelAndAnalysis.Model.NodeCount())
                 End If
 
                 ' Both flags are reset so the next press starts a fresh line or zoom window.

@@ -11,9 +11,9 @@ Partial Public Class FrmMain
             SettingsAccess.GetSettings().DrawGeneral_ShowAxes = SettingsAccess.GetSettings().Properties("DrawGeneral_ShowAxes").DefaultValue
             SettingsAccess.GetSettings().DrawGeneral_ShowGrid = SettingsAccess.GetSettings().Properties("DrawGeneral_ShowGrid").DefaultValue
             SettingsAccess.GetSettings().DrawGeneral_GridSize = SettingsAccess.GetSettings().Properties("DrawGeneral_GridSize").DefaultValue
-            SettingsAccess.GetSettings().DrawGeneral_SnapModeOption = SettingsAccess.GetSettings().Properties("DrawGeneral_ShowSnapMode").DefaultValue
-            SettingsAccess.GetSettings().DrawGeneral_SnapToNodeOption = SettingsAccess.GetSettings().Properties("DrawGeneral_ShowSnapToNode").DefaultValue
-            SettingsAccess.GetSettings().DrawGeneral_SnapSize = SettingsAccess.GetSettings().Properties("DrawGeneral_ShowSnapSizeMode").DefaultValue
+            SettingsAccess.GetSettings().DrawGeneral_SnapModeOption = SettingsAccess.GetSettings().Properties("DrawGeneral_SnapModeOption").DefaultValue
+            SettingsAccess.GetSettings().DrawGeneral_SnapToNodeOption = SettingsAccess.GetSettings().Properties("DrawGeneral_SnapToNodeOption").DefaultValue
+            SettingsAccess.GetSettings().DrawGeneral_SnapSize = SettingsAccess.GetSettings().Properties("DrawGeneral_SnapSize").DefaultValue
             ' Program_ShowInfoPanel and Program_AllowToCheckForUpdates belong to the general tab
             ' here. Both are reset here and shown again by ApplySettingsToControls(1).
             SettingsAccess.GetSettings().Program_ShowInfoPanel = SettingsAccess.GetSettings().Properties("Program_ShowInfoPanel").DefaultValue

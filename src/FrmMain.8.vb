@@ -429,3 +429,10 @@ Partial Public Class FrmMain
 #End Region ' Form Properties
 
 End Class
+
+Namespace ES
+    Friend Module VBStrings
+        Public Const DecimalSeparator_Comma As String = ","
+        Public Const Keys_Tab As String = "{TAB}"
+    End Module
+End Namespace

@@ -10,10 +10,10 @@ Partial Public Class FrmMain
         ' Drawing through CreateGraphics is not kept: the next repaint of Picture1 erases these
         ' arcs.
         Dim g As Graphics = Picture1.CreateGraphics()
-        GeometryDrawing.DrawArcSegment(g, TrussSession.CurrentView.LW, p, 1, 1, 1, 45, 90)
+        GeometryDrawing.DrawArcSegment(g, TrussSession.CurrentInput.Load, p, 1, 1, 1, 45, 90)
 
         Dim g2 As Graphics = Picture1.CreateGraphics()
-        GeometryDrawing.DrawArcIfVisible(g2, TrussSession.CurrentView.LW, p, -2, -2, 50, 45, 90)
+        GeometryDrawing.DrawArcIfVisible(g2, TrussSession.CurrentInput.Load, p, -2, -2, 50, 45, 90)
 
         p.Dispose()
         br.Dispose()
@@ -23,9 +23,9 @@ Partial Public Class FrmMain
     Private Sub PrintTrussImage(a As Object, b As Printing.PrintPageEventArgs)
         ' Printer units default to hundredths of an inch, so the image is placed one inch from the
         ' page corner.
-        ModelRenderer.RenderToBuffer(Picture1, TrussSession.CurrentView, TrussSession.CurrentMode)
+        ModelRenderer.RenderToBuffer(Picture1, TrussSession.CurrentInput, TrussSession.Display)
         '寫入真正的產品圖
-        b.Graphics.DrawImage(CType(TrussSession.DrawingImage, Image), 100, 100)
+        b.Graphics.DrawImage(CType(TrussSession.DrawBuffer, Image), 100, 100)
     End Sub
 
 End Class
