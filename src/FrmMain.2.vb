@@ -277,6 +277,8 @@ Partial Public Class FrmMain
                 Else
                     tsbSnapToNode.ForeColor = SystemColors.InactiveCaption
                 End If
+                ' The option box on the general tab shows the new value too.
+                ApplySettingsToControls(1)
                 ModelRenderer.PaintToPictureBox(PictureBoxDisplay, TrussSession.CurrentInput, TrussSession.Display)
                 b.Handled = True
             Case 118 ' F7
@@ -286,6 +288,8 @@ Partial Public Class FrmMain
                 Else
                     tsbGrid.ForeColor = SystemColors.InactiveCaption
                 End If
+                ' The option box on the general tab shows the new value too.
+                ApplySettingsToControls(1)
                 ModelRenderer.PaintToPictureBox(PictureBoxDisplay, TrussSession.CurrentInput, TrussSession.Display)
                 b.Handled = True
             Case 120 ' F9
@@ -295,6 +299,8 @@ Partial Public Class FrmMain
                 Else
                     tsbSnapToGrid.ForeColor = SystemColors.InactiveCaption
                 End If
+                ' The option box on the general tab shows the new value too.
+                ApplySettingsToControls(1)
                 b.Handled = True
         End Select
     End Sub

@@ -214,6 +214,9 @@ Partial Public Class FrmMain
                     _nodeHitIndex = CInt(ModelAndAnalysis.Model.NodeCount())
                     _elementDrawingActive = True
                 End If
+                ' The cursor now stands on the new start node, so a release without a move ends on it.
+                _isSelecting = True
+                _selectedIndex = _nodeHitIndex
                 ' Records the node created for the start point.
                 ViewHelpers.RecordModelChange()
             End If
@@ -415,6 +418,153 @@ Partial Public Class FrmMain
         End If
 
     End Sub
+
+    ''' <summary>
+    ''' Follows the cursor over the canvas. It picks the node (within the 32 px highlight circle,
+    ''' when snap to node is on) or else the member (within the 6 px highlight line) under the
+    ''' cursor, which the overlay, the context menus and mouse-up read; it snaps the cursor to the
+    ''' grid, moves the rubber band and the zoom window, pans, fills the cursor values of the
+    ''' result views, the coordinate label and the info panel, and repaints what changed.
+    ''' </summary>
+    Private Sub HandleCanvasMouseMove(sender As Object, e As MouseEventArgs)
+        Dim canvas As PictureBox = GetDrawingCanvas()
+        Dim mousex1 As Double = GeometryDrawing.FromDeviceX(e.X, TrussSession.CurrentInput.Load)
+        Dim mousey1 As Double = GeometryDrawing.FromDeviceY(e.Y, TrussSession.CurrentInput.Load, canvas.Height)
+
+        ' Panning keeps the point grabbed at the press under the cursor (anchor set on mouse-down).
+        If e.Button = Windows.Forms.MouseButtons.Middle OrElse
+           (e.Button = Windows.Forms.MouseButtons.Left AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Pan) Then
+            TrussSession.CurrentInput.Load.OffsetX = _mouseX - e.X
+            TrussSession.CurrentInput.Load.OffsetY = _mouseY - e.Y
+            canvas.Invalidate()
+            Exit Sub
+        End If
+        ' The zoom window runs from the press point to the cursor.
+        If _isDragging2 Then
+            _lastPoint = e.Location
+            canvas.Invalidate()
+            Exit Sub
+        End If
+
+        Dim nodeHit As Integer = 0
+        Dim elementHit As Integer = 0
+        If SettingsAccess.GetSettings().DrawGeneral_SnapToNodeOption Then
+            nodeHit = CInt(ModelAndAnalysis.Model.FindNode(New MathGeometry.TwoDPoint(mousex1, mousey1), GeometryDrawing.FromDeviceLength(16, TrussSession.CurrentInput.Load)))
+        End If
+        If nodeHit = 0 Then elementHit = ElementAtDevicePoint(e.X, e.Y, canvas.Height, 6)
+        Dim hitChanged As Boolean = nodeHit <> _selectedIndex OrElse elementHit <> _dragMode
+        Dim changed As Boolean = hitChanged
+        _selectedIndex = nodeHit
+        _isSelecting = nodeHit > 0
+        _dragMode = elementHit
+        _elementModeActive = elementHit > 0
+
+        ' The end point: the picked node, else the grid point when snapping, else the cursor.
+        Dim endX As Double = mousex1
+        Dim endY As Double = mousey1
+        Dim oldSnapX As Integer = _snapX
+        Dim oldSnapY As Integer = _snapY
+        If SettingsAccess.GetSettings().DrawGeneral_SnapModeOption Then
+            endX = SnapToGrid(mousex1)
+            endY = SnapToGrid(mousey1)
+            _snapX = CInt(GeometryDrawing.ToDeviceLong(endX, TrussSession.CurrentInput.Load))
+            _snapY = CInt(GeometryDrawing.ToDeviceYLong(endY, TrussSession.CurrentInput.Load, canvas.Height))
+            If _snapX <> oldSnapX OrElse _snapY <> oldSnapY Then changed = True
+        End If
+        If _isSelecting Then
+            endX = ModelAndAnalysis.Model.Node(_selectedIndex - 1).X.GivenValue
+            endY = ModelAndAnalysis.Model.Node(_selectedIndex - 1).Y.GivenValue
+        End If
+        If _isDrawing2 Then
+            _lineEndX = CInt(GeometryDrawing.ToDeviceLong(endX, TrussSession.CurrentInput.Load))
+            _anchorIndex = CInt(GeometryDrawing.ToDeviceYLong(endY, TrussSession.CurrentInput.Load, canvas.Height))
+            _dragEndX = endX
+            _dragEndY = endY
+            changed = True
+        End If
+        LabelMouseCoordinates.Text = MathUtils.FormatFixed(endX, ModelAndAnalysis.Model.Decimals.Coordinates) & ", " &
+            MathUtils.FormatFixed(endY, ModelAndAnalysis.Model.Decimals.Coordinates) & TextHelpers.PrefixIfNotEmpty(ModelAndAnalysis.Model.Units.Coordinates)
+
+        ' In the result views the member under the cursor shows its value at the cursor and the
+        ' distance from its node I at the foot of the cursor on the member.
+        _cursorLabelText = String.Empty
+        If _elementModeActive AndAlso TrussSession.Display <> TrussSession.ViewMode.Model AndAlso ModelAndAnalysis.Model.Analyzed Then
+            Dim ni As Long = ModelAndAnalysis.Model.Element(_dragMode - 1).NodeI
+            Dim nj As Long = ModelAndAnalysis.Model.Element(_dragMode - 1).NodeJ
+            Dim xi As Double = GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(CInt(ni - 1)).X.GivenValue, TrussSession.CurrentInput.Load)
+            Dim yi As Double = GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(CInt(ni - 1)).Y.GivenValue, TrussSession.CurrentInput.Load, canvas.Height)
+            Dim xj As Double = GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(CInt(nj - 1)).X.GivenValue, TrussSession.CurrentInput.Load)
+            Dim yj As Double = GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(CInt(nj - 1)).Y.GivenValue, TrussSession.CurrentInput.Load, canvas.Height)
+            Dim t As Double = SegmentParameter(e.X, e.Y, xi, yi, xj, yj)
+            Dim location As Double = t * ModelAndAnalysis.Model.ElementLengthInUnits(_dragMode)
+            Dim values() As Double = ModelAndAnalysis.Model.ElementAxialStressesInUnits(_dragMode)
+            _clickPoint = New Point(CInt(xi + t * (xj - xi)), CInt(yi + t * (yj - yi)))
+            _cursorPoint = New MathGeometry.TwoDPoint(e.X, e.Y)
+            _currentPoint = _cursorPoint
+            _axialForce = values(0)
+            _unitLabelText = MathUtils.FormatFixed(location, ModelAndAnalysis.Model.Decimals.Length1) & TextHelpers.PrefixIfNotEmpty(ModelAndAnalysis.Model.Units.Length1)
+            Select Case TrussSession.Display
+                Case TrussSession.ViewMode.AxialStresses, TrussSession.ViewMode.ColorStresses
+                    _cursorLabelText = MathUtils.FormatFixed(values(1), ModelAndAnalysis.Model.Decimals.Stress) & TextHelpers.PrefixIfNotEmpty(ModelAndAnalysis.Model.Units.Stress)
+                Case TrussSession.ViewMode.AxialStrains, TrussSession.ViewMode.ColorStrains
+                    _cursorLabelText = MathUtils.FormatFixed(values(2), ModelAndAnalysis.Model.Decimals.Strain) & TextHelpers.PrefixIfNotEmpty(ModelAndAnalysis.Model.Units.Strain)
+                Case TrussSession.ViewMode.Deformed
+                    Dim d As MathGeometry.TwoDPoint = ModelAndAnalysis.Model.DeflectedPoint(_dragMode, location)
+                    _cursorLabelText = MathUtils.FormatFixed(Math.Sqrt(d.X ^ 2 + d.Y ^ 2), ModelAndAnalysis.Model.Decimals.Displacement) & TextHelpers.PrefixIfNotEmpty(ModelAndAnalysis.Model.Units.Displacement)
+                Case Else
+                    _cursorLabelText = MathUtils.FormatFixed(values(0), ModelAndAnalysis.Model.Decimals.Force) & TextHelpers.PrefixIfNotEmpty(ModelAndAnalysis.Model.Units.Force)
+            End Select
+            ' The free body of the member: its two end forces add up to zero.
+            _equilibriumText = MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(ModelAndAnalysis.Model.RESULTSElementLocalForcesMAT.Item(_dragMode - 1, 0) + ModelAndAnalysis.Model.RESULTSElementLocalForcesMAT.Item(_dragMode - 1, 1), ModelAndAnalysis.QuantityKind.Force, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Force) & TextHelpers.PrefixIfNotEmpty(ModelAndAnalysis.Model.Units.Force)
+            changed = True
+        End If
+
+        If hitChanged Then
+            If _isSelecting Then
+                LabelObjectSelectedInfo.Text = ModelAndAnalysis.NodeLabel(_selectedIndex)
+            ElseIf _elementModeActive Then
+                LabelObjectSelectedInfo.Text = ModelAndAnalysis.ElementLabel(_dragMode)
+            Else
+                LabelObjectSelectedInfo.Text = String.Empty
+            End If
+            If _isSelecting AndAlso SettingsAccess.GetSettings().DrawGeneral_PanelShowNodeProperties Then
+                ShowNodeInfo(_selectedIndex)
+            ElseIf _elementModeActive AndAlso SettingsAccess.GetSettings().DrawGeneral_PanelShowElementProperties Then
+                ShowElementInfo(_dragMode)
+            Else
+                InfoPanelClear()
+            End If
+        End If
+        If changed Then canvas.Invalidate()
+    End Sub
+
+    ''' <summary>
+    ''' The member whose line on the canvas passes within tolerance pixels of (x, y), the
+    ''' lowest-numbered first, or 0.
+    ''' </summary>
+    Private Function ElementAtDevicePoint(x As Integer, y As Integer, height As Integer, tolerance As Double) As Integer
+        For el As Integer = 1 To CInt(ModelAndAnalysis.Model.NumELEMENTS)
+            Dim ni As Long = ModelAndAnalysis.Model.Element(el - 1).NodeI
+            Dim nj As Long = ModelAndAnalysis.Model.Element(el - 1).NodeJ
+            Dim xi As Double = GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(CInt(ni - 1)).X.GivenValue, TrussSession.CurrentInput.Load)
+            Dim yi As Double = GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(CInt(ni - 1)).Y.GivenValue, TrussSession.CurrentInput.Load, height)
+            Dim xj As Double = GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(CInt(nj - 1)).X.GivenValue, TrussSession.CurrentInput.Load)
+            Dim yj As Double = GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(CInt(nj - 1)).Y.GivenValue, TrussSession.CurrentInput.Load, height)
+            Dim t As Double = SegmentParameter(x, y, xi, yi, xj, yj)
+            If Math.Sqrt((xi + t * (xj - xi) - x) ^ 2 + (yi + t * (yj - yi) - y) ^ 2) <= tolerance Then Return el
+        Next
+        Return 0
+    End Function
+
+    ''' <summary>
+    ''' Where the foot of (x, y) lies on the segment from (x1, y1) to (x2, y2): 0 at the first
+    ''' end, 1 at the second, clamped to the segment.
+    ''' </summary>
+    Private Shared Function SegmentParameter(x As Double, y As Double, x1 As Double, y1 As Double, x2 As Double, y2 As Double) As Double
+        Dim lengthSquared As Double = (x2 - x1) ^ 2 + (y2 - y1) ^ 2
+        If lengthSquared = 0 Then Return 0
+        Return Math.Max(0, Math.Min(1, ((x - x1) * (x2 - x1) + (y - y1) * (y2 - y1)) / lengthSquared))
+    End Function
 
 #End Region
 
