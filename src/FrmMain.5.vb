@@ -8,7 +8,7 @@ Imports PeltaTra.MathGeometry
 Partial Public Class FrmMain
     Inherits System.Windows.Forms.Form
 
-    Private Sub PaintDrawingOverlay(ByVal sender As Object, ByVal e As PaintEventArgs)
+    Private Sub PaintDrawingOverlay(ByVal sender As Object, ByVal e As PaintEventArgs) Handles PictureBox1.Paint
 
         Dim valueText As String = Nothing
         Dim endForceJ As Double
@@ -485,7 +485,7 @@ Partial Public Class FrmMain
 
     End Sub
 
-    Private Sub FocusDrawingOnEnter(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub FocusDrawingOnEnter(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBox1.MouseEnter
 
         If Me._isSnapping Then
             ' Focus is taken so the wheel messages reach the drawing.
@@ -495,11 +495,11 @@ Partial Public Class FrmMain
 
     End Sub
 
-    Private Sub StopPanningOnLeave(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub StopPanningOnLeave(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBox1.MouseLeave
         Me._isPanning = False
     End Sub
 
-    Private Sub ZoomOnMouseWheel(ByVal sender As Object, ByVal e As MouseEventArgs)
+    Private Sub ZoomOnMouseWheel(ByVal sender As Object, ByVal e As MouseEventArgs) Handles PictureBox1.MouseWheel
 
         Dim mouseX As Integer = e.X
         Dim mouseY As Integer = e.Y

@@ -3,7 +3,7 @@ Partial Public Class FrmMain
 
 #Region "FRMMAIN FORM EVENTS"
 
-    Private Sub HandleCanvasMouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub HandleCanvasMouseDown(sender As Object, e As MouseEventArgs) Handles PictureBox1.MouseDown
         Dim cretempx, cretempy As Double
         Dim abcelementnumber, abcnodenumber As String
         Dim mousex As Integer = e.X
@@ -228,7 +228,7 @@ Partial Public Class FrmMain
 
     End Sub
 
-    Private Sub HandleCanvasMouseUp(sender As Object, e As MouseEventArgs)
+    Private Sub HandleCanvasMouseUp(sender As Object, e As MouseEventArgs) Handles PictureBox1.MouseUp
 
         Dim crenewempoinx, crenewempointy As Double
         Dim mousex3 As Integer
@@ -426,7 +426,7 @@ Partial Public Class FrmMain
     ''' grid, moves the rubber band and the zoom window, pans, fills the cursor values of the
     ''' result views, the coordinate label and the info panel, and repaints what changed.
     ''' </summary>
-    Private Sub HandleCanvasMouseMove(sender As Object, e As MouseEventArgs)
+    Private Sub HandleCanvasMouseMove(sender As Object, e As MouseEventArgs) Handles PictureBox1.MouseMove
         Dim canvas As PictureBox = GetDrawingCanvas()
         Dim mousex1 As Double = GeometryDrawing.FromDeviceX(e.X, TrussSession.CurrentInput.Load)
         Dim mousey1 As Double = GeometryDrawing.FromDeviceY(e.Y, TrussSession.CurrentInput.Load, canvas.Height)
