@@ -124,7 +124,7 @@ Partial Public Class FrmMain
                 End If
 
 
-                If Me._isDrawing2 AndAlso Me._elementDrawingActive = False AndAlso TrussSession.Display = TrussSession.ViewMode.Model Then
+                If Me._isDrawing2 AndAlso TrussSession.Display = TrussSession.ViewMode.Model Then
 
                     Dim lengthFont As Font = New Font(TextDecoder.DecodeString(-1800213878), Convert.ToSingle(SettingsAccess.GetSettings().FontSize_Elements))
                     lineDX = Me._lineEndX - Me._lineStartX
