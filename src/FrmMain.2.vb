@@ -439,7 +439,7 @@ Partial Public Class FrmMain
         End Try
     End Sub
 
-    Private Sub HandleScaleButtonClick(ByVal a As System.Object, ByVal b As System.EventArgs)
+    Private Sub HandleScaleButtonClick(ByVal a As System.Object, ByVal b As System.EventArgs) Handles ButtonIncreaseCursorSize.Click, ButtonDecreaseCursorSize.Click
         ' Any other sender leaves direction at 0, so the scale step below is zero.
         Dim direction As Double
         Select Case DirectCast(a, System.Windows.Forms.Button).Name
@@ -574,12 +574,12 @@ Partial Public Class FrmMain
         Return reslt
     End Function
 
-    Private Sub OpenLoadCaseEditor(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OpenLoadCaseEditor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NodeMenuItem2.Click
         ' run the edit form that reloads the form with latest data
         TrussSession.StartTicks = _selectedIndex
         My.Forms.DialogNodes.ShowDialog()
     End Sub
-    Private Sub ApplyLoadCaseChange(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ApplyLoadCaseChange(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NodeMenuItem3.Click
         ' The model is changed first, then repainted, then the change is recorded.
         ' RecordModelChange therefore sees the updated model.
         ModelAndAnalysis.Model.RemoveNode(CLng(_selectedIndex), False)
@@ -587,42 +587,42 @@ Partial Public Class FrmMain
         ViewHelpers.RecordModelChange()
     End Sub
 
-    Private Sub OpenNodeEditor(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OpenNodeEditor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NodeMenuItem5.Click
         ' run the edit form that reloads the form with latest data
         TrussSession.StartTicks = _selectedIndex
         My.Forms.DialogNodeLoads.ShowDialog()
     End Sub
 
-    Private Sub ApplyNodeChange(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ApplyNodeChange(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NodeMenuItem6.Click
         ModelAndAnalysis.Model.ClearNodalLoad(CLng(_selectedIndex))
         ModelRenderer.PaintToPictureBox(PictureBoxDisplay, TrussSession.CurrentInput, TrussSession.Display)
         ViewHelpers.RecordModelChange()
     End Sub
-    Private Sub OpenMemberEditor(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OpenMemberEditor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ElementMenuItem2.Click
         ' run the edit form that reloads the form with latest data
         TrussSession.ElapsedTicks = _dragMode
         My.Forms.FrmElements.ShowDialog()
     End Sub
 
-    Private Sub ApplyMemberChange(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ApplyMemberChange(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ElementMenuItem3.Click
         ' This uses the same order as node edits: change, repaint, then record.
         ModelAndAnalysis.Model.FlipElement(CLng(_dragMode))
         ModelRenderer.PaintToPictureBox(PictureBoxDisplay, TrussSession.CurrentInput, TrussSession.Display)
         ViewHelpers.RecordModelChange()
     End Sub
 
-    Private Sub ApplyMemberRemoval(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ApplyMemberRemoval(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ElementMenuItem4.Click
         ModelAndAnalysis.Model.RemoveElement(CLng(_dragMode))
         ModelRenderer.PaintToPictureBox(PictureBoxDisplay, TrussSession.CurrentInput, TrussSession.Display)
         ViewHelpers.RecordModelChange()
     End Sub
-    Private Sub OpenMaterialEditor(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OpenMaterialEditor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ElementMenuItem6.Click
         ' run the edit form that reloads the form with latest data
         TrussSession.ElapsedTicks = _dragMode
         My.Forms.DialogElementLoads.ShowDialog()
     End Sub
 
-    Private Sub ApplyMaterialChange(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ApplyMaterialChange(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ElementMenuItem7.Click
         ModelAndAnalysis.Model.ClearElementalLoad(CLng(_dragMode))
         ModelRenderer.PaintToPictureBox(PictureBoxDisplay, TrussSession.CurrentInput, TrussSession.Display)
         ViewHelpers.RecordModelChange()
@@ -642,7 +642,7 @@ Partial Public Class FrmMain
     Private Sub HandleDragEnd(ByVal sender As System.Object, ByVal e As System.EventArgs)
         SaveModelAs()
     End Sub
-    Private Sub HandleCopyClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleCopyClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCopyDrawing.Click, tsbCopy.Click
         CopyDrawingToClipboard()
     End Sub
 

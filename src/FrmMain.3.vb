@@ -9,7 +9,7 @@ Partial Public Class FrmMain
     ''' Exports the current drawing as an image. The file type follows the extension the user types,
     ''' and the proposed name combines the model name with a suffix for the active view.
     ''' </summary>
-    Private Sub SaveDrawingAs(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SaveDrawingAs(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuExportImage.Click
         Dim PicType As String = Nothing
         Dim InitialFileName As String = Nothing
         Dim CurrentPicType As TrussSession.ViewMode
@@ -93,11 +93,11 @@ Partial Public Class FrmMain
         End Try
     End Sub
 
-    Private Sub RunMenuActionOne(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RunMenuActionOne(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmsUndo.Click
         AppUtilities.MoveToPreviousModel()
     End Sub
 
-    Private Sub RunMenuActionTwo(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RunMenuActionTwo(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmsRedo.Click
         AppUtilities.MoveToNextModel()
     End Sub
 
@@ -105,7 +105,7 @@ Partial Public Class FrmMain
     ''' Clicking the active tool again returns to Normal mode with the cross cursor. Otherwise the
     ''' tool cursor is loaded from a resource in this form's assembly.
     ''' </summary>
-    Private Sub ToggleAddNodeTool(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToggleAddNodeTool(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbPan.Click
         If TrussSession.CurrentLoad <> TrussSession.ToolMode.Pan Then
             'Reset the mouse operation variable
             TrussSession.CurrentLoad = TrussSession.ToolMode.Pan
@@ -120,7 +120,7 @@ Partial Public Class FrmMain
     ''' <summary>
     ''' Same toggle as the add-node tool, for adding members.
     ''' </summary>
-    Private Sub ToggleAddElementTool(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToggleAddElementTool(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbZoom.Click
         If TrussSession.CurrentLoad <> TrussSession.ToolMode.Zoom Then
             'Reset the mouse operation variable
             TrussSession.CurrentLoad = TrussSession.ToolMode.Zoom
@@ -135,7 +135,7 @@ Partial Public Class FrmMain
     ''' <summary>
     ''' Same toggle as the add-node tool, for adding supports.
     ''' </summary>
-    Private Sub ToggleAddSupportTool(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToggleAddSupportTool(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbZoomWindow.Click
         If TrussSession.CurrentLoad <> TrussSession.ToolMode.ZoomWindow Then
             'Reset the mouse operation variable
             TrussSession.CurrentLoad = TrussSession.ToolMode.ZoomWindow
@@ -151,7 +151,7 @@ Partial Public Class FrmMain
     ''' PlotPoints keeps one stored view per row: scale in column 0 and offsets in columns 1 and 2.
     ''' Index 0 is the earliest, so at 0 this does nothing.
     ''' </summary>
-    Private Sub StepBackView(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub StepBackView(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbUndo.Click, mnuPreviousView.Click
         If TrussSession.SelectedIndex <> 0 Then
             TrussSession.SelectedIndex = TrussSession.SelectedIndex - 1
             TrussSession.CurrentInput.Load.Scale = TrussSession.PlotPoints(TrussSession.SelectedIndex, 0)
@@ -175,13 +175,13 @@ Partial Public Class FrmMain
     ''' <summary>
     ''' Always leaves the active tool and restores the cross cursor, whichever tool was on.
     ''' </summary>
-    Private Sub SelectNormalMode(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SelectNormalMode(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbPointer.Click
         'Reset the mouse operation variable
         TrussSession.CurrentLoad = TrussSession.ToolMode.Normal
         GetCanvas().Cursor = Cursors.Cross
     End Sub
 
-    Private Sub ShowOptionsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowOptionsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuUnits.Click
         My.Forms.FrmUnits.ShowDialog()
     End Sub
 
@@ -191,7 +191,7 @@ Partial Public Class FrmMain
     ''' results dialog, No opens the results dialog alone, and Cancel opens nothing. Any other
     ''' result from ConfirmSaveChanges also opens nothing.
     ''' </summary>
-    Private Sub ShowPrimaryResultsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowPrimaryResultsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuResultsPrimary.Click, TSBtnAnalysisResultsTables.Click
         Dim Yes As System.Windows.Forms.DialogResult
         TrussSession.Display = TrussSession.ViewMode.Model
         If Not ModelAndAnalysis.Model.IsEmpty() Then
@@ -215,7 +215,7 @@ Partial Public Class FrmMain
     ''' <summary>
     ''' Same confirmation flow as ShowPrimaryResultsDialog, for the secondary results dialog.
     ''' </summary>
-    Private Sub ShowSecondaryResultsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowSecondaryResultsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuResultsSecondary.Click
         Dim Yes As System.Windows.Forms.DialogResult
         TrussSession.Display = TrussSession.ViewMode.Model
         If Not ModelAndAnalysis.Model.IsEmpty() Then
@@ -239,7 +239,7 @@ Partial Public Class FrmMain
     ''' <summary>
     ''' Same confirmation flow as ShowPrimaryResultsDialog, for the tertiary results dialog.
     ''' </summary>
-    Private Sub ShowTertiaryResultsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowTertiaryResultsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuResultsTertiary.Click
         Dim Yes As System.Windows.Forms.DialogResult
         TrussSession.Display = TrussSession.ViewMode.Model
         If Not ModelAndAnalysis.Model.IsEmpty() Then
@@ -264,7 +264,7 @@ Partial Public Class FrmMain
     ''' Opens DialogElements only when at least one material and one section exist. Each missing
     ''' combination gets its own warning, and Display changes only once both checks pass.
     ''' </summary>
-    Private Sub ShowMaterialsCheck(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowMaterialsCheck(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuElements.Click, TSBtnElems.Click
         If ModelAndAnalysis.Model.NumMATERIALS = 0 AndAlso ModelAndAnalysis.Model.NumSECTIONS = 0 Then
             ViewHelpers.ShowStatusMessage(GetStatusLabel(), TextDecoder.DecodeString(-1800218512), ViewHelpers.HighlightLevel.Warning, 4)
             Exit Sub
@@ -284,7 +284,7 @@ Partial Public Class FrmMain
     ''' <summary>
     ''' Node loads need at least one node.
     ''' </summary>
-    Private Sub ShowSectionsCheck(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowSectionsCheck(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNodalLoads.Click
         If ModelAndAnalysis.Model.NodeCount() = 0 Then
             ViewHelpers.ShowStatusMessage(GetStatusLabel(), TextDecoder.DecodeString(-1800217645), ViewHelpers.HighlightLevel.Warning, 4)
             Exit Sub
@@ -296,7 +296,7 @@ Partial Public Class FrmMain
     ''' <summary>
     ''' Element loads need at least one element.
     ''' </summary>
-    Private Sub ShowElementsCheck(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowElementsCheck(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuMemberLoads.Click
         If ModelAndAnalysis.Model.NumELEMENTS = 0 Then
             ViewHelpers.ShowStatusMessage(GetStatusLabel(), TextDecoder.DecodeString(-1800217966), ViewHelpers.HighlightLevel.Warning, 4)
             Exit Sub
@@ -308,7 +308,7 @@ Partial Public Class FrmMain
     ''' <summary>
     ''' Same confirmation flow as ShowPrimaryResultsDialog, for the report dialog.
     ''' </summary>
-    Private Sub ShowReportDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowReportDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuReport.Click
         Dim Yes As System.Windows.Forms.DialogResult
         TrussSession.Display = TrussSession.ViewMode.Model
         If Not ModelAndAnalysis.Model.IsEmpty() Then
@@ -334,7 +334,7 @@ Partial Public Class FrmMain
     ''' nodes unconnected, so the node scan must come after. Each step asks for confirmation, and
     ''' Cancel ends the whole routine.
     ''' </summary>
-    Private Sub ApplyNodeSelection(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ApplyNodeSelection(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCleanModel.Click
         Dim FreeNodes() As Long = Nothing
         If My.Forms.DialogNodes IsNot Nothing Then
             My.Forms.DialogNodes.Dispose()
@@ -448,7 +448,7 @@ Partial Public Class FrmMain
     ''' Combo indices 0 to 2 map to deformed shape, displacements and reactions. Any other index
     ''' leaves Display unchanged and skips the repaint.
     ''' </summary>
-    Private Sub ChangeViewModeOne(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ChangeViewModeOne(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDiagrams.Click, TSBtnForcesAndMoments.Click
         Select Case GetViewComboBox().SelectedIndex
             Case 0
                 TrussSession.Display = TrussSession.ViewMode.AxialForces
@@ -466,7 +466,7 @@ Partial Public Class FrmMain
     ''' Indices 0 to 2 map to axial forces, stresses and strains. The repaint runs for every index,
     ''' so an index outside that range just redraws the current view.
     ''' </summary>
-    Private Sub ChangeViewModeTwo(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ChangeViewModeTwo(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuColorPlots.Click, tsbColorPlots.Click
         Select Case GetViewComboBox().SelectedIndex
             Case 0
                 TrussSession.Display = TrussSession.ViewMode.ColorForces
@@ -478,35 +478,35 @@ Partial Public Class FrmMain
         ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
     End Sub
 
-    Private Sub SetViewModeSeven(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SetViewModeSeven(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDeformed.Click, TSBtnDeformations.Click
         TrussSession.Display = TrussSession.ViewMode.Deformed
         ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
     End Sub
 
-    Private Sub SetViewModeEight(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SetViewModeEight(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuReactions.Click, TSBtnReactions.Click
         TrussSession.Display = TrussSession.ViewMode.Reactions
         ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
     End Sub
 
-    Private Sub ShowNodesDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowNodesDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditNodeToolStripMenuItem.Click, TSBtnNodes.Click, CmsEditNode.Click
         My.Forms.DialogNodes.ShowDialog()
     End Sub
 
-    Private Sub ShowLoadsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowLoadsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuLoads.Click, tsbLoads.Click
         My.Forms.DialogLoads.ShowDialog()
     End Sub
 
-    Private Sub ToggleSplitPanel(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToggleSplitPanel(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbShowOptions.Click, mnuShowOptionsPanel.Click
         ' Collapsing and expanding swap each time, so the button is resynced after every change.
         GetMainSplitContainer().Panel2Collapsed = Not GetMainSplitContainer().Panel2Collapsed
         SyncPanelToggleButton()
     End Sub
 
-    Private Sub ShowSupportsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowSupportsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSupports.Click, TSBtnSprings.Click
         My.Forms.DialogSupports.ShowDialog()
     End Sub
 
-    Private Sub ShowAnalysisDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowAnalysisDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAnalysis.Click, TSBtnAnalysisChoice.Click
         ' Analysis needs at least one material and one section. Materials are checked first, so
         ' only one warning shows.
         If ModelAndAnalysis.Model.NumMATERIALS < 1 Then
@@ -521,22 +521,22 @@ Partial Public Class FrmMain
         My.Forms.DialogAnalysis.ShowDialog()
     End Sub
 
-    Private Sub ShowHelpContents(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowHelpContents(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelpContents.Click
         Help.ShowHelp(Me.ParentForm, SettingsAccess.GetSettings().App_HelpFile, HelpNavigator.TableOfContents, Nothing)
     End Sub
 
-    Private Sub OpenExamplesFolder(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OpenExamplesFolder(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuOpenExamples.Click
         ' The examples folder path is built relative to the running executable, not the working
         ' directory.
         Dim DstDir As String = Path.GetDirectoryName(Application.ExecutablePath) & TextDecoder.DecodeString(-1800219084)
         OpenModelFromPath(DstDir)
     End Sub
 
-    Private Sub OpenWebsite(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OpenWebsite(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuWebsite.Click
         System.Diagnostics.Process.Start(TextDecoder.DecodeString(-1800233149))
     End Sub
 
-    Private Sub ShowAboutDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowAboutDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAbout.Click
         My.Forms.FrmAbout.ShowDialog()
     End Sub
 
@@ -545,7 +545,7 @@ Partial Public Class FrmMain
     ''' diagram and utilization views are left as they are. After the first block Display is still
     ''' in its own group, so the second block cannot also match.
     ''' </summary>
-    Private Sub SyncViewModeWithSelection(ByVal Sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SyncViewModeWithSelection(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles viewComboBox.SelectedIndexChanged
         If TrussSession.Display = TrussSession.ViewMode.AxialForces OrElse TrussSession.Display = TrussSession.ViewMode.AxialStresses _
                 OrElse TrussSession.Display = TrussSession.ViewMode.AxialStrains Then
             Select Case GetViewComboBox().SelectedIndex
@@ -654,7 +654,7 @@ Partial Public Class FrmMain
     ''' Reads the current setting and shows the opposite state on the label and check box. The
     ''' setting itself is not written here.
     ''' </summary>
-    Private Sub ToggleAxesMenu(sender As Object, e As EventArgs)
+    Private Sub ToggleAxesMenu(sender As Object, e As EventArgs) Handles mnuAxes.Click, lblStatusAxes.Click
         If SettingsAccess.GetSettings().DrawGeneral_ShowAxes Then
             Me.GetAxesLabel().ForeColor = System.Drawing.SystemColors.InactiveCaption
             Me.GetOptionCheckBox().Checked = False
@@ -664,7 +664,7 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub ToggleGridMenu(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToggleGridMenu(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuGrid.Click, tsbGrid.Click
         If SettingsAccess.GetSettings().DrawGeneral_ShowGrid Then
             Me.GetGridLabel().ForeColor = System.Drawing.SystemColors.InactiveCaption
             Me.GetSecondOptionCheckBox().Checked = False
@@ -674,7 +674,7 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub ToggleSnapMenu(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToggleSnapMenu(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSnap.Click, tsbSnapToGrid.Click
         If SettingsAccess.GetSettings().DrawGeneral_SnapModeOption Then
             Me.GetSnapLabel().ForeColor = System.Drawing.SystemColors.InactiveCaption
             Me.GetThirdOptionCheckBox().Checked = False

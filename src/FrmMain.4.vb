@@ -13,7 +13,7 @@ Partial Public Class FrmMain
     '       EVENT-HANDLERS
     '============================================================================================
 
-    Private Sub ToggleSnapToNode(sender As System.Object, e As System.EventArgs)
+    Private Sub ToggleSnapToNode(sender As System.Object, e As System.EventArgs) Handles mnuSnapToNode.Click, tsbSnapToNode.Click
         If SettingsAccess.GetSettings().DrawGeneral_SnapToNodeOption = True Then
             Me.lblStatus_GridText.ForeColor = SystemColors.InactiveCaption
             Me.GetFourthOptionCheckBox.Checked = False
@@ -23,12 +23,12 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub ShowPreferencesDialog(sender As System.Object, e As System.EventArgs)
+    Private Sub ShowPreferencesDialog(sender As System.Object, e As System.EventArgs) Handles mnuPreferences.Click
         ' ShowDialog is modal, so this handler returns only when the dialog closes.
         My.Forms.FrmGridSpacing.ShowDialog()
     End Sub
 
-    Private Sub ChooseDefaultMaterial(sender As System.Object, e As System.EventArgs)
+    Private Sub ChooseDefaultMaterial(sender As System.Object, e As System.EventArgs) Handles mnuDefaultMaterial.Click, lblStatusMaterial.Click
         Dim Title As String
         Dim Message As String
         Dim validatenumber As Double
@@ -65,7 +65,7 @@ Partial Public Class FrmMain
 
     End Sub
 
-    Private Sub ChooseDefaultSection(sender As System.Object, e As System.EventArgs)
+    Private Sub ChooseDefaultSection(sender As System.Object, e As System.EventArgs) Handles mnuDefaultSection.Click, lblStatusSection.Click
         Dim Title As String
         Dim Message As String
         Dim validatenumber As Double
@@ -202,7 +202,7 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub ToggleInfoPanel(sender As System.Object, e As System.EventArgs)
+    Private Sub ToggleInfoPanel(sender As System.Object, e As System.EventArgs) Handles mnuShowInfoPanel.Click
         mnuShowInfoPanel.Checked = Not SettingsAccess.GetSettings().Program_ShowInfoPanel
         SettingsAccess.GetSettings().Program_ShowInfoPanel = mnuShowInfoPanel.Checked
         UpdateInfoPanelVisibility()        ' Render the InfoPanel
@@ -229,7 +229,7 @@ Partial Public Class FrmMain
         Me.lblInfoPanel_Spring_Load.Text = String.Empty
     End Sub
 
-    Private Sub InfoPanelMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub InfoPanelMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles InfoPanel.MouseDown
         ' This code will run when
         '   MouseDown event being generated on the InfoPanel control.
         ' The routine will start allowing the user to move the info panel
@@ -242,7 +242,7 @@ Partial Public Class FrmMain
         _dragOffsetY = Cursor.Position.Y - Me.InfoPanel.Top
     End Sub
 
-    Private Sub InfoPanelMouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub InfoPanelMouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles InfoPanel.MouseMove
         ' This code will run when
         '   MouseMove event being generated on the InfoPanel component
         ' The routine will change the InfoPanel's location if and only if
@@ -256,7 +256,7 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub InfoPanelMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub InfoPanelMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles InfoPanel.MouseUp
         ' This code will run when
         '   MouseUp event being generated on the InfoPanel component
         ' The routine will stop allowing the user to move the info panel
@@ -474,7 +474,7 @@ Partial Public Class FrmMain
             & BucklingText & TextDecoder.DecodeString(-1800238263) & ModelAndAnalysis.Model.Units.Force & TextDecoder.DecodeString(-1800238318)
     End Sub
 
-    Private Sub InfoPanelPaint(sender As System.Object, e As System.Windows.Forms.PaintEventArgs)
+    Private Sub InfoPanelPaint(sender As System.Object, e As System.Windows.Forms.PaintEventArgs) Handles InfoPanel.Paint
         ' The border is drawn on every paint, so it survives redraws of the panel.
         ControlPaint.DrawBorder(e.Graphics, Me.InfoPanel.ClientRectangle, Color.LightGray, ButtonBorderStyle.Solid)
     End Sub

@@ -541,7 +541,7 @@ Partial Public Class FrmMain
     ''' This cycles the support of the selected node on each call: free, then X fixed, then Y fixed,
     ''' then both fixed, then free again.
     ''' </summary>
-    Private Sub ToggleNodeConstraint(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ToggleNodeConstraint(ByVal sender As Object, ByVal e As EventArgs) Handles NodeMenuItem4.Click
 
         If Me._isSelecting Then
 

@@ -307,24 +307,24 @@ Partial Public Class FrmMain
 
 #Region "Eventhandling - HelpForm"
 
-    Private Sub OnShowHelpTopicOne(sender As Object, e As EventArgs)
+    Private Sub OnShowHelpTopicOne(sender As Object, e As EventArgs) Handles mnuHelpTopicOne.Click
         ' The topic is a page name inside the help file from the settings. If that file has no
         ' such page, ShowHelp cannot open it.
         Help.ShowHelp(ParentForm, SettingsAccess.GetSettings().App_HelpFile, HelpNavigator.Topic, "2_Gui.htm")
     End Sub
-    Private Sub OnShowHelpTopicTwo(sender As Object, e As EventArgs)
+    Private Sub OnShowHelpTopicTwo(sender As Object, e As EventArgs) Handles mnuHelpTopicTwo.Click
         Help.ShowHelp(ParentForm, SettingsAccess.GetSettings().App_HelpFile, HelpNavigator.Topic, "3_Geometry.htm")
     End Sub
-    Private Sub OnShowHelpTopicThree(sender As Object, e As EventArgs)
+    Private Sub OnShowHelpTopicThree(sender As Object, e As EventArgs) Handles mnuHelpTopicThree.Click
         Help.ShowHelp(ParentForm, SettingsAccess.GetSettings().App_HelpFile, HelpNavigator.Topic, "4_Supports.htm")
     End Sub
-    Private Sub OnShowHelpTopicFour(sender As Object, e As EventArgs)
+    Private Sub OnShowHelpTopicFour(sender As Object, e As EventArgs) Handles mnuHelpTopicFour.Click
         Help.ShowHelp(ParentForm, SettingsAccess.GetSettings().App_HelpFile, HelpNavigator.Topic, "5_Properties.htm")
     End Sub
-    Private Sub OnShowHelpTopicFive(sender As Object, e As EventArgs)
+    Private Sub OnShowHelpTopicFive(sender As Object, e As EventArgs) Handles mnuHelpTopicFive.Click
         Help.ShowHelp(ParentForm, SettingsAccess.GetSettings().App_HelpFile, HelpNavigator.Topic, "6_Action.htm")
     End Sub
-    Private Sub OnShowHelpTopicSix(sender As Object, e As EventArgs)
+    Private Sub OnShowHelpTopicSix(sender As Object, e As EventArgs) Handles mnuHelpTopicSix.Click
         Help.ShowHelp(ParentForm, SettingsAccess.GetSettings().App_HelpFile, HelpNavigator.Topic, "1_Intro.htm")
     End Sub
 

@@ -20,7 +20,7 @@ Partial Public Class FrmMain
 
     End Sub
 
-    Private Sub PrintTrussImage(a As Object, b As Printing.PrintPageEventArgs)
+    Private Sub PrintTrussImage(a As Object, b As Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         ' Printer units default to hundredths of an inch, so the image is placed one inch from the
         ' page corner.
         ModelRenderer.RenderToBuffer(Picture1, TrussSession.CurrentInput, TrussSession.Display)
