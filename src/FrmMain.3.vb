@@ -9,7 +9,7 @@ Partial Public Class FrmMain
     ''' Exports the current drawing as an image. The file type follows the extension the user types,
     ''' and the proposed name combines the model name with a suffix for the active view.
     ''' </summary>
-    Private Sub SaveDrawingAs(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SaveDrawingAs(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuExportImage.Click
         Dim PicType As String = Nothing
         Dim InitialFileName As String = Nothing
         Dim CurrentPicType As TrussSession.ViewMode
@@ -36,23 +36,23 @@ Partial Public Class FrmMain
             ' A Display value not listed here leaves PicType empty, so the proposed name has no
             ' view suffix.
             Select Case CurrentPicType
-                Case TrussSession.ViewMode.Input
+                Case TrussSession.ViewMode.Model
                     PicType = TextDecoder.DecodeString(-1800219849)
-                Case TrussSession.ViewMode.DeformedShape
-                    PicType = TextDecoder.DecodeString(-1800219813)
-                Case TrussSession.ViewMode.Displacements
-                    PicType = TextDecoder.DecodeString(-1800219807)
-                Case TrussSession.ViewMode.Reactions
-                    PicType = TextDecoder.DecodeString(-1800220018)
                 Case TrussSession.ViewMode.AxialForces
+                    PicType = TextDecoder.DecodeString(-1800219813)
+                Case TrussSession.ViewMode.AxialStresses
+                    PicType = TextDecoder.DecodeString(-1800219807)
+                Case TrussSession.ViewMode.AxialStrains
+                    PicType = TextDecoder.DecodeString(-1800220018)
+                Case TrussSession.ViewMode.ColorForces
                     PicType = TextDecoder.DecodeString(-1800219989)
-                Case TrussSession.ViewMode.Stresses
+                Case TrussSession.ViewMode.ColorStresses
                     PicType = TextDecoder.DecodeString(-1800219978)
-                Case TrussSession.ViewMode.Strains
+                Case TrussSession.ViewMode.ColorStrains
                     PicType = TextDecoder.DecodeString(-1800219952)
-                Case TrussSession.ViewMode.ForceDiagram
+                Case TrussSession.ViewMode.Deformed
                     PicType = TextDecoder.DecodeString(-1800219918)
-                Case TrussSession.ViewMode.Utilization
+                Case TrussSession.ViewMode.Reactions
                     PicType = TextDecoder.DecodeString(-1800216693)
             End Select
             DiagS.FileName = InitialFileName & PicType
@@ -93,11 +93,11 @@ Partial Public Class FrmMain
         End Try
     End Sub
 
-    Private Sub RunMenuActionOne(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RunMenuActionOne(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmsUndo.Click
         AppUtilities.MoveToPreviousModel()
     End Sub
 
-    Private Sub RunMenuActionTwo(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RunMenuActionTwo(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmsRedo.Click
         AppUtilities.MoveToNextModel()
     End Sub
 
@@ -105,10 +105,10 @@ Partial Public Class FrmMain
     ''' Clicking the active tool again returns to Normal mode with the cross cursor. Otherwise the
     ''' tool cursor is loaded from a resource in this form's assembly.
     ''' </summary>
-    Private Sub ToggleAddNodeTool(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If TrussSession.CurrentLoad <> TrussSession.ToolMode.AddNode Then
+    Private Sub ToggleAddNodeTool(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbPan.Click
+        If TrussSession.CurrentLoad <> TrussSession.ToolMode.Pan Then
             'Reset the mouse operation variable
-            TrussSession.CurrentLoad = TrussSession.ToolMode.AddNode
+            TrussSession.CurrentLoad = TrussSession.ToolMode.Pan
             GetCanvas().Cursor = New Cursor(Me.GetType(), TextDecoder.DecodeString(-1800219251))
             ViewHelpers.ShowStatusMessage(GetStatusLabel(), TextDecoder.DecodeString(-1800219233), ViewHelpers.HighlightLevel.Info, 4)
         Else
@@ -120,10 +120,10 @@ Partial Public Class FrmMain
     ''' <summary>
     ''' Same toggle as the add-node tool, for adding members.
     ''' </summary>
-    Private Sub ToggleAddElementTool(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If TrussSession.CurrentLoad <> TrussSession.ToolMode.AddElement Then
+    Private Sub ToggleAddElementTool(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbZoom.Click
+        If TrussSession.CurrentLoad <> TrussSession.ToolMode.Zoom Then
             'Reset the mouse operation variable
-            TrussSession.CurrentLoad = TrussSession.ToolMode.AddElement
+            TrussSession.CurrentLoad = TrussSession.ToolMode.Zoom
             GetCanvas().Cursor = New Cursor(Me.GetType(), TextDecoder.DecodeString(-1800219199))
             ViewHelpers.ShowStatusMessage(GetStatusLabel(), TextDecoder.DecodeString(-1800219182), ViewHelpers.HighlightLevel.Info, 4)
         Else
@@ -135,10 +135,10 @@ Partial Public Class FrmMain
     ''' <summary>
     ''' Same toggle as the add-node tool, for adding supports.
     ''' </summary>
-    Private Sub ToggleAddSupportTool(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If TrussSession.CurrentLoad <> TrussSession.ToolMode.AddSupport Then
+    Private Sub ToggleAddSupportTool(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbZoomWindow.Click
+        If TrussSession.CurrentLoad <> TrussSession.ToolMode.ZoomWindow Then
             'Reset the mouse operation variable
-            TrussSession.CurrentLoad = TrussSession.ToolMode.AddSupport
+            TrussSession.CurrentLoad = TrussSession.ToolMode.ZoomWindow
             GetCanvas().Cursor = New Cursor(Me.GetType(), TextDecoder.DecodeString(-1800219366))
             ViewHelpers.ShowStatusMessage(GetStatusLabel(), TextDecoder.DecodeString(-1800219347), ViewHelpers.HighlightLevel.Info, 4)
         Else
@@ -151,13 +151,13 @@ Partial Public Class FrmMain
     ''' PlotPoints keeps one stored view per row: scale in column 0 and offsets in columns 1 and 2.
     ''' Index 0 is the earliest, so at 0 this does nothing.
     ''' </summary>
-    Private Sub StepBackView(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub StepBackView(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbUndo.Click, mnuPreviousView.Click
         If TrussSession.SelectedIndex <> 0 Then
             TrussSession.SelectedIndex = TrussSession.SelectedIndex - 1
-            TrussSession.CurrentInput.Mapping.Scale = TrussSession.PlotPoints(TrussSession.SelectedIndex, 0)
+            TrussSession.CurrentInput.Load.Scale = TrussSession.PlotPoints(TrussSession.SelectedIndex, 0)
             ' CInt rounds halves to even, so offset 12.5 becomes 12 and 13.5 becomes 14.
-            TrussSession.CurrentInput.Mapping.OffsetX = CInt(TrussSession.PlotPoints(TrussSession.SelectedIndex, 1))
-            TrussSession.CurrentInput.Mapping.OffsetY = CInt(TrussSession.PlotPoints(TrussSession.SelectedIndex, 2))
+            TrussSession.CurrentInput.Load.OffsetX = CInt(TrussSession.PlotPoints(TrussSession.SelectedIndex, 1))
+            TrussSession.CurrentInput.Load.OffsetY = CInt(TrussSession.PlotPoints(TrussSession.SelectedIndex, 2))
             ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
             ' The back button is disabled once the earliest stored view is shown.
             If TrussSession.SelectedIndex = 0 Then
@@ -175,14 +175,14 @@ Partial Public Class FrmMain
     ''' <summary>
     ''' Always leaves the active tool and restores the cross cursor, whichever tool was on.
     ''' </summary>
-    Private Sub SelectNormalMode(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SelectNormalMode(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbPointer.Click
         'Reset the mouse operation variable
         TrussSession.CurrentLoad = TrussSession.ToolMode.Normal
         GetCanvas().Cursor = Cursors.Cross
     End Sub
 
-    Private Sub ShowOptionsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        My.Forms.DialogOptions.ShowDialog()
+    Private Sub ShowOptionsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuUnits.Click
+        My.Forms.FrmUnits.ShowDialog()
     End Sub
 
     ''' <summary>
@@ -191,72 +191,72 @@ Partial Public Class FrmMain
     ''' results dialog, No opens the results dialog alone, and Cancel opens nothing. Any other
     ''' result from ConfirmSaveChanges also opens nothing.
     ''' </summary>
-    Private Sub ShowPrimaryResultsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowPrimaryResultsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuResultsPrimary.Click, TSBtnAnalysisResultsTables.Click
         Dim Yes As System.Windows.Forms.DialogResult
-        TrussSession.Display = TrussSession.ViewMode.Input
-        If ModelAndAnalysis.Model.HasData() Then
+        TrussSession.Display = TrussSession.ViewMode.Model
+        If Not ModelAndAnalysis.Model.IsEmpty() Then
             If TrussSession.ShowGrid = False Then
                 Yes = ConfirmSaveChanges()
                 If Yes = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
                 If Yes = System.Windows.Forms.DialogResult.No Then
-                    My.Forms.DialogPrimaryResults.ShowDialog()
+                    My.Forms.FrmResults.ShowDialog()
                 ElseIf Yes = System.Windows.Forms.DialogResult.Yes Then
-                    My.Forms.DialogOptions.ShowDialog()
-                    My.Forms.DialogPrimaryResults.ShowDialog()
+                    My.Forms.FrmUnits.ShowDialog()
+                    My.Forms.FrmResults.ShowDialog()
                 End If
             Else
-                My.Forms.DialogPrimaryResults.ShowDialog()
+                My.Forms.FrmResults.ShowDialog()
             End If
         Else
-            My.Forms.DialogPrimaryResults.ShowDialog()
+            My.Forms.FrmResults.ShowDialog()
         End If
     End Sub
 
     ''' <summary>
     ''' Same confirmation flow as ShowPrimaryResultsDialog, for the secondary results dialog.
     ''' </summary>
-    Private Sub ShowSecondaryResultsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowSecondaryResultsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuResultsSecondary.Click
         Dim Yes As System.Windows.Forms.DialogResult
-        TrussSession.Display = TrussSession.ViewMode.Input
-        If ModelAndAnalysis.Model.HasData() Then
+        TrussSession.Display = TrussSession.ViewMode.Model
+        If Not ModelAndAnalysis.Model.IsEmpty() Then
             If TrussSession.ShowGrid = False Then
                 Yes = ConfirmSaveChanges()
                 If Yes = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
                 If Yes = System.Windows.Forms.DialogResult.No Then
-                    My.Forms.DialogSecondaryResults.ShowDialog()
+                    My.Forms.FrmResults.ShowDialog()
                 ElseIf Yes = System.Windows.Forms.DialogResult.Yes Then
-                    My.Forms.DialogOptions.ShowDialog()
-                    My.Forms.DialogSecondaryResults.ShowDialog()
+                    My.Forms.FrmUnits.ShowDialog()
+                    My.Forms.FrmResults.ShowDialog()
                 End If
             Else
-                My.Forms.DialogSecondaryResults.ShowDialog()
+                My.Forms.FrmResults.ShowDialog()
             End If
         Else
-            My.Forms.DialogSecondaryResults.ShowDialog()
+            My.Forms.FrmResults.ShowDialog()
         End If
     End Sub
 
     ''' <summary>
     ''' Same confirmation flow as ShowPrimaryResultsDialog, for the tertiary results dialog.
     ''' </summary>
-    Private Sub ShowTertiaryResultsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowTertiaryResultsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuResultsTertiary.Click
         Dim Yes As System.Windows.Forms.DialogResult
-        TrussSession.Display = TrussSession.ViewMode.Input
-        If ModelAndAnalysis.Model.HasData() Then
+        TrussSession.Display = TrussSession.ViewMode.Model
+        If Not ModelAndAnalysis.Model.IsEmpty() Then
             If TrussSession.ShowGrid = False Then
                 Yes = ConfirmSaveChanges()
                 If Yes = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
                 If Yes = System.Windows.Forms.DialogResult.No Then
-                    My.Forms.DialogTertiaryResults.ShowDialog()
+                    My.Forms.FrmResults.ShowDialog()
                 ElseIf Yes = System.Windows.Forms.DialogResult.Yes Then
-                    My.Forms.DialogOptions.ShowDialog()
-                    My.Forms.DialogTertiaryResults.ShowDialog()
+                    My.Forms.FrmUnits.ShowDialog()
+                    My.Forms.FrmResults.ShowDialog()
                 End If
             Else
-                My.Forms.DialogTertiaryResults.ShowDialog()
+                My.Forms.FrmResults.ShowDialog()
             End If
         Else
-            My.Forms.DialogTertiaryResults.ShowDialog()
+            My.Forms.FrmResults.ShowDialog()
         End If
     End Sub
 
@@ -264,7 +264,7 @@ Partial Public Class FrmMain
     ''' Opens DialogElements only when at least one material and one section exist. Each missing
     ''' combination gets its own warning, and Display changes only once both checks pass.
     ''' </summary>
-    Private Sub ShowMaterialsCheck(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowMaterialsCheck(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuElements.Click, TSBtnElems.Click
         If ModelAndAnalysis.Model.NumMATERIALS = 0 AndAlso ModelAndAnalysis.Model.NumSECTIONS = 0 Then
             ViewHelpers.ShowStatusMessage(GetStatusLabel(), TextDecoder.DecodeString(-1800218512), ViewHelpers.HighlightLevel.Warning, 4)
             Exit Sub
@@ -277,55 +277,55 @@ Partial Public Class FrmMain
             ViewHelpers.ShowStatusMessage(GetStatusLabel(), TextDecoder.DecodeString(-1800219470), ViewHelpers.HighlightLevel.Warning, 4)
             Exit Sub
         End If
-        TrussSession.Display = TrussSession.ViewMode.Input
-        My.Forms.DialogElements.ShowDialog()
+        TrussSession.Display = TrussSession.ViewMode.Model
+        My.Forms.FrmElements.ShowDialog()
     End Sub
 
     ''' <summary>
     ''' Node loads need at least one node.
     ''' </summary>
-    Private Sub ShowSectionsCheck(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowSectionsCheck(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNodalLoads.Click
         If ModelAndAnalysis.Model.NodeCount() = 0 Then
             ViewHelpers.ShowStatusMessage(GetStatusLabel(), TextDecoder.DecodeString(-1800217645), ViewHelpers.HighlightLevel.Warning, 4)
             Exit Sub
         End If
-        TrussSession.Display = TrussSession.ViewMode.Input
+        TrussSession.Display = TrussSession.ViewMode.Model
         My.Forms.DialogNodeLoads.ShowDialog()
     End Sub
 
     ''' <summary>
     ''' Element loads need at least one element.
     ''' </summary>
-    Private Sub ShowElementsCheck(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowElementsCheck(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuMemberLoads.Click
         If ModelAndAnalysis.Model.NumELEMENTS = 0 Then
             ViewHelpers.ShowStatusMessage(GetStatusLabel(), TextDecoder.DecodeString(-1800217966), ViewHelpers.HighlightLevel.Warning, 4)
             Exit Sub
         End If
-        TrussSession.Display = TrussSession.ViewMode.Input
+        TrussSession.Display = TrussSession.ViewMode.Model
         My.Forms.DialogElementLoads.ShowDialog()
     End Sub
 
     ''' <summary>
     ''' Same confirmation flow as ShowPrimaryResultsDialog, for the report dialog.
     ''' </summary>
-    Private Sub ShowReportDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowReportDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuReport.Click
         Dim Yes As System.Windows.Forms.DialogResult
-        TrussSession.Display = TrussSession.ViewMode.Input
-        If ModelAndAnalysis.Model.HasData() Then
+        TrussSession.Display = TrussSession.ViewMode.Model
+        If Not ModelAndAnalysis.Model.IsEmpty() Then
             If TrussSession.ShowGrid = False Then
                 Yes = ConfirmSaveChanges()
                 If Yes = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
                 If Yes = System.Windows.Forms.DialogResult.No Then
-                    My.Forms.DialogReport.ShowDialog()
+                    My.Forms.FrmResults.ShowDialog()
                 ElseIf Yes = System.Windows.Forms.DialogResult.Yes Then
-                    My.Forms.DialogOptions.ShowDialog()
-                    My.Forms.DialogReport.ShowDialog()
+                    My.Forms.FrmUnits.ShowDialog()
+                    My.Forms.FrmResults.ShowDialog()
                 End If
             Else
-                My.Forms.DialogReport.ShowDialog()
+                My.Forms.FrmResults.ShowDialog()
             End If
         Else
-            My.Forms.DialogReport.ShowDialog()
+            My.Forms.FrmResults.ShowDialog()
         End If
     End Sub
 
@@ -334,7 +334,7 @@ Partial Public Class FrmMain
     ''' nodes unconnected, so the node scan must come after. Each step asks for confirmation, and
     ''' Cancel ends the whole routine.
     ''' </summary>
-    Private Sub ApplyNodeSelection(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ApplyNodeSelection(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCleanModel.Click
         Dim FreeNodes() As Long = Nothing
         If My.Forms.DialogNodes IsNot Nothing Then
             My.Forms.DialogNodes.Dispose()
@@ -353,7 +353,7 @@ Partial Public Class FrmMain
         ' This first pass only detects a zero-length member; nothing is deleted until the user
         ' confirms.
         For ZeroIndex = 1 To CInt(ModelAndAnalysis.Model.NumELEMENTS)
-            If ModelAndAnalysis.Model.GetElementLength(ZeroIndex) = 0 Then
+            If ModelAndAnalysis.Model.ElementLength(ZeroIndex) = 0 Then
                 HasZeroLength = True
                 Exit For
             End If
@@ -369,8 +369,8 @@ Partial Public Class FrmMain
                 ' the old 5 (now 4), and pass three sets the flag at index 4.
                 Do While HasZeroLength
                     For ElemIndex = 1 To CInt(ModelAndAnalysis.Model.NumELEMENTS)
-                        If ModelAndAnalysis.Model.GetElementLength(ElemIndex) = 0 Then
-                            ModelAndAnalysis.Model.DeleteElement(ElemIndex)
+                        If ModelAndAnalysis.Model.ElementLength(ElemIndex) = 0 Then
+                            ModelAndAnalysis.Model.RemoveElement(ElemIndex)
                             Exit For
                         End If
                         If ElemIndex = ModelAndAnalysis.Model.NumELEMENTS Then
@@ -403,9 +403,9 @@ Partial Public Class FrmMain
                 ' canvas surface, so the next repaint of the control wipes it.
                 Dim NodeBrush As New SolidBrush(Color.FromArgb(60, SettingsAccess.GetSettings().ColorsGUI_ActiveNode))
                 Dim NodePen As New Pen(SettingsAccess.GetSettings().ColorsGUI_ActiveNode, 3)
-                px = CInt(GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(CInt(FreeNodes(CInt(k - 1)) - 1)).X.GivenValue, TrussSession.CurrentInput.Mapping))
+                px = CInt(GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(CInt(FreeNodes(CInt(k - 1)) - 1)).X.GivenValue, TrussSession.CurrentInput.Load))
                 ' The Y mapping also needs the canvas height, unlike X.
-                py = CInt(GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(CInt(FreeNodes(CInt(k - 1)) - 1)).Y.GivenValue, TrussSession.CurrentInput.Mapping, GetCanvas().Height))
+                py = CInt(GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(CInt(FreeNodes(CInt(k - 1)) - 1)).Y.GivenValue, TrussSession.CurrentInput.Load, GetCanvas().Height))
                 GetCanvas().CreateGraphics().FillEllipse(NodeBrush, px - 16, py - 16, 32, 32)
                 GetCanvas().CreateGraphics().DrawEllipse(NodePen, px - 16, py - 16, 32, 32)
             Next
@@ -422,7 +422,7 @@ Partial Public Class FrmMain
                 Do While HasFreeNodes
                     For NodeIndex = 1 To CInt(ModelAndAnalysis.Model.NodeCount())
                         If Not ModelAndAnalysis.Model.IsNodeConnected(NodeIndex) Then
-                            ModelAndAnalysis.Model.DeleteNode(NodeIndex, False)
+                            ModelAndAnalysis.Model.RemoveNode(NodeIndex, False)
                             Exit For
                         End If
                         If NodeIndex = ModelAndAnalysis.Model.NodeCount() Then
@@ -436,11 +436,11 @@ Partial Public Class FrmMain
             End If
         End If
         ' Also reached when nothing was found, so the model is updated even with no deletions.
-        ModelAndAnalysis.Model.UpdateModel()
+        ViewHelpers.RecordModelChange()
     End Sub
 
     Private Sub RedrawCurrentView(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        TrussSession.Display = TrussSession.ViewMode.Input
+        TrussSession.Display = TrussSession.ViewMode.Model
         ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
     End Sub
 
@@ -448,16 +448,16 @@ Partial Public Class FrmMain
     ''' Combo indices 0 to 2 map to deformed shape, displacements and reactions. Any other index
     ''' leaves Display unchanged and skips the repaint.
     ''' </summary>
-    Private Sub ChangeViewModeOne(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ChangeViewModeOne(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDiagrams.Click, TSBtnForcesAndMoments.Click
         Select Case GetViewComboBox().SelectedIndex
             Case 0
-                TrussSession.Display = TrussSession.ViewMode.DeformedShape
+                TrussSession.Display = TrussSession.ViewMode.AxialForces
                 ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
             Case 1
-                TrussSession.Display = TrussSession.ViewMode.Displacements
+                TrussSession.Display = TrussSession.ViewMode.AxialStresses
                 ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
             Case 2
-                TrussSession.Display = TrussSession.ViewMode.Reactions
+                TrussSession.Display = TrussSession.ViewMode.AxialStrains
                 ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
         End Select
     End Sub
@@ -466,47 +466,47 @@ Partial Public Class FrmMain
     ''' Indices 0 to 2 map to axial forces, stresses and strains. The repaint runs for every index,
     ''' so an index outside that range just redraws the current view.
     ''' </summary>
-    Private Sub ChangeViewModeTwo(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ChangeViewModeTwo(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuColorPlots.Click, tsbColorPlots.Click
         Select Case GetViewComboBox().SelectedIndex
             Case 0
-                TrussSession.Display = TrussSession.ViewMode.AxialForces
+                TrussSession.Display = TrussSession.ViewMode.ColorForces
             Case 1
-                TrussSession.Display = TrussSession.ViewMode.Stresses
+                TrussSession.Display = TrussSession.ViewMode.ColorStresses
             Case 2
-                TrussSession.Display = TrussSession.ViewMode.Strains
+                TrussSession.Display = TrussSession.ViewMode.ColorStrains
         End Select
         ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
     End Sub
 
-    Private Sub SetViewModeSeven(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        TrussSession.Display = TrussSession.ViewMode.ForceDiagram
+    Private Sub SetViewModeSeven(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDeformed.Click, TSBtnDeformations.Click
+        TrussSession.Display = TrussSession.ViewMode.Deformed
         ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
     End Sub
 
-    Private Sub SetViewModeEight(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        TrussSession.Display = TrussSession.ViewMode.Utilization
+    Private Sub SetViewModeEight(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuReactions.Click, TSBtnReactions.Click
+        TrussSession.Display = TrussSession.ViewMode.Reactions
         ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
     End Sub
 
-    Private Sub ShowNodesDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowNodesDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditNodeToolStripMenuItem.Click, TSBtnNodes.Click, CmsEditNode.Click
         My.Forms.DialogNodes.ShowDialog()
     End Sub
 
-    Private Sub ShowLoadsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowLoadsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuLoads.Click, tsbLoads.Click
         My.Forms.DialogLoads.ShowDialog()
     End Sub
 
-    Private Sub ToggleSplitPanel(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToggleSplitPanel(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbShowOptions.Click, mnuShowOptionsPanel.Click
         ' Collapsing and expanding swap each time, so the button is resynced after every change.
         GetMainSplitContainer().Panel2Collapsed = Not GetMainSplitContainer().Panel2Collapsed
         SyncPanelToggleButton()
     End Sub
 
-    Private Sub ShowSupportsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowSupportsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSupports.Click, TSBtnSprings.Click
         My.Forms.DialogSupports.ShowDialog()
     End Sub
 
-    Private Sub ShowAnalysisDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowAnalysisDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAnalysis.Click, TSBtnAnalysisChoice.Click
         ' Analysis needs at least one material and one section. Materials are checked first, so
         ' only one warning shows.
         If ModelAndAnalysis.Model.NumMATERIALS < 1 Then
@@ -521,23 +521,23 @@ Partial Public Class FrmMain
         My.Forms.DialogAnalysis.ShowDialog()
     End Sub
 
-    Private Sub ShowHelpContents(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowHelpContents(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelpContents.Click
         Help.ShowHelp(Me.ParentForm, SettingsAccess.GetSettings().App_HelpFile, HelpNavigator.TableOfContents, Nothing)
     End Sub
 
-    Private Sub OpenExamplesFolder(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OpenExamplesFolder(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuOpenExamples.Click
         ' The examples folder path is built relative to the running executable, not the working
         ' directory.
         Dim DstDir As String = Path.GetDirectoryName(Application.ExecutablePath) & TextDecoder.DecodeString(-1800219084)
         OpenModelFromPath(DstDir)
     End Sub
 
-    Private Sub OpenWebsite(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OpenWebsite(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuWebsite.Click
         System.Diagnostics.Process.Start(TextDecoder.DecodeString(-1800233149))
     End Sub
 
-    Private Sub ShowAboutDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        My.Forms.DialogAbout.ShowDialog()
+    Private Sub ShowAboutDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAbout.Click
+        My.Forms.FrmAbout.ShowDialog()
     End Sub
 
     ''' <summary>
@@ -545,32 +545,32 @@ Partial Public Class FrmMain
     ''' diagram and utilization views are left as they are. After the first block Display is still
     ''' in its own group, so the second block cannot also match.
     ''' </summary>
-    Private Sub SyncViewModeWithSelection(ByVal Sender As System.Object, ByVal e As System.EventArgs)
-        If TrussSession.Display = TrussSession.ViewMode.DeformedShape OrElse TrussSession.Display = TrussSession.ViewMode.Displacements _
-                OrElse TrussSession.Display = TrussSession.ViewMode.Reactions Then
-            Select Case GetViewComboBox().SelectedIndex
-                Case 0
-                    TrussSession.Display = TrussSession.ViewMode.DeformedShape
-                    ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
-                Case 1
-                    TrussSession.Display = TrussSession.ViewMode.Displacements
-                    ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
-                Case 2
-                    TrussSession.Display = TrussSession.ViewMode.Reactions
-                    ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
-            End Select
-        End If
-        If TrussSession.Display = TrussSession.ViewMode.AxialForces OrElse TrussSession.Display = TrussSession.ViewMode.Stresses _
-                OrElse TrussSession.Display = TrussSession.ViewMode.Strains Then
+    Private Sub SyncViewModeWithSelection(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles viewComboBox.SelectedIndexChanged
+        If TrussSession.Display = TrussSession.ViewMode.AxialForces OrElse TrussSession.Display = TrussSession.ViewMode.AxialStresses _
+                OrElse TrussSession.Display = TrussSession.ViewMode.AxialStrains Then
             Select Case GetViewComboBox().SelectedIndex
                 Case 0
                     TrussSession.Display = TrussSession.ViewMode.AxialForces
                     ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
                 Case 1
-                    TrussSession.Display = TrussSession.ViewMode.Stresses
+                    TrussSession.Display = TrussSession.ViewMode.AxialStresses
                     ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
                 Case 2
-                    TrussSession.Display = TrussSession.ViewMode.Strains
+                    TrussSession.Display = TrussSession.ViewMode.AxialStrains
+                    ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
+            End Select
+        End If
+        If TrussSession.Display = TrussSession.ViewMode.ColorForces OrElse TrussSession.Display = TrussSession.ViewMode.ColorStresses _
+                OrElse TrussSession.Display = TrussSession.ViewMode.ColorStrains Then
+            Select Case GetViewComboBox().SelectedIndex
+                Case 0
+                    TrussSession.Display = TrussSession.ViewMode.ColorForces
+                    ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
+                Case 1
+                    TrussSession.Display = TrussSession.ViewMode.ColorStresses
+                    ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
+                Case 2
+                    TrussSession.Display = TrussSession.ViewMode.ColorStrains
                     ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
             End Select
         End If
@@ -608,7 +608,7 @@ Partial Public Class FrmMain
             tsbSnapToNode.ForeColor = System.Drawing.SystemColors.InactiveCaption
         End If
         'display the Unit
-        GetUnitsLabel().Text = TextDecoder.DecodeString(-1800216609) & ModelAndAnalysis.Model.Units.DetermineUnit()
+        GetUnitsLabel().Text = TextDecoder.DecodeString(-1800216609) & ModelAndAnalysis.Model.Units.PresetName()
         'display the default section and material
         'Material button
         If ModelAndAnalysis.Model.NumMATERIALS > 0 And ModelAndAnalysis.Model.DefaultMaterial < 1 Then ModelAndAnalysis.Model.DefaultMaterial = 1
@@ -654,7 +654,7 @@ Partial Public Class FrmMain
     ''' Reads the current setting and shows the opposite state on the label and check box. The
     ''' setting itself is not written here.
     ''' </summary>
-    Private Sub ToggleAxesMenu(sender As Object, e As EventArgs)
+    Private Sub ToggleAxesMenu(sender As Object, e As EventArgs) Handles mnuAxes.Click, lblStatusAxes.Click
         If SettingsAccess.GetSettings().DrawGeneral_ShowAxes Then
             Me.GetAxesLabel().ForeColor = System.Drawing.SystemColors.InactiveCaption
             Me.GetOptionCheckBox().Checked = False
@@ -664,7 +664,7 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub ToggleGridMenu(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToggleGridMenu(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuGrid.Click, tsbGrid.Click
         If SettingsAccess.GetSettings().DrawGeneral_ShowGrid Then
             Me.GetGridLabel().ForeColor = System.Drawing.SystemColors.InactiveCaption
             Me.GetSecondOptionCheckBox().Checked = False
@@ -674,7 +674,7 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub ToggleSnapMenu(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToggleSnapMenu(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSnap.Click, tsbSnapToGrid.Click
         If SettingsAccess.GetSettings().DrawGeneral_SnapModeOption Then
             Me.GetSnapLabel().ForeColor = System.Drawing.SystemColors.InactiveCaption
             Me.cb_DrawGeneral_SnapModeOption.Checked = False

@@ -13,7 +13,7 @@ Partial Public Class FrmMain
     '       EVENT-HANDLERS
     '============================================================================================
 
-    Private Sub ToggleSnapToNode(sender As System.Object, e As System.EventArgs)
+    Private Sub ToggleSnapToNode(sender As System.Object, e As System.EventArgs) Handles mnuSnapToNode.Click, tsbSnapToNode.Click
         If SettingsAccess.GetSettings().DrawGeneral_SnapToNodeOption = True Then
             Me.tsbSnapToNode.ForeColor = SystemColors.InactiveCaption
             Me.GetFourthOptionCheckBox.Checked = False
@@ -23,12 +23,12 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub ShowPreferencesDialog(sender As System.Object, e As System.EventArgs)
+    Private Sub ShowPreferencesDialog(sender As System.Object, e As System.EventArgs) Handles mnuPreferences.Click
         ' ShowDialog is modal, so this handler returns only when the dialog closes.
         My.Forms.FrmGridSpacing.ShowDialog()
     End Sub
 
-    Private Sub ChooseDefaultMaterial(sender As System.Object, e As System.EventArgs)
+    Private Sub ChooseDefaultMaterial(sender As System.Object, e As System.EventArgs) Handles mnuDefaultMaterial.Click, lblStatusMaterial.Click
         Dim Title As String
         Dim Message As String
         Dim validatenumber As Double
@@ -65,7 +65,7 @@ Partial Public Class FrmMain
 
     End Sub
 
-    Private Sub ChooseDefaultSection(sender As System.Object, e As System.EventArgs)
+    Private Sub ChooseDefaultSection(sender As System.Object, e As System.EventArgs) Handles mnuDefaultSection.Click, lblStatusSection.Click
         Dim Title As String
         Dim Message As String
         Dim validatenumber As Double
@@ -164,8 +164,8 @@ Partial Public Class FrmMain
     Public Sub PrepareForNewFileOpenFile()
         ' Sets up the screen for normal modeling after a file is created or opened
         ModelAndAnalysis.Model.Analyzed = False
-        TrussSession.Display = TrussSession.ViewMode.Modeling
-        TrussSession.CurrentLoad = TrussSession.ToolMode.None
+        TrussSession.Display = TrussSession.ViewMode.Model
+        TrussSession.CurrentLoad = TrussSession.ToolMode.Normal
         Me.PictureBox1.Cursor = Cursors.Cross
         ViewHelpers.PushModel()
         ViewHelpers.ResetHistory()
@@ -202,8 +202,8 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub ToggleInfoPanel(sender As System.Object, e As System.EventArgs)
-        mnuShowInfoPanel.Checked = False
+    Private Sub ToggleInfoPanel(sender As System.Object, e As System.EventArgs) Handles mnuShowInfoPanel.Click
+        mnuShowInfoPanel.Checked = Not SettingsAccess.GetSettings().Program_ShowInfoPanel
         SettingsAccess.GetSettings().Program_ShowInfoPanel = mnuShowInfoPanel.Checked
         UpdateInfoPanelVisibility()        ' Render the InfoPanel
     End Sub
@@ -229,7 +229,7 @@ Partial Public Class FrmMain
         Me.lblInfoPanel_Spring_Load.Text = String.Empty
     End Sub
 
-    Private Sub InfoPanelMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub InfoPanelMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles InfoPanel.MouseDown
         ' This code will run when
         '   MouseDown event being generated on the InfoPanel control.
         ' The routine will start allowing the user to move the info panel
@@ -242,7 +242,7 @@ Partial Public Class FrmMain
         _dragOffsetY = Cursor.Position.Y - Me.InfoPanel.Top
     End Sub
 
-    Private Sub InfoPanelMouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub InfoPanelMouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles InfoPanel.MouseMove
         ' This code will run when
         '   MouseMove event being generated on the InfoPanel component
         ' The routine will change the InfoPanel's location if and only if
@@ -256,7 +256,7 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub InfoPanelMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub InfoPanelMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles InfoPanel.MouseUp
         ' This code will run when
         '   MouseUp event being generated on the InfoPanel component
         ' The routine will stop allowing the user to move the info panel
@@ -392,24 +392,24 @@ Partial Public Class FrmMain
         IElement = ModelAndAnalysis.Model.Element(CInt(ElementNumber - 1)).Material
         ' The _Orig values keep the user's given units for display. The converted values feed the
         ' calculations below.
-        ElasticModulus_Orig = ModelAndAnalysis.Model.Material(CInt(IElement - 1)).E.GivenValue
-        ElasticModulus = ModelAndAnalysis.Model.Material(CInt(IElement - 1)).E.GivenValue_ConvertedIfNecessary(ModelAndAnalysis.QuantityKind.ElasticModulus, ModelAndAnalysis.Model.Units)
-        Density_Orig = ModelAndAnalysis.Model.Material(CInt(IElement - 1)).Density.GivenValue
-        Density = ModelAndAnalysis.Model.Material(CInt(IElement - 1)).Density.GivenValue_ConvertedIfNecessary(ModelAndAnalysis.QuantityKind.Density, ModelAndAnalysis.Model.Units)
-        YieldStress_Orig = ModelAndAnalysis.Model.Material(CInt(IElement - 1)).fy.GivenValue
-        YieldStress = ModelAndAnalysis.Model.Material(CInt(IElement - 1)).fy.GivenValue_ConvertedIfNecessary(ModelAndAnalysis.QuantityKind.Stress, ModelAndAnalysis.Model.Units)
+        ElasticModulus_Orig = ModelAndAnalysis.Model.Material(CInt(IElement - 1)).ElasticModulus2.GivenValue
+        ElasticModulus = ModelAndAnalysis.Model.Material(CInt(IElement - 1)).ElasticModulus2.ConvertTo(ModelAndAnalysis.QuantityKind.ElasticModulus, ModelAndAnalysis.Model.Units)
+        Density_Orig = ModelAndAnalysis.Model.Material(CInt(IElement - 1)).Density2.GivenValue
+        Density = ModelAndAnalysis.Model.Material(CInt(IElement - 1)).Density2.ConvertTo(ModelAndAnalysis.QuantityKind.Density, ModelAndAnalysis.Model.Units)
+        YieldStress_Orig = ModelAndAnalysis.Model.Material(CInt(IElement - 1)).YieldStress.GivenValue
+        YieldStress = ModelAndAnalysis.Model.Material(CInt(IElement - 1)).YieldStress.ConvertTo(ModelAndAnalysis.QuantityKind.Stress, ModelAndAnalysis.Model.Units)
         ' SectionNum is 1-based like the material number, hence the -1 when indexing.
         SectionNum = ModelAndAnalysis.Model.Element(CInt(ElementNumber - 1)).Section
         SectionCoef_Orig = ModelAndAnalysis.Model.Section(CInt(SectionNum - 1)).Area.GivenValue
-        SectionCoef = ModelAndAnalysis.Model.Section(CInt(SectionNum - 1)).Area.GivenValue_ConvertedIfNecessary(ModelAndAnalysis.QuantityKind.Area, ModelAndAnalysis.Model.Units)
-        Inertia_Orig = ModelAndAnalysis.Model.Section(CInt(SectionNum - 1)).I.GivenValue
-        Inertia = ModelAndAnalysis.Model.Section(CInt(SectionNum - 1)).I.GivenValue_ConvertedIfNecessary(ModelAndAnalysis.QuantityKind.MomentOfInertia, ModelAndAnalysis.Model.Units)
+        SectionCoef = ModelAndAnalysis.Model.Section(CInt(SectionNum - 1)).Area.ConvertTo(ModelAndAnalysis.QuantityKind.Area, ModelAndAnalysis.Model.Units)
+        Inertia_Orig = ModelAndAnalysis.Model.Section(CInt(SectionNum - 1)).MomentOfInertia2.GivenValue
+        Inertia = ModelAndAnalysis.Model.Section(CInt(SectionNum - 1)).MomentOfInertia2.ConvertTo(ModelAndAnalysis.QuantityKind.MomentOfInertia, ModelAndAnalysis.Model.Units)
 
         ' Calculate secondary values. must do this before we can calculate tertiary values
-        ptINode.X = ModelAndAnalysis.Model.Node(CInt(INode - 1)).X.GivenValue_ConvertedIfNecessary(ModelAndAnalysis.QuantityKind.Coordinates, ModelAndAnalysis.Model.Units)
-        ptINode.Y = ModelAndAnalysis.Model.Node(CInt(INode - 1)).Y.GivenValue_ConvertedIfNecessary(ModelAndAnalysis.QuantityKind.Coordinates, ModelAndAnalysis.Model.Units)
-        ptJNode.X = ModelAndAnalysis.Model.Node(CInt(JNode - 1)).X.GivenValue_ConvertedIfNecessary(ModelAndAnalysis.QuantityKind.Coordinates, ModelAndAnalysis.Model.Units)
-        ptJNode.Y = ModelAndAnalysis.Model.Node(CInt(JNode - 1)).Y.GivenValue_ConvertedIfNecessary(ModelAndAnalysis.QuantityKind.Coordinates, ModelAndAnalysis.Model.Units)
+        ptINode.X = ModelAndAnalysis.Model.Node(CInt(INode - 1)).X.ConvertTo(ModelAndAnalysis.QuantityKind.Coordinates, ModelAndAnalysis.Model.Units)
+        ptINode.Y = ModelAndAnalysis.Model.Node(CInt(INode - 1)).Y.ConvertTo(ModelAndAnalysis.QuantityKind.Coordinates, ModelAndAnalysis.Model.Units)
+        ptJNode.X = ModelAndAnalysis.Model.Node(CInt(JNode - 1)).X.ConvertTo(ModelAndAnalysis.QuantityKind.Coordinates, ModelAndAnalysis.Model.Units)
+        ptJNode.Y = ModelAndAnalysis.Model.Node(CInt(JNode - 1)).Y.ConvertTo(ModelAndAnalysis.QuantityKind.Coordinates, ModelAndAnalysis.Model.Units)
         ' The length comes from the converted coordinates, so later products use consistent units.
         ' Only the displayed Length is converted back to display units.
         Length_Orig = Math.Sqrt((ptINode.X - ptJNode.X) ^ 2 + (ptINode.Y - ptJNode.Y) ^ 2)
@@ -474,7 +474,7 @@ Partial Public Class FrmMain
             & BucklingText & TextDecoder.DecodeString(-1800238263) & ModelAndAnalysis.Model.Units.Force & TextDecoder.DecodeString(-1800238318)
     End Sub
 
-    Private Sub InfoPanelPaint(sender As System.Object, e As System.Windows.Forms.PaintEventArgs)
+    Private Sub InfoPanelPaint(sender As System.Object, e As System.Windows.Forms.PaintEventArgs) Handles InfoPanel.Paint
         ' The border is drawn on every paint, so it survives redraws of the panel.
         ControlPaint.DrawBorder(e.Graphics, Me.InfoPanel.ClientRectangle, Color.LightGray, ButtonBorderStyle.Solid)
     End Sub

@@ -3,13 +3,13 @@ Partial Public Class FrmMain
 
 #Region "FRMMAIN FORM EVENTS"
 
-    Private Sub HandleCanvasMouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub HandleCanvasMouseDown(sender As Object, e As MouseEventArgs) Handles PictureBox1.MouseDown
         Dim cretempx, cretempy As Double
         Dim abcelementnumber, abcnodenumber As String
         Dim mousex As Integer = e.X
         Dim mousey As Integer = e.Y
-        Dim mousex1 As Double = GeometryDrawing.FromDeviceX(mousex, TrussSession.CurrentInput.Mapping)
-        Dim mousey1 As Double = GeometryDrawing.FromDeviceY(mousey, TrussSession.CurrentInput.Mapping, GetDrawingCanvas().Height)
+        Dim mousex1 As Double = GeometryDrawing.FromDeviceX(mousex, TrussSession.CurrentInput.Load)
+        Dim mousey1 As Double = GeometryDrawing.FromDeviceY(mousey, TrussSession.CurrentInput.Load, GetDrawingCanvas().Height)
         ' Stored before any early exit, because mouse-up compares this press point with _lastPoint
         ' to decide whether to zoom to a window.
         _pressX = mousex
@@ -36,7 +36,7 @@ Partial Public Class FrmMain
         End If
 
         'gives a node number
-        If _isSelecting = True AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Draw AndAlso TrussSession.Display = TrussSession.ViewMode.Model Then
+        If _isSelecting = True AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Normal AndAlso TrussSession.Display = TrussSession.ViewMode.Model Then
             ' Node items are shown only when a node is picked in Draw tool and Model view.
             GetNodeMenuItem1().Visible = True
             GetNodeMenuItem2().Visible = True
@@ -50,7 +50,7 @@ Partial Public Class FrmMain
             End If
             ' The sixth item exists only for fixed nodes, and the fifth item's text depends on the
             ' same test.
-            If ModelAndAnalysis.Model.IsNodeFixed(CLng(_selectedIndex)) = True Then
+            If ModelAndAnalysis.Model.HasNodalLoad(CLng(_selectedIndex)) = True Then
                 GetNodeMenuItem6().Visible = True
             Else
                 GetNodeMenuItem6().Visible = False
@@ -60,7 +60,7 @@ Partial Public Class FrmMain
             GetNodeMenuItem2().Text = TextDecoder.DecodeString(-1800214401) & abcnodenumber & TextDecoder.DecodeString(-1800213853)
             GetNodeMenuItem3().Text = TextDecoder.DecodeString(-1800213840) & abcnodenumber
             GetNodeMenuItem4().Text = TextDecoder.DecodeString(-1800213819) & abcnodenumber
-            If ModelAndAnalysis.Model.IsNodeFixed(CLng(_selectedIndex)) = True Then
+            If ModelAndAnalysis.Model.HasNodalLoad(CLng(_selectedIndex)) = True Then
                 GetNodeMenuItem5().Text = TextDecoder.DecodeString(-1800213819) & abcnodenumber & TextDecoder.DecodeString(-1800213853)
                 GetNodeMenuItem6().Text = TextDecoder.DecodeString(-1800213784) & abcnodenumber
             Else
@@ -77,7 +77,7 @@ Partial Public Class FrmMain
         End If
 
         'gives an element number
-        If _elementModeActive = True AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Draw AndAlso TrussSession.Display = TrussSession.ViewMode.Model Then
+        If _elementModeActive = True AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Normal AndAlso TrussSession.Display = TrussSession.ViewMode.Model Then
             GetElementMenuItem1().Visible = True
             GetElementMenuItem2().Visible = True
             GetElementMenuItem3().Visible = True
@@ -94,7 +94,7 @@ Partial Public Class FrmMain
 
             ' The seventh item exists only for elements that carry a load, and the sixth item's
             ' text depends on the same test.
-            If ModelAndAnalysis.Model.ElementHasLoad(CLng(_dragMode)) = True Then
+            If ModelAndAnalysis.Model.HasElementalLoad(CLng(_dragMode)) = True Then
                 GetElementMenuItem7().Visible = True
             Else
                 GetElementMenuItem7().Visible = False
@@ -106,7 +106,7 @@ Partial Public Class FrmMain
             GetElementMenuItem4().Text = TextDecoder.DecodeString(-1800213954) & abcelementnumber
             GetElementMenuItem5().Text = TextDecoder.DecodeString(-1800213921) & abcelementnumber
 
-            If ModelAndAnalysis.Model.ElementHasLoad(CLng(_dragMode)) = True Then
+            If ModelAndAnalysis.Model.HasElementalLoad(CLng(_dragMode)) = True Then
                 GetElementMenuItem6().Text = TextDecoder.DecodeString(-1800213921) & abcelementnumber & TextDecoder.DecodeString(-1800213853)
                 GetElementMenuItem7().Text = TextDecoder.DecodeString(-1800213913) & abcelementnumber
             Else
@@ -124,7 +124,7 @@ Partial Public Class FrmMain
         End If
 
         ' The separator is needed only when both node and element items are shown.
-        If _isSelecting = True AndAlso _elementModeActive = True AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Draw AndAlso TrussSession.Display = TrussSession.ViewMode.Model Then
+        If _isSelecting = True AndAlso _elementModeActive = True AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Normal AndAlso TrussSession.Display = TrussSession.ViewMode.Model Then
             GetNodeElementSeparator().Visible = True
         Else
             GetNodeElementSeparator().Visible = False
@@ -148,8 +148,8 @@ Partial Public Class FrmMain
            (e.Button = Windows.Forms.MouseButtons.Left AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Pan) Then
             ' The pan anchor adds the current pan offset to the device position. Exiting here
             ' skips snapping, drawing and SetToolStripItems for a pan press.
-            _mouseX = TrussSession.CurrentInput.Mapping.PanX + mousex
-            _mouseY = TrussSession.CurrentInput.Mapping.PanY + mousey
+            _mouseX = TrussSession.CurrentInput.Load.OffsetX + mousex
+            _mouseY = TrussSession.CurrentInput.Load.OffsetY + mousey
             Exit Sub
         End If
 
@@ -162,11 +162,11 @@ Partial Public Class FrmMain
 
         'try to draw an element at left mouse button down
         If e.Button = Windows.Forms.MouseButtons.Left AndAlso
-                TrussSession.CurrentLoad = TrussSession.ToolMode.Draw AndAlso
+                TrussSession.CurrentLoad = TrussSession.ToolMode.Normal AndAlso
                 TrussSession.Display = TrussSession.ViewMode.Model Then
             ' With overlapping elements and the grid hidden, no drawing starts. No shows the grid,
             ' and every answer leaves the handler.
-            If ModelAndAnalysis.Model.HasOverlappingElements() = True AndAlso TrussSession.ShowGrid = False Then
+            If ModelAndAnalysis.Model.HasDefaultUnits() = True AndAlso TrussSession.ShowGrid = False Then
                 Dim se As DialogResult
                 se = ConfirmSaveChanges()
 
@@ -177,7 +177,7 @@ Partial Public Class FrmMain
                 If se <> DialogResult.Yes Then
                     Exit Sub
                 End If
-                My.Forms.FrmShoDontDrawShared.ShowDialog()
+                My.Forms.FrmUnits.ShowDialog()
                 Exit Sub
             Else
                 _isDrawing2 = True
@@ -185,8 +185,8 @@ Partial Public Class FrmMain
             If _isSelecting = True Then
                 ' _selectedIndex is a one-based node number while Node() is zero-based, hence the
                 ' minus one. _lineStartX and _gridSpacing receive the start's device X and Y.
-                _lineStartX = CInt(GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(_selectedIndex - 1).X.GivenValue, TrussSession.CurrentInput.Mapping))
-                _gridSpacing = CInt(GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(_selectedIndex - 1).Y.GivenValue, TrussSession.CurrentInput.Mapping, GetDrawingCanvas().Height))
+                _lineStartX = CInt(GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(_selectedIndex - 1).X.GivenValue, TrussSession.CurrentInput.Load))
+                _gridSpacing = CInt(GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(_selectedIndex - 1).Y.GivenValue, TrussSession.CurrentInput.Load, GetDrawingCanvas().Height))
                 _dragStartX = ModelAndAnalysis.Model.Node((_selectedIndex - 1)).X.GivenValue
                 _dragStartY = ModelAndAnalysis.Model.Node((_selectedIndex - 1)).Y.GivenValue
                 _nodeHitIndex = _selectedIndex
@@ -199,8 +199,8 @@ Partial Public Class FrmMain
                     _dragStartY = cretempy
                     ' The start node is created at this press, and its index is read back from the
                     ' model right away, before any other point is created.
-                    ModelAndAnalysis.Model.CreatePointAtUnits(cretempx, cretempy)
-                    _nodeHitIndex = CInt(ModelAndAnalysis.Model.PointAtUnitsReturn())
+                    ModelAndAnalysis.Model.AddNode(cretempx, cretempy)
+                    _nodeHitIndex = CInt(ModelAndAnalysis.Model.NodeCount())
 
                     ' True marks that this press created the start node rather than picking an
                     ' existing one.
@@ -210,10 +210,13 @@ Partial Public Class FrmMain
                     _gridSpacing = e.Y
                     _dragStartX = mousex1
                     _dragStartY = mousey1
-                    ModelAndAnalysis.Model.CreatePointAtUnits(mousex1, mousey1)
-                    _nodeHitIndex = CInt(ModelAndAnalysis.Model.PointAtUnitsReturn())
+                    ModelAndAnalysis.Model.AddNode(mousex1, mousey1)
+                    _nodeHitIndex = CInt(ModelAndAnalysis.Model.NodeCount())
                     _elementDrawingActive = True
                 End If
+                ' The cursor now stands on the new start node, so a release without a move ends on it.
+                _isSelecting = True
+                _selectedIndex = _nodeHitIndex
                 ' Records the node created for the start point.
                 ViewHelpers.RecordModelChange()
             End If
@@ -225,7 +228,7 @@ Partial Public Class FrmMain
 
     End Sub
 
-    Private Sub HandleCanvasMouseUp(sender As Object, e As MouseEventArgs)
+    Private Sub HandleCanvasMouseUp(sender As Object, e As MouseEventArgs) Handles PictureBox1.MouseUp
 
         Dim crenewempoinx, crenewempointy As Double
         Dim mousex3 As Integer
@@ -233,8 +236,8 @@ Partial Public Class FrmMain
 
         mousex3 = e.X
         mousey3 = e.Y
-        Dim mousex1 As Double = GeometryDrawing.FromDeviceX(mousex3, TrussSession.CurrentInput.Mapping)
-        Dim mousey1 As Double = GeometryDrawing.FromDeviceY(mousey3, TrussSession.CurrentInput.Mapping, GetDrawingCanvas().Height)
+        Dim mousex1 As Double = GeometryDrawing.FromDeviceX(mousex3, TrussSession.CurrentInput.Load)
+        Dim mousey1 As Double = GeometryDrawing.FromDeviceY(mousey3, TrussSession.CurrentInput.Load, GetDrawingCanvas().Height)
 
 
         If _isDragging2 = True AndAlso e.Button = System.Windows.Forms.MouseButtons.Left AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.ZoomWindow Then
@@ -246,11 +249,11 @@ Partial Public Class FrmMain
             ' on to the drawing code below.
             If _pressX <> _lastPoint.X OrElse _pressY <> _lastPoint.Y Then
                 Dim mousepoint As MathGeometry.TwoDPoint
-                mousepoint.X = GeometryDrawing.FromDeviceX(_pressX, TrussSession.CurrentInput.Mapping)
-                mousepoint.Y = GeometryDrawing.FromDeviceY(_pressY, TrussSession.CurrentInput.Mapping, GetDrawingCanvas().Height)
+                mousepoint.X = GeometryDrawing.FromDeviceX(_pressX, TrussSession.CurrentInput.Load)
+                mousepoint.Y = GeometryDrawing.FromDeviceY(_pressY, TrussSession.CurrentInput.Load, GetDrawingCanvas().Height)
                 Dim snapfullstartpoint As MathGeometry.TwoDPoint
-                snapfullstartpoint.X = GeometryDrawing.FromDeviceX(_lastPoint.X, TrussSession.CurrentInput.Mapping)
-                snapfullstartpoint.Y = GeometryDrawing.FromDeviceY(_lastPoint.Y, TrussSession.CurrentInput.Mapping, GetDrawingCanvas().Height)
+                snapfullstartpoint.X = GeometryDrawing.FromDeviceX(_lastPoint.X, TrussSession.CurrentInput.Load)
+                snapfullstartpoint.Y = GeometryDrawing.FromDeviceY(_lastPoint.Y, TrussSession.CurrentInput.Load, GetDrawingCanvas().Height)
                 ModelRenderer.AnimateZoomToBounds(GetDrawingCanvas(), TrussSession.CurrentInput, mousepoint, snapfullstartpoint, TrussSession.ViewMode.Model, False, True)
                 Exit Sub
             End If
@@ -262,19 +265,17 @@ Partial Public Class FrmMain
             ' the next press reads as the start of a snapped line.
             crenewempoinx = SnapToGrid(mousex1)
             crenewempointy = SnapToGrid(mousey1)
-            _snapX = CInt(GeometryDrawing.ToDeviceLong(crenewempoinx, TrussSession.CurrentInput.Mapping))
-            _snapY = CInt(GeometryDrawing.ToDeviceYLong(crenewempointy, TrussSession.CurrentInput.Mapping, GetDrawingCanvas().Height))
+            _snapX = CInt(GeometryDrawing.ToDeviceLong(crenewempoinx, TrussSession.CurrentInput.Load))
+            _snapY = CInt(GeometryDrawing.ToDeviceYLong(crenewempointy, TrussSession.CurrentInput.Load, GetDrawingCanvas().Height))
         End If
 
         ' Runs on every release, whatever the button, before the drawing checks.
         Call ViewHelpers.RecordHistory()
 
         If e.Button = Windows.Forms.MouseButtons.Left Then
-            ' An element is completed only when the press started on an existing node
-            ' (_elementDrawingActive False) and the node under the cursor at release differs from
-            ' the start node (_nodeHitIndex <> _selectedIndex); otherwise no element is added
-            ' below.
-            If _elementDrawingActive = True OrElse _nodeHitIndex = _selectedIndex Then
+            ' No element is added when the release is on the start node itself
+            ' (_nodeHitIndex = _selectedIndex); a release elsewhere completes it.
+            If _isSelecting = True AndAlso _nodeHitIndex = _selectedIndex Then
                 _isDrawing2 = False
             End If
             If _isDrawing2 = True Then
@@ -292,15 +293,15 @@ Partial Public Class FrmMain
                         matodef3 = 235
                         If ModelAndAnalysis.Model.IsSIUnits() = False Then
                             matodef1 = UnitConversionTables.ConvertBetweenUnits(matodef1,
-                                                                   ModelAndAnalysis.QuantityKind.WHATForce,
+                                                                   ModelAndAnalysis.QuantityKind.ElasticModulus,
                                                                    ModelAndAnalysis.ImperialUnits,
                                                                    ModelAndAnalysis.Model.Units)
                             matodef2 = UnitConversionTables.ConvertBetweenUnits(matodef2,
-                                                                   ModelAndAnalysis.QuantityKind.WHATMass,
+                                                                   ModelAndAnalysis.QuantityKind.Density,
                                                                    ModelAndAnalysis.ImperialUnits,
                                                                    ModelAndAnalysis.Model.Units)
                             matodef3 = UnitConversionTables.ConvertBetweenUnits(matodef3,
-                                                                   ModelAndAnalysis.QuantityKind.WHATStress,
+                                                                   ModelAndAnalysis.QuantityKind.Stress,
                                                                    ModelAndAnalysis.ImperialUnits,
                                                                    ModelAndAnalysis.Model.Units)
                         End If
@@ -313,7 +314,7 @@ Partial Public Class FrmMain
                     End If
 
                     If se = DialogResult.No Then
-                        My.Forms.FrmDefaultMaterialList.ShowDialog()
+                        My.Forms.FrmImportMatSec.ShowDialog()
                     End If
 
                     ' Cancel abandons the element; the start node created at the press stays in
@@ -334,11 +335,11 @@ Partial Public Class FrmMain
                         secdef2 = 1943
 
                         If ModelAndAnalysis.Model.IsSIUnits() = False Then
-                            secdef1 = UnitConversionTables.ConvertBetweenUnits(secdef1, ModelAndAnalysis.QuantityKind.WHATArea,
+                            secdef1 = UnitConversionTables.ConvertBetweenUnits(secdef1, ModelAndAnalysis.QuantityKind.Area,
                                                                   ModelAndAnalysis.ImperialUnits,
                                                                   ModelAndAnalysis.Model.Units)
                             secdef2 = UnitConversionTables.ConvertBetweenUnits(secdef2,
-                                                                  ModelAndAnalysis.QuantityKind.WHATMomANDSECModulus,
+                                                                  ModelAndAnalysis.QuantityKind.MomentOfInertia,
                                                                   ModelAndAnalysis.ImperialUnits,
                                                                   ModelAndAnalysis.Model.Units)
                         End If
@@ -350,7 +351,7 @@ Partial Public Class FrmMain
                     End If
 
                     If se = DialogResult.No Then
-                        My.Forms.FrmDefaultMaterialList.ShowDialog()
+                        My.Forms.FrmImportMatSec.ShowDialog()
                     End If
 
                     If se = DialogResult.Cancel Then
@@ -395,14 +396,14 @@ Partial Public Class FrmMain
                 ' model coordinates.
                 If _isSelecting = False Then
                     If SettingsAccess.GetSettings().DrawGeneral_SnapModeOption = True Then
-                        ModelAndAnalysis.Model.CreatePointAtUnits(crenewempoinx, crenewempointy)
+                        ModelAndAnalysis.Model.AddNode(crenewempoinx, crenewempointy)
                     Else
-                        ModelAndAnalysis.Model.CreatePointAtUnits(mousex1, mousey1)
+                        ModelAndAnalysis.Model.AddNode(mousex1, mousey1)
                     End If
 
                     ' The end index is read back right after the point is created, before anything
                     ' else can add one.
-                    ModelAndAnalysis.Model.AddElement(ModelAndAnalysis.Model.DefaultMaterial, ModelAndAnalysis.Model.DefaultSection, CLng(_nodeHitIndex), ModelAndAnalysis.Model.PointAtUnitsReturn())
+                    ModelAndAnalysis.Model.AddElement(ModelAndAnalysis.Model.DefaultMaterial, ModelAndAnalysis.Model.DefaultSection, CLng(_nodeHitIndex), ModelAndAnalysis.Model.NodeCount())
                 End If
 
                 ' Both flags are reset so the next press starts a fresh line or zoom window.
@@ -417,6 +418,153 @@ Partial Public Class FrmMain
         End If
 
     End Sub
+
+    ''' <summary>
+    ''' Follows the cursor over the canvas. It picks the node (within the 32 px highlight circle,
+    ''' when snap to node is on) or else the member (within the 6 px highlight line) under the
+    ''' cursor, which the overlay, the context menus and mouse-up read; it snaps the cursor to the
+    ''' grid, moves the rubber band and the zoom window, pans, fills the cursor values of the
+    ''' result views, the coordinate label and the info panel, and repaints what changed.
+    ''' </summary>
+    Private Sub HandleCanvasMouseMove(sender As Object, e As MouseEventArgs) Handles PictureBox1.MouseMove
+        Dim canvas As PictureBox = GetDrawingCanvas()
+        Dim mousex1 As Double = GeometryDrawing.FromDeviceX(e.X, TrussSession.CurrentInput.Load)
+        Dim mousey1 As Double = GeometryDrawing.FromDeviceY(e.Y, TrussSession.CurrentInput.Load, canvas.Height)
+
+        ' Panning keeps the point grabbed at the press under the cursor (anchor set on mouse-down).
+        If e.Button = Windows.Forms.MouseButtons.Middle OrElse
+           (e.Button = Windows.Forms.MouseButtons.Left AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Pan) Then
+            TrussSession.CurrentInput.Load.OffsetX = _mouseX - e.X
+            TrussSession.CurrentInput.Load.OffsetY = _mouseY - e.Y
+            canvas.Invalidate()
+            Exit Sub
+        End If
+        ' The zoom window runs from the press point to the cursor.
+        If _isDragging2 Then
+            _lastPoint = e.Location
+            canvas.Invalidate()
+            Exit Sub
+        End If
+
+        Dim nodeHit As Integer = 0
+        Dim elementHit As Integer = 0
+        If SettingsAccess.GetSettings().DrawGeneral_SnapToNodeOption Then
+            nodeHit = CInt(ModelAndAnalysis.Model.FindNode(New MathGeometry.TwoDPoint(mousex1, mousey1), GeometryDrawing.FromDeviceLength(16, TrussSession.CurrentInput.Load)))
+        End If
+        If nodeHit = 0 Then elementHit = ElementAtDevicePoint(e.X, e.Y, canvas.Height, 6)
+        Dim hitChanged As Boolean = nodeHit <> _selectedIndex OrElse elementHit <> _dragMode
+        Dim changed As Boolean = hitChanged
+        _selectedIndex = nodeHit
+        _isSelecting = nodeHit > 0
+        _dragMode = elementHit
+        _elementModeActive = elementHit > 0
+
+        ' The end point: the picked node, else the grid point when snapping, else the cursor.
+        Dim endX As Double = mousex1
+        Dim endY As Double = mousey1
+        Dim oldSnapX As Integer = _snapX
+        Dim oldSnapY As Integer = _snapY
+        If SettingsAccess.GetSettings().DrawGeneral_SnapModeOption Then
+            endX = SnapToGrid(mousex1)
+            endY = SnapToGrid(mousey1)
+            _snapX = CInt(GeometryDrawing.ToDeviceLong(endX, TrussSession.CurrentInput.Load))
+            _snapY = CInt(GeometryDrawing.ToDeviceYLong(endY, TrussSession.CurrentInput.Load, canvas.Height))
+            If _snapX <> oldSnapX OrElse _snapY <> oldSnapY Then changed = True
+        End If
+        If _isSelecting Then
+            endX = ModelAndAnalysis.Model.Node(_selectedIndex - 1).X.GivenValue
+            endY = ModelAndAnalysis.Model.Node(_selectedIndex - 1).Y.GivenValue
+        End If
+        If _isDrawing2 Then
+            _lineEndX = CInt(GeometryDrawing.ToDeviceLong(endX, TrussSession.CurrentInput.Load))
+            _anchorIndex = CInt(GeometryDrawing.ToDeviceYLong(endY, TrussSession.CurrentInput.Load, canvas.Height))
+            _dragEndX = endX
+            _dragEndY = endY
+            changed = True
+        End If
+        LabelMouseCoordinates.Text = MathUtils.FormatFixed(endX, ModelAndAnalysis.Model.Decimals.Coordinates) & ", " &
+            MathUtils.FormatFixed(endY, ModelAndAnalysis.Model.Decimals.Coordinates) & TextHelpers.PrefixIfNotEmpty(ModelAndAnalysis.Model.Units.Coordinates)
+
+        ' In the result views the member under the cursor shows its value at the cursor and the
+        ' distance from its node I at the foot of the cursor on the member.
+        _cursorLabelText = String.Empty
+        If _elementModeActive AndAlso TrussSession.Display <> TrussSession.ViewMode.Model AndAlso ModelAndAnalysis.Model.Analyzed Then
+            Dim ni As Long = ModelAndAnalysis.Model.Element(_dragMode - 1).NodeI
+            Dim nj As Long = ModelAndAnalysis.Model.Element(_dragMode - 1).NodeJ
+            Dim xi As Double = GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(CInt(ni - 1)).X.GivenValue, TrussSession.CurrentInput.Load)
+            Dim yi As Double = GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(CInt(ni - 1)).Y.GivenValue, TrussSession.CurrentInput.Load, canvas.Height)
+            Dim xj As Double = GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(CInt(nj - 1)).X.GivenValue, TrussSession.CurrentInput.Load)
+            Dim yj As Double = GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(CInt(nj - 1)).Y.GivenValue, TrussSession.CurrentInput.Load, canvas.Height)
+            Dim t As Double = SegmentParameter(e.X, e.Y, xi, yi, xj, yj)
+            Dim location As Double = t * ModelAndAnalysis.Model.ElementLengthInUnits(_dragMode)
+            Dim values() As Double = ModelAndAnalysis.Model.ElementAxialStressesInUnits(_dragMode)
+            _clickPoint = New Point(CInt(xi + t * (xj - xi)), CInt(yi + t * (yj - yi)))
+            _cursorPoint = New MathGeometry.TwoDPoint(e.X, e.Y)
+            _currentPoint = _cursorPoint
+            _axialForce = values(0)
+            _unitLabelText = MathUtils.FormatFixed(location, ModelAndAnalysis.Model.Decimals.Length1) & TextHelpers.PrefixIfNotEmpty(ModelAndAnalysis.Model.Units.Length1)
+            Select Case TrussSession.Display
+                Case TrussSession.ViewMode.AxialStresses, TrussSession.ViewMode.ColorStresses
+                    _cursorLabelText = MathUtils.FormatFixed(values(1), ModelAndAnalysis.Model.Decimals.Stress) & TextHelpers.PrefixIfNotEmpty(ModelAndAnalysis.Model.Units.Stress)
+                Case TrussSession.ViewMode.AxialStrains, TrussSession.ViewMode.ColorStrains
+                    _cursorLabelText = MathUtils.FormatFixed(values(2), ModelAndAnalysis.Model.Decimals.Strain) & TextHelpers.PrefixIfNotEmpty(ModelAndAnalysis.Model.Units.Strain)
+                Case TrussSession.ViewMode.Deformed
+                    Dim d As MathGeometry.TwoDPoint = ModelAndAnalysis.Model.DeflectedPoint(_dragMode, location)
+                    _cursorLabelText = MathUtils.FormatFixed(Math.Sqrt(d.X ^ 2 + d.Y ^ 2), ModelAndAnalysis.Model.Decimals.Displacement) & TextHelpers.PrefixIfNotEmpty(ModelAndAnalysis.Model.Units.Displacement)
+                Case Else
+                    _cursorLabelText = MathUtils.FormatFixed(values(0), ModelAndAnalysis.Model.Decimals.Force) & TextHelpers.PrefixIfNotEmpty(ModelAndAnalysis.Model.Units.Force)
+            End Select
+            ' The free body of the member: its two end forces add up to zero.
+            _equilibriumText = MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(ModelAndAnalysis.Model.RESULTSElementLocalForcesMAT.Item(_dragMode - 1, 0) + ModelAndAnalysis.Model.RESULTSElementLocalForcesMAT.Item(_dragMode - 1, 1), ModelAndAnalysis.QuantityKind.Force, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Force) & TextHelpers.PrefixIfNotEmpty(ModelAndAnalysis.Model.Units.Force)
+            changed = True
+        End If
+
+        If hitChanged Then
+            If _isSelecting Then
+                LabelObjectSelectedInfo.Text = ModelAndAnalysis.NodeLabel(_selectedIndex)
+            ElseIf _elementModeActive Then
+                LabelObjectSelectedInfo.Text = ModelAndAnalysis.ElementLabel(_dragMode)
+            Else
+                LabelObjectSelectedInfo.Text = String.Empty
+            End If
+            If _isSelecting AndAlso SettingsAccess.GetSettings().DrawGeneral_PanelShowNodeProperties Then
+                ShowNodeInfo(_selectedIndex)
+            ElseIf _elementModeActive AndAlso SettingsAccess.GetSettings().DrawGeneral_PanelShowElementProperties Then
+                ShowElementInfo(_dragMode)
+            Else
+                InfoPanelClear()
+            End If
+        End If
+        If changed Then canvas.Invalidate()
+    End Sub
+
+    ''' <summary>
+    ''' The member whose line on the canvas passes within tolerance pixels of (x, y), the
+    ''' lowest-numbered first, or 0.
+    ''' </summary>
+    Private Function ElementAtDevicePoint(x As Integer, y As Integer, height As Integer, tolerance As Double) As Integer
+        For el As Integer = 1 To CInt(ModelAndAnalysis.Model.NumELEMENTS)
+            Dim ni As Long = ModelAndAnalysis.Model.Element(el - 1).NodeI
+            Dim nj As Long = ModelAndAnalysis.Model.Element(el - 1).NodeJ
+            Dim xi As Double = GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(CInt(ni - 1)).X.GivenValue, TrussSession.CurrentInput.Load)
+            Dim yi As Double = GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(CInt(ni - 1)).Y.GivenValue, TrussSession.CurrentInput.Load, height)
+            Dim xj As Double = GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(CInt(nj - 1)).X.GivenValue, TrussSession.CurrentInput.Load)
+            Dim yj As Double = GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(CInt(nj - 1)).Y.GivenValue, TrussSession.CurrentInput.Load, height)
+            Dim t As Double = SegmentParameter(x, y, xi, yi, xj, yj)
+            If Math.Sqrt((xi + t * (xj - xi) - x) ^ 2 + (yi + t * (yj - yi) - y) ^ 2) <= tolerance Then Return el
+        Next
+        Return 0
+    End Function
+
+    ''' <summary>
+    ''' Where the foot of (x, y) lies on the segment from (x1, y1) to (x2, y2): 0 at the first
+    ''' end, 1 at the second, clamped to the segment.
+    ''' </summary>
+    Private Shared Function SegmentParameter(x As Double, y As Double, x1 As Double, y1 As Double, x2 As Double, y2 As Double) As Double
+        Dim lengthSquared As Double = (x2 - x1) ^ 2 + (y2 - y1) ^ 2
+        If lengthSquared = 0 Then Return 0
+        Return Math.Max(0, Math.Min(1, ((x - x1) * (x2 - x1) + (y - y1) * (y2 - y1)) / lengthSquared))
+    End Function
 
 #End Region
 
