@@ -840,8 +840,8 @@ Module ModelFileIO
     Public Function IsNewerVersion(ByVal newVersion As System.Version, ByVal oldVersion As System.Version) As Boolean
         ' Both versions must split into at least four values, or indexing parts(2) or parts(3)
         ' throws.
-        Dim oldParts() As String = AppUtilities.SplitNonEmptyValues(oldVersion.ToString)
-        Dim newParts() As String = AppUtilities.SplitNonEmptyValues(newVersion.ToString)
+        Dim oldParts() As String = oldVersion.ToString.Split("."c)
+        Dim newParts() As String = newVersion.ToString.Split("."c)
         Dim isNewer As Boolean = False
 
         If Val(newParts(0)) > Val(oldParts(0)) Then
