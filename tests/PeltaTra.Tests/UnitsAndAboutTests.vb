@@ -7,6 +7,7 @@ Imports PeltaTra.ModelAndAnalysis
 ' The unit symbols come from TextDecoder, whose stand-in leaves them empty: every preset then
 ' equals the blank one and every table holds only empty symbols. These tests label the table
 ' entries "#1", "#2", ... so that two unit systems can be told apart.
+<Collection("Session")>
 Public Class UnitsAndAboutTests
 
     Private Shared Function AllTables() As UnitConversionTables.UnitEntry()()
@@ -150,6 +151,31 @@ Public Class UnitsAndAboutTests
                 End If
             End Using
         Finally
+            UpdateServer.Stop()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheMainWindowOffersANewerVersionAtStart()
+        StartServer("2,0,0,0")
+        Dim offered As String = Nothing
+        Dim t As New Timer With {.Interval = 100}
+        ' The start also reports the section databases missing beside the test host; every modal
+        ' box is closed, and the update offer's message kept.
+        AddHandler t.Tick, Sub()
+                               For Each d In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                   If TypeOf d Is ChoiceDialog Then offered = CType(d, ChoiceDialog).MessageLabel.Text
+                                   d.Close()
+                               Next
+                           End Sub
+        Try
+            t.Start()
+            Using f As New FrmMain
+                f.Show()
+            End Using
+            Assert.Contains("2.0.0.0", offered)
+        Finally
+            t.Dispose()
             UpdateServer.Stop()
         End Try
     End Sub
