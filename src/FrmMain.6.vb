@@ -519,7 +519,7 @@ Partial Public Class FrmMain
             changed = True
         End If
 
-        If hitChanged Then
+        If hitChanged OrElse _isSelecting OrElse _elementModeActive Then
             If _isSelecting Then
                 LabelObjectSelectedInfo.Text = ModelAndAnalysis.NodeLabel(_selectedIndex)
             ElseIf _elementModeActive Then

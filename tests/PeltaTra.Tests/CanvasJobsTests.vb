@@ -1,3 +1,4 @@
+Imports System.Drawing
 Imports System.Reflection
 Imports PeltaTra.ModelAndAnalysis
 
@@ -13,6 +14,7 @@ Public Class CanvasJobsTests
     Private Shared Function NewWindow() As FrmMain
         Dim s = PeltaTra.My.MySettings.Default
         s.DrawGeneral_SnapToNodeOption = True
+        s.DrawGeneral_PanelShowNodeProperties = True
         Dim f = PeltaTra.My.MyProject.Forms.FrmMain
         UnitConversionTables.LoadUnitTables()
         Model.Reset()
@@ -26,6 +28,22 @@ Public Class CanvasJobsTests
         f.PrepareForNewFileOpenFile()
         Return f
     End Function
+
+    ' Two members 1-2-3 over the feet (1, 1) and (3, 1), pinned there, loaded down at the apex
+    ' (2, 2), and analysed.
+    Private Shared Sub AnalysedTruss()
+        Model.AddNode(1, 1)
+        Model.AddNode(2, 2)
+        Model.AddNode(3, 1)
+        Model.AddElement(1, 1, 1, 2)
+        Model.AddElement(1, 1, 2, 3)
+        Model.Constraint(0).DXCon = True
+        Model.Constraint(0).DYCon = True
+        Model.Constraint(2).DXCon = True
+        Model.Constraint(2).DYCon = True
+        Model.SetNodalLoad(2, 0, -10)
+        Model.AnalyseLinear()
+    End Sub
 
     Private Shared Sub Raise(target As Object, method As String, args As EventArgs)
         target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {args.GetType()}, Nothing).Invoke(target, {args})
@@ -145,6 +163,124 @@ Public Class CanvasJobsTests
             seen.Add(Model.Constraint(0).DXCon & "," & Model.Constraint(0).DYCon)
         Next
         Assert.Equal({"True,False", "False,True", "True,True", "False,False"}, seen.ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub PrintingPutsTheDrawingOnThePage()
+        Dim f = NewWindow()
+        Using page As New Bitmap(400, 400), g = Graphics.FromImage(page)
+            g.Clear(Color.Magenta)
+            Raise(f.PrintDocument1, "OnPrintPage", New Printing.PrintPageEventArgs(g, New Rectangle(0, 0, 400, 400), New Rectangle(0, 0, 400, 400), Nothing))
+            Assert.Equal(Color.Magenta.ToArgb(), page.GetPixel(50, 50).ToArgb())
+            Assert.Equal(PeltaTra.My.MySettings.Default.ColorsGeneral_Background.ToArgb(), page.GetPixel(105, 105).ToArgb())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ExportWritesTheDrawingAsAPng()
+        Dim f = NewWindow()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        ' Types the name into the save dialog and presses its Save button.
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each d In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                   Dim all = d.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control)()))
+                                   all.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                                   all.OfType(Of Button)().First(Function(b) b.Text = "Save").PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        GetType(FrmMain).GetMethod("SaveDrawingAs", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f, EventArgs.Empty})
+        t.Dispose()
+        Assert.Equal({&H89, &H50, &H4E, &H47}, IO.File.ReadAllBytes(file).Take(4).Select(Function(b) CInt(b)).ToArray())
+        Using png As New Bitmap(file)
+            Assert.Equal(f.PictureBox1.Size, png.Size)
+        End Using
+        IO.File.Delete(file)
+    End Sub
+
+    <Fact>
+    Public Sub ResultViewCommandsAndTheComboPickTheViewsTheRendererDraws()
+        Dim f = NewWindow()
+        AnalysedTruss()
+        f.SetToolStripItems()
+        f.viewComboBox.SelectedIndex = 1
+        f.TSBtnForcesAndMoments.PerformClick()
+        Assert.Equal(TrussSession.ViewMode.AxialStresses, TrussSession.Display)
+        f.viewComboBox.SelectedIndex = 2
+        Assert.Equal(TrussSession.ViewMode.AxialStrains, TrussSession.Display)
+        f.viewComboBox.SelectedIndex = 0
+        Assert.Equal(TrussSession.ViewMode.AxialForces, TrussSession.Display)
+        f.TSBtnDeformations.PerformClick()
+        Assert.Equal(TrussSession.ViewMode.Deformed, TrussSession.Display)
+        f.TSBtnReactions.PerformClick()
+        Assert.Equal(TrussSession.ViewMode.Reactions, TrussSession.Display)
+    End Sub
+
+    <Fact>
+    Public Sub HoveringAMemberInEachResultViewGivesItsValueAtTheCursor()
+        Dim f = NewWindow()
+        AnalysedTruss()
+        Dim field = Function(name As String) GetType(FrmMain).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
+        Using page As New Bitmap(f.PictureBox1.Width, f.PictureBox1.Height), g = Graphics.FromImage(page)
+            For Each mode In {TrussSession.ViewMode.AxialForces, TrussSession.ViewMode.AxialStresses, TrussSession.ViewMode.AxialStrains, TrussSession.ViewMode.Deformed, TrussSession.ViewMode.Reactions}
+                TrussSession.Display = mode
+                Mouse(f, "OnMouseMove", MouseButtons.None, 150, Dy(f, 1.5))
+                Raise(f.PictureBox1, "OnPaint", New PaintEventArgs(g, New Rectangle(0, 0, page.Width, page.Height)))
+                Assert.NotEqual("", CStr(field("_cursorLabelText")))
+                ' Both members are in compression under the downward load.
+                Assert.True(CDbl(field("_axialForce")) < 0)
+            Next
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub HoverFillsTheInfoPanelAndTheMenuShowsAndHidesIt()
+        Dim f = NewWindow()
+        Model.AddNode(1, 1)
+        Mouse(f, "OnMouseMove", MouseButtons.None, 101, Dy(f, 1))
+        Assert.Equal(ModelAndAnalysis.NodeLabel(1), f.LabelObjectSelectedInfo.Text)
+        Assert.NotEqual("", f.lblInfoPanel_Spring_Load.Text)
+        Mouse(f, "OnMouseMove", MouseButtons.None, 200, Dy(f, 2))
+        Assert.Equal("", f.LabelObjectSelectedInfo.Text)
+        Assert.Equal("", f.lblInfoPanel_Spring_Load.Text)
+
+        Dim shown = PeltaTra.My.MySettings.Default.Program_ShowInfoPanel
+        f.mnuShowInfoPanel.PerformClick()
+        Assert.Equal(Not shown, PeltaTra.My.MySettings.Default.Program_ShowInfoPanel)
+        Assert.Equal(Not shown, f.InfoPanel.Enabled)
+        f.mnuShowInfoPanel.PerformClick()
+        Assert.Equal(shown, PeltaTra.My.MySettings.Default.Program_ShowInfoPanel)
+    End Sub
+
+    <Fact>
+    Public Sub F3AndTheSnapToNodeIndicatorKeepSettingOptionBoxAndIndicatorInStep()
+        Dim f = NewWindow()
+        Raise(f, "OnKeyDown", New KeyEventArgs(Keys.F3))
+        Assert.False(PeltaTra.My.MySettings.Default.DrawGeneral_SnapToNodeOption)
+        Assert.False(f.cb_DrawGeneral_SnapToNodeOption.Checked)
+        Assert.Equal(SystemColors.InactiveCaption, f.tsbSnapToNode.ForeColor)
+        f.tsbSnapToNode.PerformClick()
+        Assert.True(PeltaTra.My.MySettings.Default.DrawGeneral_SnapToNodeOption)
+        Assert.True(f.cb_DrawGeneral_SnapToNodeOption.Checked)
+        Assert.Equal(SystemColors.ControlText, f.tsbSnapToNode.ForeColor)
+    End Sub
+
+    <Fact>
+    Public Sub TheContextMenuActsOnTheMemberOrNodeUnderTheCursor()
+        Dim f = NewWindow()
+        Model.AddNode(1, 1)
+        Model.AddNode(3, 1)
+        Model.AddElement(1, 1, 1, 2)
+        Mouse(f, "OnMouseMove", MouseButtons.None, 200, Dy(f, 1))
+        Mouse(f, "OnMouseDown", MouseButtons.Right, 200, Dy(f, 1))
+        f.ElementMenuItem3.PerformClick()
+        Assert.Equal(2L, Model.Element(0).NodeI)
+        Mouse(f, "OnMouseMove", MouseButtons.None, 300, Dy(f, 1))
+        Mouse(f, "OnMouseDown", MouseButtons.Right, 300, Dy(f, 1))
+        f.NodeMenuItem3.PerformClick()
+        Assert.Equal(1L, Model.NodeCount())
+        Assert.Equal(0L, Model.NumELEMENTS)
     End Sub
 
 End Class
