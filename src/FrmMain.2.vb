@@ -627,19 +627,19 @@ Partial Public Class FrmMain
         ModelRenderer.PaintToPictureBox(PictureBoxDisplay, TrussSession.CurrentInput, TrussSession.Display)
         ViewHelpers.RecordModelChange()
     End Sub
-    Private Sub CloseMainForm(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CloseMainForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuExit.Click
         Me.Close()
     End Sub
-    Private Sub HandleInfoPanelClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleInfoPanelClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNew.Click, tsbNew.Click
         NewModel()
     End Sub
-    Private Sub HandleClearSelectionClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleClearSelectionClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuOpen.Click, tsbOpen.Click
         OpenModelFromPath(String.Empty)
     End Sub
-    Private Sub HandleDragStart(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleDragStart(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSave.Click, tsbSave.Click
         SaveModel()
     End Sub
-    Private Sub HandleDragEnd(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleDragEnd(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSaveAs.Click
         SaveModelAs()
     End Sub
     Private Sub HandleCopyClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCopyDrawing.Click, tsbCopy.Click

@@ -168,7 +168,7 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub ResetViewExtent(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ResetViewExtent(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuZoomExtents.Click, tsbZoomExtents.Click
         ModelRenderer.AnimateView(GetCanvas(), TrussSession.CurrentInput, True, True, TrussSession.Display)
     End Sub
 
@@ -439,7 +439,7 @@ Partial Public Class FrmMain
         ViewHelpers.RecordModelChange()
     End Sub
 
-    Private Sub RedrawCurrentView(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RedrawCurrentView(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRedraw.Click, tsbRedraw.Click
         TrussSession.Display = TrussSession.ViewMode.Model
         ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
     End Sub

@@ -504,7 +504,7 @@ Partial Public Class FrmMain
         If Me.InfoPanel.Top > PictureBox1BottomPixels Then Me.InfoPanel.Top = PictureBox1BottomPixels
     End Sub
 
-    Private Sub RefreshDrawing(sender As System.Object, e As System.EventArgs)
+    Private Sub RefreshDrawing(sender As System.Object, e As System.EventArgs) Handles mnuRefresh.Click
         ' Invalidate only queues a repaint, and the drawing happens on the next Paint event.
         Me.PictureBox1.Invalidate()
     End Sub
