@@ -102,6 +102,28 @@ Public Class CanvasJobsTests
     End Sub
 
     <Fact>
+    Public Sub AMemberDrawnWithoutMaterialAndSectionGetsTheDefaultOnesOnYes()
+        Dim f = NewWindow()
+        Model.Reset()
+        Model.DefaultMaterial = 0
+        Model.DefaultSection = 0
+        Dim yes As New Timer With {.Interval = 100}
+        AddHandler yes.Tick, Sub()
+                                 For Each d In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                     ' Yes is the first of the box's buttons.
+                                     d.Controls.OfType(Of Button)().OrderBy(Function(b) b.Left).First().PerformClick()
+                                 Next
+                             End Sub
+        yes.Start()
+        Drag(f, 100, Dy(f, 1), 300, Dy(f, 1))
+        yes.Dispose()
+        Assert.Equal(1L, Model.NumMATERIALS)
+        Assert.Equal(1L, Model.NumSECTIONS)
+        Assert.Equal(1L, Model.NumELEMENTS)
+        Assert.Equal(1L, Model.Element(0).Material)
+    End Sub
+
+    <Fact>
     Public Sub AClickOnEmptySpaceAddsANodeButNoMember()
         Dim f = NewWindow()
         Mouse(f, "OnMouseMove", MouseButtons.None, 150, Dy(f, 1.5))
