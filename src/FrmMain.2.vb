@@ -301,6 +301,7 @@ Partial Public Class FrmMain
                 End If
                 ' The option box on the general tab shows the new value too.
                 ApplySettingsToControls(1)
+                ModelRenderer.PaintToPictureBox(PictureBoxDisplay, TrussSession.CurrentInput, TrussSession.Display)
                 b.Handled = True
         End Select
     End Sub
