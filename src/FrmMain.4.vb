@@ -202,7 +202,7 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub ToggleInfoPanel(sender As System.Object, e As System.EventArgs) Handles mnuShowInfoPanel.Click
+    Private Sub ToggleInfoPanel(sender As System.Object, e As System.EventArgs) Handles mnuShowInfoPanel.Click, btnInfoPanelClose.Click
         mnuShowInfoPanel.Checked = Not SettingsAccess.GetSettings().Program_ShowInfoPanel
         SettingsAccess.GetSettings().Program_ShowInfoPanel = mnuShowInfoPanel.Checked
         UpdateInfoPanelVisibility()        ' Render the InfoPanel
