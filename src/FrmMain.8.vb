@@ -1,6 +1,5 @@
 #Region "Imports"
 
-Imports ObmeVex.Dialogs
 
 #End Region ' Imports
 
