@@ -202,7 +202,7 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub ToggleInfoPanel(sender As System.Object, e As System.EventArgs) Handles mnuShowInfoPanel.Click
+    Private Sub ToggleInfoPanel(sender As System.Object, e As System.EventArgs) Handles mnuShowInfoPanel.Click, btnInfoPanelClose.Click
         mnuShowInfoPanel.Checked = Not SettingsAccess.GetSettings().Program_ShowInfoPanel
         SettingsAccess.GetSettings().Program_ShowInfoPanel = mnuShowInfoPanel.Checked
         UpdateInfoPanelVisibility()        ' Render the InfoPanel
@@ -504,7 +504,7 @@ Partial Public Class FrmMain
         If Me.InfoPanel.Top > PictureBox1BottomPixels Then Me.InfoPanel.Top = PictureBox1BottomPixels
     End Sub
 
-    Private Sub RefreshDrawing(sender As System.Object, e As System.EventArgs)
+    Private Sub RefreshDrawing(sender As System.Object, e As System.EventArgs) Handles mnuRefresh.Click
         ' Invalidate only queues a repaint, and the drawing happens on the next Paint event.
         Me.PictureBox1.Invalidate()
     End Sub
