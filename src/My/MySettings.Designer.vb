@@ -1361,6 +1361,17 @@ Namespace My
         Public Sub Default_PropertyChanged(ByVal sender As Object, ByVal e As Global.System.ComponentModel.PropertyChangedEventArgs) Handles Me.PropertyChanged
             
         End Sub
+
+        ''' <summary>
+        ''' Under Mono a setting left unchanged since it was loaded (or reloaded by Upgrade) is saved as
+        ''' an empty value, which then reads back as "" or fails to convert, in this run and the next.
+        ''' Each such value is assigned to itself before the save, so it is written as the value it holds.
+        ''' </summary>
+        Private Sub WriteDefaultValuesOnSave(ByVal sender As Object, ByVal e As Global.System.ComponentModel.CancelEventArgs) Handles Me.SettingsSaving
+            For Each v As Global.System.Configuration.SettingsPropertyValue In Me.PropertyValues
+                If Not v.IsDirty Then Me(v.Name) = v.PropertyValue
+            Next
+        End Sub
     End Class
 
     <Global.Microsoft.VisualBasic.HideModuleNameAttribute(),  _
