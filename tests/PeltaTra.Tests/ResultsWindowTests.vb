@@ -1,3 +1,4 @@
+Imports System.Drawing
 Imports System.ComponentModel
 Imports PeltaTra.ModelAndAnalysis
 
@@ -6,6 +7,7 @@ Imports PeltaTra.ModelAndAnalysis
 ''' members 1-2, 2-3 and 1-3. The results are those the linear analysis leaves (metric units; member
 ''' column 1 = N, tension positive, column 0 = -N). Pictures are left out of the report.
 ''' </summary>
+<Collection("Session")>
 Public Class ResultsWindowTests
     Implements IDisposable
 
