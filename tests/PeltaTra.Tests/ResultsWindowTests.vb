@@ -3,9 +3,10 @@ Imports System.ComponentModel
 Imports PeltaTra.ModelAndAnalysis
 
 ''' <summary>
-''' The results window opened on an analysed three-node truss: node 1 pinned, node 3 on a roller,
-''' members 1-2, 2-3 and 1-3. The results are those the linear analysis leaves (metric units; member
-''' column 1 = N, tension positive, column 0 = -N). Pictures are left out of the report.
+''' The results window opened on a three-node truss analysed by the program: node 1 pinned, node 3
+''' on a roller, members 1-2, 2-3 and 1-3, a load of (60 kN, -300 kN) at node 2. Statics give
+''' N = -212.5, -287.5 and +230 kN: member 2 yields, both compressed members buckle. Pictures are
+''' left out of the report.
 ''' </summary>
 <Collection("Session")>
 Public Class ResultsWindowTests
@@ -18,16 +19,13 @@ Public Class ResultsWindowTests
         UnitConversionTables.LoadUnitTables()
         Dim m As ModelStructure = Model
         m.Reset()
-        m.Units = MetricUnits
         m.AddMaterial("Steel", 210000000000.0, 7850, 235000000)
         m.AddSection("Bar", 0.001, 0.0000001)
         m.AddNode(0, 0) : m.AddNode(4, 3) : m.AddNode(8, 0)
         m.AddElement(1, 1, 1, 2) : m.AddElement(1, 1, 2, 3) : m.AddElement(1, 1, 1, 3)
         m.Constraint(0).DXCon = True : m.Constraint(0).DYCon = True : m.Constraint(2).DYCon = True
-        m.RESULTSNodesDisplacementsMAT = Mat({0, 0, 0.0009, -0.012, 0.0018, 0})
-        m.RESULTSElementLocalForcesMAT = Mat({-900, 900, 250000, -250000, -10000, 10000})
-        m.RESULTSConstraintSpringReactionsMAT = Mat({0, 4321, 0, 0, 0, 4321})
-        m.Analyzed = True
+        m.SetNodalLoad(2, 60000, -300000)
+        m.AnalyseLinear()
         With SettingsAccess.GetSettings()
             .Results_Model_Checked = False : .Results_ForceDiagram_Checked = False : .Results_StressDiagram_Checked = False
             .Results_StrainDiagram_Checked = False : .Results_ForceColorPlot_Checked = False : .Results_StressColorPlot_Checked = False
@@ -36,14 +34,6 @@ Public Class ResultsWindowTests
         Form = New FrmResults
         Form.Show()
     End Sub
-
-    Private Shared Function Mat(v() As Double) As MathMatrix.Matrix1
-        Dim r As New MathMatrix.Matrix1(v.Length \ 2, 2)
-        For i As Integer = 0 To v.Length - 1
-            r.Item(i \ 2, i Mod 2) = v(i)
-        Next
-        Return r
-    End Function
 
     Private Shared Function Shown(value As Double, kind As QuantityKind) As Double
         Return UnitConversionTables.ConvertToDisplayUnits(value, kind, Model.Units)
@@ -59,33 +49,37 @@ Public Class ResultsWindowTests
 
     <Fact>
     Public Sub OpeningFillsEachGridWithTheResults()
-        Dim constrained As Color = SettingsAccess.GetSettings().App_ColorConstrainedDOF
+        Dim d As MathMatrix.Matrix1 = Model.RESULTSNodesDisplacementsMAT
+        Dim ux As Double = Shown(d.Item(1, 0), QuantityKind.Displacement), uy As Double = Shown(d.Item(1, 1), QuantityKind.Displacement)
         ' Displacements: every node, constrained directions marked.
         Assert.Equal(NodeLabel(1) & "," & NodeLabel(2) & "," & NodeLabel(3), Order(Form.LoadsGrid))
-        Assert.Equal(Shown(0.0009, QuantityKind.Displacement), Double.Parse(Cell(Form.LoadsGrid, 1, 0)), 9)
-        Assert.Equal(Shown(-0.012, QuantityKind.Displacement), Double.Parse(Cell(Form.LoadsGrid, 1, 1)), 9)
-        Assert.Equal(Math.Sqrt(Shown(0.0009, QuantityKind.Displacement) ^ 2 + Shown(-0.012, QuantityKind.Displacement) ^ 2), Double.Parse(Cell(Form.LoadsGrid, 1, 2)), 9)
-        Assert.Equal(constrained, Form.LoadsGrid.Rows(2).Cells(1).Style.BackColor)
+        Assert.Equal(ux, Double.Parse(Cell(Form.LoadsGrid, 1, 0)), 9)
+        Assert.Equal(uy, Double.Parse(Cell(Form.LoadsGrid, 1, 1)), 9)
+        Assert.Equal(Math.Sqrt(ux ^ 2 + uy ^ 2), Double.Parse(Cell(Form.LoadsGrid, 1, 2)), 9)
+        Assert.Equal(SettingsAccess.GetSettings().App_ColorConstrainedDOF, Form.LoadsGrid.Rows(2).Cells(1).Style.BackColor)
         Assert.Equal(Color.Empty, Form.LoadsGrid.Rows(2).Cells(0).Style.BackColor)
         ' Reactions: only supported nodes; the roller's free direction is blank.
         Assert.Equal(NodeLabel(1) & "," & NodeLabel(3), Order(Form.ForcesGrid))
+        Assert.Equal(Shown(-60000, QuantityKind.Force), Double.Parse(Cell(Form.ForcesGrid, 0, 0)), 6)
         Assert.Equal("", Cell(Form.ForcesGrid, 1, 0))
-        Assert.Equal(Shown(4321, QuantityKind.Force), Double.Parse(Cell(Form.ForcesGrid, 1, 1)), 9)
+        Assert.Equal(Shown(172500, QuantityKind.Force), Double.Parse(Cell(Form.ForcesGrid, 1, 1)), 6)
         ' Member results: N and N/A.
         Assert.Equal(3, Form.SummaryGrid.Rows.Count)
-        Assert.Equal(Shown(-250000, QuantityKind.Force), Double.Parse(Cell(Form.SummaryGrid, 1, 0)), 6)
-        Assert.Equal(Shown(-250000000.0, QuantityKind.Stress), Double.Parse(Cell(Form.SummaryGrid, 1, 1)), 3)
-        ' Checks: the over-stressed, buckling member is marked; a member in tension has no buckling cells.
-        Assert.Equal(Color.Tomato, Form.RestraintsGrid.Rows(1).Cells(2).Style.BackColor)
-        Assert.Equal(Color.Tomato, Form.RestraintsGrid.Rows(1).Cells(5).Style.BackColor)
-        Assert.Equal("", Cell(Form.RestraintsGrid, 0, 1))
+        Assert.Equal(Shown(-287500, QuantityKind.Force), Double.Parse(Cell(Form.SummaryGrid, 1, 0)), 6)
+        Assert.Equal(Shown(-287500000.0, QuantityKind.Stress), Double.Parse(Cell(Form.SummaryGrid, 1, 1)), 3)
+        ' Checks: buckling marks both compressed members, yielding only member 2; the member in
+        ' tension has no buckling cells.
+        Assert.Equal(Color.Tomato, Form.RestraintsGrid.Rows(0).Cells(2).Style.BackColor)
         Assert.Equal(Color.Empty, Form.RestraintsGrid.Rows(0).Cells(5).Style.BackColor)
+        Assert.Equal(Color.Tomato, Form.RestraintsGrid.Rows(1).Cells(5).Style.BackColor)
+        Assert.Equal("", Cell(Form.RestraintsGrid, 2, 1))
+        Assert.Equal(Color.Empty, Form.RestraintsGrid.Rows(2).Cells(5).Style.BackColor)
     End Sub
 
     <Fact>
     Public Sub SortingOrdersByValueAndTheResetButtonRestoresModelOrder()
         Form.SummaryGrid.Sort(Form.SummaryGrid.Columns(0), ListSortDirection.Ascending)
-        Assert.Equal("2,1,3", Order(Form.SummaryGrid)) ' -250000 < 900 < 10000 (as text "10000" < "900")
+        Assert.Equal("2,1,3", Order(Form.SummaryGrid)) ' -287500 < -212500 < 230000
         Form.ResultsTabControl.SelectedTab = Form.TabPageSummary
         Form.RefreshButton.PerformClick()
         Assert.Equal("1,2,3", Order(Form.SummaryGrid))
