@@ -4,7 +4,8 @@ Imports PeltaTra.ModelAndAnalysis
 
 ' The renderer draws the global Model. The triangle 1(0,0) 2(4,3) 3(8,0), pinned at 1, on a
 ' roller at 3, carries 10 down at 2: members 1 and 2 in compression (-8.33), member 3 in tension
-' (6.67), reactions 5 up at 1 and 3. Results are filled in by hand in base units.
+' (6.67), reactions 5 up at 1 and 3.
+<Collection("Session")>
 Public Class RendererTests
 
     Private ReadOnly box As New PictureBox With {.Size = New Size(400, 300)}
@@ -19,18 +20,7 @@ Public Class RendererTests
         m.AddElement(1, 1, 1, 2) : m.AddElement(1, 1, 2, 3) : m.AddElement(1, 1, 1, 3)
         m.Constraint(0).DXCon = True : m.Constraint(0).DYCon = True : m.Constraint(2).DYCon = True
         m.SetNodalLoad(2, 0, -10)
-        If Not analysed Then Return
-        m.RESULTSNodesDisplacementsMAT = New MathMatrix.Matrix1(3, 2)
-        m.RESULTSElementLocalForcesMAT = New MathMatrix.Matrix1(3, 2)
-        m.RESULTSConstraintSpringReactionsMAT = New MathMatrix.Matrix1(3, 2)
-        m.RESULTSNodesDisplacementsMAT.Item(1, 0) = 0.001 : m.RESULTSNodesDisplacementsMAT.Item(1, 1) = -0.002
-        m.RESULTSNodesDisplacementsMAT.Item(2, 0) = 0.001
-        For e = 0 To 2
-            Dim n As Double = If(e = 2, 6.67, -8.33)
-            m.RESULTSElementLocalForcesMAT.Item(e, 0) = -n : m.RESULTSElementLocalForcesMAT.Item(e, 1) = n
-        Next
-        m.RESULTSConstraintSpringReactionsMAT.Item(0, 1) = 5 : m.RESULTSConstraintSpringReactionsMAT.Item(2, 1) = 5
-        m.Analyzed = True
+        If analysed Then m.AnalyseLinear()
     End Sub
 
     Private Function Render(mode As TrussSession.ViewMode) As TrussSession.AnalysisInput
@@ -156,8 +146,8 @@ Public Class RendererTests
     Public Sub DeformedViewDrawsTheDisplacedShapeAwayFromTheModel()
         BuildTriangle(True)
         Dim v = Render(TrussSession.ViewMode.Deformed)
-        ' The largest displacement (0.002 at node 2) is fitted to 30 px.
-        Assert.Equal(30L, GeometryDrawing.ToDeviceLength(0.002 * v.Support.DisplacementScale, v.Load))
+        ' The largest displacement component is fitted to 30 px.
+        Assert.Equal(30L, GeometryDrawing.ToDeviceLength(ModelAndAnalysis.Model.MaxDisplacement() * v.Support.DisplacementScale, v.Load))
         Dim deformed = SettingsAccess.GetSettings().ColorsD_DeformedModel
         Assert.True(Near(At(v, 1, 0.9, v.Support.DisplacementScale), deformed))
         Assert.False(Near(At(v, 1, 0.9), deformed))
