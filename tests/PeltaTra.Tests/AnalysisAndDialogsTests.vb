@@ -1,5 +1,8 @@
 Imports PeltaTra.ModelAndAnalysis
 
+' The dialogs work on the one global model and session, so these tests must not run beside
+' other tests that change them.
+<Collection("Session")>
 Public Class AnalysisAndDialogsTests
 
     ' Apex truss: nodes (0,0), (5,3), (10,0), members 1-2 and 2-3, both ends pinned.
@@ -92,6 +95,165 @@ Public Class AnalysisAndDialogsTests
         m.SetNodalLoad(2, 1000, 0)
         m.AnalyseLinear()
         Assert.False(m.Analyzed)
+    End Sub
+
+    ' The dialogs work on the global model: the apex truss with its undo history of one state.
+    Private Shared Sub OpenModel()
+        Model = ApexTruss()
+        TrussSession.Models = {DeepCopy(Of ModelStructure)(Model)}
+        TrussSession.ZoomLevel = 0
+    End Sub
+
+    <Fact>
+    Public Sub TheAnalysisDialogAnalysesTheModelOrReportsAMechanism()
+        OpenModel()
+        Model.SetNodalLoad(2, 0, -10000)
+        Dim f As New DialogAnalysis
+        f.Show()
+        f.OK_Button_Click(f, EventArgs.Empty)
+        Assert.True(Model.Analyzed)
+        Assert.Equal(-10000 * Math.Sqrt(34) / 6, Model.RESULTSElementLocalForcesMAT.Item(0, 1), 6)
+        Assert.Equal(TrussSession.ViewMode.AxialForces, TrussSession.Display)
+        Model.Constraint(0).DXCon = False
+        Model.Constraint(2).DXCon = False
+        f = New DialogAnalysis
+        f.Show()
+        f.OK_Button_Click(f, EventArgs.Empty)
+        Assert.False(Model.Analyzed)
+        Assert.Equal(DialogResult.Abort, f.DialogResult)
+    End Sub
+
+    <Fact>
+    Public Sub TheNodesDialogMovesThePickedNodeAndCancelPutsBackAddedNodes()
+        OpenModel()
+        TrussSession.StartTicks = 2
+        Dim f As New DialogNodes
+        f.Show()
+        Assert.Equal(1, f.Grid.CurrentCell.RowIndex)
+        f.Grid.Item(1, 1).Value = "4"
+        f.OK_Button_Click(f, EventArgs.Empty)
+        Assert.Equal(5.0, Model.Node(1).X.GivenValue)
+        Assert.Equal(4.0, Model.Node(1).Y.GivenValue)
+        Assert.Equal(1, TrussSession.ZoomLevel)
+        f = New DialogNodes
+        f.Show()
+        f.AddButton_Click(f, EventArgs.Empty)
+        f.AddButton_Click(f, EventArgs.Empty)
+        f.Grid.CurrentCell = f.Grid.Item(0, 3)
+        f.DeleteButton_Click(f, EventArgs.Empty)
+        Assert.Equal(4L, Model.NodeCount())
+        Assert.Equal(4, f.Grid.Rows.Count)
+        f.Cancel_Button_Click(f, EventArgs.Empty)
+        Assert.Equal(3L, Model.NodeCount())
+        Assert.Equal(4.0, Model.Node(1).Y.GivenValue)
+    End Sub
+
+    <Fact>
+    Public Sub AnInvalidCoordinateIsRefusedAndTheDialogStaysOpen()
+        OpenModel()
+        Using f As New DialogNodes
+            f.Show()
+            f.Grid.Item(0, 2).Value = "ten"
+            f.OK_Button_Click(f, EventArgs.Empty)
+            Assert.True(f.Visible)
+            Assert.Equal("invalid number", f.Grid.Rows(2).ErrorText)
+            Assert.Equal(10.0, Model.Node(2).X.GivenValue)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheNodalLoadsDialogSetsAndClearsOnlyTheEditedLoads()
+        OpenModel()
+        Model.Analyzed = True
+        Dim f As New DialogNodeLoads
+        f.Show()
+        f.OK_Button_Click(f, EventArgs.Empty)
+        Assert.True(Model.Analyzed)                      ' nothing edited, nothing written
+        TrussSession.StartTicks = 2
+        f = New DialogNodeLoads
+        f.Show()
+        Assert.Equal(1, f.Grid.CurrentCell.RowIndex)
+        f.Grid.Item(1, 1).Value = "-500"
+        f.OK_Button_Click(f, EventArgs.Empty)
+        Assert.Equal(-500.0, Model.NodalLoad(1).FY.GivenValue)
+        Assert.False(Model.Analyzed)
+        f = New DialogNodeLoads
+        f.Show()
+        f.Grid.Item(0, 0).Value = "7"
+        f.Cancel_Button_Click(f, EventArgs.Empty)
+        Assert.False(Model.HasNodalLoad(1))
+        f = New DialogNodeLoads
+        f.Show()
+        f.Grid.Item(1, 1).Value = "0"
+        f.OK_Button_Click(f, EventArgs.Empty)
+        Assert.False(Model.HasNodalLoad(2))
+    End Sub
+
+    <Fact>
+    Public Sub TheMemberLoadsDialogSetsTheLoadOfThePickedMember()
+        OpenModel()
+        TrussSession.ElapsedTicks = 2
+        Dim f As New DialogElementLoads
+        f.Show()
+        Assert.Equal(1, f.Grid.CurrentCell.RowIndex)
+        f.Grid.Item(1, 1).Value = "-2.5"
+        f.OK_Button_Click(f, EventArgs.Empty)
+        Assert.Equal(-2.5, Model.ElementalLoad(1).ForceY.GivenValue)
+        Assert.False(Model.HasElementalLoad(1))
+        Assert.Equal(0L, TrussSession.ElapsedTicks)
+    End Sub
+
+    <Fact>
+    Public Sub TheLoadsDialogStoresTheBaseAccelerationAndRefusesText()
+        OpenModel()
+        Using f As New DialogLoads
+            f.Show()
+            f.TxtAccelerationY.Text = "g"
+            f.OK_Button_Click(f, EventArgs.Empty)
+            Assert.Equal("invalid number", f.LblStatus.Text)
+            Assert.Equal(0.0, Model.AccelerationY.GivenValue)
+            f.TxtAccelerationY.Text = "-9.81"
+            f.OK_Button_Click(f, EventArgs.Empty)
+        End Using
+        Assert.Equal(-9.81, Model.AccelerationY.GivenValue)
+        Assert.Equal(0.0, Model.AccelerationX.GivenValue)
+    End Sub
+
+    <Fact>
+    Public Sub TheSupportsDialogSetsConstraintsAndSprings()
+        OpenModel()
+        Dim f As New DialogSupports
+        f.Show()
+        Assert.Equal(True, f.Grid.Item(0, 0).Value)
+        f.Grid.Item(0, 2).Value = False
+        f.Grid.Item(2, 2).Value = "1000"
+        f.OK_Button_Click(f, EventArgs.Empty)
+        Assert.False(Model.Constraint(2).DXCon)
+        Assert.True(Model.Constraint(2).DYCon)
+        Assert.Equal(1000.0, Model.Spring(2).KXStif.GivenValue)
+        Assert.Equal(1, TrussSession.ZoomLevel)
+    End Sub
+
+    <Fact>
+    Public Sub TheGridSpacingDialogStoresSizesWithinTheOptionLimits()
+        Dim grid = SettingsAccess.GetSettings().DrawGeneral_GridSize, snap = SettingsAccess.GetSettings().DrawGeneral_SnapSize
+        Try
+            Using f As New FrmGridSpacing
+                f.Show()
+                f.TxtGridSize.Text = "0"
+                f.OK_Button_Click(f, EventArgs.Empty)
+                Assert.StartsWith("Valid values are larger", f.LblStatus.Text)
+                Assert.Equal(grid, SettingsAccess.GetSettings().DrawGeneral_GridSize)
+                f.TxtGridSize.Text = "2.5"
+                f.TxtSnapSize.Text = "0.5"
+                f.OK_Button_Click(f, EventArgs.Empty)
+            End Using
+            Assert.Equal("2.5", SettingsAccess.GetSettings().DrawGeneral_GridSize)
+            Assert.Equal("0.5", SettingsAccess.GetSettings().DrawGeneral_SnapSize)
+        Finally
+            SettingsAccess.GetSettings().DrawGeneral_GridSize = grid
+            SettingsAccess.GetSettings().DrawGeneral_SnapSize = snap
+        End Try
     End Sub
 
 End Class
