@@ -47,6 +47,9 @@ Public Class MainWindowTests
             Assert.Equal(CStr(S.Results_PictSize), f.nud_Results_PictSize.Text)
             Assert.Equal(S.ColorsModel_Nodes.ToArgb(), f.pictureBoxColorsModelNodes.BackColor.ToArgb())
         Finally
+            Using New ModalDialogs()
+                f.Close()
+            End Using
             f.Dispose()
             S.Program_AllowToCheckForUpdates = updates
         End Try
