@@ -580,9 +580,10 @@ Module ModelFileIO
             ' not become the current document.
             If keepFilePath = False Then TrussSession.StatusText = fileName
             If showMessage = True Then ViewHelpers.ShowStatusMessage(My.Forms.FrmMain.StatusLabel, "Αρχείο " & Path.GetFileName(TrussSession.StatusText) & " φορτώθηκε", ViewHelpers.HighlightLevel.Success, 4.0F)
-            ' The snapshot is taken after a successful load, so HasUnsavedChanges reports False
-            ' for a model just loaded.
-            CaptureModelState()
+            ' The snapshot is taken after a successful load of the program's model, so
+            ' HasUnsavedChanges reports False for a model just loaded; a load into another
+            ' structure (the materials import) leaves the program's unsaved state as it is.
+            If model Is PeltaTra.ModelAndAnalysis.Model Then CaptureModelState()
             Return True
 
         Catch ex As Exception

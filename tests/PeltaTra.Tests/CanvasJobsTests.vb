@@ -211,6 +211,7 @@ Public Class CanvasJobsTests
                                    all.OfType(Of Button)().First(Function(b) b.Text = "Save").PerformClick()
                                Next
                            End Sub
+        ModalDialogs.PrepareFileDialogs()
         t.Start()
         GetType(FrmMain).GetMethod("SaveDrawingAs", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f, EventArgs.Empty})
         t.Dispose()

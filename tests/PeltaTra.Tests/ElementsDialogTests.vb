@@ -206,14 +206,17 @@ Public Class ElementsDialogTests
                 Sub()
                     For Each m In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
                         Dim name = Descendants(m).OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
-                        If name IsNot Nothing AndAlso m.AcceptButton IsNot Nothing Then
-                            name.Text = path
-                            m.AcceptButton.PerformClick()
-                        Else
+                        If name Is Nothing Then
                             m.Close()
+                        ElseIf m.AcceptButton IsNot Nothing Then
+                            ' Clicked after the tick returns, so that a later tick can close a
+                            ' message box the file dialog shows meanwhile.
+                            name.Text = path
+                            m.BeginInvoke(New MethodInvoker(AddressOf m.AcceptButton.PerformClick))
                         End If
                     Next
                 End Sub
+            ModalDialogs.PrepareFileDialogs()
             t.Start()
             Dim f As New FrmImportMatSec
             Run(f, "CancelClick1")

@@ -22,6 +22,14 @@ Public NotInheritable Class ModalDialogs
         Next
     End Sub
 
+    ''' <summary>
+    ''' Mono's file dialog falls back to the desktop folder when the folder it remembers is gone,
+    ''' and refuses every file while that folder does not exist either.
+    ''' </summary>
+    Public Shared Sub PrepareFileDialogs()
+        IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory))
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         _timer.Dispose()
     End Sub

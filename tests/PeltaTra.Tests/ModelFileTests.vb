@@ -76,4 +76,19 @@ Public Class ModelFileTests
         Assert.Equal(0L, m.NodeCount())
     End Sub
 
+    <Fact>
+    Public Sub LoadingIntoAnotherStructureKeepsTheProgramsUnsavedChanges()
+        Model = New ModelStructure
+        Model.Reset()
+        ModelFileIO.CaptureModelState()
+        Model.AddNode(1, 2)
+        Assert.True(ModelFileIO.HasUnsavedChanges())
+        Dim other As New ModelStructure
+        other.Reset()
+        Dim ok As Boolean
+        Load(SmallModel, other, ok)
+        Assert.True(ok)
+        Assert.True(ModelFileIO.HasUnsavedChanges())
+    End Sub
+
 End Class
