@@ -20,6 +20,10 @@ Partial Public Class FrmMain
 
     End Sub
 
+    Private Sub PrintDrawing(sender As Object, e As EventArgs) Handles mnuPrint.Click
+        PrintDocument1.Print()
+    End Sub
+
     Private Sub PrintTrussImage(a As Object, b As Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         ' Printer units default to hundredths of an inch, so the image is placed one inch from the
         ' page corner.

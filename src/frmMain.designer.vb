@@ -86,6 +86,7 @@ Partial Class FrmMain
         Me.separator2 = New System.Windows.Forms.ToolStripSeparator()
         Me.mnuExportImage = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuCopyDrawing = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuPrint = New System.Windows.Forms.ToolStripMenuItem()
         Me.separator3 = New System.Windows.Forms.ToolStripSeparator()
         Me.mnuExit = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuCleanModel = New System.Windows.Forms.ToolStripMenuItem()
@@ -508,7 +509,7 @@ Partial Class FrmMain
         Me.mainMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.fileMenu, Me.editMenu, Me.viewMenu, Me.toolsMenu, Me.helpMenu})
         Me.mainMenu.Name = "mainMenu"
         'fileMenu
-        Me.fileMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuNew, Me.mnuOpen, Me.mnuOpenExamples, Me.separator1, Me.mnuSave, Me.mnuSaveAs, Me.separator2, Me.mnuExportImage, Me.mnuCopyDrawing, Me.separator3, Me.mnuExit})
+        Me.fileMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuNew, Me.mnuOpen, Me.mnuOpenExamples, Me.separator1, Me.mnuSave, Me.mnuSaveAs, Me.separator2, Me.mnuExportImage, Me.mnuCopyDrawing, Me.mnuPrint, Me.separator3, Me.mnuExit})
         Me.fileMenu.Name = "fileMenu"
         Me.fileMenu.Text = "&File"
         'editMenu
@@ -553,6 +554,9 @@ Partial Class FrmMain
         'mnuCopyDrawing
         Me.mnuCopyDrawing.Name = "mnuCopyDrawing"
         Me.mnuCopyDrawing.Text = "&Copy drawing"
+        'mnuPrint
+        Me.mnuPrint.Name = "mnuPrint"
+        Me.mnuPrint.Text = "&Print drawing"
         'separator3
         'mnuExit
         Me.mnuExit.Name = "mnuExit"
@@ -2476,6 +2480,7 @@ Partial Class FrmMain
 
     'Controls the code uses that none of the other declaration parts holds.
     Friend WithEvents PrintDocument1 As System.Drawing.Printing.PrintDocument
+    Friend WithEvents mnuPrint As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuDiagrams As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuColorPlots As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuDeformed As System.Windows.Forms.ToolStripMenuItem
