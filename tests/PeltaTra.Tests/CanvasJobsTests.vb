@@ -202,19 +202,9 @@ Public Class CanvasJobsTests
     Public Sub ExportWritesTheDrawingAsAPng()
         Dim f = NewWindow()
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"))
-        ' Types the name into the save dialog and presses its Save button.
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each d In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
-                                   Dim all = d.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control)()))
-                                   all.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
-                                   all.OfType(Of Button)().First(Function(b) b.Text = "Save").PerformClick()
-                               Next
-                           End Sub
-        ModalDialogs.PrepareFileDialogs()
-        t.Start()
-        GetType(FrmMain).GetMethod("SaveDrawingAs", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f, EventArgs.Empty})
-        t.Dispose()
+        Using New ModalDialogs(file)
+            GetType(FrmMain).GetMethod("SaveDrawingAs", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f, EventArgs.Empty})
+        End Using
         Assert.Equal({&H89, &H50, &H4E, &H47}, IO.File.ReadAllBytes(file).Take(4).Select(Function(b) CInt(b)).ToArray())
         Using png As New Bitmap(file)
             Assert.Equal(f.PictureBox1.Size, png.Size)

@@ -201,31 +201,11 @@ Public Class ElementsDialogTests
 
     ' Answers the file dialog with the given path and closes every other modal window.
     Private Shared Sub Import(path As String)
-        Using t As New Timer With {.Interval = 100}
-            AddHandler t.Tick,
-                Sub()
-                    For Each m In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
-                        Dim name = Descendants(m).OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
-                        If name Is Nothing Then
-                            m.Close()
-                        ElseIf m.AcceptButton IsNot Nothing Then
-                            ' Clicked after the tick returns, so that a later tick can close a
-                            ' message box the file dialog shows meanwhile.
-                            name.Text = path
-                            m.BeginInvoke(New MethodInvoker(AddressOf m.AcceptButton.PerformClick))
-                        End If
-                    Next
-                End Sub
-            ModalDialogs.PrepareFileDialogs()
-            t.Start()
+        Using New ModalDialogs(path)
             Dim f As New FrmImportMatSec
             Run(f, "CancelClick1")
         End Using
     End Sub
-
-    Private Shared Function Descendants(c As Control) As IEnumerable(Of Control)
-        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(Descendants(x)))
-    End Function
 
     <Fact>
     Public Sub ImportAppendsMaterialsAndSectionsOnceAndIsRecorded()

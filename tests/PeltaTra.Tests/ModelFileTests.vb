@@ -91,4 +91,33 @@ Public Class ModelFileTests
         Assert.True(ModelFileIO.HasUnsavedChanges())
     End Sub
 
+    <Fact>
+    Public Sub OpenAndSaveThroughTheWindowsCommands()
+        Dim f = PeltaTra.My.MyProject.Forms.FrmMain
+        Model.Reset()
+        ModelFileIO.CaptureModelState()
+        Dim opened = IO.Path.GetTempFileName()
+        Dim saved = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".txt")
+        File.WriteAllText(opened, SmallModel)
+        Try
+            Using New ModalDialogs(opened)
+                f.mnuOpen.PerformClick()
+            End Using
+            Assert.Equal(3L, Model.NodeCount())
+            Assert.Equal(opened, TrussSession.StatusText)
+            Using New ModalDialogs(saved)
+                f.mnuSaveAs.PerformClick()
+            End Using
+            Assert.Equal(saved, TrussSession.StatusText)
+            Assert.False(ModelFileIO.HasUnsavedChanges())
+            ' The writer's own layout: a section heading, the count, then one line a node.
+            Dim lines = File.ReadAllLines(saved)
+            Dim at = Array.IndexOf(lines, "Nodes/Elements")
+            Assert.Equal({"3", "1 0 0", "2 5 3", "3 10 0"}, lines.Skip(at + 1).Take(4).ToArray())
+        Finally
+            File.Delete(opened)
+            File.Delete(saved)
+        End Try
+    End Sub
+
 End Class
