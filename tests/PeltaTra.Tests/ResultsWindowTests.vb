@@ -115,6 +115,16 @@ Public Class ResultsWindowTests
         Assert.Contains(Cell(Form.RestraintsGrid, 1, 2), text)
         Assert.DoesNotContain(Cell(Form.ForcesGrid, 0, 1), text)
         Assert.StartsWith("{\rtf", Form.NotesBox.Rtf)
+        ' Saved as an RTF file through the save button's file dialog.
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".rtf")
+        Dialogs.Dispose()
+        Using New ModalDialogs(file)
+            Form.ResetButton.PerformClick()
+        End Using
+        Dim saved = IO.File.ReadAllText(file)
+        IO.File.Delete(file)
+        Assert.StartsWith("{\rtf", saved)
+        Assert.Contains(Cell(Form.SummaryGrid, 1, 1), saved)
     End Sub
 
     <Fact>
