@@ -71,9 +71,9 @@ Partial Public Class FrmMain
             Else
 
 
-                Dim WebSiteInstallAddress As String = AppUtilities.DecryptText(My.Settings.App_CompanyRootURL, "URL_KEY_PLACEHOLDER") & WebFilesInfo(0).Trim
-                Dim WebSiteZipAddress As String = AppUtilities.DecryptText(My.Settings.App_CompanyRootURL, "URL_KEY_PLACEHOLDER") & WebFilesInfo(1).Trim
-                Dim WebSiteVideoFolder As String = AppUtilities.DecryptText(My.Settings.App_CompanyRootURL, "URL_KEY_PLACEHOLDER")
+                Dim WebSiteInstallAddress As String = AppUtilities.DecryptText(My.Settings.App_CompanyRootURL, "/") & WebFilesInfo(0).Trim
+                Dim WebSiteZipAddress As String = AppUtilities.DecryptText(My.Settings.App_CompanyRootURL, "/") & WebFilesInfo(1).Trim
+                Dim WebSiteVideoFolder As String = AppUtilities.DecryptText(My.Settings.App_CompanyRootURL, "/")
                 Dim OneOfThemeAddLine As String = WebFilesInfo(2).Trim
                 Dim ArraySizeForThemes As Integer = WebFilesInfo.Length - 3
                 Dim ArrayOfAllThemeAddLines(ArraySizeForThemes - 1) As String

@@ -164,8 +164,12 @@ Public Class UnitsAndAboutTests
         ' box is closed, and the update offer's message kept.
         AddHandler t.Tick, Sub()
                                For Each d In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
-                                   If TypeOf d Is ChoiceDialog Then offered = CType(d, ChoiceDialog).MessageLabel.Text
-                                   d.Close()
+                                   If TypeOf d Is ChoiceDialog Then
+                                       offered = CType(d, ChoiceDialog).MessageLabel.Text
+                                       CType(d, ChoiceDialog).YesButton.PerformClick()
+                                   Else
+                                       d.Close()
+                                   End If
                                Next
                            End Sub
         Try
@@ -174,6 +178,16 @@ Public Class UnitsAndAboutTests
                 f.Show()
             End Using
             Assert.Contains("2.0.0.0", offered)
+            ' Yes downloads from the server's address.
+            Using dl = Application.OpenForms.OfType(Of DownloadForm)().Single()
+                Dim until = Date.Now.AddSeconds(20)
+                While dl.DownloadProgress.Value < 100 AndAlso Date.Now < until
+                    Application.DoEvents()
+                    Threading.Thread.Sleep(20)
+                End While
+                Assert.True(File.Exists(dl.TargetPath), dl.StatusLabel.Text)
+                File.Delete(dl.TargetPath)
+            End Using
         Finally
             t.Dispose()
             UpdateServer.Stop()
