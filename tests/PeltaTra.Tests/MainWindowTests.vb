@@ -5,6 +5,7 @@ Imports System.Windows.Forms
 
 ' The main window's option tabs, driven through the handlers hooked in its designer part.
 ' Every test saves the settings it changes and puts them back.
+<Collection("Session")>
 Public Class MainWindowTests
 
     Private Shared ReadOnly Property S As PeltaTra.My.MySettings

@@ -1,6 +1,7 @@
 Imports System.IO
 Imports PeltaTra.ModelAndAnalysis
 
+<Collection("Session")>
 Public Class ModelFileTests
 
     ' A model file in the format LoadModel reads: a six-line header, then 20 unit lines in the
@@ -93,7 +94,8 @@ Public Class ModelFileTests
 
     <Fact>
     Public Sub OpenAndSaveThroughTheWindowsCommands()
-        Dim f = PeltaTra.My.MyProject.Forms.FrmMain
+        Dim f As New FrmMain
+        UnitConversionTables.LoadUnitTables()
         Model.Reset()
         ModelFileIO.CaptureModelState()
         Dim opened = IO.Path.GetTempFileName()
@@ -115,6 +117,11 @@ Public Class ModelFileTests
             Dim at = Array.IndexOf(lines, "Nodes/Elements")
             Assert.Equal({"3", "1 0 0", "2 5 3", "3 10 0"}, lines.Skip(at + 1).Take(4).ToArray())
         Finally
+            f.Dispose()
+            ' The opened file set a default material and section; a new model has none.
+            Model = New ModelStructure
+            Model.Reset()
+            TrussSession.StatusText = String.Empty
             File.Delete(opened)
             File.Delete(saved)
         End Try

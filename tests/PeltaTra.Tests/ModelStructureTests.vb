@@ -1,5 +1,6 @@
 Imports PeltaTra.ModelAndAnalysis
 
+<Collection("Session")>
 Public Class ModelStructureTests
 
     ' Three nodes, two members 1-2 and 2-3, one material and one section.
