@@ -182,7 +182,7 @@ Partial Public Class FrmElements
         For i = 1 To NumSelectedElements
             Dim RowIndex As Long
             RowIndex = SelectedElements(i - 1)
-            ' FillList rebuilds the rows, so the same row positions are selected again. They now
+            ' LoadElementsGrid rebuilds the rows, so the same row positions are selected again. They now
             ' show the reordered data.
             DataGridView1.Rows(RowIndex - 1).Selected = True
         Next
@@ -225,9 +225,9 @@ Partial Public Class FrmElements
         '' When is empty, get out...
         If ModelAndAnalysis.Model.NumSECTIONS = 0 OrElse ModelAndAnalysis.Model.NumMATERIALS = 0 Then
             My.Forms.FrmMain.SetToolStripItems()
-            ' After Dispose the method returns at once so FillList does not run on the disposed
-            ' form.
-            MyBase.Dispose() '' Close form
+            ' Closing disposes the form, so the method returns at once and LoadElementsGrid does
+            ' not run on the disposed form.
+            MyBase.Close() '' Close form
             Return
         End If
         ''

@@ -465,18 +465,18 @@ Partial Class FrmElements
         'DataGridViewComboBoxColumn1
         '
         Me.DataGridViewComboBoxColumn1.DisplayStyle = System.Windows.Forms.DataGridViewComboBoxDisplayStyle.Nothing
-        Me.DataGridViewComboBoxColumn1.HeaderText = "Prop"
+        Me.DataGridViewComboBoxColumn1.HeaderText = "Mat"
         Me.DataGridViewComboBoxColumn1.Name = "Prop"
         Me.DataGridViewComboBoxColumn1.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.DataGridViewComboBoxColumn1.ToolTipText = "Section properties"
+        Me.DataGridViewComboBoxColumn1.ToolTipText = "Material properties"
         '
         'DataGridViewComboBoxColumn2
         '
         Me.DataGridViewComboBoxColumn2.DisplayStyle = System.Windows.Forms.DataGridViewComboBoxDisplayStyle.Nothing
-        Me.DataGridViewComboBoxColumn2.HeaderText = "Mat"
+        Me.DataGridViewComboBoxColumn2.HeaderText = "Prop"
         Me.DataGridViewComboBoxColumn2.Name = "Mat"
         Me.DataGridViewComboBoxColumn2.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.DataGridViewComboBoxColumn2.ToolTipText = "Material properties"
+        Me.DataGridViewComboBoxColumn2.ToolTipText = "Section properties"
         '
         'DataGridViewTextBoxColumn1
         '

@@ -1,7 +1,7 @@
 ''' <summary>
 ''' The drawing grid size and the snap size settings, in the model's coordinate units. OK
-''' accepts values from 0.00001 to 100000, the limits of the options tab, stores them and
-''' redraws; Cancel keeps the settings.
+''' accepts values from 0.00001 to 100000, the limits of the options tab, stores them, shows them
+''' on that tab and redraws; Cancel keeps the settings.
 ''' </summary>
 Public Class FrmGridSpacing
 
@@ -26,6 +26,7 @@ Public Class FrmGridSpacing
         Next Box
         SettingsAccess.GetSettings().DrawGeneral_GridSize = CStr(Val(TxtGridSize.Text))
         SettingsAccess.GetSettings().DrawGeneral_SnapSize = CStr(Val(TxtSnapSize.Text))
+        My.Forms.FrmMain.ApplySettingsToControls(1)
         ModelRenderer.PaintToPictureBox(My.Forms.FrmMain.PictureBox1, TrussSession.CurrentInput, TrussSession.Display)
         Me.DialogResult = DialogResult.OK
         Me.Close()

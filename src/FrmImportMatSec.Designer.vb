@@ -59,22 +59,22 @@ Partial Class FrmImportMatSec
         '
         Me.CancelBtn.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.CancelBtn.Location = New System.Drawing.Point(352, 178)
-        Me.CancelBtn.Name = "BtnOk"
+        Me.CancelBtn.Name = "BtnCancel"
         Me.CancelBtn.Size = New System.Drawing.Size(79, 27)
         Me.CancelBtn.TabIndex = 2
-        Me.CancelBtn.Text = "Ok"
-        Me.HintToolTip.SetToolTip(Me.CancelBtn, "Click to import checked (Materials and Sections)")
+        Me.CancelBtn.Text = "Cancel"
+        Me.HintToolTip.SetToolTip(Me.CancelBtn, "Click to cancel importing")
         Me.CancelBtn.UseVisualStyleBackColor = True
         '
         'OkBtn
         '
         Me.OkBtn.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
         Me.OkBtn.Location = New System.Drawing.Point(352, 145)
-        Me.OkBtn.Name = "BtnCancel"
+        Me.OkBtn.Name = "BtnOk"
         Me.OkBtn.Size = New System.Drawing.Size(79, 27)
         Me.OkBtn.TabIndex = 22
-        Me.OkBtn.Text = "Cancel"
-        Me.HintToolTip.SetToolTip(Me.OkBtn, "Click to cancel importing")
+        Me.OkBtn.Text = "Ok"
+        Me.HintToolTip.SetToolTip(Me.OkBtn, "Click to import checked (Materials and Sections)")
         Me.OkBtn.UseVisualStyleBackColor = True
         '
         'MaterialsCheck

@@ -53,7 +53,7 @@ Public Class FrmImportMatSec
         ' loops below. If loading returns False, the dialog closes before any session state
         ' changes.
         If Not ModelFileIO.LoadModel(MY_MODELS_DATA_FROM_DATABASE, SetReplace, False, String.Empty, True, String.Empty) Then
-            Me.Dispose()
+            Me.Close()
             Exit Sub
         End If
 
@@ -329,12 +329,10 @@ Public Class FrmImportMatSec
             strMessage = strMessage & "The number of Sections in the Model: " & SectNoTotal & vbCrLf
         End If
         MsgBox(strMessage, MsgBoxStyle.Information, TrussSession.FileName)
-        ' Dispose raises no FormClosing, so the import is recorded for undo here.
-        ViewHelpers.RecordModelChange()
 
         ' The dialog is disposed only after the report, on every path except the Cancel answer
         ' above.
-        Me.Dispose()
+        Me.Close()
 
     End Sub
 

@@ -13,7 +13,7 @@ Partial Public Class FrmUnits
 
         ' update the given value
         If ModelAndAnalysis.Model.Units.Coordinates <> newOptions.Coordinates Then
-            ' Indexes run from 0 to NumNODES - 1. A model with no nodes skips the loop.
+            ' Indexes run from 0 to NodeCount() - 1. A model with no nodes skips the loop.
             For iJ = 1 To ModelAndAnalysis.Model.NodeCount()
                 ModelAndAnalysis.Model.Node(iJ - 1).X.GivenValue = UnitConversionTables.ConvertBetweenUnits(ModelAndAnalysis.Model.Node(iJ - 1).X.GivenValue, ModelAndAnalysis.QuantityKind.Coordinates, ModelAndAnalysis.Model.Units, newOptions)
                 ModelAndAnalysis.Model.Node(iJ - 1).Y.GivenValue = UnitConversionTables.ConvertBetweenUnits(ModelAndAnalysis.Model.Node(iJ - 1).Y.GivenValue, ModelAndAnalysis.QuantityKind.Coordinates, ModelAndAnalysis.Model.Units, newOptions)
@@ -53,7 +53,7 @@ Partial Public Class FrmUnits
             Next iJ
         End If
 
-        ' Spring and NodalLoad are indexed by node here, so both loops run over NumNODES rather
+        ' Spring and NodalLoad are indexed by node here, so both loops run over NodeCount() rather
         ' than a count of their own.
         If ModelAndAnalysis.Model.Units.Stiffness <> newOptions.Stiffness Then
             For iJ = 1 To ModelAndAnalysis.Model.NodeCount()
@@ -85,6 +85,7 @@ Partial Public Class FrmUnits
             ReadDecimalSettings()
             My.Forms.FrmMain.SetStatusBarItems()
             _initializing = False
+            Me.Close()
             Me.Dispose()
             TrussSession.ShowGrid = True
         ElseIf Not AnyOfFirstNineUnitsChanged() Then
@@ -102,6 +103,7 @@ Partial Public Class FrmUnits
             My.Forms.FrmMain.SetStatusBarItems()
             TrussSession.ShowGrid = True
             _initializing = False
+            Me.Close()
             Me.Dispose()
         Else
             Dim NewUnitsOptions As ModelAndAnalysis.UnitsStructure
@@ -227,6 +229,7 @@ Partial Public Class FrmUnits
                 ModelRenderer.AnimateView(My.Forms.FrmMain.PictureBox1, TrussSession.CurrentInput, False, True, TrussSession.Display)
                 ModelRenderer.PaintToPictureBox(My.Forms.FrmMain.PictureBox1, TrussSession.CurrentInput, TrussSession.Display)
             End If
+            Me.Close()
             Me.Dispose()
         End If
     End Sub

@@ -199,11 +199,14 @@ Public Class ElementsDialogTests
         Return path
     End Function
 
-    ' Answers the file dialog with the given path and closes every other modal window.
+    ' Presses the button captioned Ok, answers the file dialog with the given path and closes
+    ' every other modal window.
     Private Shared Sub Import(path As String)
         Using New ModalDialogs(path)
             Dim f As New FrmImportMatSec
-            Run(f, "CancelClick1")
+            f.Show()
+            f.Controls.OfType(Of Button)().Single(Function(b) b.Text = "Ok").PerformClick()
+            Assert.True(f.IsDisposed)
         End Using
     End Sub
 
