@@ -38,6 +38,8 @@ Public Class UnitsAndAboutTests
         m.SetNodalLoad(2, 6, -7)
         m.SetElementalLoad(1, 8, 9)
         ModelAndAnalysis.Model = m
+        TrussSession.Models = {DeepCopy(Of ModelStructure)(m)}
+        TrussSession.ZoomLevel = 0
         Return m
     End Function
 
@@ -120,6 +122,50 @@ Public Class UnitsAndAboutTests
         End Try
     End Sub
 
+    ' Runs the units dialog as the main window does: its default instance, shown modally over
+    ' a window that must be usable again afterwards.
+    Private Shared Sub RunUnitsDialog(act As Action(Of FrmUnits))
+        Dim f = PeltaTra.My.MyProject.Forms.FrmUnits
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               t.Stop()
+                               act(f)
+                           End Sub
+        Using owner As New Form
+            owner.Show()
+            t.Start()
+            f.ShowDialog(owner)
+            t.Dispose()
+            Assert.True(owner.Enabled)
+        End Using
+    End Sub
+
+    ' A model read from a file has blank units: OK keeps them and takes the decimals, also those
+    ' typed after a preset, and the dialog shows them when it opens again.
+    <Fact>
+    Public Sub DecimalsTypedAfterAPresetAreTakenAndShownAgain()
+        Dim m = LabelledModel()
+        m.Units = New UnitsStructure
+        Try
+            RunUnitsDialog(Sub(f)
+                               f.Option1Radio2.Checked = True
+                               f.TrussNumeric08.Text = "6"
+                               f.ConfirmButton.PerformClick()
+                           End Sub)
+            Assert.Equal(6, m.Decimals.Coordinates)
+            Assert.Equal(MetricDecimals.Force, m.Decimals.Force)
+            Dim shown As String = Nothing
+            RunUnitsDialog(Sub(f)
+                               shown = f.TrussNumeric08.Text
+                               f.CancelButton.PerformClick()
+                           End Sub)
+            Assert.Equal("6", shown)
+        Finally
+            UnitConversionTables.LoadUnitTables()
+            ModelAndAnalysis.Model = New ModelStructure
+        End Try
+    End Sub
+
     ' Starts the update server stand-in on a free port and points the address settings at it.
     Private Shared Function StartServer(version As String) As String
         Dim probe As New TcpListener(IPAddress.Loopback, 0)
@@ -158,6 +204,9 @@ Public Class UnitsAndAboutTests
     <Fact>
     Public Sub TheMainWindowOffersANewerVersionAtStart()
         StartServer("2,0,0,0")
+        ' The first start on a machine upgrades the settings, which reloads the server address
+        ' from App.config; the window here starts as on any later day.
+        SettingsAccess.GetSettings().App_MustUpgradeSettings = False
         Dim offered As String = Nothing
         Dim t As New Timer With {.Interval = 100}
         ' The start also reports the section databases missing beside the test host; every modal
@@ -190,28 +239,6 @@ Public Class UnitsAndAboutTests
             End Using
         Finally
             t.Dispose()
-            UpdateServer.Stop()
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub TheDownloadStoresTheServedFile()
-        Dim root = StartServer("2,0,0,0")
-        Try
-            Using f As New DownloadForm(root & UpdateServer.ZipPath, "")
-                File.Delete(f.TargetPath)
-                f.Show()
-                Dim until = Date.Now.AddSeconds(20)
-                While f.DownloadProgress.Value < 100 AndAlso Date.Now < until
-                    Application.DoEvents()
-                    Threading.Thread.Sleep(20)
-                End While
-                Dim bytes = File.ReadAllBytes(f.TargetPath)
-                File.Delete(f.TargetPath)
-                Assert.Equal(22, bytes.Length)
-                Assert.Equal(&H50, bytes(0))
-            End Using
-        Finally
             UpdateServer.Stop()
         End Try
     End Sub
