@@ -429,6 +429,7 @@ Partial Public Class FrmResults
         ErrorInTxt = False
         ' The report is rebuilt once the new size is valid and stored.
         HandleLeaveValidField(sender, e)
+        ViewHelpers.ShowStatusMessage(StatusLabel, TextDecoder.DecodeString(-1800245719), ViewHelpers.HighlightLevel.Ok, 4.0F)
     End Sub
 
     Private Sub HandleResetFirstClick(ByVal a As Object, ByVal b As System.EventArgs) Handles PlotButton.Click
@@ -455,10 +456,12 @@ Partial Public Class FrmResults
     ''' <summary>
     ''' The grid fillers: each rebuilds its grid in model order (an unbound grid cannot be unsorted)
     ''' and clears the sort arrow. Values are in display units, as in the report; row headers hold
-    ''' the node or member labels.
+    ''' the node or member labels. Before an analysis, or after a change that voids it, the grids
+    ''' stay empty.
     ''' </summary>
     Private Sub ResetLoadsGridSorting()
         ClearGrid(LoadsGrid)
+        If Not ModelAndAnalysis.Model.Analyzed Then Exit Sub
         For ix As Integer = 1 To CInt(ModelAndAnalysis.Model.NodeCount())
             Dim DX As Double = UnitConversionTables.ConvertToDisplayUnits(ModelAndAnalysis.Model.RESULTSNodesDisplacementsMAT.Item(ix - 1, 0), ModelAndAnalysis.QuantityKind.Displacement, ModelAndAnalysis.Model.Units)
             Dim DY As Double = UnitConversionTables.ConvertToDisplayUnits(ModelAndAnalysis.Model.RESULTSNodesDisplacementsMAT.Item(ix - 1, 1), ModelAndAnalysis.QuantityKind.Displacement, ModelAndAnalysis.Model.Units)
@@ -474,6 +477,7 @@ Partial Public Class FrmResults
     ''' </summary>
     Private Sub ResetForcesGridSorting()
         ClearGrid(ForcesGrid)
+        If Not ModelAndAnalysis.Model.Analyzed Then Exit Sub
         For ix As Integer = 1 To CInt(ModelAndAnalysis.Model.NodeCount())
             Dim SupX As Boolean = ModelAndAnalysis.Model.Constraint(ix - 1).DXCon OrElse ModelAndAnalysis.Model.Spring(ix - 1).KXStif.GivenValue <> 0.0
             Dim SupY As Boolean = ModelAndAnalysis.Model.Constraint(ix - 1).DYCon OrElse ModelAndAnalysis.Model.Spring(ix - 1).KYStif.GivenValue <> 0.0
@@ -490,6 +494,7 @@ Partial Public Class FrmResults
 
     Private Sub ResetSummaryGridSorting()
         ClearGrid(SummaryGrid)
+        If Not ModelAndAnalysis.Model.Analyzed Then Exit Sub
         For ix As Integer = 1 To CInt(ModelAndAnalysis.Model.NumELEMENTS)
             AddGridRow(SummaryGrid, ModelAndAnalysis.ElementLabel(ix), FormatElementResults(ix))
         Next
@@ -500,6 +505,7 @@ Partial Public Class FrmResults
     ''' </summary>
     Private Sub ResetRestraintsGridSorting()
         ClearGrid(RestraintsGrid)
+        If Not ModelAndAnalysis.Model.Analyzed Then Exit Sub
         For ix As Integer = 1 To CInt(ModelAndAnalysis.Model.NumELEMENTS)
             Dim C() As String = BuildElementUtilizationRow(ix)
             Dim Row As DataGridViewRow = AddGridRow(RestraintsGrid, ModelAndAnalysis.ElementLabel(ix), C(0), C(1), C(2), C(4), C(5), C(6))

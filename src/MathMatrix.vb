@@ -43,6 +43,9 @@ Module MathMatrix
         Dim used(n) As Long, rowIdx(n) As Long, colIdx(n) As Long
         e = a.Clone() : x = b.Clone()
         For i = 0 To n - 1 : used(i) = 0 : Next i
+        ' A pivot below this share of a's largest entry is a zero pivot left over from rounding.
+        Dim tiny As Double = 0.0#
+        For i = 0 To n - 1 : For k = 0 To n - 1 : tiny = Math.Max(tiny, Math.Abs(a.Item(i, k)) * 0.000000000001) : Next k : Next i
         For ps = 0 To n - 1
             big = 0.0#
             For i = 0 To n - 1
@@ -74,7 +77,7 @@ Module MathMatrix
             rowIdx(ps) = pr : colIdx(ps) = pc
             ' A zero pivot means a is singular, and an empty Matrix1 (0 by 0, Item Nothing) is
             ' returned in place of a solution.
-            If e.Item(pc, pc) = 0.0# Then
+            If Math.Abs(e.Item(pc, pc)) <= tiny Then
                 Return New Matrix1
             End If
             pivinv = 1.0# / e.Item(pc, pc)

@@ -1789,7 +1789,7 @@ Partial Module ModelAndAnalysis
             KsfMAT = StiffnessMATRearranged.Submatrix(Nf + 1, 1, NumDOFs, Nf)
             SolveDisplacements()
             Dim Uf As Matrix1 = MathMatrix.Solve(KffMAT, FreeDisplacements)
-            If Uf.Item Is Nothing Then Exit Sub ' singular: the model is a mechanism
+            If Uf.Item Is Nothing Then Exit Sub ' singular: the model is a mechanism or unsupported
 
             ' Scatter: free DOFs get their solved displacement, constrained DOFs stay at 0, and
             ' the constrained reactions are Ksf uf minus the net load at those DOFs.

@@ -87,14 +87,53 @@ Public Class AnalysisAndDialogsTests
         AssertBalanced(m)
     End Sub
 
+    ' A(0,0) B(4,0) C(8,0) D(6,3) E(2,3); A-B, B-C, E-B, B-D of 0.002 m2, C-D, D-E, E-A of 0.003 m2;
+    ' loads (10, -20) kN at E, -15 kN at D, 2 kN/m down on D-E; pinned at A and C when supported.
+    Private Shared Function BridgeTruss(supported As Boolean) As ModelStructure
+        UnitConversionTables.LoadUnitTables()
+        Dim m As New ModelStructure
+        m.Reset()
+        m.AddMaterial("Steel", 210000000000.0, 7850, 235000000)
+        m.AddSection("A2", 0.002, 0.00001)
+        m.AddSection("A3", 0.003, 0.00001)
+        Dim X = {0, 4, 8, 6, 2}, Y = {0, 0, 0, 3, 3}
+        For k = 0 To 4 : m.AddNode(X(k), Y(k)) : Next
+        Dim S = {1, 1, 2, 2, 2, 1, 1}, I = {1, 2, 3, 4, 5, 5, 2}, J = {2, 3, 4, 5, 1, 2, 4}
+        For k = 0 To 6 : m.AddElement(1, S(k), I(k), J(k)) : Next
+        m.SetNodalLoad(5, 10000, -20000)
+        m.SetNodalLoad(4, 0, -15000)
+        m.SetElementalLoad(4, 0, -2000)
+        If supported Then
+            m.Constraint(0).DXCon = True : m.Constraint(0).DYCon = True
+            m.Constraint(2).DXCon = True : m.Constraint(2).DYCon = True
+        End If
+        m.AnalyseLinear()
+        Return m
+    End Function
+
     <Fact>
-    Public Sub AMechanismIsNotAnalyzed()
+    Public Sub TheBridgeTrussGivesItsMemberForcesAndReactions()
+        Dim m = BridgeTruss(True)
+        Dim N = {3333.3, -3333.3, -28844.4, -19333.3, -22835.2, -6009.3, 6009.3}
+        For e = 0 To 6
+            Assert.Equal(N(e), m.RESULTSElementLocalForcesMAT.Item(e, 1), 1)
+        Next
+        Assert.Equal(9333.33, m.RESULTSConstraintSpringReactionsMAT.Item(0, 0), 2)
+        Assert.Equal(19000.0, m.RESULTSConstraintSpringReactionsMAT.Item(0, 1), 2)
+        Assert.Equal(-19333.33, m.RESULTSConstraintSpringReactionsMAT.Item(2, 0), 2)
+        Assert.Equal(24000.0, m.RESULTSConstraintSpringReactionsMAT.Item(2, 1), 2)
+    End Sub
+
+    ' A mechanism meets an exact zero pivot; a truss without supports only a rounded one.
+    <Fact>
+    Public Sub AMechanismOrAnUnsupportedTrussIsNotAnalyzed()
         Dim m = ApexTruss()
         m.Constraint(2).DXCon = False
         m.Constraint(0).DXCon = False
         m.SetNodalLoad(2, 1000, 0)
         m.AnalyseLinear()
         Assert.False(m.Analyzed)
+        Assert.False(BridgeTruss(False).Analyzed)
     End Sub
 
     ' The dialogs work on the global model: the apex truss with its undo history of one state.

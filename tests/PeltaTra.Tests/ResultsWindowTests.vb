@@ -48,6 +48,19 @@ Public Class ResultsWindowTests
     End Function
 
     <Fact>
+    Public Sub BeforeAnAnalysisTheWindowOpensWithEmptyGrids()
+        Form.Dispose()
+        Model.AddNode(8, 3)
+        Using f As New FrmResults
+            f.Show()
+            f.PlotButton.PerformClick()
+            For Each g In {f.LoadsGrid, f.ForcesGrid, f.SummaryGrid, f.RestraintsGrid}
+                Assert.Equal(0, g.Rows.Count)
+            Next
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub OpeningFillsEachGridWithTheResults()
         Dim d As MathMatrix.Matrix1 = Model.RESULTSNodesDisplacementsMAT
         Dim ux As Double = Shown(d.Item(1, 0), QuantityKind.Displacement), uy As Double = Shown(d.Item(1, 1), QuantityKind.Displacement)
