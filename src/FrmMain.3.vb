@@ -15,9 +15,6 @@ Partial Public Class FrmMain
         Dim CurrentPicType As TrussSession.ViewMode
         Dim FName As String
         Dim DiagS As New System.Windows.Forms.SaveFileDialog()
-        ' This call sits outside the Try, so an exception thrown while rendering is not turned
-        ' into the message box below.
-        ModelRenderer.RenderToBuffer(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
         Try
             DiagS.DefaultExt = TextDecoder.DecodeString(-1800219753)
             DiagS.Filter = TextDecoder.DecodeString(-1800219741)
@@ -65,6 +62,9 @@ Partial Public Class FrmMain
             Else
                 Exit Sub
             End If
+            ' Rendered once the file is chosen: each repaint of the canvas while the dialog is open
+            ' replaces the shared buffer and disposes it.
+            ModelRenderer.RenderToBuffer(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
             ' GetExtension includes the leading dot and returns an empty string for a name without
             ' one, which falls to Case Else.
             Select Case Path.GetExtension(FName)
@@ -186,8 +186,8 @@ Partial Public Class FrmMain
     End Sub
 
     ''' <summary>
-    ''' Display returns to Input before anything else, so it stays Input even if the user cancels.
-    ''' With model data and ShowGrid False the user is asked first: Yes opens Options before the
+    ''' Display returns to Model before anything else, so it stays Model even if the user cancels.
+    ''' With model data and ShowGrid False the user is asked first: Yes opens Units before the
     ''' results dialog, No opens the results dialog alone, and Cancel opens nothing. Any other
     ''' result from ConfirmSaveChanges also opens nothing.
     ''' </summary>
@@ -261,7 +261,7 @@ Partial Public Class FrmMain
     End Sub
 
     ''' <summary>
-    ''' Opens DialogElements only when at least one material and one section exist. Each missing
+    ''' Opens FrmElements only when at least one material and one section exist. Each missing
     ''' combination gets its own warning, and Display changes only once both checks pass.
     ''' </summary>
     Private Sub ShowMaterialsCheck(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuElements.Click, TSBtnElems.Click
@@ -362,7 +362,7 @@ Partial Public Class FrmMain
             Answer = MessageBox.Show(TextDecoder.DecodeString(-1800219634), TrussSession.FileName, MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation)
             If Answer = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
             If Answer = System.Windows.Forms.DialogResult.OK Then
-                ' Each pass restarts the For at 1 after a deletion, because DeleteElement shifts
+                ' Each pass restarts the For at 1 after a deletion, because RemoveElement shifts
                 ' the later indices down. A pass ends the loop only when it reaches the last index
                 ' without finding a zero-length member, or when no members remain. Example: with
                 ' six members where 2 and 5 have zero length, pass one deletes 2, pass two deletes
@@ -411,12 +411,12 @@ Partial Public Class FrmMain
             Next
         End If
         If HasFreeNodes Then
-            ' Cancel here returns before UpdateModel, but any zero-length members deleted above
+            ' Cancel here returns before RecordModelChange, but any zero-length members deleted above
             ' stay deleted.
             FreeAnswer = MessageBox.Show(TextDecoder.DecodeString(-1800218687), TrussSession.FileName, MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation)
             If FreeAnswer = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
             If FreeAnswer = System.Windows.Forms.DialogResult.OK Then
-                ' Same restart pattern as the member cleanup above. DeleteNode renumbers the later
+                ' Same restart pattern as the member cleanup above. RemoveNode renumbers the later
                 ' nodes, so each pass scans again from node 1 until a full pass finds every node
                 ' connected or no nodes remain.
                 Do While HasFreeNodes
@@ -506,7 +506,7 @@ Partial Public Class FrmMain
         My.Forms.DialogSupports.ShowDialog()
     End Sub
 
-    Private Sub ShowAnalysisDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAnalysis.Click, TSBtnAnalysisChoice.Click
+    Private Sub ShowAnalysisDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAnalysis.Click, TSBtnAnalysisChoice.Click, TSBtnAnalyze.Click
         ' Analysis needs at least one material and one section. Materials are checked first, so
         ' only one warning shows.
         If ModelAndAnalysis.Model.NumMATERIALS < 1 Then
@@ -541,7 +541,7 @@ Partial Public Class FrmMain
     End Sub
 
     ''' <summary>
-    ''' Remaps the combo index only within the group the current view belongs to. Input, force
+    ''' Remaps the combo index only within the group the current view belongs to. Model, force
     ''' diagram and utilization views are left as they are. After the first block Display is still
     ''' in its own group, so the second block cannot also match.
     ''' </summary>

@@ -20,8 +20,16 @@ Partial Public Class FrmMain
 
     End Sub
 
+    ''' <summary>
+    ''' A failure, such as no printer installed, is reported in a message box, as when saving the
+    ''' drawing, and the program goes on.
+    ''' </summary>
     Private Sub PrintDrawing(sender As Object, e As EventArgs) Handles mnuPrint.Click
-        PrintDocument1.Print()
+        Try
+            PrintDocument1.Print()
+        Catch Excpt As Exception
+            MsgBox(Excpt.Message, MsgBoxStyle.Critical)
+        End Try
     End Sub
 
     Private Sub PrintTrussImage(a As Object, b As Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage

@@ -199,12 +199,59 @@ Public Class CanvasJobsTests
     End Sub
 
     <Fact>
+    Public Sub PrintingWithoutAPrinterIsReportedAndTheWindowGoesOn()
+        Dim f = NewWindow()
+        ' Where a printer is installed, it fails as a missing one does.
+        Dim fail As Printing.PrintEventHandler = Sub(s, e) Throw New InvalidOperationException("No printers are installed.")
+        AddHandler f.PrintDocument1.BeginPrint, fail
+        Try
+            Using dialogs As New ModalDialogs
+                f.mnuPrint.PerformClick()
+                Assert.Single(dialogs.Texts)
+            End Using
+        Finally
+            RemoveHandler f.PrintDocument1.BeginPrint, fail
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheAnalyzeButtonRunsTheAnalysis()
+        Dim f = NewWindow()
+        AnalysedTruss()
+        f.SetToolStripItems()
+        Model.RESULTSElementLocalForcesMAT.Item(0, 1) = 0
+        Dim ok As New Timer With {.Interval = 100}
+        AddHandler ok.Tick, Sub()
+                                For Each d In Application.OpenForms.OfType(Of DialogAnalysis)().ToList()
+                                    d.OK_Button.PerformClick()
+                                Next
+                            End Sub
+        ok.Start()
+        f.TSBtnAnalyze.PerformClick()
+        ok.Dispose()
+        Assert.True(Model.Analyzed)
+        Assert.Equal(-10 * Math.Sqrt(2) / 2, Model.RESULTSElementLocalForcesMAT.Item(0, 1), 9)
+    End Sub
+
+    <Fact>
     Public Sub ExportWritesTheDrawingAsAPng()
         Dim f = NewWindow()
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        ' The canvas repaints while the file dialog is open, which replaces the drawing buffer.
+        Dim repaint As New Timer With {.Interval = 20}
+        AddHandler repaint.Tick, Sub()
+                                     If Application.OpenForms.Cast(Of Form)().Any(Function(x) x.Modal) Then
+                                         repaint.Stop()
+                                         Using canvas As New Bitmap(10, 10), g = Graphics.FromImage(canvas)
+                                             Raise(f.PictureBox1, "OnPaint", New PaintEventArgs(g, New Rectangle(0, 0, 10, 10)))
+                                         End Using
+                                     End If
+                                 End Sub
         Using New ModalDialogs(file)
+            repaint.Start()
             GetType(FrmMain).GetMethod("SaveDrawingAs", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f, EventArgs.Empty})
         End Using
+        repaint.Dispose()
         Assert.Equal({&H89, &H50, &H4E, &H47}, IO.File.ReadAllBytes(file).Take(4).Select(Function(b) CInt(b)).ToArray())
         Using png As New Bitmap(file)
             Assert.Equal(f.PictureBox1.Size, png.Size)
