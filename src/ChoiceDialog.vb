@@ -8,6 +8,7 @@ Public NotInheritable Class ChoiceDialog
         '''
         ''' Add any initialization after the InitializeComponent() call.
         '''
+        ' The caption is the session's file name, as on the program's message boxes.
         Me.Text = TrussSession.FileName
         Me.TitleLabel.Text = title
         Me.MessageLabel.Text = message

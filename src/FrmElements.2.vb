@@ -249,8 +249,8 @@ Partial Public Class FrmElements
 
             Dim L As Double = Model.ElementLength(rowIndex + 1)
             Dim LC As Double = Model.ElementLengthInUnits(rowIndex + 1)
-            ' Volume, mass and buckling use L from CalcElementL, while the Length column shows LC
-            ' from CalcElementLength.
+            ' Volume, mass and buckling use L from ElementLength, while the Length column shows LC
+            ' from ElementLengthInUnits.
             Dim Vol As Double = L * A
             Dim Mass As Double = Vol * gamma
             Dim nForce As Double = pUy

@@ -37,7 +37,7 @@ Partial Public Class FrmMain
 
         'gives a node number
         If _isSelecting = True AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Normal AndAlso TrussSession.Display = TrussSession.ViewMode.Model Then
-            ' Node items are shown only when a node is picked in Draw tool and Model view.
+            ' Node items are shown only when a node is picked in Normal tool and Model view.
             GetNodeMenuItem1().Visible = True
             GetNodeMenuItem2().Visible = True
             GetNodeMenuItem3().Visible = True
@@ -48,8 +48,8 @@ Partial Public Class FrmMain
             Else
                 abcnodenumber = _selectedIndex
             End If
-            ' The sixth item exists only for fixed nodes, and the fifth item's text depends on the
-            ' same test.
+            ' The sixth item exists only for nodes that carry a nodal load, and the fifth item's text
+            ' depends on the same test.
             If ModelAndAnalysis.Model.HasNodalLoad(CLng(_selectedIndex)) = True Then
                 GetNodeMenuItem6().Visible = True
             Else
@@ -164,8 +164,8 @@ Partial Public Class FrmMain
         If e.Button = Windows.Forms.MouseButtons.Left AndAlso
                 TrussSession.CurrentLoad = TrussSession.ToolMode.Normal AndAlso
                 TrussSession.Display = TrussSession.ViewMode.Model Then
-            ' With overlapping elements and the grid hidden, no drawing starts. No shows the grid,
-            ' and every answer leaves the handler.
+            ' With blank units and the grid hidden, no drawing starts. Yes opens the units dialog,
+            ' No shows the grid, and every answer leaves the handler.
             If ModelAndAnalysis.Model.HasDefaultUnits() = True AndAlso TrussSession.ShowGrid = False Then
                 Dim se As DialogResult
                 se = ConfirmSaveChanges()

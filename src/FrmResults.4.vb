@@ -145,7 +145,7 @@ Partial Public Class FrmResults
         End If
     End Sub
     ''' <summary>
-    ''' Copies the saved settings into this form's controls. PictSizeBox gets the picture size as
+    ''' Copies the saved settings into this form's controls. ExtremeTextBox gets the picture size as
     ''' text.
     ''' </summary>
     Public Sub MakeControlsFromSettings()
@@ -177,7 +177,7 @@ Partial Public Class FrmResults
         MakeControlsFromSettings()
 
         ' The report reuses the grids' own captions. Each grid needs at least the columns indexed
-        ' here, up to index 5 in ChecksGrid, or an ArgumentOutOfRangeException is thrown.
+        ' here, up to index 5 in RestraintsGrid, or an ArgumentOutOfRangeException is thrown.
         NodeDisplCol0Text = LoadsGrid.Columns(0).HeaderText
         NodeDisplCol1Text = LoadsGrid.Columns(1).HeaderText
         NodeDisplCol2Text = LoadsGrid.Columns(2).HeaderText

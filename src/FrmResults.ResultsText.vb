@@ -37,7 +37,7 @@ Partial Public Class FrmResults
         ' the second pass, or the measured width will not match the printed cells.
         MaxTextLength = 0
         For ix = 1 To CInt(ModelAndAnalysis.Model.NodeCount())
-            ' Node numbers run from 1 to NumNODES, and the result arrays are zero-based, hence ix
+            ' Node numbers run from 1 to NodeCount(), and the result arrays are zero-based, hence ix
             ' - 1. Column 0 holds X and column 1 holds Y.
             DX = UnitConversionTables.ConvertToDisplayUnits(ModelAndAnalysis.Model.RESULTSNodesDisplacementsMAT.Item(ix - 1, 0), ModelAndAnalysis.QuantityKind.Displacement, ModelAndAnalysis.Model.Units)
             DY = UnitConversionTables.ConvertToDisplayUnits(ModelAndAnalysis.Model.RESULTSNodesDisplacementsMAT.Item(ix - 1, 1), ModelAndAnalysis.QuantityKind.Displacement, ModelAndAnalysis.Model.Units)

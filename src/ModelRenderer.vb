@@ -607,8 +607,8 @@ Module ModelRenderer
         headLength = CInt(GeometryDrawing.ToDeviceLength(0.1 * view.Support.SymbolSize, view.Load))
         headWidth = CInt(GeometryDrawing.ToDeviceLength(0.06 * view.Support.SymbolSize, view.Load))
 
-        ' Nodal loads are scaled against MaxForce(False) in Model and ColorForces modes and
-        ' against MaxForce(True) in Reactions mode. Every other mode draws nothing.
+        ' Nodal loads are scaled against MaxForceMagnitude(False) in Model and ColorForces modes and
+        ' against MaxForceMagnitude(True) in Reactions mode. Every other mode draws nothing.
         Select Case mode
             Case TrussSession.ViewMode.Model, TrussSession.ViewMode.ColorForces
                 maxForce = ModelAndAnalysis.Model.MaxForceMagnitude(False)
