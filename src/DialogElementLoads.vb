@@ -29,27 +29,14 @@ Public Class DialogElementLoads
         TrussSession.ElapsedTicks = 0
     End Sub
 
-    Private Function Edited(ByVal R As Integer, ByVal C As Integer) As Boolean
-        Return CStr(Grid.Item(C, R).Value) <> CStr(Grid.Item(C, R).Tag)
-    End Function
-
     Friend Sub OK_Button_Click(ByVal sender As Object, ByVal e As EventArgs) Handles OK_Button.Click
+        If ViewHelpers.RejectInvalidEdits(Grid, 0, 1, LblStatus, "member") Then Exit Sub
         For R As Integer = 0 To Grid.Rows.Count - 1
-            For C As Integer = 0 To 1
-                If Edited(R, C) AndAlso Not TextHelpers.MatchesFirstPattern(CStr(Grid.Item(C, R).Value)) Then
-                    Grid.Rows(R).ErrorText = "invalid number"
-                    Grid.CurrentCell = Grid.Item(C, R)
-                    ViewHelpers.ShowStatusMessage(LblStatus, "invalid number (member " & ElementLabel(R + 1) & ")", ViewHelpers.HighlightLevel.Error, 4)
-                    Exit Sub
-                End If
-            Next C
-        Next R
-        For R As Integer = 0 To Grid.Rows.Count - 1
-            If Edited(R, 0) OrElse Edited(R, 1) Then
+            If ViewHelpers.IsCellEdited(Grid, R, 0) OrElse ViewHelpers.IsCellEdited(Grid, R, 1) Then
                 Dim QX As Double = Model.ElementalLoad(R).ForceX.GivenValue
                 Dim QY As Double = Model.ElementalLoad(R).ForceY.GivenValue
-                If Edited(R, 0) Then QX = Val(Grid.Item(0, R).Value)
-                If Edited(R, 1) Then QY = Val(Grid.Item(1, R).Value)
+                If ViewHelpers.IsCellEdited(Grid, R, 0) Then QX = Val(Grid.Item(0, R).Value)
+                If ViewHelpers.IsCellEdited(Grid, R, 1) Then QY = Val(Grid.Item(1, R).Value)
                 If QX = 0 AndAlso QY = 0 Then
                     Model.ClearElementalLoad(R + 1)
                 Else

@@ -28,27 +28,14 @@ Public Class DialogNodeLoads
         TrussSession.StartTicks = 0
     End Sub
 
-    Private Function Edited(ByVal R As Integer, ByVal C As Integer) As Boolean
-        Return CStr(Grid.Item(C, R).Value) <> CStr(Grid.Item(C, R).Tag)
-    End Function
-
     Friend Sub OK_Button_Click(ByVal sender As Object, ByVal e As EventArgs) Handles OK_Button.Click
+        If ViewHelpers.RejectInvalidEdits(Grid, 0, 1, LblStatus, "node") Then Exit Sub
         For R As Integer = 0 To Grid.Rows.Count - 1
-            For C As Integer = 0 To 1
-                If Edited(R, C) AndAlso Not TextHelpers.MatchesFirstPattern(CStr(Grid.Item(C, R).Value)) Then
-                    Grid.Rows(R).ErrorText = "invalid number"
-                    Grid.CurrentCell = Grid.Item(C, R)
-                    ViewHelpers.ShowStatusMessage(LblStatus, "invalid number (node " & NodeLabel(R + 1) & ")", ViewHelpers.HighlightLevel.Error, 4)
-                    Exit Sub
-                End If
-            Next C
-        Next R
-        For R As Integer = 0 To Grid.Rows.Count - 1
-            If Edited(R, 0) OrElse Edited(R, 1) Then
+            If ViewHelpers.IsCellEdited(Grid, R, 0) OrElse ViewHelpers.IsCellEdited(Grid, R, 1) Then
                 Dim FX As Double = Model.NodalLoad(R).FX.GivenValue
                 Dim FY As Double = Model.NodalLoad(R).FY.GivenValue
-                If Edited(R, 0) Then FX = Val(Grid.Item(0, R).Value)
-                If Edited(R, 1) Then FY = Val(Grid.Item(1, R).Value)
+                If ViewHelpers.IsCellEdited(Grid, R, 0) Then FX = Val(Grid.Item(0, R).Value)
+                If ViewHelpers.IsCellEdited(Grid, R, 1) Then FY = Val(Grid.Item(1, R).Value)
                 If FX = 0 AndAlso FY = 0 Then
                     Model.ClearNodalLoad(R + 1)
                 Else

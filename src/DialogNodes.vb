@@ -36,10 +36,6 @@ Public Class DialogNodes
         Grid.Item(1, R).Tag = Grid.Item(1, R).Value
     End Sub
 
-    Private Function Edited(ByVal R As Integer, ByVal C As Integer) As Boolean
-        Return CStr(Grid.Item(C, R).Value) <> CStr(Grid.Item(C, R).Tag)
-    End Function
-
     Friend Sub AddButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AddButton.Click
         Model.AddNode(0, 0)
         AddRow(0, 0)
@@ -60,19 +56,10 @@ Public Class DialogNodes
     End Sub
 
     Friend Sub OK_Button_Click(ByVal sender As Object, ByVal e As EventArgs) Handles OK_Button.Click
+        If ViewHelpers.RejectInvalidEdits(Grid, 0, 1, LblStatus, "node") Then Exit Sub
         For R As Integer = 0 To Grid.Rows.Count - 1
-            For C As Integer = 0 To 1
-                If Edited(R, C) AndAlso Not TextHelpers.MatchesFirstPattern(CStr(Grid.Item(C, R).Value)) Then
-                    Grid.Rows(R).ErrorText = "invalid number"
-                    Grid.CurrentCell = Grid.Item(C, R)
-                    ViewHelpers.ShowStatusMessage(LblStatus, "invalid number (node " & NodeLabel(R + 1) & ")", ViewHelpers.HighlightLevel.Error, 4)
-                    Exit Sub
-                End If
-            Next C
-        Next R
-        For R As Integer = 0 To Grid.Rows.Count - 1
-            If Edited(R, 0) Then Model.Node(R).X.GivenValue = Val(Grid.Item(0, R).Value)
-            If Edited(R, 1) Then Model.Node(R).Y.GivenValue = Val(Grid.Item(1, R).Value)
+            If ViewHelpers.IsCellEdited(Grid, R, 0) Then Model.Node(R).X.GivenValue = Val(Grid.Item(0, R).Value)
+            If ViewHelpers.IsCellEdited(Grid, R, 1) Then Model.Node(R).Y.GivenValue = Val(Grid.Item(1, R).Value)
         Next R
         ViewHelpers.RecordModelChange()
         Me.DialogResult = DialogResult.OK

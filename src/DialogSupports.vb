@@ -22,26 +22,13 @@ Public Class DialogSupports
         Next N
     End Sub
 
-    Private Function Edited(ByVal R As Integer, ByVal C As Integer) As Boolean
-        Return CStr(Grid.Item(C, R).Value) <> CStr(Grid.Item(C, R).Tag)
-    End Function
-
     Friend Sub OK_Button_Click(ByVal sender As Object, ByVal e As EventArgs) Handles OK_Button.Click
-        For R As Integer = 0 To Grid.Rows.Count - 1
-            For C As Integer = 2 To 3
-                If Edited(R, C) AndAlso Not TextHelpers.MatchesFirstPattern(CStr(Grid.Item(C, R).Value)) Then
-                    Grid.Rows(R).ErrorText = "invalid number"
-                    Grid.CurrentCell = Grid.Item(C, R)
-                    ViewHelpers.ShowStatusMessage(LblStatus, "invalid number (node " & NodeLabel(R + 1) & ")", ViewHelpers.HighlightLevel.Error, 4)
-                    Exit Sub
-                End If
-            Next C
-        Next R
+        If ViewHelpers.RejectInvalidEdits(Grid, 2, 3, LblStatus, "node") Then Exit Sub
         For R As Integer = 0 To Grid.Rows.Count - 1
             Model.Constraint(R).DXCon = CBool(Grid.Item(0, R).Value)
             Model.Constraint(R).DYCon = CBool(Grid.Item(1, R).Value)
-            If Edited(R, 2) Then Model.Spring(R).KXStif.GivenValue = Val(Grid.Item(2, R).Value)
-            If Edited(R, 3) Then Model.Spring(R).KYStif.GivenValue = Val(Grid.Item(3, R).Value)
+            If ViewHelpers.IsCellEdited(Grid, R, 2) Then Model.Spring(R).KXStif.GivenValue = Val(Grid.Item(2, R).Value)
+            If ViewHelpers.IsCellEdited(Grid, R, 3) Then Model.Spring(R).KYStif.GivenValue = Val(Grid.Item(3, R).Value)
         Next R
         ViewHelpers.RecordModelChange()
         Me.DialogResult = DialogResult.OK

@@ -45,6 +45,33 @@ Module ViewHelpers
 
     End Sub
 
+    ''' <summary>
+    ''' True when a grid cell's text differs from the text the dialog showed, which it keeps in the
+    ''' cell's Tag.
+    ''' </summary>
+    Public Function IsCellEdited(ByVal Grid As DataGridView, ByVal R As Integer, ByVal C As Integer) As Boolean
+        Return CStr(Grid.Item(C, R).Value) <> CStr(Grid.Item(C, R).Tag)
+    End Function
+
+    ''' <summary>
+    ''' Looks through the edited cells of columns FirstCol to LastCol for text that is not a
+    ''' number. The first one found is marked and selected and reported on Status, with Kind and
+    ''' its row's label; the result is then True.
+    ''' </summary>
+    Public Function RejectInvalidEdits(ByVal Grid As DataGridView, ByVal FirstCol As Integer, ByVal LastCol As Integer, ByVal Status As Label, ByVal Kind As String) As Boolean
+        For R As Integer = 0 To Grid.Rows.Count - 1
+            For C As Integer = FirstCol To LastCol
+                If IsCellEdited(Grid, R, C) AndAlso Not TextHelpers.MatchesFirstPattern(CStr(Grid.Item(C, R).Value)) Then
+                    Grid.Rows(R).ErrorText = "invalid number"
+                    Grid.CurrentCell = Grid.Item(C, R)
+                    ShowStatusMessage(Status, "invalid number (" & Kind & " " & CStr(Grid.Rows(R).HeaderCell.Value) & ")", HighlightLevel.Error, 4)
+                    Return True
+                End If
+            Next C
+        Next R
+        Return False
+    End Function
+
     Public Sub RecordHistory()
 
         ' A new entry of the view's scale and offsets is stored only when the history is empty
