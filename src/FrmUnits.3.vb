@@ -317,26 +317,26 @@ Partial Public Class FrmUnits
                 If JustLoadedForm Then
                     Exit Sub
                 End If
-                TrussNumeric08.Text = ModelAndAnalysis.DefaultDecimals.Coordinates
-                AccelerationPrecision2.Text = ModelAndAnalysis.DefaultDecimals.Acceleration
-                ElasticModulusPrecision2.Text = ModelAndAnalysis.DefaultDecimals.ElasticModulus
-                DensityPrecision.Text = ModelAndAnalysis.DefaultDecimals.Density
-                TrussNumeric05.Text = ModelAndAnalysis.DefaultDecimals.Stress
-                AreaPrecision.Text = ModelAndAnalysis.DefaultDecimals.Area
-                MomentOfInertiaPrecision.Text = ModelAndAnalysis.DefaultDecimals.MomentOfInertia
-                SectionDimsPrecision.Text = ModelAndAnalysis.DefaultDecimals.SectionDims
-                StiffnessPrecision.Text = ModelAndAnalysis.DefaultDecimals.Stiffness
-                TrussNumeric11.Text = ModelAndAnalysis.DefaultDecimals.Force
-                DistributedLoadPrecision.Text = ModelAndAnalysis.DefaultDecimals.DistributedLoad
-                AnglePrecision.Text = ModelAndAnalysis.DefaultDecimals.Angle
-                TrussNumeric10.Text = ModelAndAnalysis.DefaultDecimals.Length1
-                TrussNumeric07.Text = ModelAndAnalysis.DefaultDecimals.Volume
-                TrussNumeric06.Text = ModelAndAnalysis.DefaultDecimals.Mass
-                TrussNumeric02.Text = ModelAndAnalysis.DefaultDecimals.Moment
-                TrussNumeric09.Text = ModelAndAnalysis.DefaultDecimals.Displacement
-                TrussNumeric01.Text = ModelAndAnalysis.DefaultDecimals.Energy
-                TrussNumeric04.Text = ModelAndAnalysis.DefaultDecimals.Strain
-                TrussNumeric03.Text = ModelAndAnalysis.DefaultDecimals.Utilization
+                TrussNumeric08.Value = ModelAndAnalysis.DefaultDecimals.Coordinates
+                AccelerationPrecision2.Value = ModelAndAnalysis.DefaultDecimals.Acceleration
+                ElasticModulusPrecision2.Value = ModelAndAnalysis.DefaultDecimals.ElasticModulus
+                DensityPrecision.Value = ModelAndAnalysis.DefaultDecimals.Density
+                TrussNumeric05.Value = ModelAndAnalysis.DefaultDecimals.Stress
+                AreaPrecision.Value = ModelAndAnalysis.DefaultDecimals.Area
+                MomentOfInertiaPrecision.Value = ModelAndAnalysis.DefaultDecimals.MomentOfInertia
+                SectionDimsPrecision.Value = ModelAndAnalysis.DefaultDecimals.SectionDims
+                StiffnessPrecision.Value = ModelAndAnalysis.DefaultDecimals.Stiffness
+                TrussNumeric11.Value = ModelAndAnalysis.DefaultDecimals.Force
+                DistributedLoadPrecision.Value = ModelAndAnalysis.DefaultDecimals.DistributedLoad
+                AnglePrecision.Value = ModelAndAnalysis.DefaultDecimals.Angle
+                TrussNumeric10.Value = ModelAndAnalysis.DefaultDecimals.Length1
+                TrussNumeric07.Value = ModelAndAnalysis.DefaultDecimals.Volume
+                TrussNumeric06.Value = ModelAndAnalysis.DefaultDecimals.Mass
+                TrussNumeric02.Value = ModelAndAnalysis.DefaultDecimals.Moment
+                TrussNumeric09.Value = ModelAndAnalysis.DefaultDecimals.Displacement
+                TrussNumeric01.Value = ModelAndAnalysis.DefaultDecimals.Energy
+                TrussNumeric04.Value = ModelAndAnalysis.DefaultDecimals.Strain
+                TrussNumeric03.Value = ModelAndAnalysis.DefaultDecimals.Utilization
             End If
         End If
     End Sub
@@ -379,26 +379,26 @@ Partial Public Class FrmUnits
                 If JustLoadedForm Then
                     Exit Sub
                 End If
-                TrussNumeric08.Text = ModelAndAnalysis.MetricDecimals.Coordinates
-                AccelerationPrecision2.Text = ModelAndAnalysis.MetricDecimals.Acceleration
-                ElasticModulusPrecision2.Text = ModelAndAnalysis.MetricDecimals.ElasticModulus
-                DensityPrecision.Text = ModelAndAnalysis.MetricDecimals.Density
-                TrussNumeric05.Text = ModelAndAnalysis.MetricDecimals.Stress
-                AreaPrecision.Text = ModelAndAnalysis.MetricDecimals.Area
-                MomentOfInertiaPrecision.Text = ModelAndAnalysis.MetricDecimals.MomentOfInertia
-                SectionDimsPrecision.Text = ModelAndAnalysis.MetricDecimals.SectionDims
-                StiffnessPrecision.Text = ModelAndAnalysis.MetricDecimals.Stiffness
-                TrussNumeric11.Text = ModelAndAnalysis.MetricDecimals.Force
-                DistributedLoadPrecision.Text = ModelAndAnalysis.MetricDecimals.DistributedLoad
-                AnglePrecision.Text = ModelAndAnalysis.MetricDecimals.Angle
-                TrussNumeric10.Text = ModelAndAnalysis.MetricDecimals.Length1
-                TrussNumeric07.Text = ModelAndAnalysis.MetricDecimals.Volume
-                TrussNumeric06.Text = ModelAndAnalysis.MetricDecimals.Mass
-                TrussNumeric02.Text = ModelAndAnalysis.MetricDecimals.Moment
-                TrussNumeric09.Text = ModelAndAnalysis.MetricDecimals.Displacement
-                TrussNumeric01.Text = ModelAndAnalysis.MetricDecimals.Energy
-                TrussNumeric04.Text = ModelAndAnalysis.MetricDecimals.Strain
-                TrussNumeric03.Text = ModelAndAnalysis.MetricDecimals.Utilization
+                TrussNumeric08.Value = ModelAndAnalysis.MetricDecimals.Coordinates
+                AccelerationPrecision2.Value = ModelAndAnalysis.MetricDecimals.Acceleration
+                ElasticModulusPrecision2.Value = ModelAndAnalysis.MetricDecimals.ElasticModulus
+                DensityPrecision.Value = ModelAndAnalysis.MetricDecimals.Density
+                TrussNumeric05.Value = ModelAndAnalysis.MetricDecimals.Stress
+                AreaPrecision.Value = ModelAndAnalysis.MetricDecimals.Area
+                MomentOfInertiaPrecision.Value = ModelAndAnalysis.MetricDecimals.MomentOfInertia
+                SectionDimsPrecision.Value = ModelAndAnalysis.MetricDecimals.SectionDims
+                StiffnessPrecision.Value = ModelAndAnalysis.MetricDecimals.Stiffness
+                TrussNumeric11.Value = ModelAndAnalysis.MetricDecimals.Force
+                DistributedLoadPrecision.Value = ModelAndAnalysis.MetricDecimals.DistributedLoad
+                AnglePrecision.Value = ModelAndAnalysis.MetricDecimals.Angle
+                TrussNumeric10.Value = ModelAndAnalysis.MetricDecimals.Length1
+                TrussNumeric07.Value = ModelAndAnalysis.MetricDecimals.Volume
+                TrussNumeric06.Value = ModelAndAnalysis.MetricDecimals.Mass
+                TrussNumeric02.Value = ModelAndAnalysis.MetricDecimals.Moment
+                TrussNumeric09.Value = ModelAndAnalysis.MetricDecimals.Displacement
+                TrussNumeric01.Value = ModelAndAnalysis.MetricDecimals.Energy
+                TrussNumeric04.Value = ModelAndAnalysis.MetricDecimals.Strain
+                TrussNumeric03.Value = ModelAndAnalysis.MetricDecimals.Utilization
             End If
         End If
 

@@ -38,26 +38,26 @@ Partial Public Class FrmUnits
                 If JustLoadedForm = False Then
                     ' This preset takes its decimals from ImperialDecimals, not from the unit set
                     ' used above.
-                    TrussNumeric08.Text = ModelAndAnalysis.ImperialDecimals.Coordinates
-                    AccelerationPrecision2.Text = ModelAndAnalysis.ImperialDecimals.Acceleration
-                    ElasticModulusPrecision2.Text = ModelAndAnalysis.ImperialDecimals.ElasticModulus
-                    DensityPrecision.Text = ModelAndAnalysis.ImperialDecimals.Density
-                    TrussNumeric05.Text = ModelAndAnalysis.ImperialDecimals.Stress
-                    AreaPrecision.Text = ModelAndAnalysis.ImperialDecimals.Area
-                    MomentOfInertiaPrecision.Text = ModelAndAnalysis.ImperialDecimals.MomentOfInertia
-                    SectionDimsPrecision.Text = ModelAndAnalysis.ImperialDecimals.SectionDims
-                    StiffnessPrecision.Text = ModelAndAnalysis.ImperialDecimals.Stiffness
-                    TrussNumeric11.Text = ModelAndAnalysis.ImperialDecimals.Force
-                    DistributedLoadPrecision.Text = ModelAndAnalysis.ImperialDecimals.DistributedLoad
-                    AnglePrecision.Text = ModelAndAnalysis.ImperialDecimals.Angle
-                    TrussNumeric10.Text = ModelAndAnalysis.ImperialDecimals.Length1
-                    TrussNumeric07.Text = ModelAndAnalysis.ImperialDecimals.Volume
-                    TrussNumeric06.Text = ModelAndAnalysis.ImperialDecimals.Mass
-                    TrussNumeric02.Text = ModelAndAnalysis.ImperialDecimals.Moment
-                    TrussNumeric09.Text = ModelAndAnalysis.ImperialDecimals.Displacement
-                    TrussNumeric01.Text = ModelAndAnalysis.ImperialDecimals.Energy
-                    TrussNumeric04.Text = ModelAndAnalysis.ImperialDecimals.Strain
-                    TrussNumeric03.Text = ModelAndAnalysis.ImperialDecimals.Utilization
+                    TrussNumeric08.Value = ModelAndAnalysis.ImperialDecimals.Coordinates
+                    AccelerationPrecision2.Value = ModelAndAnalysis.ImperialDecimals.Acceleration
+                    ElasticModulusPrecision2.Value = ModelAndAnalysis.ImperialDecimals.ElasticModulus
+                    DensityPrecision.Value = ModelAndAnalysis.ImperialDecimals.Density
+                    TrussNumeric05.Value = ModelAndAnalysis.ImperialDecimals.Stress
+                    AreaPrecision.Value = ModelAndAnalysis.ImperialDecimals.Area
+                    MomentOfInertiaPrecision.Value = ModelAndAnalysis.ImperialDecimals.MomentOfInertia
+                    SectionDimsPrecision.Value = ModelAndAnalysis.ImperialDecimals.SectionDims
+                    StiffnessPrecision.Value = ModelAndAnalysis.ImperialDecimals.Stiffness
+                    TrussNumeric11.Value = ModelAndAnalysis.ImperialDecimals.Force
+                    DistributedLoadPrecision.Value = ModelAndAnalysis.ImperialDecimals.DistributedLoad
+                    AnglePrecision.Value = ModelAndAnalysis.ImperialDecimals.Angle
+                    TrussNumeric10.Value = ModelAndAnalysis.ImperialDecimals.Length1
+                    TrussNumeric07.Value = ModelAndAnalysis.ImperialDecimals.Volume
+                    TrussNumeric06.Value = ModelAndAnalysis.ImperialDecimals.Mass
+                    TrussNumeric02.Value = ModelAndAnalysis.ImperialDecimals.Moment
+                    TrussNumeric09.Value = ModelAndAnalysis.ImperialDecimals.Displacement
+                    TrussNumeric01.Value = ModelAndAnalysis.ImperialDecimals.Energy
+                    TrussNumeric04.Value = ModelAndAnalysis.ImperialDecimals.Strain
+                    TrussNumeric03.Value = ModelAndAnalysis.ImperialDecimals.Utilization
                 End If
             End If
         End If
@@ -93,26 +93,26 @@ Partial Public Class FrmUnits
             DisableInputControls()
             If AutoDecimalsCheck.Checked Then
                 If JustLoadedForm = False Then
-                    TrussNumeric08.Text = ModelAndAnalysis.ReportDecimals.Coordinates
-                    AccelerationPrecision2.Text = ModelAndAnalysis.ReportDecimals.Acceleration
-                    ElasticModulusPrecision2.Text = ModelAndAnalysis.ReportDecimals.ElasticModulus
-                    DensityPrecision.Text = ModelAndAnalysis.ReportDecimals.Density
-                    TrussNumeric05.Text = ModelAndAnalysis.ReportDecimals.Stress
-                    AreaPrecision.Text = ModelAndAnalysis.ReportDecimals.Area
-                    MomentOfInertiaPrecision.Text = ModelAndAnalysis.ReportDecimals.MomentOfInertia
-                    SectionDimsPrecision.Text = ModelAndAnalysis.ReportDecimals.SectionDims
-                    StiffnessPrecision.Text = ModelAndAnalysis.ReportDecimals.Stiffness
-                    TrussNumeric11.Text = ModelAndAnalysis.ReportDecimals.Force
-                    DistributedLoadPrecision.Text = ModelAndAnalysis.ReportDecimals.DistributedLoad
-                    AnglePrecision.Text = ModelAndAnalysis.ReportDecimals.Angle
-                    TrussNumeric10.Text = ModelAndAnalysis.ReportDecimals.Length1
-                    TrussNumeric07.Text = ModelAndAnalysis.ReportDecimals.Volume
-                    TrussNumeric06.Text = ModelAndAnalysis.ReportDecimals.Mass
-                    TrussNumeric02.Text = ModelAndAnalysis.ReportDecimals.Moment
-                    TrussNumeric09.Text = ModelAndAnalysis.ReportDecimals.Displacement
-                    TrussNumeric01.Text = ModelAndAnalysis.ReportDecimals.Energy
-                    TrussNumeric04.Text = ModelAndAnalysis.ReportDecimals.Strain
-                    TrussNumeric03.Text = ModelAndAnalysis.ReportDecimals.Utilization
+                    TrussNumeric08.Value = ModelAndAnalysis.ReportDecimals.Coordinates
+                    AccelerationPrecision2.Value = ModelAndAnalysis.ReportDecimals.Acceleration
+                    ElasticModulusPrecision2.Value = ModelAndAnalysis.ReportDecimals.ElasticModulus
+                    DensityPrecision.Value = ModelAndAnalysis.ReportDecimals.Density
+                    TrussNumeric05.Value = ModelAndAnalysis.ReportDecimals.Stress
+                    AreaPrecision.Value = ModelAndAnalysis.ReportDecimals.Area
+                    MomentOfInertiaPrecision.Value = ModelAndAnalysis.ReportDecimals.MomentOfInertia
+                    SectionDimsPrecision.Value = ModelAndAnalysis.ReportDecimals.SectionDims
+                    StiffnessPrecision.Value = ModelAndAnalysis.ReportDecimals.Stiffness
+                    TrussNumeric11.Value = ModelAndAnalysis.ReportDecimals.Force
+                    DistributedLoadPrecision.Value = ModelAndAnalysis.ReportDecimals.DistributedLoad
+                    AnglePrecision.Value = ModelAndAnalysis.ReportDecimals.Angle
+                    TrussNumeric10.Value = ModelAndAnalysis.ReportDecimals.Length1
+                    TrussNumeric07.Value = ModelAndAnalysis.ReportDecimals.Volume
+                    TrussNumeric06.Value = ModelAndAnalysis.ReportDecimals.Mass
+                    TrussNumeric02.Value = ModelAndAnalysis.ReportDecimals.Moment
+                    TrussNumeric09.Value = ModelAndAnalysis.ReportDecimals.Displacement
+                    TrussNumeric01.Value = ModelAndAnalysis.ReportDecimals.Energy
+                    TrussNumeric04.Value = ModelAndAnalysis.ReportDecimals.Strain
+                    TrussNumeric03.Value = ModelAndAnalysis.ReportDecimals.Utilization
                 End If
             End If
         End If

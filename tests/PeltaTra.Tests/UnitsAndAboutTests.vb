@@ -146,14 +146,22 @@ Public Class UnitsAndAboutTests
     Public Sub DecimalsTypedAfterAPresetAreTakenAndShownAgain()
         Dim m = LabelledModel()
         m.Units = New UnitsStructure
+        m.Decimals.Coordinates = 5
+        m.Decimals.Acceleration = 5
+        m.Decimals.Force = 5
         Try
+            ' Each box takes one edit after the preset wrote it, as a user types once.
             RunUnitsDialog(Sub(f)
                                f.Option1Radio2.Checked = True
                                f.TrussNumeric08.Text = "6"
+                               f.AccelerationPrecision2.Text = "99"
+                               f.TrussNumeric11.Text = "3"
                                f.ConfirmButton.PerformClick()
                            End Sub)
             Assert.Equal(6, m.Decimals.Coordinates)
-            Assert.Equal(MetricDecimals.Force, m.Decimals.Force)
+            Assert.Equal(13, m.Decimals.Acceleration)
+            Assert.Equal(3, m.Decimals.Force)
+            Assert.Equal(MetricDecimals.Area, m.Decimals.Area)
             Dim shown As String = Nothing
             RunUnitsDialog(Sub(f)
                                shown = f.TrussNumeric08.Text
