@@ -108,20 +108,17 @@ Module AppUtilities
 
     Private Function BuildDate(ByVal ver As Version) As DateTime
         Dim startDate As DateTime
-        Dim nowDate As DateTime = Now()
         Dim timeZone As System.TimeZone = System.TimeZone.CurrentTimeZone
-        Dim dstDate As DateTime = Now()
         Dim dstBuffer As Integer
 
-        startDate = dstDate
-        If System.TimeZone.IsDaylightSavingTime(nowDate, timeZone.GetDaylightChanges(startDate.Year)) Then
+        startDate = New DateTime(2000, 1, 1, 0, 0, 0)
+        startDate = startDate.AddDays(ver.Build)
+        startDate = startDate.AddSeconds(ver.Revision * 2)
+        If System.TimeZone.IsDaylightSavingTime(startDate, timeZone.GetDaylightChanges(startDate.Year)) Then
             dstBuffer = 1
         Else
             dstBuffer = 0
         End If
-        startDate = New DateTime(2000, 1, 1, 0, 0, 0)
-        startDate = startDate.AddDays(ver.Build)
-        startDate = startDate.AddSeconds(ver.Revision * 2)
         Return startDate.AddHours(dstBuffer)
 
     End Function
