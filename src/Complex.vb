@@ -160,6 +160,11 @@ Friend Module ComplexMath
             Dim t As Double = b.Real
             Dim z As Double = b.Imaginary
 
+            ' A zero base with a real exponent: 0^t is 0 for t > 0 and 1 for t = 0.
+            If (x = 0 And y = 0 And z = 0) Then
+                Return New Complex(System.Math.Pow(0, t), 0)
+            End If
+
             Dim alpha As Double = a.Argument()
 
             ' Polar form: the magnitude is |a|^t·e^(-z·alpha), with alpha used as the angle of a.
