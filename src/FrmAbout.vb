@@ -83,8 +83,9 @@ Public NotInheritable Class FrmAbout
          Me.Refresh()
          Dim infoLines() As String = ModelFileIO.FetchRemoteInfoLines()
 
-         ' Nothing means the fetch failed, so the error image (index 3) is shown.
-         If infoLines Is Nothing Then
+         ' Nothing means the fetch failed, and three lines or fewer hold no version entry, so the
+         ' error image (index 3) is shown.
+         If infoLines Is Nothing OrElse infoLines.Length <= 3 Then
             UpdateStatusLabel.Text = My.Resources.Text_UpdateCheckingError
             UpdateStatusLabel.ForeColor = Color.Red
             UpdateStatusLabel.Font = New Font(UpdateStatusLabel.Font, FontStyle.Bold)
