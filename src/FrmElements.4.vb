@@ -276,6 +276,7 @@ Partial Public Class FrmElements
             FillBrush = New SolidBrush(Color.FromArgb(60, SettingsAccess.GetSettings().ColorsGUI_ActiveNode))
             '
             Pen = New Pen(SettingsAccess.GetSettings().ColorsGUI_ActiveNode, 3)
+            Pen.Dispose()
 
             ' The highlight is a 6-pixel line in the active element color at alpha 180, so the bar
             ' underneath stays partly visible.
@@ -301,7 +302,11 @@ Partial Public Class FrmElements
             MinY = Min(YMaxI, YMaxJ)
             '
             '' Element Center Line
-            GeometryDrawing.DrawPixelLine(My.Forms.FrmMain.PictureBox1.CreateGraphics(), Pen, CInt(XMaxI), CInt(YMaxI), CInt(XMaxJ), CInt(YMaxJ))
+            Using G As Graphics = My.Forms.FrmMain.PictureBox1.CreateGraphics()
+                GeometryDrawing.DrawPixelLine(G, Pen, CInt(XMaxI), CInt(YMaxI), CInt(XMaxJ), CInt(YMaxJ))
+            End Using
+            Pen.Dispose()
+            FillBrush.Dispose()
         Next
     End Sub
 
