@@ -1,4 +1,5 @@
 Option Strict Off
+Option Compare Text
 
 Imports System.IO
 
@@ -401,13 +402,16 @@ Partial Public Class FrmMain
                 ' Highlights each free node with a 32 px circle centred on it: a fill at alpha 60
                 ' of the active-node colour plus a 3 px outline. It is drawn straight onto the
                 ' canvas surface, so the next repaint of the control wipes it.
-                Dim NodeBrush As New SolidBrush(Color.FromArgb(60, SettingsAccess.GetSettings().ColorsGUI_ActiveNode))
-                Dim NodePen As New Pen(SettingsAccess.GetSettings().ColorsGUI_ActiveNode, 3)
+                Using NodeBrush As New SolidBrush(Color.FromArgb(60, SettingsAccess.GetSettings().ColorsGUI_ActiveNode)),
+                      NodePen As New Pen(SettingsAccess.GetSettings().ColorsGUI_ActiveNode, 3)
                 px = CInt(GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(CInt(FreeNodes(CInt(k - 1)) - 1)).X.GivenValue, TrussSession.CurrentInput.Load))
                 ' The Y mapping also needs the canvas height, unlike X.
                 py = CInt(GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(CInt(FreeNodes(CInt(k - 1)) - 1)).Y.GivenValue, TrussSession.CurrentInput.Load, GetCanvas().Height))
-                GetCanvas().CreateGraphics().FillEllipse(NodeBrush, px - 16, py - 16, 32, 32)
-                GetCanvas().CreateGraphics().DrawEllipse(NodePen, px - 16, py - 16, 32, 32)
+                Using G As Graphics = GetCanvas().CreateGraphics()
+                    G.FillEllipse(NodeBrush, px - 16, py - 16, 32, 32)
+                    G.DrawEllipse(NodePen, px - 16, py - 16, 32, 32)
+                End Using
+                End Using
             Next
         End If
         If HasFreeNodes Then
