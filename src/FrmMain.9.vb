@@ -412,6 +412,11 @@ Partial Public Class FrmMain
         myPen.EndCap = LineCap.ArrowAnchor
         theGraphics.DrawLine(myPen, 0, 0, 30, 130)
         pen.Dispose()
+        myPen.Dispose()
+        brush.Dispose()
+        brush2.Dispose()
+        fontFamily.Dispose()
+        theGraphics.Dispose()
 
     End Sub
 
