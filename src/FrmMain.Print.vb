@@ -15,6 +15,8 @@ Partial Public Class FrmMain
         Dim g2 As Graphics = Picture1.CreateGraphics()
         GeometryDrawing.DrawArcIfVisible(g2, TrussSession.CurrentInput.Load, p, -2, -2, 50, 45, 90)
 
+        g.Dispose()
+        g2.Dispose()
         p.Dispose()
         br.Dispose()
 
