@@ -390,6 +390,8 @@ Friend Module GeometryDrawing
         g.DrawString(s, Font, fColor, CSng(x + dx), CSng(y + dy), tempSf)
         p.RotateAt(Rotate, P_f)
         g.Transform = p
+        p.Dispose()
+        If sf Is Nothing Then tempSf.Dispose()
     End Sub
 #Region "MemberLine"
     Public Sub DrawMemberArrow(ByVal g As Graphics, ByVal ps As TrussSession.NodalLoad2, _
@@ -478,6 +480,8 @@ Friend Module GeometryDrawing
         ' As in DrawRotatedLabel, g is left with an identity-equivalent transform afterwards.
         p.RotateAt(CSng(BeginAngle), CType(center, PointF))
         g.Transform = p
+        GP.Dispose()
+        p.Dispose()
     End Sub
 #End Region
 
