@@ -61,8 +61,9 @@ Friend Module MathGeometry
     End Function
     ''' <summary> Khoảng cách từ điểm R đến đường thẳng PQ trong không gian 3 chiều. </summary>
     Public Function DistanceToLine(P As ThreeDPoint, Q As ThreeDPoint, r As ThreeDPoint) As Double
-        ' Area = base × height / 2, so height = 2 × area / |PQ|. P = Q divides by zero.
-        Return 2 * TriangleArea(P, Q, r) / Distance(P, Q)
+        ' |PQ × PR| is base × height, so height = |PQ × PR| / |PQ|. P = Q divides by zero.
+        Return Magnitude(CrossProduct(New ThreeDPoint(Q.X - P.X, Q.Y - P.Y, Q.Z - P.Z),
+                                      New ThreeDPoint(r.X - P.X, r.Y - P.Y, r.Z - P.Z))) / Distance(P, Q)
     End Function
     Public Function TriangleArea(a As TwoDPoint, b As TwoDPoint, c As TwoDPoint) As Double
         Dim ab As Double = Distance(a, b)
@@ -134,12 +135,12 @@ Friend Module MathGeometry
     ' ===============
     Function AngleBetween(A As TwoDPoint, b As TwoDPoint) As Double
         ' The result is in [0, PI]. A zero vector gives NaN.
-        Return Acos(DotProduct(A, b) / (Magnitude(A) * Magnitude(b)))
+        Return Acos(Max(-1.0, Min(1.0, DotProduct(A, b) / (Magnitude(A) * Magnitude(b)))))
     End Function
     Function AngleBetween(A As ThreeDPoint, b As ThreeDPoint) As Double
         Dim a1 As Double = DotProduct(A, b)
         Dim a2 As Double = Magnitude(A) * Magnitude(b)
-        Return Acos(a1 / a2)
+        Return Acos(Max(-1.0, Min(1.0, a1 / a2)))
     End Function
 
     ''' <summary> The signed angle. </summary>
