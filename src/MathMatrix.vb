@@ -576,6 +576,7 @@ Module MathMatrix
             Dim y As Double, b As Double, ao As Double
             Dim ao1 As Double, b1 As Double, bt As Double, bt1 As Double
             Dim nu As Matrix1, xr As Matrix1, tau As Double
+            Dim orig As Matrix1 = Me.Clone()
 
             '-----------------------
             ' 準備
@@ -639,8 +640,8 @@ Module MathMatrix
                             A.Item(j - 1, 0) = A.Item(j - 1, 0) - bt
                             A.Item(i - 1, 0) = A.Item(i - 1, 0) + bt
                             ' Rotations write into Me.Item, which is the same array the caller's
-                            ' variable holds, so the caller's upper triangle is overwritten by
-                            ' this call.
+                            ' variable holds, so the caller's upper triangle is overwritten during
+                            ' this call and restored from orig after the sweeps.
                             Me.Item(j - 1, i - 1) = 0.0#
                             ' The three k ranges keep every read and write inside the upper
                             ' triangle, since row and column order depends on whether k lies
@@ -680,6 +681,7 @@ Module MathMatrix
                 q = q + 1
 
             Loop While q <= 50
+            Array.Copy(orig.Item, Me.Item, orig.Item.Length)
 
             ' Fifty sweeps without reaching a zero off-diagonal sum give an empty matrix.
             If q > 50 Then Return New Matrix1
