@@ -222,7 +222,7 @@ Module MathUtils
     ''' </summary>
     Function CountCombinations(ByVal n As Long, ByVal k As Long) As Long
         If n >= k Then
-            CountCombinations = ProductOfRange(n - k + 1, n) / Factorial(k)
+            CountCombinations = If(k = 0, 1, ProductOfRange(n - k + 1, n) / Factorial(k))
         Else
             CountCombinations = 0
         End If
@@ -348,9 +348,8 @@ Module MathUtils
         value = value * Math.Pow(10, -exponent)
         Dim iDigits As Integer = If(value = 0, 0, CInt(Math.Floor(Math.Log(value, 10))) + 1)
         ' For 12.345 with precision 4, iDigits is 2 and decimals is 2. The cap of 15 is the most
-        ' digits Math.Round accepts. A precision below iDigits makes the count negative, which New
-        ' String rejects.
-        Dim decimals As Integer = Math.Min(precission - iDigits, 15)
+        ' digits Math.Round accepts. A precision below iDigits gives zero decimals.
+        Dim decimals As Integer = Math.Max(Math.Min(precission - iDigits, 15), 0)
         Dim strPoints As String = New String("0"c, decimals)
 
         ' With exponent 0 the pattern has no exponent part.
