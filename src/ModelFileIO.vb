@@ -572,6 +572,10 @@ Module ModelFileIO
                     MsgBox("Input file was produced with a " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & " newer version of the software which is non-validated by Fabrikam can not be open with this version!", MsgBoxStyle.Critical, TrussSession.FileName)
                     ViewHelpers.ShowStatusMessage(My.Forms.FrmMain.StatusLabel, "Input file was produced with a newer version of the software which is non-validated by Fabrikam can not be open with this version!", ViewHelpers.HighlightLevel.Error, 4.0F)
                     Return False
+                Else
+                    MsgBox("Input file is incorrect or was produced with a non-validated Fabrikam software! Will not open input file!", MsgBoxStyle.Critical, TrussSession.FileName)
+                    ViewHelpers.ShowStatusMessage(My.Forms.FrmMain.StatusLabel, "Input file is incorrect or was produced with a non-validated Fabrikam software! Will not open input file!", ViewHelpers.HighlightLevel.Error, 4.0F)
+                    Return False
                 End If
                 reader.Close()
             End Using
@@ -625,33 +629,40 @@ Module ModelFileIO
         Try
             Using writer As New StreamWriter(fileName)
 
-                ' The header line carries company, product and FormatVersion, separated by "-".
-                line = "Produced with " & My.Application.Info.CompanyName.ToString.ToUpper & "-" & My.Application.Info.ProductName.ToString & "-" & FormatVersion & "_"
+                ' The six header lines carry company, product and FormatVersion on lines one, three
+                ' and five; the version's "." is written as the "," that LoadModel splits at.
+                line = "Produced with " & My.Application.Info.CompanyName.ToString.ToUpper
                 writer.WriteLine(line)
+                writer.WriteLine()
+                writer.WriteLine(My.Application.Info.ProductName.ToString)
+                writer.WriteLine()
+                writer.WriteLine(FormatVersion.Replace(".", ","))
+                writer.WriteLine()
 
                 writer.WriteLine("Η ενοτητα μετρησης των καταγραφονενων μεγεθων ακολουθει την παρακατω συμβαση. Η εγκυρη μονάδα μετρηήσης ειναι αυτή μέσα στις αγκυλες")
 
-                ' Unit lines are written in the same 19-quantity order that LoadModel reads them.
-                writer.WriteLine(" Units(Decimals)     " & PeltaTra.ModelAndAnalysis.Model.Units.Coordinates & " (" & PeltaTra.ModelAndAnalysis.Model.Decimals.Coordinates)
-                writer.WriteLine("                     " & PeltaTra.ModelAndAnalysis.Model.Units.Acceleration & " (" & PeltaTra.ModelAndAnalysis.Model.Decimals.Acceleration)
-                writer.WriteLine("                     " & PeltaTra.ModelAndAnalysis.Model.Units.ElasticModulus & " (" & PeltaTra.ModelAndAnalysis.Model.Decimals.ElasticModulus)
-                writer.WriteLine("                     " & PeltaTra.ModelAndAnalysis.Model.Units.Density & " (" & PeltaTra.ModelAndAnalysis.Model.Decimals.Density)
-                writer.WriteLine("                     " & PeltaTra.ModelAndAnalysis.Model.Units.Stress & " (" & PeltaTra.ModelAndAnalysis.Model.Decimals.Stress)
-                writer.WriteLine("                     " & PeltaTra.ModelAndAnalysis.Model.Units.Area & " (" & PeltaTra.ModelAndAnalysis.Model.Decimals.Area)
-                writer.WriteLine("                     " & PeltaTra.ModelAndAnalysis.Model.Units.MomentOfInertia & " (" & PeltaTra.ModelAndAnalysis.Model.Decimals.MomentOfInertia)
-                writer.WriteLine("                     " & PeltaTra.ModelAndAnalysis.Model.Units.SectionDims & " (" & PeltaTra.ModelAndAnalysis.Model.Decimals.SectionDims)
-                writer.WriteLine("                     " & PeltaTra.ModelAndAnalysis.Model.Units.Stiffness & " (" & PeltaTra.ModelAndAnalysis.Model.Decimals.Stiffness)
-                writer.WriteLine("                     " & PeltaTra.ModelAndAnalysis.Model.Units.Force & " (" & PeltaTra.ModelAndAnalysis.Model.Decimals.Force)
-                writer.WriteLine("                     " & PeltaTra.ModelAndAnalysis.Model.Units.DistributedLoad & " (" & PeltaTra.ModelAndAnalysis.Model.Decimals.DistributedLoad)
-                writer.WriteLine("                     " & PeltaTra.ModelAndAnalysis.Model.Units.Angle & " (" & PeltaTra.ModelAndAnalysis.Model.Decimals.Angle)
-                writer.WriteLine("                     " & PeltaTra.ModelAndAnalysis.Model.Units.Length1 & " (" & PeltaTra.ModelAndAnalysis.Model.Decimals.Length1)
-                writer.WriteLine("                     " & PeltaTra.ModelAndAnalysis.Model.Units.Volume & " (" & PeltaTra.ModelAndAnalysis.Model.Decimals.Volume)
-                writer.WriteLine("                     " & PeltaTra.ModelAndAnalysis.Model.Units.Mass & " (" & PeltaTra.ModelAndAnalysis.Model.Decimals.Mass)
-                writer.WriteLine("                     " & PeltaTra.ModelAndAnalysis.Model.Units.Moment & " (" & PeltaTra.ModelAndAnalysis.Model.Decimals.Moment)
-                writer.WriteLine("                     " & PeltaTra.ModelAndAnalysis.Model.Units.Displacement & " (" & PeltaTra.ModelAndAnalysis.Model.Decimals.Displacement)
-                writer.WriteLine("                     " & PeltaTra.ModelAndAnalysis.Model.Units.Energy & " (" & PeltaTra.ModelAndAnalysis.Model.Decimals.Energy)
-                writer.WriteLine("                     " & PeltaTra.ModelAndAnalysis.Model.Units.Strain & " (" & PeltaTra.ModelAndAnalysis.Model.Decimals.Strain)
-                writer.WriteLine("                     " & PeltaTra.ModelAndAnalysis.Model.Units.Utilization & " (" & PeltaTra.ModelAndAnalysis.Model.Decimals.Utilization)
+                ' Unit lines are written as label, unit and decimals, in the same order that LoadModel
+                ' reads them.
+                writer.WriteLine(" Units(Decimals)     " & PeltaTra.ModelAndAnalysis.Model.Units.Coordinates & " " & PeltaTra.ModelAndAnalysis.Model.Decimals.Coordinates)
+                writer.WriteLine(" Acceleration        " & PeltaTra.ModelAndAnalysis.Model.Units.Acceleration & " " & PeltaTra.ModelAndAnalysis.Model.Decimals.Acceleration)
+                writer.WriteLine(" ElasticModulus      " & PeltaTra.ModelAndAnalysis.Model.Units.ElasticModulus & " " & PeltaTra.ModelAndAnalysis.Model.Decimals.ElasticModulus)
+                writer.WriteLine(" Density             " & PeltaTra.ModelAndAnalysis.Model.Units.Density & " " & PeltaTra.ModelAndAnalysis.Model.Decimals.Density)
+                writer.WriteLine(" Stress              " & PeltaTra.ModelAndAnalysis.Model.Units.Stress & " " & PeltaTra.ModelAndAnalysis.Model.Decimals.Stress)
+                writer.WriteLine(" Area                " & PeltaTra.ModelAndAnalysis.Model.Units.Area & " " & PeltaTra.ModelAndAnalysis.Model.Decimals.Area)
+                writer.WriteLine(" MomentOfInertia     " & PeltaTra.ModelAndAnalysis.Model.Units.MomentOfInertia & " " & PeltaTra.ModelAndAnalysis.Model.Decimals.MomentOfInertia)
+                writer.WriteLine(" SectionDims         " & PeltaTra.ModelAndAnalysis.Model.Units.SectionDims & " " & PeltaTra.ModelAndAnalysis.Model.Decimals.SectionDims)
+                writer.WriteLine(" Stiffness           " & PeltaTra.ModelAndAnalysis.Model.Units.Stiffness & " " & PeltaTra.ModelAndAnalysis.Model.Decimals.Stiffness)
+                writer.WriteLine(" Force               " & PeltaTra.ModelAndAnalysis.Model.Units.Force & " " & PeltaTra.ModelAndAnalysis.Model.Decimals.Force)
+                writer.WriteLine(" DistributedLoad     " & PeltaTra.ModelAndAnalysis.Model.Units.DistributedLoad & " " & PeltaTra.ModelAndAnalysis.Model.Decimals.DistributedLoad)
+                writer.WriteLine(" Angle               " & PeltaTra.ModelAndAnalysis.Model.Units.Angle & " " & PeltaTra.ModelAndAnalysis.Model.Decimals.Angle)
+                writer.WriteLine(" Length1             " & PeltaTra.ModelAndAnalysis.Model.Units.Length1 & " " & PeltaTra.ModelAndAnalysis.Model.Decimals.Length1)
+                writer.WriteLine(" Volume              " & PeltaTra.ModelAndAnalysis.Model.Units.Volume & " " & PeltaTra.ModelAndAnalysis.Model.Decimals.Volume)
+                writer.WriteLine(" Mass                " & PeltaTra.ModelAndAnalysis.Model.Units.Mass & " " & PeltaTra.ModelAndAnalysis.Model.Decimals.Mass)
+                writer.WriteLine(" Moment              " & PeltaTra.ModelAndAnalysis.Model.Units.Moment & " " & PeltaTra.ModelAndAnalysis.Model.Decimals.Moment)
+                writer.WriteLine(" Displacement        " & PeltaTra.ModelAndAnalysis.Model.Units.Displacement & " " & PeltaTra.ModelAndAnalysis.Model.Decimals.Displacement)
+                writer.WriteLine(" Energy              " & PeltaTra.ModelAndAnalysis.Model.Units.Energy & " " & PeltaTra.ModelAndAnalysis.Model.Decimals.Energy)
+                writer.WriteLine(" Strain              " & PeltaTra.ModelAndAnalysis.Model.Units.Strain & " " & PeltaTra.ModelAndAnalysis.Model.Decimals.Strain)
+                writer.WriteLine(" Utilization         " & PeltaTra.ModelAndAnalysis.Model.Units.Utilization & " " & PeltaTra.ModelAndAnalysis.Model.Decimals.Utilization)
 
                 writer.WriteLine()
 

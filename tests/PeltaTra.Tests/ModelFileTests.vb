@@ -74,6 +74,7 @@ Public Class ModelFileTests
         Assert.False(ok)
         Assert.Equal(0L, m.NodeCount())
         Load(SmallModel.Replace("ObmeVex Truss 2D v1,0", "ObmeVex Truss 2D v0,9"), m, ok)
+        Assert.False(ok)
         Assert.Equal(0L, m.NodeCount())
     End Sub
 
@@ -116,6 +117,24 @@ Public Class ModelFileTests
             Dim lines = File.ReadAllLines(saved)
             Dim at = Array.IndexOf(lines, "Nodes/Elements")
             Assert.Equal({"3", "1 0 0", "2 5 3", "3 10 0"}, lines.Skip(at + 1).Take(4).ToArray())
+            ' A saved model opens again. Nodes only: the other records join their values with a
+            ' hidden separator.
+            Model = New ModelStructure
+            Model.Reset()
+            Model.AddNode(0, 0)
+            Model.AddNode(4, 2)
+            Model.Decimals.Coordinates = 5
+            File.Delete(saved)
+            Using New ModalDialogs(saved)
+                f.mnuSaveAs.PerformClick()
+            End Using
+            Model.Reset()
+            Using New ModalDialogs(saved)
+                f.mnuOpen.PerformClick()
+            End Using
+            Assert.Equal(2L, Model.NodeCount())
+            Assert.Equal(4.0, Model.Node(1).X.GivenValue)
+            Assert.Equal(5, Model.Decimals.Coordinates)
         Finally
             f.Dispose()
             ' The opened file set a default material and section; a new model has none.
