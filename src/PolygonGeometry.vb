@@ -73,18 +73,19 @@ Friend Module PolygonGeometry
         Dim pointCount As Integer = points.Length
         If pointCount = 0 Then Return Nothing
         ReDim crossings(pointCount - 1)
-        ' Only edges between consecutive entries are tested. The last-to-first edge is not part of
-        ' this loop.
-        For edge = 0 To pointCount - 2
+        ' Edges between consecutive entries are tested, and the last vertex pairs with the first,
+        ' so the closing edge is tested too.
+        For edge = 0 To pointCount - 1
             Try
+                Dim nextEdge As Integer = (edge + 1) Mod pointCount
                 ' Any exception from the intersection call is swallowed, so that edge adds no
                 ' point and the loop goes on.
-                crossing = LineIntersection(points(edge), points(edge + 1), lineStart, lineEnd, True)
+                crossing = LineIntersection(points(edge), points(nextEdge), lineStart, lineEnd, True)
                 If True = includeVertices Then
                     count = count + 1
                     crossings(count - 1).X = crossing.X
                     crossings(count - 1).Y = crossing.Y
-                ElseIf (crossing.X <> points(edge).X OrElse crossing.Y <> points(edge).Y) AndAlso (crossing.X <> points(edge + 1).X OrElse crossing.Y <> points(edge + 1).Y) Then
+                ElseIf (crossing.X <> points(edge).X OrElse crossing.Y <> points(edge).Y) AndAlso (crossing.X <> points(nextEdge).X OrElse crossing.Y <> points(nextEdge).Y) Then
                     count = count + 1
                     crossings(count - 1).X = crossing.X
                     crossings(count - 1).Y = crossing.Y
