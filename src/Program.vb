@@ -382,6 +382,7 @@ Module TrussAnalysis
         Next i
 
         'BACK SUBSTITUTION
+        If A(N, N) = 0 Then Throw New InvalidOperationException("The stiffness matrix is singular.")
         X(N) = B(N) / A(N, N)
         For backStep = 1 To N - 1
             ' Rows before N have a unit diagonal, so no division is needed here.
@@ -461,6 +462,7 @@ Module TrussAnalysis
 
         'NORMALIZE THE PIVOT ROW
         pivot = A(k, k)
+        If pivot = 0 Then Throw New InvalidOperationException("The stiffness matrix is singular.")
         For normCol = k To N
             A(k, normCol) = A(k, normCol) / pivot
         Next normCol
