@@ -631,16 +631,16 @@ Partial Public Class FrmMain
     Private Sub CloseMainForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuExit.Click
         Me.Close()
     End Sub
-    Private Sub HandleInfoPanelClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNew.Click, tsbNew.Click
+    Private Sub HandleNewClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNew.Click, tsbNew.Click
         NewModel()
     End Sub
-    Private Sub HandleClearSelectionClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuOpen.Click, tsbOpen.Click
+    Private Sub HandleOpenClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuOpen.Click, tsbOpen.Click
         OpenModelFromPath(String.Empty)
     End Sub
-    Private Sub HandleDragStart(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSave.Click, tsbSave.Click
+    Private Sub HandleSaveClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSave.Click, tsbSave.Click
         SaveModel()
     End Sub
-    Private Sub HandleDragEnd(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSaveAs.Click
+    Private Sub HandleSaveAsClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSaveAs.Click
         SaveModelAs()
     End Sub
     Private Sub HandleCopyClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCopyDrawing.Click, tsbCopy.Click

@@ -94,11 +94,11 @@ Partial Public Class FrmMain
         End Try
     End Sub
 
-    Private Sub RunMenuActionOne(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmsUndo.Click
+    Private Sub UndoModelChange(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmsUndo.Click
         AppUtilities.MoveToPreviousModel()
     End Sub
 
-    Private Sub RunMenuActionTwo(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmsRedo.Click
+    Private Sub RedoModelChange(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmsRedo.Click
         AppUtilities.MoveToNextModel()
     End Sub
 
@@ -106,7 +106,7 @@ Partial Public Class FrmMain
     ''' Clicking the active tool again returns to Normal mode with the cross cursor. Otherwise the
     ''' tool cursor is loaded from a resource in this form's assembly.
     ''' </summary>
-    Private Sub ToggleAddNodeTool(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbPan.Click
+    Private Sub TogglePanTool(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbPan.Click
         If TrussSession.CurrentLoad <> TrussSession.ToolMode.Pan Then
             'Reset the mouse operation variable
             TrussSession.CurrentLoad = TrussSession.ToolMode.Pan
@@ -119,9 +119,9 @@ Partial Public Class FrmMain
     End Sub
 
     ''' <summary>
-    ''' Same toggle as the add-node tool, for adding members.
+    ''' Same toggle as the pan tool, for the zoom tool.
     ''' </summary>
-    Private Sub ToggleAddElementTool(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbZoom.Click
+    Private Sub ToggleZoomTool(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbZoom.Click
         If TrussSession.CurrentLoad <> TrussSession.ToolMode.Zoom Then
             'Reset the mouse operation variable
             TrussSession.CurrentLoad = TrussSession.ToolMode.Zoom
@@ -134,9 +134,9 @@ Partial Public Class FrmMain
     End Sub
 
     ''' <summary>
-    ''' Same toggle as the add-node tool, for adding supports.
+    ''' Same toggle as the pan tool, for the zoom window tool.
     ''' </summary>
-    Private Sub ToggleAddSupportTool(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbZoomWindow.Click
+    Private Sub ToggleZoomWindowTool(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbZoomWindow.Click
         If TrussSession.CurrentLoad <> TrussSession.ToolMode.ZoomWindow Then
             'Reset the mouse operation variable
             TrussSession.CurrentLoad = TrussSession.ToolMode.ZoomWindow
@@ -182,7 +182,7 @@ Partial Public Class FrmMain
         GetCanvas().Cursor = Cursors.Cross
     End Sub
 
-    Private Sub ShowOptionsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuUnits.Click
+    Private Sub ShowUnitsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuUnits.Click
         My.Forms.FrmUnits.ShowDialog()
     End Sub
 
@@ -265,7 +265,7 @@ Partial Public Class FrmMain
     ''' Opens FrmElements only when at least one material and one section exist. Each missing
     ''' combination gets its own warning, and Display changes only once both checks pass.
     ''' </summary>
-    Private Sub ShowMaterialsCheck(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuElements.Click, TSBtnElems.Click
+    Private Sub ShowMembersDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuElements.Click, TSBtnElems.Click
         If ModelAndAnalysis.Model.NumMATERIALS = 0 AndAlso ModelAndAnalysis.Model.NumSECTIONS = 0 Then
             ViewHelpers.ShowStatusMessage(GetStatusLabel(), TextDecoder.DecodeString(-1800218512), ViewHelpers.HighlightLevel.Warning, 4)
             Exit Sub
@@ -285,7 +285,7 @@ Partial Public Class FrmMain
     ''' <summary>
     ''' Node loads need at least one node.
     ''' </summary>
-    Private Sub ShowSectionsCheck(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNodalLoads.Click
+    Private Sub ShowNodalLoadsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNodalLoads.Click
         If ModelAndAnalysis.Model.NodeCount() = 0 Then
             ViewHelpers.ShowStatusMessage(GetStatusLabel(), TextDecoder.DecodeString(-1800217645), ViewHelpers.HighlightLevel.Warning, 4)
             Exit Sub
@@ -297,7 +297,7 @@ Partial Public Class FrmMain
     ''' <summary>
     ''' Element loads need at least one element.
     ''' </summary>
-    Private Sub ShowElementsCheck(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuMemberLoads.Click
+    Private Sub ShowMemberLoadsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuMemberLoads.Click
         If ModelAndAnalysis.Model.NumELEMENTS = 0 Then
             ViewHelpers.ShowStatusMessage(GetStatusLabel(), TextDecoder.DecodeString(-1800217966), ViewHelpers.HighlightLevel.Warning, 4)
             Exit Sub
@@ -335,7 +335,7 @@ Partial Public Class FrmMain
     ''' nodes unconnected, so the node scan must come after. Each step asks for confirmation, and
     ''' Cancel ends the whole routine.
     ''' </summary>
-    Private Sub ApplyNodeSelection(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCleanModel.Click
+    Private Sub CleanModel(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCleanModel.Click
         Dim FreeNodes() As Long = Nothing
         If My.Forms.DialogNodes IsNot Nothing Then
             My.Forms.DialogNodes.Dispose()
@@ -449,10 +449,10 @@ Partial Public Class FrmMain
     End Sub
 
     ''' <summary>
-    ''' Combo indices 0 to 2 map to deformed shape, displacements and reactions. Any other index
+    ''' Combo indices 0 to 2 map to axial forces, stresses and strains. Any other index
     ''' leaves Display unchanged and skips the repaint.
     ''' </summary>
-    Private Sub ChangeViewModeOne(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDiagrams.Click, TSBtnForcesAndMoments.Click
+    Private Sub ShowDiagrams(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDiagrams.Click, TSBtnForcesAndMoments.Click
         Select Case GetViewComboBox().SelectedIndex
             Case 0
                 TrussSession.Display = TrussSession.ViewMode.AxialForces
@@ -467,10 +467,10 @@ Partial Public Class FrmMain
     End Sub
 
     ''' <summary>
-    ''' Indices 0 to 2 map to axial forces, stresses and strains. The repaint runs for every index,
-    ''' so an index outside that range just redraws the current view.
+    ''' Indices 0 to 2 map to the colour plots of forces, stresses and strains. The repaint runs
+    ''' for every index, so an index outside that range just redraws the current view.
     ''' </summary>
-    Private Sub ChangeViewModeTwo(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuColorPlots.Click, tsbColorPlots.Click
+    Private Sub ShowColorPlots(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuColorPlots.Click, tsbColorPlots.Click
         Select Case GetViewComboBox().SelectedIndex
             Case 0
                 TrussSession.Display = TrussSession.ViewMode.ColorForces
@@ -482,12 +482,12 @@ Partial Public Class FrmMain
         ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
     End Sub
 
-    Private Sub SetViewModeSeven(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDeformed.Click, TSBtnDeformations.Click
+    Private Sub ShowDeformed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDeformed.Click, TSBtnDeformations.Click
         TrussSession.Display = TrussSession.ViewMode.Deformed
         ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
     End Sub
 
-    Private Sub SetViewModeEight(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuReactions.Click, TSBtnReactions.Click
+    Private Sub ShowReactions(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuReactions.Click, TSBtnReactions.Click
         TrussSession.Display = TrussSession.ViewMode.Reactions
         ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
     End Sub

@@ -161,14 +161,14 @@ Public Class CanvasJobsTests
     Public Sub TheViewToolsSwitchPanZoomAndWindowOnAndBackToNormal()
         Dim f = NewWindow()
         Dim tool = Sub(name As String) GetType(FrmMain).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f, EventArgs.Empty})
-        tool("ToggleAddNodeTool")
+        tool("TogglePanTool")
         Assert.Equal(TrussSession.ToolMode.Pan, TrussSession.CurrentLoad)
-        tool("ToggleAddSupportTool")
+        tool("ToggleZoomWindowTool")
         Assert.Equal(TrussSession.ToolMode.ZoomWindow, TrussSession.CurrentLoad)
         ' A left drag with the zoom window draws no member.
         Drag(f, 100, 100, 200, 200)
         Assert.Equal(0L, Model.NodeCount())
-        tool("ToggleAddSupportTool")
+        tool("ToggleZoomWindowTool")
         Assert.Equal(TrussSession.ToolMode.Normal, TrussSession.CurrentLoad)
         Assert.Equal(Cursors.Cross, f.PictureBox1.Cursor)
     End Sub
