@@ -163,21 +163,21 @@ Partial Public Class FrmMain
     ''' Shown fires after Load has finished and the form is first displayed. The picture box is made
     ''' visible only then.
     ''' </summary>
-    Private Sub ShowInfoPanelLater(ByVal a As System.Object, ByVal b As System.EventArgs) Handles Me.Shown
+    Private Sub HandleFormShown(ByVal a As System.Object, ByVal b As System.EventArgs) Handles Me.Shown
         ' this is for showing stuff which is not essential to show first, so previous form load can show
         PictureBoxDisplay.Visible = True
     End Sub
 
 
-    Private Sub MarkMouseDown(ByVal a As System.Object, ByVal b As System.EventArgs) Handles Me.Activated
+    Private Sub HandleFormActivated(ByVal a As System.Object, ByVal b As System.EventArgs) Handles Me.Activated
         ' records that the form is active
         _isSnapping = True
     End Sub
 
-    Private Sub ClearMouseDown(ByVal a As System.Object, ByVal b As System.EventArgs) Handles Me.Deactivate
+    Private Sub HandleFormDeactivate(ByVal a As System.Object, ByVal b As System.EventArgs) Handles Me.Deactivate
         _isSnapping = False
     End Sub
-    Private Sub EnsureInfoPanelDrawn(ByVal a As System.Object, ByVal b As System.EventArgs) Handles Me.Resize
+    Private Sub HandleFormResize(ByVal a As System.Object, ByVal b As System.EventArgs) Handles Me.Resize
         MakeSureInfoPanelIsInDrawing()
     End Sub
 
@@ -575,12 +575,12 @@ Partial Public Class FrmMain
         Return reslt
     End Function
 
-    Private Sub OpenLoadCaseEditor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NodeMenuItem2.Click
+    Private Sub OpenNodeEditor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NodeMenuItem2.Click
         ' run the edit form that reloads the form with latest data
         TrussSession.StartTicks = _selectedIndex
         My.Forms.DialogNodes.ShowDialog()
     End Sub
-    Private Sub ApplyLoadCaseChange(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NodeMenuItem3.Click
+    Private Sub RemovePickedNode(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NodeMenuItem3.Click
         ' The model is changed first, then repainted, then the change is recorded.
         ' RecordModelChange therefore sees the updated model.
         ModelAndAnalysis.Model.RemoveNode(CLng(_selectedIndex), False)
@@ -588,13 +588,13 @@ Partial Public Class FrmMain
         ViewHelpers.RecordModelChange()
     End Sub
 
-    Private Sub OpenNodeEditor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NodeMenuItem5.Click
+    Private Sub OpenNodalLoadEditor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NodeMenuItem5.Click
         ' run the edit form that reloads the form with latest data
         TrussSession.StartTicks = _selectedIndex
         My.Forms.DialogNodeLoads.ShowDialog()
     End Sub
 
-    Private Sub ApplyNodeChange(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NodeMenuItem6.Click
+    Private Sub ClearPickedNodalLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NodeMenuItem6.Click
         ModelAndAnalysis.Model.ClearNodalLoad(CLng(_selectedIndex))
         ModelRenderer.PaintToPictureBox(PictureBoxDisplay, TrussSession.CurrentInput, TrussSession.Display)
         ViewHelpers.RecordModelChange()
@@ -605,7 +605,7 @@ Partial Public Class FrmMain
         My.Forms.FrmElements.ShowDialog()
     End Sub
 
-    Private Sub ApplyMemberChange(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ElementMenuItem3.Click
+    Private Sub FlipPickedMember(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ElementMenuItem3.Click
         ' This uses the same order as node edits: change, repaint, then record.
         ModelAndAnalysis.Model.FlipElement(CLng(_dragMode))
         ModelRenderer.PaintToPictureBox(PictureBoxDisplay, TrussSession.CurrentInput, TrussSession.Display)
@@ -617,13 +617,13 @@ Partial Public Class FrmMain
         ModelRenderer.PaintToPictureBox(PictureBoxDisplay, TrussSession.CurrentInput, TrussSession.Display)
         ViewHelpers.RecordModelChange()
     End Sub
-    Private Sub OpenMaterialEditor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ElementMenuItem6.Click
+    Private Sub OpenMemberLoadEditor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ElementMenuItem6.Click
         ' run the edit form that reloads the form with latest data
         TrussSession.ElapsedTicks = _dragMode
         My.Forms.DialogElementLoads.ShowDialog()
     End Sub
 
-    Private Sub ApplyMaterialChange(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ElementMenuItem7.Click
+    Private Sub ClearPickedMemberLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ElementMenuItem7.Click
         ModelAndAnalysis.Model.ClearElementalLoad(CLng(_dragMode))
         ModelRenderer.PaintToPictureBox(PictureBoxDisplay, TrussSession.CurrentInput, TrussSession.Display)
         ViewHelpers.RecordModelChange()
