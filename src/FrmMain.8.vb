@@ -189,7 +189,7 @@ Partial Public Class FrmMain
 
     End Sub
 
-    Private Sub OnRestoreGeneralDefaultsClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnRestoreModelDefaultsClick(ByVal sender As Object, ByVal e As System.EventArgs)
 
         ' The number selects the option group whose defaults are restored. The redraw and status
         ' bar refresh follow, so both show the restored values.
@@ -313,9 +313,9 @@ Partial Public Class FrmMain
 
     End Sub
 
-    Private Sub OnRestoreLoadsDefaultsClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnRestoreDiagramDefaultsClick(ByVal sender As Object, ByVal e As System.EventArgs)
 
-        ' The same restore pattern applies as in the general defaults, using group 3.
+        ' The same restore pattern applies as in the model defaults, using group 3.
         RestoreDefaultSettings(3)
 
         Call ModelRenderer.PaintToPictureBox(GetDrawingPictureBox(), TrussSession.CurrentInput, TrussSession.Display)
@@ -415,7 +415,7 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub OnRestoreColorPlotDefaultsClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnRestoreColorDefaultsClick(ByVal sender As Object, ByVal e As System.EventArgs)
 
         ' The same restore pattern applies, using group 4.
         RestoreDefaultSettings(4)

@@ -89,7 +89,7 @@ Partial Public Class FrmMain
 
     End Sub
 
-    Private Sub OnRestoreDefaultColorsClick(sender As Object, e As EventArgs)
+    Private Sub OnDarkColorsClick(sender As Object, e As EventArgs)
 
         ' Defaults are restored first, and the explicit colours below are written over them.
         ' ApplySettingsToControls takes the same argument and must run after all the writes so the
@@ -127,7 +127,7 @@ Partial Public Class FrmMain
 
 #Region "Options - FontSize"
 
-    Private Sub OnRestoreDefaultSettingsClick(sender As Object, e As EventArgs)
+    Private Sub OnRestoreFontSizeDefaultsClick(sender As Object, e As EventArgs)
 
         'restore default font sizes
         RestoreDefaultSettings(5)
@@ -141,11 +141,11 @@ Partial Public Class FrmMain
 
 #Region "Options - Results"
 
-    Private Sub OnSetAllButtonsDown(sender As Object, e As EventArgs)
+    Private Sub OnAllFontSizesDownClick(sender As Object, e As EventArgs)
 
         ' Each step below may raise OnFontSizeChanged. With the flag set, those handlers store the
         ' new values without repainting.
-        _isDrawing = True
+        _isChangingAllFontSizes = True
 
         ' DownButton lowers each control by its Increment and stops at Minimum. Controls already
         ' at Minimum keep their value and raise no change event.
@@ -168,14 +168,14 @@ Partial Public Class FrmMain
 
         ' The flag must be cleared before the single repaint below, or later edits made one at a
         ' time would never repaint.
-        _isDrawing = False
+        _isChangingAllFontSizes = False
         ModelRenderer.PaintToPictureBox(GetModelPictureBox(), TrussSession.CurrentInput, TrussSession.Display)
 
     End Sub
 
-    Private Sub OnSetAllButtonsUp(sender As Object, e As EventArgs)
+    Private Sub OnAllFontSizesUpClick(sender As Object, e As EventArgs)
 
-        _isDrawing = True
+        _isChangingAllFontSizes = True
 
         ' UpButton raises each control by its Increment and stops at Maximum.
         numericUpDownPictureTitle.UpButton()
@@ -195,7 +195,7 @@ Partial Public Class FrmMain
         numericUpDownColorPlotsElemValues.UpButton()
         numericUpDownColorPlotsMinMaxValues.UpButton()
 
-        _isDrawing = False
+        _isChangingAllFontSizes = False
         ModelRenderer.PaintToPictureBox(GetModelPictureBox(), TrussSession.CurrentInput, TrussSession.Display)
     End Sub
 
@@ -241,9 +241,9 @@ Partial Public Class FrmMain
             Case "numericUpDownColorPlotsMinMaxValues" : SettingsAccess.GetSettings().FontSize_ColorPlotsMinMaxValues = control.Value
         End Select
 
-        ' Skipped while a batch in OnSetAllButtonsDown or OnSetAllButtonsUp runs, since they
-        ' repaint once when they finish.
-        If _isDrawing = False Then ModelRenderer.PaintToPictureBox(GetModelPictureBox(), TrussSession.CurrentInput, TrussSession.Display)
+        ' Skipped while a batch in OnAllFontSizesDownClick or OnAllFontSizesUpClick runs, since
+        ' they repaint once when they finish.
+        If _isChangingAllFontSizes = False Then ModelRenderer.PaintToPictureBox(GetModelPictureBox(), TrussSession.CurrentInput, TrussSession.Display)
     End Sub
 
 #End Region

@@ -11,7 +11,7 @@ Partial Public Class FrmMain
     Inherits Form
 
 #Region "Private fields"
-    Private _isDrawing As Boolean = False
+    Private _isChangingAllFontSizes As Boolean = False
     Private _isDragging As Boolean
     Private _dragOffsetX As Integer
     Private _dragOffsetY As Integer

@@ -2255,7 +2255,7 @@ Partial Class FrmMain
         AddHandler Me.cb_DrawModel_ShowUnitsOnDrawing.CheckedChanged, AddressOf Me.OnModelOptionChecked
         AddHandler Me.cb_DrawModel_LoadsResultantForces.CheckedChanged, AddressOf Me.OnResultantForcesOptionChecked
         AddHandler Me.rb_DrawModel_LoadsComponents.CheckedChanged, AddressOf Me.OnResultantForcesOptionChecked
-        AddHandler Me.button9.Click, AddressOf Me.OnRestoreGeneralDefaultsClick
+        AddHandler Me.button9.Click, AddressOf Me.OnRestoreModelDefaultsClick
         AddHandler Me.cb_DrawDiagrams_ShowNodalValues.CheckedChanged, AddressOf Me.OnDiagramOptionChecked
         AddHandler Me.cb_DrawDiagrams_ShowIntermediateValues.CheckedChanged, AddressOf Me.OnDiagramOptionChecked
         AddHandler Me.cb_DrawDiagrams_ShowIntermediateLines.CheckedChanged, AddressOf Me.OnDiagramOptionChecked
@@ -2267,7 +2267,7 @@ Partial Class FrmMain
         AddHandler Me.nud_ColorPlots_LineWidth.ValueChanged, AddressOf Me.OnLineWidthChanged
         AddHandler Me.nud_ColorPlots_LineWidth.Leave, AddressOf Me.OnNumericUpDownEmptyReset
         AddHandler Me.nud_ColorPlots_LineWidth.KeyDown, AddressOf Me.OnNumericBoxReturnKeyDown
-        AddHandler Me.button12.Click, AddressOf Me.OnRestoreLoadsDefaultsClick
+        AddHandler Me.button12.Click, AddressOf Me.OnRestoreDiagramDefaultsClick
         AddHandler Me.pictureBoxColorsGeneralAxes.Click, AddressOf Me.OnColorSwatchClick
         AddHandler Me.pictureBoxColorsGeneralBackground.Click, AddressOf Me.OnColorSwatchClick
         AddHandler Me.pictureBoxColorsGeneralGrid.Click, AddressOf Me.OnColorSwatchClick
@@ -2290,8 +2290,8 @@ Partial Class FrmMain
         AddHandler Me.pictureBoxColorsDeformedModel.Click, AddressOf Me.OnColorSwatchClick
         AddHandler Me.pictureBoxColorsFSupportReactions.Click, AddressOf Me.OnColorSwatchClick
         AddHandler Me.pictureBoxColorsFEquilibriumCalculations.Click, AddressOf Me.OnColorSwatchClick
-        AddHandler Me.button13.Click, AddressOf Me.OnRestoreColorPlotDefaultsClick
-        AddHandler Me.button14.Click, AddressOf Me.OnRestoreDefaultColorsClick
+        AddHandler Me.button13.Click, AddressOf Me.OnRestoreColorDefaultsClick
+        AddHandler Me.button14.Click, AddressOf Me.OnDarkColorsClick
         AddHandler Me.numericUpDownPictureTitle.ValueChanged, AddressOf Me.OnFontSizeChanged
         AddHandler Me.numericUpDownPictureTitle.Leave, AddressOf Me.OnNumericBoxEmptyCheck
         AddHandler Me.numericUpDownPictureTitle.KeyDown, AddressOf Me.OnNumericBoxEnterKey
@@ -2340,9 +2340,9 @@ Partial Class FrmMain
         AddHandler Me.numericUpDownColorPlotsMinMaxValues.ValueChanged, AddressOf Me.OnFontSizeChanged
         AddHandler Me.numericUpDownColorPlotsMinMaxValues.Leave, AddressOf Me.OnNumericBoxEmptyCheck
         AddHandler Me.numericUpDownColorPlotsMinMaxValues.KeyDown, AddressOf Me.OnNumericBoxEnterKey
-        AddHandler Me.Button15.Click, AddressOf Me.OnSetAllButtonsUp
-        AddHandler Me.Button16.Click, AddressOf Me.OnSetAllButtonsDown
-        AddHandler Me.button17.Click, AddressOf Me.OnRestoreDefaultSettingsClick
+        AddHandler Me.Button15.Click, AddressOf Me.OnAllFontSizesUpClick
+        AddHandler Me.Button16.Click, AddressOf Me.OnAllFontSizesDownClick
+        AddHandler Me.button17.Click, AddressOf Me.OnRestoreFontSizeDefaultsClick
         AddHandler Me.checkBoxResults_Screen_Displacements.CheckedChanged, AddressOf Me.OnResultCheckBoxChanged
         AddHandler Me.checkBoxResults_Screen_ConstrReactions.CheckedChanged, AddressOf Me.OnResultCheckBoxChanged
         AddHandler Me.checkBoxResults_Screen_ElemResults.CheckedChanged, AddressOf Me.OnResultCheckBoxChanged
