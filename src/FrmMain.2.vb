@@ -171,11 +171,11 @@ Partial Public Class FrmMain
 
     Private Sub HandleFormActivated(ByVal a As System.Object, ByVal b As System.EventArgs) Handles Me.Activated
         ' records that the form is active
-        _isSnapping = True
+        _isFormActive = True
     End Sub
 
     Private Sub HandleFormDeactivate(ByVal a As System.Object, ByVal b As System.EventArgs) Handles Me.Deactivate
-        _isSnapping = False
+        _isFormActive = False
     End Sub
     Private Sub HandleFormResize(ByVal a As System.Object, ByVal b As System.EventArgs) Handles Me.Resize
         MakeSureInfoPanelIsInDrawing()
@@ -193,7 +193,7 @@ Partial Public Class FrmMain
     Private Sub SaveLocationWhenNormal(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.LocationChanged
         ' below when minimized position should not be changed
         If Me.WindowState = FormWindowState.Normal Then
-            _lastMousePoint = Me.Location
+            _normalLocation = Me.Location
         End If
     End Sub
 
@@ -207,9 +207,9 @@ Partial Public Class FrmMain
 
         ' save shape of form so that the next time it re-opens this app will open with same location and size etc
         My.Settings.HiddenMainForm_WindowState = Me.WindowState
-        ' _lastMousePoint is set only while the state is Normal. The location is stored as a Size
+        ' _normalLocation is set only while the state is Normal. The location is stored as a Size
         ' and cast back to a Point at load.
-        My.Settings.HiddenMainForm_Location = CType(_lastMousePoint, Size)
+        My.Settings.HiddenMainForm_Location = CType(_normalLocation, Size)
         My.Settings.HiddenMainForm_Size = _cachedSize
 
     End Sub
@@ -577,54 +577,54 @@ Partial Public Class FrmMain
 
     Private Sub OpenNodeEditor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NodeMenuItem2.Click
         ' run the edit form that reloads the form with latest data
-        TrussSession.StartTicks = _selectedIndex
+        TrussSession.StartTicks = _pickedNode
         My.Forms.DialogNodes.ShowDialog()
     End Sub
     Private Sub RemovePickedNode(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NodeMenuItem3.Click
         ' The model is changed first, then repainted, then the change is recorded.
         ' RecordModelChange therefore sees the updated model.
-        ModelAndAnalysis.Model.RemoveNode(CLng(_selectedIndex), False)
+        ModelAndAnalysis.Model.RemoveNode(CLng(_pickedNode), False)
         ModelRenderer.PaintToPictureBox(PictureBoxDisplay, TrussSession.CurrentInput, TrussSession.Display)
         ViewHelpers.RecordModelChange()
     End Sub
 
     Private Sub OpenNodalLoadEditor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NodeMenuItem5.Click
         ' run the edit form that reloads the form with latest data
-        TrussSession.StartTicks = _selectedIndex
+        TrussSession.StartTicks = _pickedNode
         My.Forms.DialogNodeLoads.ShowDialog()
     End Sub
 
     Private Sub ClearPickedNodalLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NodeMenuItem6.Click
-        ModelAndAnalysis.Model.ClearNodalLoad(CLng(_selectedIndex))
+        ModelAndAnalysis.Model.ClearNodalLoad(CLng(_pickedNode))
         ModelRenderer.PaintToPictureBox(PictureBoxDisplay, TrussSession.CurrentInput, TrussSession.Display)
         ViewHelpers.RecordModelChange()
     End Sub
     Private Sub OpenMemberEditor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ElementMenuItem2.Click
         ' run the edit form that reloads the form with latest data
-        TrussSession.ElapsedTicks = _dragMode
+        TrussSession.ElapsedTicks = _pickedElement
         My.Forms.FrmElements.ShowDialog()
     End Sub
 
     Private Sub FlipPickedMember(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ElementMenuItem3.Click
         ' This uses the same order as node edits: change, repaint, then record.
-        ModelAndAnalysis.Model.FlipElement(CLng(_dragMode))
+        ModelAndAnalysis.Model.FlipElement(CLng(_pickedElement))
         ModelRenderer.PaintToPictureBox(PictureBoxDisplay, TrussSession.CurrentInput, TrussSession.Display)
         ViewHelpers.RecordModelChange()
     End Sub
 
     Private Sub ApplyMemberRemoval(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ElementMenuItem4.Click
-        ModelAndAnalysis.Model.RemoveElement(CLng(_dragMode))
+        ModelAndAnalysis.Model.RemoveElement(CLng(_pickedElement))
         ModelRenderer.PaintToPictureBox(PictureBoxDisplay, TrussSession.CurrentInput, TrussSession.Display)
         ViewHelpers.RecordModelChange()
     End Sub
     Private Sub OpenMemberLoadEditor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ElementMenuItem6.Click
         ' run the edit form that reloads the form with latest data
-        TrussSession.ElapsedTicks = _dragMode
+        TrussSession.ElapsedTicks = _pickedElement
         My.Forms.DialogElementLoads.ShowDialog()
     End Sub
 
     Private Sub ClearPickedMemberLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ElementMenuItem7.Click
-        ModelAndAnalysis.Model.ClearElementalLoad(CLng(_dragMode))
+        ModelAndAnalysis.Model.ClearElementalLoad(CLng(_pickedElement))
         ModelRenderer.PaintToPictureBox(PictureBoxDisplay, TrussSession.CurrentInput, TrussSession.Display)
         ViewHelpers.RecordModelChange()
     End Sub

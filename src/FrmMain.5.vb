@@ -79,11 +79,11 @@ Partial Public Class FrmMain
         ' The rectangle is normalized with Min and Abs, so dragging in any direction gives a
         ' positive width and height. Exit Sub skips every other overlay while the zoom window is
         ' shown.
-        If Me._isDragging2 AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.ZoomWindow Then
-            Dim rectX As Integer = Math.Min(Me._pressX, Me._lastPoint.X)
-            Dim rectY As Integer = Math.Min(Me._pressY, Me._lastPoint.Y)
-            Dim rectWidth As Integer = Math.Abs(Me._lastPoint.X - Me._pressX)
-            Dim rectHeight As Integer = Math.Abs(Me._lastPoint.Y - Me._pressY)
+        If Me._isDraggingZoomWindow AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.ZoomWindow Then
+            Dim rectX As Integer = Math.Min(Me._pressX, Me._zoomWindowCorner.X)
+            Dim rectY As Integer = Math.Min(Me._pressY, Me._zoomWindowCorner.Y)
+            Dim rectWidth As Integer = Math.Abs(Me._zoomWindowCorner.X - Me._pressX)
+            Dim rectHeight As Integer = Math.Abs(Me._zoomWindowCorner.Y - Me._pressY)
             Me._zoomWindowPen.Color = SettingsAccess.GetSettings().ColorsGUI_ZoomWindow
             e.Graphics.DrawRectangle(Me._zoomWindowPen, rectX, rectY, rectWidth, rectHeight)
             TrussSession.DrawContext.Dispose()
@@ -91,12 +91,12 @@ Partial Public Class FrmMain
             Exit Sub
         Else
 
-            ' Both indices are 1-based, and the code below reads Node(_selectedIndex - 1) and
-            ' Element(_dragMode - 1), so they must stay within the model counts.
-            If Me._selectedIndex <= ModelAndAnalysis.Model.NodeCount() AndAlso Me._dragMode <= ModelAndAnalysis.Model.NumELEMENTS Then
+            ' Both indices are 1-based, and the code below reads Node(_pickedNode - 1) and
+            ' Element(_pickedElement - 1), so they must stay within the model counts.
+            If Me._pickedNode <= ModelAndAnalysis.Model.NodeCount() AndAlso Me._pickedElement <= ModelAndAnalysis.Model.NumELEMENTS Then
 
 
-                If Me._isSelecting AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Normal AndAlso TrussSession.Display = TrussSession.ViewMode.Model Then
+                If Me._isNodePicked AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Normal AndAlso TrussSession.Display = TrussSession.ViewMode.Model Then
 
                     Dim nodePen As New Pen(SettingsAccess.GetSettings().ColorsGUI_ActiveNode, 3)
                     Dim nodeBrush As New SolidBrush(SettingsAccess.GetSettings().ColorsGUI_ActiveNode)
@@ -105,17 +105,17 @@ Partial Public Class FrmMain
 
                     ' The 32 px circle is centred on the node by subtracting 16 from each device
                     ' coordinate.
-                    e.Graphics.FillEllipse(nodeFillBrush, CInt(GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(Me._selectedIndex - 1).X.GivenValue, TrussSession.CurrentInput.Load) - 16), CInt(GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(Me._selectedIndex - 1).Y.GivenValue, TrussSession.CurrentInput.Load, PicDrawing.Height) - 16), 32, 32)
-                    e.Graphics.DrawEllipse(nodePen, CInt(GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(Me._selectedIndex - 1).X.GivenValue, TrussSession.CurrentInput.Load) - 16), CInt(GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(Me._selectedIndex - 1).Y.GivenValue, TrussSession.CurrentInput.Load, PicDrawing.Height) - 16), 32, 32)
+                    e.Graphics.FillEllipse(nodeFillBrush, CInt(GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(Me._pickedNode - 1).X.GivenValue, TrussSession.CurrentInput.Load) - 16), CInt(GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(Me._pickedNode - 1).Y.GivenValue, TrussSession.CurrentInput.Load, PicDrawing.Height) - 16), 32, 32)
+                    e.Graphics.DrawEllipse(nodePen, CInt(GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(Me._pickedNode - 1).X.GivenValue, TrussSession.CurrentInput.Load) - 16), CInt(GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(Me._pickedNode - 1).Y.GivenValue, TrussSession.CurrentInput.Load, PicDrawing.Height) - 16), 32, 32)
 
-                    Dim nodeLabel As String = ModelAndAnalysis.NodeLabel(Me._selectedIndex)
+                    Dim nodeLabel As String = ModelAndAnalysis.NodeLabel(Me._pickedNode)
 
-                    e.Graphics.DrawString(nodeLabel, nodeFont, nodeBrush, CInt(GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(Me._selectedIndex - 1).X.GivenValue, TrussSession.CurrentInput.Load) - 16), CInt(GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(Me._selectedIndex - 1).Y.GivenValue, TrussSession.CurrentInput.Load, PicDrawing.Height) - 16), Me._labelFormat)
+                    e.Graphics.DrawString(nodeLabel, nodeFont, nodeBrush, CInt(GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(Me._pickedNode - 1).X.GivenValue, TrussSession.CurrentInput.Load) - 16), CInt(GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(Me._pickedNode - 1).Y.GivenValue, TrussSession.CurrentInput.Load, PicDrawing.Height) - 16), Me._labelFormat)
 
                 End If
 
 
-                If SettingsAccess.GetSettings().DrawGeneral_SnapModeOption AndAlso Me._isSelecting = False AndAlso TrussSession.Display = TrussSession.ViewMode.Model AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Normal Then
+                If SettingsAccess.GetSettings().DrawGeneral_SnapModeOption AndAlso Me._isNodePicked = False AndAlso TrussSession.Display = TrussSession.ViewMode.Model AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Normal Then
 
                     Me._snapPen.Color = SettingsAccess.GetSettings().ColorsGUI_SnapRectangle
                     ' The 12 px square is centred on the snap point.
@@ -124,26 +124,26 @@ Partial Public Class FrmMain
                 End If
 
 
-                If Me._isDrawing2 AndAlso TrussSession.Display = TrussSession.ViewMode.Model Then
+                If Me._isDrawingElement AndAlso TrussSession.Display = TrussSession.ViewMode.Model Then
 
                     Dim lengthFont As Font = New Font(TextDecoder.DecodeString(-1800213878), Convert.ToSingle(SettingsAccess.GetSettings().FontSize_Elements))
                     lineDX = Me._lineEndX - Me._lineStartX
-                    lineDY = Me._anchorIndex - Me._gridSpacing
+                    lineDY = Me._lineEndY - Me._lineStartY
                     lineLength = Math.Sqrt((lineDX ^ 2) + (lineDY ^ 2))
                     ' The y component is negated because device y grows downward, so the angle
                     ' follows the line as drawn on screen.
                     Dim lineVector As ComplexMath.Complex = New ComplexMath.Complex(lineDX, -lineDY)
                     Dim lengthFormat As StringFormat = GeometryDrawing.GetAngleStringFormat(MathUtils.ToDegrees(lineVector.Argument()))
 
-                    e.Graphics.DrawLine(elementPen, Me._lineStartX, Me._gridSpacing, Me._lineEndX, Me._anchorIndex)
+                    e.Graphics.DrawLine(elementPen, Me._lineStartX, Me._lineStartY, Me._lineEndX, Me._lineEndY)
                     ' The text shows the model-unit x and y extents of the drag, not the pixel
                     ' length. It is anchored 7 px past the line end along the line's direction.
-                    e.Graphics.DrawString(TextDecoder.DecodeString(-1800213882) & MathUtils.FormatFixed(Me._dragEndX - Me._dragStartX, ModelAndAnalysis.Model.Decimals.Coordinates) & TextDecoder.DecodeString(-1800213858) & MathUtils.FormatFixed(Me._dragEndY - Me._dragStartY, ModelAndAnalysis.Model.Decimals.Coordinates), lengthFont, elementBrush, Me._lineEndX + ((lineDX / lineLength) * 7), Me._anchorIndex + ((lineDY / lineLength) * 7), lengthFormat)
+                    e.Graphics.DrawString(TextDecoder.DecodeString(-1800213882) & MathUtils.FormatFixed(Me._dragEndX - Me._dragStartX, ModelAndAnalysis.Model.Decimals.Coordinates) & TextDecoder.DecodeString(-1800213858) & MathUtils.FormatFixed(Me._dragEndY - Me._dragStartY, ModelAndAnalysis.Model.Decimals.Coordinates), lengthFont, elementBrush, Me._lineEndX + ((lineDX / lineLength) * 7), Me._lineEndY + ((lineDY / lineLength) * 7), lengthFormat)
 
                 End If
 
 
-                If Me._dragMode Then
+                If Me._pickedElement Then
 
                     Me._cursorValueBrush.Color = SettingsAccess.GetSettings().ColorsGUI_CursorValues
 
@@ -187,12 +187,12 @@ Partial Public Class FrmMain
                 ' drawing.
                 If TrussSession.CurrentLoad = TrussSession.ToolMode.Normal AndAlso TrussSession.Display <> TrussSession.ViewMode.Model Then
 
-                    If Me._elementModeActive AndAlso Me._cursorLabelText <> String.Empty Then
+                    If Me._isElementPicked AndAlso Me._cursorLabelText <> String.Empty Then
 
                         Dim textSize As SizeF = Nothing
 
-                        deltaX = CInt(Me._cursorPoint.X) - Me._clickPoint.X
-                        deltaY = CInt(Me._cursorPoint.Y) - Me._clickPoint.Y
+                        deltaX = CInt(Me._cursorPoint.X) - Me._cursorFootPoint.X
+                        deltaY = CInt(Me._cursorPoint.Y) - Me._cursorFootPoint.Y
                         cursorDistance = Math.Sqrt((deltaX ^ 2) + (deltaY ^ 2))
                         ' The y component is negated because device y grows downward, so the
                         ' argument is the on-screen angle measured counterclockwise.
@@ -226,7 +226,7 @@ Partial Public Class FrmMain
                                 alignY = -1
                         End Select
 
-                        ' When the cursor sits on the click point the distance is 0, so there is
+                        ' When the cursor sits on the foot point the distance is 0, so there is
                         ' no direction to follow. Otherwise the label is pushed 5 px along the
                         ' drag: a delta of (30, 40) at distance 50 gives an offset of (3, 4).
                         If cursorDistance > 0 Then
@@ -254,7 +254,7 @@ Partial Public Class FrmMain
                         ' Adding PI turns the alignment 180 degrees, so the position label faces
                         ' away from the drag.
                         cursorFormat = GeometryDrawing.GetAngleStringFormat(MathUtils.ToDegrees(Math.PI + cursorVector.Argument()))
-                        cursorPositionText = TextDecoder.DecodeString(-1800213867) & Me._unitLabelText
+                        cursorPositionText = TextDecoder.DecodeString(-1800213867) & Me._distanceText
                         textSize = e.Graphics.MeasureString(cursorPositionText, cursorPositionFont)
 
                         Select Case cursorFormat.Alignment
@@ -275,7 +275,7 @@ Partial Public Class FrmMain
                         End Select
 
                         ' The position label is pushed 12 px against the drag direction, on the
-                        ' opposite side of the click point from the value label.
+                        ' opposite side of the foot point from the value label.
                         If cursorDistance > 0 Then
                             offsetX = CInt(((-deltaX) / cursorDistance) * 12)
                             offsetY = CInt(((-deltaY) / cursorDistance) * 12)
@@ -284,21 +284,21 @@ Partial Public Class FrmMain
                             offsetY = 0
                         End If
 
-                        e.Graphics.FillRectangle(backgroundBrush, CInt(Me._clickPoint.X + (alignX * textSize.Width) + offsetX), CInt(Me._clickPoint.Y + (alignY * textSize.Height)) + offsetY, textSize.Width, CInt(textSize.Height))
-                        e.Graphics.DrawString(cursorPositionText, cursorPositionFont, Me._cursorValueBrush, Me._clickPoint.X - ((deltaX / cursorDistance) * 12), Me._clickPoint.Y - ((deltaY / cursorDistance) * 12), cursorFormat)
+                        e.Graphics.FillRectangle(backgroundBrush, CInt(Me._cursorFootPoint.X + (alignX * textSize.Width) + offsetX), CInt(Me._cursorFootPoint.Y + (alignY * textSize.Height)) + offsetY, textSize.Width, CInt(textSize.Height))
+                        e.Graphics.DrawString(cursorPositionText, cursorPositionFont, Me._cursorValueBrush, Me._cursorFootPoint.X - ((deltaX / cursorDistance) * 12), Me._cursorFootPoint.Y - ((deltaY / cursorDistance) * 12), cursorFormat)
 
-                        GeometryDrawing.DrawPixelCircleAt(e.Graphics, Me._arrowOutlinePen, Me._clickPoint.X, Me._clickPoint.Y, 10)
-                        e.Graphics.DrawLine(Me._arrowPen, Me._clickPoint.X, Me._clickPoint.Y, CInt(Me._cursorPoint.X), CInt(Me._cursorPoint.Y))
+                        GeometryDrawing.DrawPixelCircleAt(e.Graphics, Me._arrowOutlinePen, Me._cursorFootPoint.X, Me._cursorFootPoint.Y, 10)
+                        e.Graphics.DrawLine(Me._arrowPen, Me._cursorFootPoint.X, Me._cursorFootPoint.Y, CInt(Me._cursorPoint.X), CInt(Me._cursorPoint.Y))
 
                     End If
 
                 End If
 
 
-                If Me._elementModeActive AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Normal Then
+                If Me._isElementPicked AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Normal Then
 
-                    nodeI = ModelAndAnalysis.Model.Element(Me._dragMode - 1).NodeI
-                    nodeJ = ModelAndAnalysis.Model.Element(Me._dragMode - 1).NodeJ
+                    nodeI = ModelAndAnalysis.Model.Element(Me._pickedElement - 1).NodeI
+                    nodeJ = ModelAndAnalysis.Model.Element(Me._pickedElement - 1).NodeJ
                     Dim startPoint As TwoDPoint
                     startPoint.X = GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(nodeI - 1).X.GivenValue, TrussSession.CurrentInput.Load)
                     startPoint.Y = GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(nodeI - 1).Y.GivenValue, TrussSession.CurrentInput.Load, PicDrawing.Height)
@@ -316,18 +316,18 @@ Partial Public Class FrmMain
                         Case TrussSession.ViewMode.AxialForces, TrussSession.ViewMode.AxialStresses, TrussSession.ViewMode.AxialStrains
                             highlightPen.Color = Color.FromArgb(180, SettingsAccess.GetSettings().ColorsModel_Elements)
                         Case TrussSession.ViewMode.ColorForces, TrussSession.ViewMode.ColorStresses, TrussSession.ViewMode.ColorStrains
-                            elementResults = ModelAndAnalysis.Model.ElementAxialStressesInUnits(Me._dragMode)
+                            elementResults = ModelAndAnalysis.Model.ElementAxialStressesInUnits(Me._pickedElement)
                             Select Case TrussSession.Display
                                 Case TrussSession.ViewMode.ColorForces
-                                    plotColor = ModelRenderer.ElementColor(Me._dragMode, 4)
+                                    plotColor = ModelRenderer.ElementColor(Me._pickedElement, 4)
                                     valueText = MathUtils.FormatFixed(elementResults(0), ModelAndAnalysis.Model.Decimals.Force)
                                     If SettingsAccess.GetSettings().DrawModel_ShowUnitsOnDrawing Then valueText &= TextHelpers.PrefixIfNotEmpty(ModelAndAnalysis.Model.Units.Force)
                                 Case TrussSession.ViewMode.ColorStresses
-                                    plotColor = ModelRenderer.ElementColor(Me._dragMode, 5)
+                                    plotColor = ModelRenderer.ElementColor(Me._pickedElement, 5)
                                     valueText = MathUtils.FormatFixed(elementResults(1), ModelAndAnalysis.Model.Decimals.Stress)
                                     If SettingsAccess.GetSettings().DrawModel_ShowUnitsOnDrawing Then valueText &= TextHelpers.PrefixIfNotEmpty(ModelAndAnalysis.Model.Units.Stress)
                                 Case TrussSession.ViewMode.ColorStrains
-                                    plotColor = ModelRenderer.ElementColor(Me._dragMode, 6)
+                                    plotColor = ModelRenderer.ElementColor(Me._pickedElement, 6)
                                     valueText = MathUtils.FormatFixed(elementResults(2), ModelAndAnalysis.Model.Decimals.Strain)
                                     If SettingsAccess.GetSettings().DrawModel_ShowUnitsOnDrawing Then valueText &= TextHelpers.PrefixIfNotEmpty(ModelAndAnalysis.Model.Units.Strain)
                             End Select
@@ -346,7 +346,7 @@ Partial Public Class FrmMain
                             ' The utilization range -1..1 is paired with scaleBottom.Y (290) and
                             ' scaleTop.Y (40), so a higher value places the marker higher on the
                             ' scale.
-                            scaleLevel = CSng(MathUtils.Interpolate(-1, ModelRenderer.ElementUtilization(Me._dragMode, 4), 1, scaleBottom.Y, scaleTop.Y))
+                            scaleLevel = CSng(MathUtils.Interpolate(-1, ModelRenderer.ElementUtilization(Me._pickedElement, 4), 1, scaleBottom.Y, scaleTop.Y))
                             e.Graphics.DrawLine(scalePen, scaleBottom.X - 30, scaleLevel, scaleBottom.X, scaleLevel)
 
                             Dim plotBrush As SolidBrush = New SolidBrush(plotColor)
@@ -361,8 +361,8 @@ Partial Public Class FrmMain
 
                         Case TrussSession.ViewMode.Reactions
 
-                            endForceI = UnitConversionTables.ConvertToDisplayUnits(ModelAndAnalysis.Model.RESULTSElementLocalForcesMAT.Item(Me._dragMode - 1, 0), ModelAndAnalysis.QuantityKind.Force, ModelAndAnalysis.Model.Units)
-                            endForceJ = UnitConversionTables.ConvertToDisplayUnits(ModelAndAnalysis.Model.RESULTSElementLocalForcesMAT.Item(Me._dragMode - 1, 1), ModelAndAnalysis.QuantityKind.Force, ModelAndAnalysis.Model.Units)
+                            endForceI = UnitConversionTables.ConvertToDisplayUnits(ModelAndAnalysis.Model.RESULTSElementLocalForcesMAT.Item(Me._pickedElement - 1, 0), ModelAndAnalysis.QuantityKind.Force, ModelAndAnalysis.Model.Units)
+                            endForceJ = UnitConversionTables.ConvertToDisplayUnits(ModelAndAnalysis.Model.RESULTSElementLocalForcesMAT.Item(Me._pickedElement - 1, 1), ModelAndAnalysis.QuantityKind.Force, ModelAndAnalysis.Model.Units)
 
                             ' Tension is shown only above 1e-10 and compression only below -1e-10.
                             ' A value inside that band, such as 5e-11 or exact zero, falls back to
@@ -487,16 +487,16 @@ Partial Public Class FrmMain
 
     Private Sub FocusDrawingOnEnter(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBox1.MouseEnter
 
-        If Me._isSnapping Then
+        If Me._isFormActive Then
             ' Focus is taken so the wheel messages reach the drawing.
             PicDrawing.Focus()
-            Me._isPanning = True
+            Me._isWheelZoomOn = True
         End If
 
     End Sub
 
-    Private Sub StopPanningOnLeave(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBox1.MouseLeave
-        Me._isPanning = False
+    Private Sub StopWheelZoomOnLeave(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBox1.MouseLeave
+        Me._isWheelZoomOn = False
     End Sub
 
     Private Sub ZoomOnMouseWheel(ByVal sender As Object, ByVal e As MouseEventArgs) Handles PictureBox1.MouseWheel
@@ -511,9 +511,9 @@ Partial Public Class FrmMain
         Dim previousCursor As Cursor = PicDrawing.Cursor
         PicDrawing.Cursor = New Cursor(Me.GetType, TextDecoder.DecodeString(-1800219199))
 
-        ' Wheel zoom works only while _isPanning is set, which happens on enter when _isSnapping
-        ' is on and is cleared on leave.
-        If Me._isPanning Then
+        ' Wheel zoom works only while _isWheelZoomOn is set, which happens on enter when
+        ' _isFormActive is on and is cleared on leave.
+        If Me._isWheelZoomOn Then
             ' The model point under the cursor is captured before zooming so it can be held fixed
             ' afterwards.
             modelX = GeometryDrawing.FromDeviceX(mouseX, TrussSession.CurrentInput.Load)
@@ -543,20 +543,20 @@ Partial Public Class FrmMain
     ''' </summary>
     Private Sub ToggleNodeConstraint(ByVal sender As Object, ByVal e As EventArgs) Handles NodeMenuItem4.Click
 
-        If Me._isSelecting Then
+        If Me._isNodePicked Then
 
             ' The ElseIf chain makes exactly one transition per call. Separate Ifs would chain
             ' several steps in a single click.
-            If ModelAndAnalysis.Model.Constraint(Me._selectedIndex - 1).DXCon = False AndAlso ModelAndAnalysis.Model.Constraint(Me._selectedIndex - 1).DYCon = False Then
-                ModelAndAnalysis.Model.Constraint(Me._selectedIndex - 1).DXCon = True
-            ElseIf ModelAndAnalysis.Model.Constraint(Me._selectedIndex - 1).DXCon AndAlso ModelAndAnalysis.Model.Constraint(Me._selectedIndex - 1).DYCon = False Then
-                ModelAndAnalysis.Model.Constraint(Me._selectedIndex - 1).DXCon = False
-                ModelAndAnalysis.Model.Constraint(Me._selectedIndex - 1).DYCon = True
-            ElseIf ModelAndAnalysis.Model.Constraint(Me._selectedIndex - 1).DXCon = False AndAlso ModelAndAnalysis.Model.Constraint(Me._selectedIndex - 1).DYCon Then
-                ModelAndAnalysis.Model.Constraint(Me._selectedIndex - 1).DXCon = True
-            ElseIf ModelAndAnalysis.Model.Constraint(Me._selectedIndex - 1).DXCon AndAlso ModelAndAnalysis.Model.Constraint(Me._selectedIndex - 1).DYCon Then
-                ModelAndAnalysis.Model.Constraint(Me._selectedIndex - 1).DXCon = False
-                ModelAndAnalysis.Model.Constraint(Me._selectedIndex - 1).DYCon = False
+            If ModelAndAnalysis.Model.Constraint(Me._pickedNode - 1).DXCon = False AndAlso ModelAndAnalysis.Model.Constraint(Me._pickedNode - 1).DYCon = False Then
+                ModelAndAnalysis.Model.Constraint(Me._pickedNode - 1).DXCon = True
+            ElseIf ModelAndAnalysis.Model.Constraint(Me._pickedNode - 1).DXCon AndAlso ModelAndAnalysis.Model.Constraint(Me._pickedNode - 1).DYCon = False Then
+                ModelAndAnalysis.Model.Constraint(Me._pickedNode - 1).DXCon = False
+                ModelAndAnalysis.Model.Constraint(Me._pickedNode - 1).DYCon = True
+            ElseIf ModelAndAnalysis.Model.Constraint(Me._pickedNode - 1).DXCon = False AndAlso ModelAndAnalysis.Model.Constraint(Me._pickedNode - 1).DYCon Then
+                ModelAndAnalysis.Model.Constraint(Me._pickedNode - 1).DXCon = True
+            ElseIf ModelAndAnalysis.Model.Constraint(Me._pickedNode - 1).DXCon AndAlso ModelAndAnalysis.Model.Constraint(Me._pickedNode - 1).DYCon Then
+                ModelAndAnalysis.Model.Constraint(Me._pickedNode - 1).DXCon = False
+                ModelAndAnalysis.Model.Constraint(Me._pickedNode - 1).DYCon = False
             End If
 
             ' The change is recorded only when a node is selected and its support actually

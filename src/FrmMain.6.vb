@@ -10,8 +10,8 @@ Partial Public Class FrmMain
         Dim mousey As Integer = e.Y
         Dim mousex1 As Double = GeometryDrawing.FromDeviceX(mousex, TrussSession.CurrentInput.Load)
         Dim mousey1 As Double = GeometryDrawing.FromDeviceY(mousey, TrussSession.CurrentInput.Load, GetDrawingCanvas().Height)
-        ' Stored before any early exit, because mouse-up compares this press point with _lastPoint
-        ' to decide whether to zoom to a window.
+        ' Stored before any early exit, because mouse-up compares this press point with
+        ' _zoomWindowCorner to decide whether to zoom to a window.
         _pressX = mousex
         _pressY = mousey
 
@@ -36,7 +36,7 @@ Partial Public Class FrmMain
         End If
 
         'gives a node number
-        If _isSelecting = True AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Normal AndAlso TrussSession.Display = TrussSession.ViewMode.Model Then
+        If _isNodePicked = True AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Normal AndAlso TrussSession.Display = TrussSession.ViewMode.Model Then
             ' Node items are shown only when a node is picked in Normal tool and Model view.
             GetNodeMenuItem1().Visible = True
             GetNodeMenuItem2().Visible = True
@@ -44,13 +44,13 @@ Partial Public Class FrmMain
             GetNodeMenuItem4().Visible = True
             GetNodeMenuItem5().Visible = True
             If SettingsAccess.GetSettings().DrawModel_NodABCNumbering = True Then
-                abcnodenumber = TextHelpers.ToColumnName(CLng(_selectedIndex))
+                abcnodenumber = TextHelpers.ToColumnName(CLng(_pickedNode))
             Else
-                abcnodenumber = _selectedIndex
+                abcnodenumber = _pickedNode
             End If
             ' The sixth item exists only for nodes that carry a nodal load, and the fifth item's text
             ' depends on the same test.
-            If ModelAndAnalysis.Model.HasNodalLoad(CLng(_selectedIndex)) = True Then
+            If ModelAndAnalysis.Model.HasNodalLoad(CLng(_pickedNode)) = True Then
                 GetNodeMenuItem6().Visible = True
             Else
                 GetNodeMenuItem6().Visible = False
@@ -60,7 +60,7 @@ Partial Public Class FrmMain
             GetNodeMenuItem2().Text = TextDecoder.DecodeString(-1800214401) & abcnodenumber & TextDecoder.DecodeString(-1800213853)
             GetNodeMenuItem3().Text = TextDecoder.DecodeString(-1800213840) & abcnodenumber
             GetNodeMenuItem4().Text = TextDecoder.DecodeString(-1800213819) & abcnodenumber
-            If ModelAndAnalysis.Model.HasNodalLoad(CLng(_selectedIndex)) = True Then
+            If ModelAndAnalysis.Model.HasNodalLoad(CLng(_pickedNode)) = True Then
                 GetNodeMenuItem5().Text = TextDecoder.DecodeString(-1800213819) & abcnodenumber & TextDecoder.DecodeString(-1800213853)
                 GetNodeMenuItem6().Text = TextDecoder.DecodeString(-1800213784) & abcnodenumber
             Else
@@ -77,7 +77,7 @@ Partial Public Class FrmMain
         End If
 
         'gives an element number
-        If _elementModeActive = True AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Normal AndAlso TrussSession.Display = TrussSession.ViewMode.Model Then
+        If _isElementPicked = True AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Normal AndAlso TrussSession.Display = TrussSession.ViewMode.Model Then
             GetElementMenuItem1().Visible = True
             GetElementMenuItem2().Visible = True
             GetElementMenuItem3().Visible = True
@@ -86,15 +86,14 @@ Partial Public Class FrmMain
             GetElementMenuItem6().Visible = True
 
             If SettingsAccess.GetSettings().DrawModel_EleABCNumbering = True Then
-                ' _dragMode is used here as the picked element's number.
-                abcelementnumber = TextHelpers.ToColumnName(CLng(_dragMode))
+                abcelementnumber = TextHelpers.ToColumnName(CLng(_pickedElement))
             Else
-                abcelementnumber = _dragMode
+                abcelementnumber = _pickedElement
             End If
 
             ' The seventh item exists only for elements that carry a load, and the sixth item's
             ' text depends on the same test.
-            If ModelAndAnalysis.Model.HasElementalLoad(CLng(_dragMode)) = True Then
+            If ModelAndAnalysis.Model.HasElementalLoad(CLng(_pickedElement)) = True Then
                 GetElementMenuItem7().Visible = True
             Else
                 GetElementMenuItem7().Visible = False
@@ -106,7 +105,7 @@ Partial Public Class FrmMain
             GetElementMenuItem4().Text = TextDecoder.DecodeString(-1800213954) & abcelementnumber
             GetElementMenuItem5().Text = TextDecoder.DecodeString(-1800213921) & abcelementnumber
 
-            If ModelAndAnalysis.Model.HasElementalLoad(CLng(_dragMode)) = True Then
+            If ModelAndAnalysis.Model.HasElementalLoad(CLng(_pickedElement)) = True Then
                 GetElementMenuItem6().Text = TextDecoder.DecodeString(-1800213921) & abcelementnumber & TextDecoder.DecodeString(-1800213853)
                 GetElementMenuItem7().Text = TextDecoder.DecodeString(-1800213913) & abcelementnumber
             Else
@@ -124,14 +123,14 @@ Partial Public Class FrmMain
         End If
 
         ' The separator is needed only when both node and element items are shown.
-        If _isSelecting = True AndAlso _elementModeActive = True AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Normal AndAlso TrussSession.Display = TrussSession.ViewMode.Model Then
+        If _isNodePicked = True AndAlso _isElementPicked = True AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Normal AndAlso TrussSession.Display = TrussSession.ViewMode.Model Then
             GetNodeElementSeparator().Visible = True
         Else
             GetNodeElementSeparator().Visible = False
         End If
 
         ' With nothing picked, the model menu is disabled rather than shown empty.
-        If _isSelecting = False AndAlso _elementModeActive = False Then
+        If _isNodePicked = False AndAlso _isElementPicked = False Then
             ModelContextMenuStrip.Enabled = False
         Else
             ModelContextMenuStrip.Enabled = True
@@ -140,7 +139,7 @@ Partial Public Class FrmMain
 
         If e.Button = Windows.Forms.MouseButtons.Left AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.ZoomWindow Then
             ' Cleared on mouse-up, which then performs the window zoom.
-            _isDragging2 = True
+            _isDraggingZoomWindow = True
         End If
 
         'drag kodu
@@ -148,8 +147,8 @@ Partial Public Class FrmMain
            (e.Button = Windows.Forms.MouseButtons.Left AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Pan) Then
             ' The pan anchor adds the current pan offset to the device position. Exiting here
             ' skips snapping, drawing and SetToolStripItems for a pan press.
-            _mouseX = TrussSession.CurrentInput.Load.OffsetX + mousex
-            _mouseY = TrussSession.CurrentInput.Load.OffsetY + mousey
+            _panAnchorX = TrussSession.CurrentInput.Load.OffsetX + mousex
+            _panAnchorY = TrussSession.CurrentInput.Load.OffsetY + mousey
             Exit Sub
         End If
 
@@ -180,43 +179,43 @@ Partial Public Class FrmMain
                 My.Forms.FrmUnits.ShowDialog()
                 Exit Sub
             Else
-                _isDrawing2 = True
+                _isDrawingElement = True
             End If
-            If _isSelecting = True Then
-                ' _selectedIndex is a one-based node number while Node() is zero-based, hence the
-                ' minus one. _lineStartX and _gridSpacing receive the start's device X and Y.
-                _lineStartX = CInt(GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(_selectedIndex - 1).X.GivenValue, TrussSession.CurrentInput.Load))
-                _gridSpacing = CInt(GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(_selectedIndex - 1).Y.GivenValue, TrussSession.CurrentInput.Load, GetDrawingCanvas().Height))
-                _dragStartX = ModelAndAnalysis.Model.Node((_selectedIndex - 1)).X.GivenValue
-                _dragStartY = ModelAndAnalysis.Model.Node((_selectedIndex - 1)).Y.GivenValue
-                _nodeHitIndex = _selectedIndex
-                _elementDrawingActive = False
+            If _isNodePicked = True Then
+                ' _pickedNode is a one-based node number while Node() is zero-based, hence the
+                ' minus one. _lineStartX and _lineStartY receive the start's device X and Y.
+                _lineStartX = CInt(GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(_pickedNode - 1).X.GivenValue, TrussSession.CurrentInput.Load))
+                _lineStartY = CInt(GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(_pickedNode - 1).Y.GivenValue, TrussSession.CurrentInput.Load, GetDrawingCanvas().Height))
+                _dragStartX = ModelAndAnalysis.Model.Node((_pickedNode - 1)).X.GivenValue
+                _dragStartY = ModelAndAnalysis.Model.Node((_pickedNode - 1)).Y.GivenValue
+                _lineStartNode = _pickedNode
+                _isStartNodeNew = False
             Else
                 If SettingsAccess.GetSettings().DrawGeneral_SnapModeOption = True Then
                     _lineStartX = _snapX
-                    _gridSpacing = _snapY
+                    _lineStartY = _snapY
                     _dragStartX = cretempx
                     _dragStartY = cretempy
                     ' The start node is created at this press, and its index is read back from the
                     ' model right away, before any other point is created.
                     ModelAndAnalysis.Model.AddNode(cretempx, cretempy)
-                    _nodeHitIndex = CInt(ModelAndAnalysis.Model.NodeCount())
+                    _lineStartNode = CInt(ModelAndAnalysis.Model.NodeCount())
 
                     ' True marks that this press created the start node rather than picking an
                     ' existing one.
-                    _elementDrawingActive = True
+                    _isStartNodeNew = True
                 Else
                     _lineStartX = e.X
-                    _gridSpacing = e.Y
+                    _lineStartY = e.Y
                     _dragStartX = mousex1
                     _dragStartY = mousey1
                     ModelAndAnalysis.Model.AddNode(mousex1, mousey1)
-                    _nodeHitIndex = CInt(ModelAndAnalysis.Model.NodeCount())
-                    _elementDrawingActive = True
+                    _lineStartNode = CInt(ModelAndAnalysis.Model.NodeCount())
+                    _isStartNodeNew = True
                 End If
                 ' The cursor now stands on the new start node, so a release without a move ends on it.
-                _isSelecting = True
-                _selectedIndex = _nodeHitIndex
+                _isNodePicked = True
+                _pickedNode = _lineStartNode
                 ' Records the node created for the start point.
                 ViewHelpers.RecordModelChange()
             End If
@@ -240,20 +239,20 @@ Partial Public Class FrmMain
         Dim mousey1 As Double = GeometryDrawing.FromDeviceY(mousey3, TrussSession.CurrentInput.Load, GetDrawingCanvas().Height)
 
 
-        If _isDragging2 = True AndAlso e.Button = System.Windows.Forms.MouseButtons.Left AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.ZoomWindow Then
+        If _isDraggingZoomWindow = True AndAlso e.Button = System.Windows.Forms.MouseButtons.Left AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.ZoomWindow Then
             GetDrawingCanvas().Invalidate()
-            _isDragging2 = False
+            _isDraggingZoomWindow = False
 
 
             ' If the release corner equals the press point, no zoom happens and the handler goes
             ' on to the drawing code below.
-            If _pressX <> _lastPoint.X OrElse _pressY <> _lastPoint.Y Then
+            If _pressX <> _zoomWindowCorner.X OrElse _pressY <> _zoomWindowCorner.Y Then
                 Dim mousepoint As MathGeometry.TwoDPoint
                 mousepoint.X = GeometryDrawing.FromDeviceX(_pressX, TrussSession.CurrentInput.Load)
                 mousepoint.Y = GeometryDrawing.FromDeviceY(_pressY, TrussSession.CurrentInput.Load, GetDrawingCanvas().Height)
                 Dim snapfullstartpoint As MathGeometry.TwoDPoint
-                snapfullstartpoint.X = GeometryDrawing.FromDeviceX(_lastPoint.X, TrussSession.CurrentInput.Load)
-                snapfullstartpoint.Y = GeometryDrawing.FromDeviceY(_lastPoint.Y, TrussSession.CurrentInput.Load, GetDrawingCanvas().Height)
+                snapfullstartpoint.X = GeometryDrawing.FromDeviceX(_zoomWindowCorner.X, TrussSession.CurrentInput.Load)
+                snapfullstartpoint.Y = GeometryDrawing.FromDeviceY(_zoomWindowCorner.Y, TrussSession.CurrentInput.Load, GetDrawingCanvas().Height)
                 ModelRenderer.AnimateZoomToBounds(GetDrawingCanvas(), TrussSession.CurrentInput, mousepoint, snapfullstartpoint, TrussSession.ViewMode.Model, False, True)
                 Exit Sub
             End If
@@ -274,13 +273,13 @@ Partial Public Class FrmMain
 
         If e.Button = Windows.Forms.MouseButtons.Left Then
             ' No element is added when the release is on the start node itself
-            ' (_nodeHitIndex = _selectedIndex); a release elsewhere completes it.
-            If _isSelecting = True AndAlso _nodeHitIndex = _selectedIndex Then
-                _isDrawing2 = False
+            ' (_lineStartNode = _pickedNode); a release elsewhere completes it.
+            If _isNodePicked = True AndAlso _lineStartNode = _pickedNode Then
+                _isDrawingElement = False
             End If
-            If _isDrawing2 = True Then
+            If _isDrawingElement = True Then
 
-                If _isDrawing2 = True AndAlso ModelAndAnalysis.Model.NumMATERIALS = 0 Then
+                If _isDrawingElement = True AndAlso ModelAndAnalysis.Model.NumMATERIALS = 0 Then
 
                     Dim se As DialogResult = AskKeepUnits()
 
@@ -320,12 +319,12 @@ Partial Public Class FrmMain
                     ' Cancel abandons the element; the start node created at the press stays in
                     ' the model.
                     If se = DialogResult.Cancel Then
-                        _isDrawing2 = False
+                        _isDrawingElement = False
                         Exit Sub
                     End If
                 End If
 
-                If _isDrawing2 = True AndAlso ModelAndAnalysis.Model.NumSECTIONS = 0 Then
+                If _isDrawingElement = True AndAlso ModelAndAnalysis.Model.NumSECTIONS = 0 Then
                     Dim se As DialogResult = AskConvertUnits()
                     If se = DialogResult.Yes Then
                         Dim secdef1, secdef2 As Double
@@ -355,14 +354,14 @@ Partial Public Class FrmMain
                     End If
 
                     If se = DialogResult.Cancel Then
-                        _isDrawing2 = False
+                        _isDrawingElement = False
                         Exit Sub
                     End If
                 End If
 
                 ' Reached when the section prompt was answered without adding one; only offers
                 ' help, and the check below still stops the drawing.
-                If _isDrawing2 = True AndAlso ModelAndAnalysis.Model.NumSECTIONS = 0 AndAlso ModelAndAnalysis.Model.NumMATERIALS >= 1 Then
+                If _isDrawingElement = True AndAlso ModelAndAnalysis.Model.NumSECTIONS = 0 AndAlso ModelAndAnalysis.Model.NumMATERIALS >= 1 Then
                     If MessageBox.Show(TextDecoder.DecodeString(-1800213228), TrussSession.FileName, MessageBoxButtons.OKCancel,
                                        MessageBoxIcon.Question) =
                         Windows.Forms.DialogResult.OK Then
@@ -371,11 +370,11 @@ Partial Public Class FrmMain
                 End If
 
 
-                If _isDrawing2 = True Then
+                If _isDrawingElement = True Then
                     ' Last guard: an element needs at least one material and one section.
                     If ModelAndAnalysis.Model.NumMATERIALS < 1 OrElse ModelAndAnalysis.Model.NumSECTIONS < 1 Then
                         ViewHelpers.ShowStatusMessage(GetStatusLabel(), TextDecoder.DecodeString(-1800213346), ViewHelpers.HighlightLevel.Warning, 4)
-                        _isDrawing2 = False
+                        _isDrawingElement = False
                         Exit Sub
                     End If
                 End If
@@ -389,12 +388,12 @@ Partial Public Class FrmMain
                 End If
 
                 ' The start and end nodes must differ, so no element connects a node to itself.
-                If _isSelecting = True AndAlso _selectedIndex <> _nodeHitIndex Then
-                    ModelAndAnalysis.Model.AddElement(ModelAndAnalysis.Model.DefaultMaterial, ModelAndAnalysis.Model.DefaultSection, CLng(_nodeHitIndex), CLng(_selectedIndex))
+                If _isNodePicked = True AndAlso _pickedNode <> _lineStartNode Then
+                    ModelAndAnalysis.Model.AddElement(ModelAndAnalysis.Model.DefaultMaterial, ModelAndAnalysis.Model.DefaultSection, CLng(_lineStartNode), CLng(_pickedNode))
                 End If
                 ' Released on empty space, so the end node is created here at the snapped or raw
                 ' model coordinates.
-                If _isSelecting = False Then
+                If _isNodePicked = False Then
                     If SettingsAccess.GetSettings().DrawGeneral_SnapModeOption = True Then
                         ModelAndAnalysis.Model.AddNode(crenewempoinx, crenewempointy)
                     Else
@@ -403,12 +402,12 @@ Partial Public Class FrmMain
 
                     ' The end index is read back right after the point is created, before anything
                     ' else can add one.
-                    ModelAndAnalysis.Model.AddElement(ModelAndAnalysis.Model.DefaultMaterial, ModelAndAnalysis.Model.DefaultSection, CLng(_nodeHitIndex), ModelAndAnalysis.Model.NodeCount())
+                    ModelAndAnalysis.Model.AddElement(ModelAndAnalysis.Model.DefaultMaterial, ModelAndAnalysis.Model.DefaultSection, CLng(_lineStartNode), ModelAndAnalysis.Model.NodeCount())
                 End If
 
                 ' Both flags are reset so the next press starts a fresh line or zoom window.
-                _isDrawing2 = False
-                _isDragging2 = False
+                _isDrawingElement = False
+                _isDraggingZoomWindow = False
                 Call SetStatusBarItems()
 
                 Call ModelRenderer.PaintToPictureBox(GetDrawingCanvas(), TrussSession.CurrentInput, TrussSession.Display)
@@ -434,14 +433,14 @@ Partial Public Class FrmMain
         ' Panning keeps the point grabbed at the press under the cursor (anchor set on mouse-down).
         If e.Button = Windows.Forms.MouseButtons.Middle OrElse
            (e.Button = Windows.Forms.MouseButtons.Left AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Pan) Then
-            TrussSession.CurrentInput.Load.OffsetX = _mouseX - e.X
-            TrussSession.CurrentInput.Load.OffsetY = _mouseY - e.Y
+            TrussSession.CurrentInput.Load.OffsetX = _panAnchorX - e.X
+            TrussSession.CurrentInput.Load.OffsetY = _panAnchorY - e.Y
             canvas.Invalidate()
             Exit Sub
         End If
         ' The zoom window runs from the press point to the cursor.
-        If _isDragging2 Then
-            _lastPoint = e.Location
+        If _isDraggingZoomWindow Then
+            _zoomWindowCorner = e.Location
             canvas.Invalidate()
             Exit Sub
         End If
@@ -452,12 +451,12 @@ Partial Public Class FrmMain
             nodeHit = CInt(ModelAndAnalysis.Model.FindNode(New MathGeometry.TwoDPoint(mousex1, mousey1), GeometryDrawing.FromDeviceLength(16, TrussSession.CurrentInput.Load)))
         End If
         If nodeHit = 0 Then elementHit = ElementAtDevicePoint(e.X, e.Y, canvas.Height, 6)
-        Dim hitChanged As Boolean = nodeHit <> _selectedIndex OrElse elementHit <> _dragMode
+        Dim hitChanged As Boolean = nodeHit <> _pickedNode OrElse elementHit <> _pickedElement
         Dim changed As Boolean = hitChanged
-        _selectedIndex = nodeHit
-        _isSelecting = nodeHit > 0
-        _dragMode = elementHit
-        _elementModeActive = elementHit > 0
+        _pickedNode = nodeHit
+        _isNodePicked = nodeHit > 0
+        _pickedElement = elementHit
+        _isElementPicked = elementHit > 0
 
         ' The end point: the picked node, else the grid point when snapping, else the cursor.
         Dim endX As Double = mousex1
@@ -471,13 +470,13 @@ Partial Public Class FrmMain
             _snapY = CInt(GeometryDrawing.ToDeviceYLong(endY, TrussSession.CurrentInput.Load, canvas.Height))
             If _snapX <> oldSnapX OrElse _snapY <> oldSnapY Then changed = True
         End If
-        If _isSelecting Then
-            endX = ModelAndAnalysis.Model.Node(_selectedIndex - 1).X.GivenValue
-            endY = ModelAndAnalysis.Model.Node(_selectedIndex - 1).Y.GivenValue
+        If _isNodePicked Then
+            endX = ModelAndAnalysis.Model.Node(_pickedNode - 1).X.GivenValue
+            endY = ModelAndAnalysis.Model.Node(_pickedNode - 1).Y.GivenValue
         End If
-        If _isDrawing2 Then
+        If _isDrawingElement Then
             _lineEndX = CInt(GeometryDrawing.ToDeviceLong(endX, TrussSession.CurrentInput.Load))
-            _anchorIndex = CInt(GeometryDrawing.ToDeviceYLong(endY, TrussSession.CurrentInput.Load, canvas.Height))
+            _lineEndY = CInt(GeometryDrawing.ToDeviceYLong(endY, TrussSession.CurrentInput.Load, canvas.Height))
             _dragEndX = endX
             _dragEndY = endY
             changed = True
@@ -488,49 +487,49 @@ Partial Public Class FrmMain
         ' In the result views the member under the cursor shows its value at the cursor and the
         ' distance from its node I at the foot of the cursor on the member.
         _cursorLabelText = String.Empty
-        If _elementModeActive AndAlso TrussSession.Display <> TrussSession.ViewMode.Model AndAlso ModelAndAnalysis.Model.Analyzed Then
-            Dim ni As Long = ModelAndAnalysis.Model.Element(_dragMode - 1).NodeI
-            Dim nj As Long = ModelAndAnalysis.Model.Element(_dragMode - 1).NodeJ
+        If _isElementPicked AndAlso TrussSession.Display <> TrussSession.ViewMode.Model AndAlso ModelAndAnalysis.Model.Analyzed Then
+            Dim ni As Long = ModelAndAnalysis.Model.Element(_pickedElement - 1).NodeI
+            Dim nj As Long = ModelAndAnalysis.Model.Element(_pickedElement - 1).NodeJ
             Dim xi As Double = GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(CInt(ni - 1)).X.GivenValue, TrussSession.CurrentInput.Load)
             Dim yi As Double = GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(CInt(ni - 1)).Y.GivenValue, TrussSession.CurrentInput.Load, canvas.Height)
             Dim xj As Double = GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(CInt(nj - 1)).X.GivenValue, TrussSession.CurrentInput.Load)
             Dim yj As Double = GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(CInt(nj - 1)).Y.GivenValue, TrussSession.CurrentInput.Load, canvas.Height)
             Dim t As Double = SegmentParameter(e.X, e.Y, xi, yi, xj, yj)
-            Dim location As Double = t * ModelAndAnalysis.Model.ElementLengthInUnits(_dragMode)
-            Dim values() As Double = ModelAndAnalysis.Model.ElementAxialStressesInUnits(_dragMode)
-            _clickPoint = New Point(CInt(xi + t * (xj - xi)), CInt(yi + t * (yj - yi)))
+            Dim location As Double = t * ModelAndAnalysis.Model.ElementLengthInUnits(_pickedElement)
+            Dim values() As Double = ModelAndAnalysis.Model.ElementAxialStressesInUnits(_pickedElement)
+            _cursorFootPoint = New Point(CInt(xi + t * (xj - xi)), CInt(yi + t * (yj - yi)))
             _cursorPoint = New MathGeometry.TwoDPoint(e.X, e.Y)
             _currentPoint = _cursorPoint
             _axialForce = values(0)
-            _unitLabelText = MathUtils.FormatFixed(location, ModelAndAnalysis.Model.Decimals.Length1) & TextHelpers.PrefixIfNotEmpty(ModelAndAnalysis.Model.Units.Length1)
+            _distanceText = MathUtils.FormatFixed(location, ModelAndAnalysis.Model.Decimals.Length1) & TextHelpers.PrefixIfNotEmpty(ModelAndAnalysis.Model.Units.Length1)
             Select Case TrussSession.Display
                 Case TrussSession.ViewMode.AxialStresses, TrussSession.ViewMode.ColorStresses
                     _cursorLabelText = MathUtils.FormatFixed(values(1), ModelAndAnalysis.Model.Decimals.Stress) & TextHelpers.PrefixIfNotEmpty(ModelAndAnalysis.Model.Units.Stress)
                 Case TrussSession.ViewMode.AxialStrains, TrussSession.ViewMode.ColorStrains
                     _cursorLabelText = MathUtils.FormatFixed(values(2), ModelAndAnalysis.Model.Decimals.Strain) & TextHelpers.PrefixIfNotEmpty(ModelAndAnalysis.Model.Units.Strain)
                 Case TrussSession.ViewMode.Deformed
-                    Dim d As MathGeometry.TwoDPoint = ModelAndAnalysis.Model.DeflectedPoint(_dragMode, location)
+                    Dim d As MathGeometry.TwoDPoint = ModelAndAnalysis.Model.DeflectedPoint(_pickedElement, location)
                     _cursorLabelText = MathUtils.FormatFixed(Math.Sqrt(d.X ^ 2 + d.Y ^ 2), ModelAndAnalysis.Model.Decimals.Displacement) & TextHelpers.PrefixIfNotEmpty(ModelAndAnalysis.Model.Units.Displacement)
                 Case Else
                     _cursorLabelText = MathUtils.FormatFixed(values(0), ModelAndAnalysis.Model.Decimals.Force) & TextHelpers.PrefixIfNotEmpty(ModelAndAnalysis.Model.Units.Force)
             End Select
             ' The free body of the member: its two end forces add up to zero.
-            _equilibriumText = MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(ModelAndAnalysis.Model.RESULTSElementLocalForcesMAT.Item(_dragMode - 1, 0) + ModelAndAnalysis.Model.RESULTSElementLocalForcesMAT.Item(_dragMode - 1, 1), ModelAndAnalysis.QuantityKind.Force, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Force) & TextHelpers.PrefixIfNotEmpty(ModelAndAnalysis.Model.Units.Force)
+            _equilibriumText = MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(ModelAndAnalysis.Model.RESULTSElementLocalForcesMAT.Item(_pickedElement - 1, 0) + ModelAndAnalysis.Model.RESULTSElementLocalForcesMAT.Item(_pickedElement - 1, 1), ModelAndAnalysis.QuantityKind.Force, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Force) & TextHelpers.PrefixIfNotEmpty(ModelAndAnalysis.Model.Units.Force)
             changed = True
         End If
 
-        If hitChanged OrElse _isSelecting OrElse _elementModeActive Then
-            If _isSelecting Then
-                LabelObjectSelectedInfo.Text = ModelAndAnalysis.NodeLabel(_selectedIndex)
-            ElseIf _elementModeActive Then
-                LabelObjectSelectedInfo.Text = ModelAndAnalysis.ElementLabel(_dragMode)
+        If hitChanged OrElse _isNodePicked OrElse _isElementPicked Then
+            If _isNodePicked Then
+                LabelObjectSelectedInfo.Text = ModelAndAnalysis.NodeLabel(_pickedNode)
+            ElseIf _isElementPicked Then
+                LabelObjectSelectedInfo.Text = ModelAndAnalysis.ElementLabel(_pickedElement)
             Else
                 LabelObjectSelectedInfo.Text = String.Empty
             End If
-            If _isSelecting AndAlso SettingsAccess.GetSettings().DrawGeneral_PanelShowNodeProperties Then
-                ShowNodeInfo(_selectedIndex)
-            ElseIf _elementModeActive AndAlso SettingsAccess.GetSettings().DrawGeneral_PanelShowElementProperties Then
-                ShowElementInfo(_dragMode)
+            If _isNodePicked AndAlso SettingsAccess.GetSettings().DrawGeneral_PanelShowNodeProperties Then
+                ShowNodeInfo(_pickedNode)
+            ElseIf _isElementPicked AndAlso SettingsAccess.GetSettings().DrawGeneral_PanelShowElementProperties Then
+                ShowElementInfo(_pickedElement)
             Else
                 InfoPanelClear()
             End If

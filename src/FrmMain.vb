@@ -24,8 +24,8 @@ Partial Public Class FrmMain
     Public DoNotUpdateSettingsFromControls As Boolean
     Private _isMouseDown As Boolean = False
     Private _closeRequested As Boolean
-    Private _isSnapping As Boolean = False
-    Private _lastMousePoint As Point
+    Private _isFormActive As Boolean = False
+    Private _normalLocation As Point
     Private _cachedSize As Size
     ''' <summary>
     ''' The color is read from My.Settings when the form is created, before the constructor body and
@@ -44,41 +44,41 @@ Partial Public Class FrmMain
     Private ReadOnly _selectionPen As New Pen(Color.Red, 3)
     Private ReadOnly _cursorValueBrush As New SolidBrush(Color.Red)
     Private ReadOnly _labelFormat As New StringFormat()
-    Private _mouseX As Integer
-    Private _mouseY As Integer
+    Private _panAnchorX As Integer
+    Private _panAnchorY As Integer
     Private _pressX As Integer
     Private _pressY As Integer
-    Private _isSelecting As Boolean
-    Private _selectedIndex As Integer
-    Private _isDrawing2 As Boolean = False
-    Private _isDragging2 As Boolean = False
-    Private _nodeHitIndex As Integer
+    Private _isNodePicked As Boolean
+    Private _pickedNode As Integer
+    Private _isDrawingElement As Boolean = False
+    Private _isDraggingZoomWindow As Boolean = False
+    Private _lineStartNode As Integer
     Private _snapX As Integer
     Private _snapY As Integer
-    Private _elementDrawingActive As Boolean
-    Private _isPanning As Boolean
+    Private _isStartNodeNew As Boolean
+    Private _isWheelZoomOn As Boolean
     Private _lineStartX As Integer
-    Private _gridSpacing As Integer
+    Private _lineStartY As Integer
     Private _lineEndX As Integer
-    Private _anchorIndex As Integer
+    Private _lineEndY As Integer
     Private _dragStartX As Double
     Private _dragStartY As Double
     Private _dragEndX As Double
     Private _dragEndY As Double
-    Private _dragMode As Integer
-    Private _elementModeActive As Boolean
+    Private _pickedElement As Integer
+    Private _isElementPicked As Boolean
     Private _cursorLabelText As String
     Private _equilibriumText As String
     Private _axialForce As Double
     Private _startPoint As TwoDPoint
-    Private _clickPoint As Point
+    Private _cursorFootPoint As Point
     Private _cursorPoint As TwoDPoint
     Private _currentPoint As TwoDPoint
-    Private _lastPoint As Point
+    Private _zoomWindowCorner As Point
     Private _anchorPoint As TwoDPoint
     Private _headerFormat As StringFormat
     Private _lengthValue As Double
-    Private _unitLabelText As String
+    Private _distanceText As String
 #End Region
 
 #Region "Controls"
