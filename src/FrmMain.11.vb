@@ -10,14 +10,14 @@ Partial Public Class FrmMain
     <MethodImpl(MethodImplOptions.Synchronized)>
     Friend Overridable Sub BindCheckBox(checkBox As CheckBox)
         Dim handler As EventHandler = AddressOf OnGeneralOptionChecked
-        Dim current As CheckBox = _checkBox51
+        Dim current As CheckBox = _cb_DrawGeneral_ShowAxes
         If current IsNot Nothing Then
             ' Unhook the old box first, or it keeps raising OnGeneralOptionChecked after being
             ' replaced.
             RemoveHandler current.CheckedChanged, handler
         End If
-        _checkBox51 = checkBox
-        current = _checkBox51
+        _cb_DrawGeneral_ShowAxes = checkBox
+        current = _cb_DrawGeneral_ShowAxes
         If current IsNot Nothing Then
             AddHandler current.CheckedChanged, handler
         End If
@@ -68,13 +68,13 @@ Partial Public Class FrmMain
     Friend Function GetNodeElementSeparator() As ToolStripSeparator
         Return NodeElementSeparator
     End Function
-    Friend Function GetOptionCheckBox() As CheckBox
-        Return checkBox51
+    Friend Function GetShowAxesCheckBox() As CheckBox
+        Return cb_DrawGeneral_ShowAxes
     End Function
-    Friend Function GetSecondOptionCheckBox() As CheckBox
+    Friend Function GetShowGridCheckBox() As CheckBox
         Return cb_DrawGeneral_ShowGrid
     End Function
-    Friend Function GetFourthOptionCheckBox() As CheckBox
+    Friend Function GetSnapToNodeCheckBox() As CheckBox
         Return cb_DrawGeneral_SnapToNodeOption
     End Function
     Friend Function GetNodeMenuItem1() As ToolStripMenuItem

@@ -661,20 +661,20 @@ Partial Public Class FrmMain
     Private Sub ToggleAxesMenu(sender As Object, e As EventArgs) Handles mnuAxes.Click, lblStatusAxes.Click
         If SettingsAccess.GetSettings().DrawGeneral_ShowAxes Then
             Me.GetAxesLabel().ForeColor = System.Drawing.SystemColors.InactiveCaption
-            Me.GetOptionCheckBox().Checked = False
+            Me.GetShowAxesCheckBox().Checked = False
         Else
             Me.GetAxesLabel().ForeColor = System.Drawing.SystemColors.ControlText
-            GetOptionCheckBox().Checked = True
+            GetShowAxesCheckBox().Checked = True
         End If
     End Sub
 
     Private Sub ToggleGridMenu(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuGrid.Click, tsbGrid.Click
         If SettingsAccess.GetSettings().DrawGeneral_ShowGrid Then
             Me.GetGridLabel().ForeColor = System.Drawing.SystemColors.InactiveCaption
-            Me.GetSecondOptionCheckBox().Checked = False
+            Me.GetShowGridCheckBox().Checked = False
         Else
             Me.GetGridLabel().ForeColor = System.Drawing.SystemColors.ControlText
-            GetSecondOptionCheckBox().Checked = True
+            GetShowGridCheckBox().Checked = True
         End If
     End Sub
 

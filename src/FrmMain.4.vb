@@ -16,10 +16,10 @@ Partial Public Class FrmMain
     Private Sub ToggleSnapToNode(sender As System.Object, e As System.EventArgs) Handles mnuSnapToNode.Click, tsbSnapToNode.Click
         If SettingsAccess.GetSettings().DrawGeneral_SnapToNodeOption = True Then
             Me.tsbSnapToNode.ForeColor = SystemColors.InactiveCaption
-            Me.GetFourthOptionCheckBox.Checked = False
+            Me.GetSnapToNodeCheckBox.Checked = False
         Else
             Me.tsbSnapToNode.ForeColor = SystemColors.ControlText
-            Me.GetFourthOptionCheckBox.Checked = True
+            Me.GetSnapToNodeCheckBox.Checked = True
         End If
     End Sub
 

@@ -162,14 +162,14 @@ Partial Public Class FrmMain
         ' controls and text boxes as well as check boxes.
         DoNotUpdateSettingsFromControls = True
         If TabID = 1 Or TabID = 0 Then
-            GetOptionCheckBox().Checked = SettingsAccess.GetSettings().DrawGeneral_ShowAxes
-            GetSecondOptionCheckBox().Checked = SettingsAccess.GetSettings().DrawGeneral_ShowGrid
+            GetShowAxesCheckBox().Checked = SettingsAccess.GetSettings().DrawGeneral_ShowAxes
+            GetShowGridCheckBox().Checked = SettingsAccess.GetSettings().DrawGeneral_ShowGrid
             ' Grid size is written to a text box's Text, so it is shown in its string form. The
             ' same applies to the snap size below and to the report picture size on tab 6.
             tb_DrawGeneral_GridSize.Text = SettingsAccess.GetSettings().DrawGeneral_GridSize
             cb_DrawGeneral_SnapModeOption.Checked = SettingsAccess.GetSettings().DrawGeneral_SnapModeOption
             tb_DrawGeneral_SnapSize.Text = SettingsAccess.GetSettings().DrawGeneral_SnapSize
-            GetFourthOptionCheckBox().Checked = SettingsAccess.GetSettings().DrawGeneral_SnapToNodeOption
+            GetSnapToNodeCheckBox().Checked = SettingsAccess.GetSettings().DrawGeneral_SnapToNodeOption
             cb_Program_ShowInfoPanel.Checked = SettingsAccess.GetSettings().Program_ShowInfoPanel
             cb_DrawGeneral_PanelShowNodeProperties.Checked = SettingsAccess.GetSettings().DrawGeneral_PanelShowNodeProperties
             cb_DrawGeneral_PanelShowElementProperties.Checked = SettingsAccess.GetSettings().DrawGeneral_PanelShowElementProperties
@@ -288,7 +288,7 @@ Partial Public Class FrmMain
             ' choice always shows exactly one selection.
             rb_Results_UseColors.Checked = SettingsAccess.GetSettings().Results_AnalysisReportUseColors
             rb_Results_NoColors.Checked = Not SettingsAccess.GetSettings().Results_AnalysisReportUseColors
-            nud_Results_PictSize.Text = SettingsAccess.GetSettings().Results_PictSize
+            tb_Results_PictSize.Text = SettingsAccess.GetSettings().Results_PictSize
         End If
         ' Lowered only after every selected tab has been written. From here on, control changes
         ' are no longer marked as coming from this method.

@@ -25,13 +25,13 @@ Partial Public Class FrmMain
 
                 'general
                 Case FrmSettingsDefaults.cb_DrawGeneral_ShowAxes_Name
-                    SettingsAccess.GetSettings().DrawGeneral_ShowAxes = GetOptionCheckBox().Checked
+                    SettingsAccess.GetSettings().DrawGeneral_ShowAxes = GetShowAxesCheckBox().Checked
                 Case FrmSettingsDefaults.cb_DrawGeneral_ShowGrid_Name
-                    SettingsAccess.GetSettings().DrawGeneral_ShowGrid = GetSecondOptionCheckBox().Checked
+                    SettingsAccess.GetSettings().DrawGeneral_ShowGrid = GetShowGridCheckBox().Checked
                 Case FrmSettingsDefaults.cb_DrawGeneral_SnapModeOption_Name
                     SettingsAccess.GetSettings().DrawGeneral_SnapModeOption = cb_DrawGeneral_SnapModeOption.Checked
                 Case FrmSettingsDefaults.cb_DrawGeneral_SnapToNodeOption_Name
-                    SettingsAccess.GetSettings().DrawGeneral_SnapToNodeOption = GetFourthOptionCheckBox().Checked
+                    SettingsAccess.GetSettings().DrawGeneral_SnapToNodeOption = GetSnapToNodeCheckBox().Checked
                 Case FrmSettingsDefaults.cb_Program_ShowInfoPanel_Name
                     SettingsAccess.GetSettings().Program_ShowInfoPanel = cb_Program_ShowInfoPanel.Checked
                 Case FrmSettingsDefaults.cb_DrawGeneral_PanelShowNodeProperties_Name
@@ -179,7 +179,7 @@ Partial Public Class FrmMain
                                               ViewHelpers.HighlightLevel.Info, 4.0F)
             Case FrmSettingsDefaults.tb_Results_PictSize_Name
                 ' CInt rounds a fractional value rather than truncating it.
-                SettingsAccess.GetSettings().Results_PictSize = CInt(Val(nud_Results_PictSize.Text))
+                SettingsAccess.GetSettings().Results_PictSize = CInt(Val(tb_Results_PictSize.Text))
                 ViewHelpers.ShowStatusMessage(GetStatusLabel(), TextDecoder.DecodeString(-1800209779) & CStr(SettingsAccess.GetSettings().Results_PictSize), _
                                               ViewHelpers.HighlightLevel.Info, 4.0F)
         End Select

@@ -234,7 +234,7 @@ Partial Public Class FrmMain
     Friend WithEvents cb_DrawDiagrams_ShowIntermediateLines As CheckBox
     Friend WithEvents cb_DrawDiagrams_ShowFill As CheckBox
     Friend WithEvents checkBoxResults_Screen_Displacements As CheckBox
-    Friend WithEvents nud_Results_PictSize As TextBox
+    Friend WithEvents tb_Results_PictSize As TextBox
     Friend WithEvents label39 As Label
     Friend WithEvents mnuLoads As ToolStripMenuItem
     Friend WithEvents checkBoxResults_Screen_ConstrReactions As CheckBox
@@ -283,7 +283,7 @@ Partial Public Class FrmMain
     Friend WithEvents cb_DrawGeneral_PanelShowNodeProperties As CheckBox
     Friend WithEvents groupBox22 As GroupBox
     Friend WithEvents cb_Program_ShowInfoPanel As CheckBox
-    Friend WithEvents checkBox51 As CheckBox
+    Friend WithEvents cb_DrawGeneral_ShowAxes As CheckBox
 #End Region
 
     ''' <summary>

@@ -397,7 +397,7 @@ Partial Class FrmMain
         Me.rb_Results_UseColors = New System.Windows.Forms.RadioButton()
         Me.rb_Results_NoColors = New System.Windows.Forms.RadioButton()
         Me.groupBox20 = New System.Windows.Forms.GroupBox()
-        Me.nud_Results_PictSize = New System.Windows.Forms.TextBox()
+        Me.tb_Results_PictSize = New System.Windows.Forms.TextBox()
         Me.label39 = New System.Windows.Forms.Label()
         Me.button18 = New System.Windows.Forms.Button()
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -1025,7 +1025,7 @@ Partial Class FrmMain
         Me.tabPage1.AutoScroll = True
         Me.tabPage1.UseVisualStyleBackColor = True
         'groupBox1
-        Me.groupBox1.Controls.Add(Me.checkBox51)
+        Me.groupBox1.Controls.Add(Me.cb_DrawGeneral_ShowAxes)
         Me.groupBox1.Controls.Add(Me.cb_DrawGeneral_ShowGrid)
         Me.groupBox1.Controls.Add(Me.tb_DrawGeneral_GridSize)
         Me.groupBox1.Controls.Add(Me.label3)
@@ -1034,11 +1034,11 @@ Partial Class FrmMain
         Me.groupBox1.Name = "groupBox1"
         Me.groupBox1.Text = "Axes and grid"
         Me.groupBox1.TabStop = False
-        'checkBox51
-        Me.checkBox51.AutoSize = True
-        Me.checkBox51.Location = New System.Drawing.Point(10, 20)
-        Me.checkBox51.Name = "cb_DrawGeneral_ShowAxes"
-        Me.checkBox51.Text = "Show axes"
+        'cb_DrawGeneral_ShowAxes
+        Me.cb_DrawGeneral_ShowAxes.AutoSize = True
+        Me.cb_DrawGeneral_ShowAxes.Location = New System.Drawing.Point(10, 20)
+        Me.cb_DrawGeneral_ShowAxes.Name = "cb_DrawGeneral_ShowAxes"
+        Me.cb_DrawGeneral_ShowAxes.Text = "Show axes"
         'cb_DrawGeneral_ShowGrid
         Me.cb_DrawGeneral_ShowGrid.AutoSize = True
         Me.cb_DrawGeneral_ShowGrid.Location = New System.Drawing.Point(10, 43)
@@ -2172,17 +2172,17 @@ Partial Class FrmMain
         Me.rb_Results_NoColors.Name = "rb_Results_NoColors"
         Me.rb_Results_NoColors.Text = "Black and white"
         'groupBox20
-        Me.groupBox20.Controls.Add(Me.nud_Results_PictSize)
+        Me.groupBox20.Controls.Add(Me.tb_Results_PictSize)
         Me.groupBox20.Controls.Add(Me.label39)
         Me.groupBox20.Location = New System.Drawing.Point(6, 415)
         Me.groupBox20.Size = New System.Drawing.Size(290, 70)
         Me.groupBox20.Name = "groupBox20"
         Me.groupBox20.Text = "Pictures"
         Me.groupBox20.TabStop = False
-        'nud_Results_PictSize
-        Me.nud_Results_PictSize.Location = New System.Drawing.Point(190, 20)
-        Me.nud_Results_PictSize.Size = New System.Drawing.Size(70, 20)
-        Me.nud_Results_PictSize.Name = "tb_Results_PictSize"
+        'tb_Results_PictSize
+        Me.tb_Results_PictSize.Location = New System.Drawing.Point(190, 20)
+        Me.tb_Results_PictSize.Size = New System.Drawing.Size(70, 20)
+        Me.tb_Results_PictSize.Name = "tb_Results_PictSize"
         'label39
         Me.label39.AutoSize = True
         Me.label39.Location = New System.Drawing.Point(10, 23)
@@ -2358,9 +2358,9 @@ Partial Class FrmMain
         AddHandler Me.checkBoxResults_Screen_StrainColorPlot.CheckedChanged, AddressOf Me.OnResultCheckBoxChanged
         AddHandler Me.rb_Results_UseColors.CheckedChanged, AddressOf Me.OnAnalysisReportColorsChanged
         AddHandler Me.rb_Results_NoColors.CheckedChanged, AddressOf Me.OnAnalysisReportColorsChanged
-        AddHandler Me.nud_Results_PictSize.KeyDown, AddressOf Me.OnErrorTextBoxKeyDown
-        AddHandler Me.nud_Results_PictSize.Validating, AddressOf Me.ValidateIntegerRangeInput
-        AddHandler Me.nud_Results_PictSize.Validated, AddressOf Me.OnSizeTextBoxValidated
+        AddHandler Me.tb_Results_PictSize.KeyDown, AddressOf Me.OnErrorTextBoxKeyDown
+        AddHandler Me.tb_Results_PictSize.Validating, AddressOf Me.ValidateIntegerRangeInput
+        AddHandler Me.tb_Results_PictSize.Validated, AddressOf Me.OnSizeTextBoxValidated
         AddHandler Me.button18.Click, AddressOf Me.OnRestoreDefaultResultsClick
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.nud_DrawModel_EleWidth, System.ComponentModel.ISupportInitialize).EndInit()

@@ -45,7 +45,7 @@ Public Class MainWindowTests
             Next
             Assert.Equal(S.DrawGeneral_ShowGrid, f.cb_DrawGeneral_ShowGrid.Checked)
             Assert.Equal(S.FontSize_Axes, f.numericUpDownAxes.Value)
-            Assert.Equal(CStr(S.Results_PictSize), f.nud_Results_PictSize.Text)
+            Assert.Equal(CStr(S.Results_PictSize), f.tb_Results_PictSize.Text)
             Assert.Equal(S.ColorsModel_Nodes.ToArgb(), f.pictureBoxColorsModelNodes.BackColor.ToArgb())
         Finally
             Using New ModalDialogs()
@@ -143,12 +143,12 @@ Public Class MainWindowTests
         Dim axes = S.DrawGeneral_ShowAxes, snap = S.DrawGeneral_SnapModeOption, size = S.DrawGeneral_SnapSize
         Using f As New FrmMain()
             Try
-                f.GetOptionCheckBox().Checked = Not CBool(S.Properties("DrawGeneral_ShowAxes").DefaultValue)
+                f.GetShowAxesCheckBox().Checked = Not CBool(S.Properties("DrawGeneral_ShowAxes").DefaultValue)
                 f.cb_DrawGeneral_SnapModeOption.Checked = Not CBool(S.Properties("DrawGeneral_SnapModeOption").DefaultValue)
                 S.DrawGeneral_SnapSize = "7"
                 Raise(f.button8, "OnClick", EventArgs.Empty)
                 Assert.Equal(CBool(S.Properties("DrawGeneral_ShowAxes").DefaultValue), S.DrawGeneral_ShowAxes)
-                Assert.Equal(S.DrawGeneral_ShowAxes, f.GetOptionCheckBox().Checked)
+                Assert.Equal(S.DrawGeneral_ShowAxes, f.GetShowAxesCheckBox().Checked)
                 Assert.Equal(S.DrawGeneral_SnapModeOption, f.cb_DrawGeneral_SnapModeOption.Checked)
                 Assert.Equal(CStr(S.Properties("DrawGeneral_SnapSize").DefaultValue), f.tb_DrawGeneral_SnapSize.Text)
             Finally
