@@ -451,7 +451,7 @@ Partial Public Class FrmMain
         End Select
 
         ' This is the picture box diagonal. For 800 by 600 it is 1000.
-        Dim PictureRator As Double = Math.Sqrt(Math.Pow(PictureBoxDisplay.Width, 2) + Math.Pow(PictureBoxDisplay.Height, 2))
+        Dim PictureDiagonal As Double = Math.Sqrt(Math.Pow(PictureBoxDisplay.Width, 2) + Math.Pow(PictureBoxDisplay.Height, 2))
         Dim MaxValue0 As Double
         Dim MaxValue1 As Double
         Dim MaxValue2 As Double
@@ -481,11 +481,11 @@ Partial Public Class FrmMain
                     ' The decrease is a plain step only while the largest value, drawn at this
                     ' scale, is shorter than the diagonal. Otherwise the scale is set so that it
                     ' equals the diagonal. For example, 1000 / 80 / 200 = 0.0625.
-                    If MaxValue0 * TrussSession.CurrentInput.Load.Scale * TrussSession.CurrentInput.Support.ForceScale < PictureRator Then
+                    If MaxValue0 * TrussSession.CurrentInput.Load.Scale * TrussSession.CurrentInput.Support.ForceScale < PictureDiagonal Then
                         TrussSession.CurrentInput.Support.ForceScale = Math.Max(0, _
                         TrussSession.CurrentInput.Support.ForceScale + direction * 15 / TrussSession.CurrentInput.Load.Scale / MaxValue0)
                     Else ' fit to the picture
-                        TrussSession.CurrentInput.Support.ForceScale = (PictureRator / TrussSession.CurrentInput.Load.Scale) / MaxValue0
+                        TrussSession.CurrentInput.Support.ForceScale = (PictureDiagonal / TrussSession.CurrentInput.Load.Scale) / MaxValue0
                     End If
                 End If
 
@@ -494,11 +494,11 @@ Partial Public Class FrmMain
                     TrussSession.CurrentInput.Support.StressScale = Math.Max(0, _
                     TrussSession.CurrentInput.Support.StressScale + direction * 15 / TrussSession.CurrentInput.Load.Scale / MaxValue1)
                 ElseIf direction = -1 AndAlso MaxValue1 <> 0 Then
-                    If MaxValue1 * TrussSession.CurrentInput.Load.Scale * TrussSession.CurrentInput.Support.StressScale < PictureRator Then
+                    If MaxValue1 * TrussSession.CurrentInput.Load.Scale * TrussSession.CurrentInput.Support.StressScale < PictureDiagonal Then
                         TrussSession.CurrentInput.Support.StressScale = Math.Max(0, _
                         TrussSession.CurrentInput.Support.StressScale + direction * 15 / TrussSession.CurrentInput.Load.Scale / MaxValue1)
                     Else ' fit to the picture
-                        TrussSession.CurrentInput.Support.StressScale = (PictureRator / TrussSession.CurrentInput.Load.Scale) / MaxValue1
+                        TrussSession.CurrentInput.Support.StressScale = (PictureDiagonal / TrussSession.CurrentInput.Load.Scale) / MaxValue1
                     End If
                 End If
 
@@ -507,11 +507,11 @@ Partial Public Class FrmMain
                     TrussSession.CurrentInput.Support.StrainScale = Math.Max(0, _
                     TrussSession.CurrentInput.Support.StrainScale + direction * 15 / TrussSession.CurrentInput.Load.Scale / MaxValue2)
                 ElseIf direction = -1 AndAlso MaxValue2 <> 0 Then
-                    If MaxValue2 * TrussSession.CurrentInput.Load.Scale * TrussSession.CurrentInput.Support.StrainScale < PictureRator Then
+                    If MaxValue2 * TrussSession.CurrentInput.Load.Scale * TrussSession.CurrentInput.Support.StrainScale < PictureDiagonal Then
                         TrussSession.CurrentInput.Support.StrainScale = Math.Max(0, _
                         TrussSession.CurrentInput.Support.StrainScale + direction * 15 / TrussSession.CurrentInput.Load.Scale / MaxValue2)
                     Else ' fit to the picture
-                        TrussSession.CurrentInput.Support.StrainScale = (PictureRator / TrussSession.CurrentInput.Load.Scale) / MaxValue2
+                        TrussSession.CurrentInput.Support.StrainScale = (PictureDiagonal / TrussSession.CurrentInput.Load.Scale) / MaxValue2
                     End If
                 End If
 

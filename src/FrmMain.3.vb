@@ -193,15 +193,15 @@ Partial Public Class FrmMain
     ''' result from ConfirmSaveChanges also opens nothing.
     ''' </summary>
     Private Sub ShowPrimaryResultsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuResultsPrimary.Click, TSBtnAnalysisResultsTables.Click
-        Dim Yes As System.Windows.Forms.DialogResult
+        Dim Answer As System.Windows.Forms.DialogResult
         TrussSession.Display = TrussSession.ViewMode.Model
         If Not ModelAndAnalysis.Model.IsEmpty() Then
             If TrussSession.ShowGrid = False Then
-                Yes = ConfirmSaveChanges()
-                If Yes = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
-                If Yes = System.Windows.Forms.DialogResult.No Then
+                Answer = ConfirmSaveChanges()
+                If Answer = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
+                If Answer = System.Windows.Forms.DialogResult.No Then
                     My.Forms.FrmResults.ShowDialog()
-                ElseIf Yes = System.Windows.Forms.DialogResult.Yes Then
+                ElseIf Answer = System.Windows.Forms.DialogResult.Yes Then
                     My.Forms.FrmUnits.ShowDialog()
                     My.Forms.FrmResults.ShowDialog()
                 End If
@@ -217,15 +217,15 @@ Partial Public Class FrmMain
     ''' Same confirmation flow as ShowPrimaryResultsDialog, for the secondary results dialog.
     ''' </summary>
     Private Sub ShowSecondaryResultsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuResultsSecondary.Click
-        Dim Yes As System.Windows.Forms.DialogResult
+        Dim Answer As System.Windows.Forms.DialogResult
         TrussSession.Display = TrussSession.ViewMode.Model
         If Not ModelAndAnalysis.Model.IsEmpty() Then
             If TrussSession.ShowGrid = False Then
-                Yes = ConfirmSaveChanges()
-                If Yes = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
-                If Yes = System.Windows.Forms.DialogResult.No Then
+                Answer = ConfirmSaveChanges()
+                If Answer = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
+                If Answer = System.Windows.Forms.DialogResult.No Then
                     My.Forms.FrmResults.ShowDialog()
-                ElseIf Yes = System.Windows.Forms.DialogResult.Yes Then
+                ElseIf Answer = System.Windows.Forms.DialogResult.Yes Then
                     My.Forms.FrmUnits.ShowDialog()
                     My.Forms.FrmResults.ShowDialog()
                 End If
@@ -241,15 +241,15 @@ Partial Public Class FrmMain
     ''' Same confirmation flow as ShowPrimaryResultsDialog, for the tertiary results dialog.
     ''' </summary>
     Private Sub ShowTertiaryResultsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuResultsTertiary.Click
-        Dim Yes As System.Windows.Forms.DialogResult
+        Dim Answer As System.Windows.Forms.DialogResult
         TrussSession.Display = TrussSession.ViewMode.Model
         If Not ModelAndAnalysis.Model.IsEmpty() Then
             If TrussSession.ShowGrid = False Then
-                Yes = ConfirmSaveChanges()
-                If Yes = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
-                If Yes = System.Windows.Forms.DialogResult.No Then
+                Answer = ConfirmSaveChanges()
+                If Answer = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
+                If Answer = System.Windows.Forms.DialogResult.No Then
                     My.Forms.FrmResults.ShowDialog()
-                ElseIf Yes = System.Windows.Forms.DialogResult.Yes Then
+                ElseIf Answer = System.Windows.Forms.DialogResult.Yes Then
                     My.Forms.FrmUnits.ShowDialog()
                     My.Forms.FrmResults.ShowDialog()
                 End If
@@ -310,15 +310,15 @@ Partial Public Class FrmMain
     ''' Same confirmation flow as ShowPrimaryResultsDialog, for the report dialog.
     ''' </summary>
     Private Sub ShowReportDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuReport.Click
-        Dim Yes As System.Windows.Forms.DialogResult
+        Dim Answer As System.Windows.Forms.DialogResult
         TrussSession.Display = TrussSession.ViewMode.Model
         If Not ModelAndAnalysis.Model.IsEmpty() Then
             If TrussSession.ShowGrid = False Then
-                Yes = ConfirmSaveChanges()
-                If Yes = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
-                If Yes = System.Windows.Forms.DialogResult.No Then
+                Answer = ConfirmSaveChanges()
+                If Answer = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
+                If Answer = System.Windows.Forms.DialogResult.No Then
                     My.Forms.FrmResults.ShowDialog()
-                ElseIf Yes = System.Windows.Forms.DialogResult.Yes Then
+                ElseIf Answer = System.Windows.Forms.DialogResult.Yes Then
                     My.Forms.FrmUnits.ShowDialog()
                     My.Forms.FrmResults.ShowDialog()
                 End If

@@ -352,7 +352,7 @@ Partial Public Class FrmMain
     Private Sub ShowElementInfo(ElementNumber As Long)
         'this code will render the element information in the info panel
 
-        Dim IElement As Long
+        Dim MaterialNum As Long
         Dim INode As Long
         Dim JNode As Long
         Dim DensityText As String
@@ -389,15 +389,15 @@ Partial Public Class FrmMain
         JNode = ModelAndAnalysis.Model.Element(CInt(ElementNumber - 1)).NodeJ
 
         ' Get needed variable values from the member, node and section substructures
-        IElement = ModelAndAnalysis.Model.Element(CInt(ElementNumber - 1)).Material
+        MaterialNum = ModelAndAnalysis.Model.Element(CInt(ElementNumber - 1)).Material
         ' The _Orig values keep the user's given units for display. The converted values feed the
         ' calculations below.
-        ElasticModulus_Orig = ModelAndAnalysis.Model.Material(CInt(IElement - 1)).ElasticModulus2.GivenValue
-        ElasticModulus = ModelAndAnalysis.Model.Material(CInt(IElement - 1)).ElasticModulus2.ConvertTo(ModelAndAnalysis.QuantityKind.ElasticModulus, ModelAndAnalysis.Model.Units)
-        Density_Orig = ModelAndAnalysis.Model.Material(CInt(IElement - 1)).Density2.GivenValue
-        Density = ModelAndAnalysis.Model.Material(CInt(IElement - 1)).Density2.ConvertTo(ModelAndAnalysis.QuantityKind.Density, ModelAndAnalysis.Model.Units)
-        YieldStress_Orig = ModelAndAnalysis.Model.Material(CInt(IElement - 1)).YieldStress.GivenValue
-        YieldStress = ModelAndAnalysis.Model.Material(CInt(IElement - 1)).YieldStress.ConvertTo(ModelAndAnalysis.QuantityKind.Stress, ModelAndAnalysis.Model.Units)
+        ElasticModulus_Orig = ModelAndAnalysis.Model.Material(CInt(MaterialNum - 1)).ElasticModulus2.GivenValue
+        ElasticModulus = ModelAndAnalysis.Model.Material(CInt(MaterialNum - 1)).ElasticModulus2.ConvertTo(ModelAndAnalysis.QuantityKind.ElasticModulus, ModelAndAnalysis.Model.Units)
+        Density_Orig = ModelAndAnalysis.Model.Material(CInt(MaterialNum - 1)).Density2.GivenValue
+        Density = ModelAndAnalysis.Model.Material(CInt(MaterialNum - 1)).Density2.ConvertTo(ModelAndAnalysis.QuantityKind.Density, ModelAndAnalysis.Model.Units)
+        YieldStress_Orig = ModelAndAnalysis.Model.Material(CInt(MaterialNum - 1)).YieldStress.GivenValue
+        YieldStress = ModelAndAnalysis.Model.Material(CInt(MaterialNum - 1)).YieldStress.ConvertTo(ModelAndAnalysis.QuantityKind.Stress, ModelAndAnalysis.Model.Units)
         ' SectionNum is 1-based like the material number, hence the -1 when indexing.
         SectionNum = ModelAndAnalysis.Model.Element(CInt(ElementNumber - 1)).Section
         SectionCoef_Orig = ModelAndAnalysis.Model.Section(CInt(SectionNum - 1)).Area.GivenValue
@@ -460,7 +460,7 @@ Partial Public Class FrmMain
         End If
 
         Me.lblInfoPanel_Spring_Load.Text = ModelAndAnalysis.NodeLabel(INode) & TextDecoder.DecodeString(-1800220317) & ModelAndAnalysis.NodeLabel(JNode) & TextDecoder.DecodeString(-1800238318) _
-            & CStr(IElement) & TextDecoder.DecodeString(-1800228435) & ModelAndAnalysis.Model.Material(CInt(IElement - 1)).Name & TextDecoder.DecodeString(-1800238318) _
+            & CStr(MaterialNum) & TextDecoder.DecodeString(-1800228435) & ModelAndAnalysis.Model.Material(CInt(MaterialNum - 1)).Name & TextDecoder.DecodeString(-1800238318) _
             & DensityText & TextDecoder.DecodeString(-1800238318) _
             & MathUtils.FormatFixed(ElasticModulus_Orig, ModelAndAnalysis.Model.Decimals.ElasticModulus) & TextDecoder.DecodeString(-1800238263) & ModelAndAnalysis.Model.Units.ElasticModulus & TextDecoder.DecodeString(-1800238318) _
             & YieldText & TextDecoder.DecodeString(-1800238318) _

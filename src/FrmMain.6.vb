@@ -4,7 +4,7 @@ Partial Public Class FrmMain
 #Region "FRMMAIN FORM EVENTS"
 
     Private Sub HandleCanvasMouseDown(sender As Object, e As MouseEventArgs) Handles PictureBox1.MouseDown
-        Dim cretempx, cretempy As Double
+        Dim snappedX, snappedY As Double
         Dim abcelementnumber, abcnodenumber As String
         Dim mousex As Integer = e.X
         Dim mousey As Integer = e.Y
@@ -152,11 +152,11 @@ Partial Public Class FrmMain
             Exit Sub
         End If
 
-        ' cretempx and cretempy stay 0 when snapping is off, but they are read only in the snap
+        ' snappedX and snappedY stay 0 when snapping is off, but they are read only in the snap
         ' branches.
         If SettingsAccess.GetSettings().DrawGeneral_SnapModeOption = True Then
-            cretempx = SnapToGrid(mousex1)
-            cretempy = SnapToGrid(mousey1)
+            snappedX = SnapToGrid(mousex1)
+            snappedY = SnapToGrid(mousey1)
         End If
 
         'try to draw an element at left mouse button down
@@ -194,11 +194,11 @@ Partial Public Class FrmMain
                 If SettingsAccess.GetSettings().DrawGeneral_SnapModeOption = True Then
                     _lineStartX = _snapX
                     _lineStartY = _snapY
-                    _dragStartX = cretempx
-                    _dragStartY = cretempy
+                    _dragStartX = snappedX
+                    _dragStartY = snappedY
                     ' The start node is created at this press, and its index is read back from the
                     ' model right away, before any other point is created.
-                    ModelAndAnalysis.Model.AddNode(cretempx, cretempy)
+                    ModelAndAnalysis.Model.AddNode(snappedX, snappedY)
                     _lineStartNode = CInt(ModelAndAnalysis.Model.NodeCount())
 
                     ' True marks that this press created the start node rather than picking an
@@ -229,7 +229,7 @@ Partial Public Class FrmMain
 
     Private Sub HandleCanvasMouseUp(sender As Object, e As MouseEventArgs) Handles PictureBox1.MouseUp
 
-        Dim crenewempoinx, crenewempointy As Double
+        Dim snappedX, snappedY As Double
         Dim mousex3 As Integer
         Dim mousey3 As Integer
 
@@ -262,10 +262,10 @@ Partial Public Class FrmMain
         If SettingsAccess.GetSettings().DrawGeneral_SnapModeOption = True Then
             ' The snapped end point is also kept in device coordinates in _snapX and _snapY, which
             ' the next press reads as the start of a snapped line.
-            crenewempoinx = SnapToGrid(mousex1)
-            crenewempointy = SnapToGrid(mousey1)
-            _snapX = CInt(GeometryDrawing.ToDeviceLong(crenewempoinx, TrussSession.CurrentInput.Load))
-            _snapY = CInt(GeometryDrawing.ToDeviceYLong(crenewempointy, TrussSession.CurrentInput.Load, GetDrawingCanvas().Height))
+            snappedX = SnapToGrid(mousex1)
+            snappedY = SnapToGrid(mousey1)
+            _snapX = CInt(GeometryDrawing.ToDeviceLong(snappedX, TrussSession.CurrentInput.Load))
+            _snapY = CInt(GeometryDrawing.ToDeviceYLong(snappedY, TrussSession.CurrentInput.Load, GetDrawingCanvas().Height))
         End If
 
         ' Runs on every release, whatever the button, before the drawing checks.
@@ -284,29 +284,30 @@ Partial Public Class FrmMain
                     Dim se As DialogResult = AskKeepUnits()
 
                     If se = DialogResult.Yes Then
-                        Dim matodef1, matodef2, matodef3 As Double
+                        Dim defaultModulus, defaultDensity, defaultYield As Double
                         ' In SI the three defaults are used as given; otherwise they are converted
-                        ' from ImperialUnits to the model units as force, mass and stress.
-                        matodef1 = 210
-                        matodef2 = 7850
-                        matodef3 = 235
+                        ' from ImperialUnits to the model units as elastic modulus, density and
+                        ' stress.
+                        defaultModulus = 210
+                        defaultDensity = 7850
+                        defaultYield = 235
                         If ModelAndAnalysis.Model.IsSIUnits() = False Then
-                            matodef1 = UnitConversionTables.ConvertBetweenUnits(matodef1,
+                            defaultModulus = UnitConversionTables.ConvertBetweenUnits(defaultModulus,
                                                                    ModelAndAnalysis.QuantityKind.ElasticModulus,
                                                                    ModelAndAnalysis.ImperialUnits,
                                                                    ModelAndAnalysis.Model.Units)
-                            matodef2 = UnitConversionTables.ConvertBetweenUnits(matodef2,
+                            defaultDensity = UnitConversionTables.ConvertBetweenUnits(defaultDensity,
                                                                    ModelAndAnalysis.QuantityKind.Density,
                                                                    ModelAndAnalysis.ImperialUnits,
                                                                    ModelAndAnalysis.Model.Units)
-                            matodef3 = UnitConversionTables.ConvertBetweenUnits(matodef3,
+                            defaultYield = UnitConversionTables.ConvertBetweenUnits(defaultYield,
                                                                    ModelAndAnalysis.QuantityKind.Stress,
                                                                    ModelAndAnalysis.ImperialUnits,
                                                                    ModelAndAnalysis.Model.Units)
                         End If
-                        ModelAndAnalysis.Model.AddMaterial(TextDecoder.DecodeString(-1800213004), matodef1,
-                                        matodef2,
-                                        matodef3)
+                        ModelAndAnalysis.Model.AddMaterial(TextDecoder.DecodeString(-1800213004), defaultModulus,
+                                        defaultDensity,
+                                        defaultYield)
                         ' Index 1 refers to the material just added, because this branch runs only
                         ' when the material list was empty.
                         ModelAndAnalysis.Model.DefaultMaterial = 1
@@ -327,23 +328,23 @@ Partial Public Class FrmMain
                 If _isDrawingElement = True AndAlso ModelAndAnalysis.Model.NumSECTIONS = 0 Then
                     Dim se As DialogResult = AskConvertUnits()
                     If se = DialogResult.Yes Then
-                        Dim secdef1, secdef2 As Double
+                        Dim defaultArea, defaultInertia As Double
                         ' In SI these are used as given; otherwise they are converted as an area
                         ' and as a moment/section modulus.
-                        secdef1 = 28.5
-                        secdef2 = 1943
+                        defaultArea = 28.5
+                        defaultInertia = 1943
 
                         If ModelAndAnalysis.Model.IsSIUnits() = False Then
-                            secdef1 = UnitConversionTables.ConvertBetweenUnits(secdef1, ModelAndAnalysis.QuantityKind.Area,
+                            defaultArea = UnitConversionTables.ConvertBetweenUnits(defaultArea, ModelAndAnalysis.QuantityKind.Area,
                                                                   ModelAndAnalysis.ImperialUnits,
                                                                   ModelAndAnalysis.Model.Units)
-                            secdef2 = UnitConversionTables.ConvertBetweenUnits(secdef2,
+                            defaultInertia = UnitConversionTables.ConvertBetweenUnits(defaultInertia,
                                                                   ModelAndAnalysis.QuantityKind.MomentOfInertia,
                                                                   ModelAndAnalysis.ImperialUnits,
                                                                   ModelAndAnalysis.Model.Units)
                         End If
-                        ModelAndAnalysis.Model.AddSection(TextDecoder.DecodeString(-1800213222), secdef1,
-                                       secdef2)
+                        ModelAndAnalysis.Model.AddSection(TextDecoder.DecodeString(-1800213222), defaultArea,
+                                       defaultInertia)
                         ' Index 1 refers to the section just added, because this branch runs only
                         ' when the section list was empty.
                         ModelAndAnalysis.Model.DefaultSection = 1
@@ -395,7 +396,7 @@ Partial Public Class FrmMain
                 ' model coordinates.
                 If _isNodePicked = False Then
                     If SettingsAccess.GetSettings().DrawGeneral_SnapModeOption = True Then
-                        ModelAndAnalysis.Model.AddNode(crenewempoinx, crenewempointy)
+                        ModelAndAnalysis.Model.AddNode(snappedX, snappedY)
                     Else
                         ModelAndAnalysis.Model.AddNode(mousex1, mousey1)
                     End If
