@@ -90,16 +90,13 @@ Partial Public Class FrmMain
                 Dim WebFileVersion00 As System.Version = WebFileOfAllThemeVersions(0)
 
 
-                Dim InstalledVersionDot As New System.Version
-
                 Dim UpdateResult As Boolean = ModelFileIO.IsNewerVersion(WebFileVersion00, My.Application.Info.Version)
 
                 If UpdateResult Then
                     ' since the new version is available, show the form that it is available and offer to open web page to download
                     If Not _isMouseDown Then HideSplashScreen()
                     Me.Activate()
-                    Dim UpdateAvailabilityText As String = String.Empty
-                    Dim UpdateAvailabilityText1 As String = "A new version " & WebFileVersion00.ToString & " is available for download."
+                    Dim UpdateAvailabilityText As String = "A new version " & WebFileVersion00.ToString & " is available for download."
 
                     Dim UpdateAvailabilityFollowup As String = "Your version " & My.Application.Info.Version.ToString & " theme="
                     UpdateAvailabilityFollowup = UpdateAvailabilityFollowup & "v" & AppUtilities.GetBuildDateString(My.Application.Info.Version)
@@ -110,16 +107,13 @@ Partial Public Class FrmMain
                     Dim VisitVideoFolderText As String = "(Yes=Download,No=Visit Videos,Cancel=Exit)"
 
                     Dim FrmUpdate As New ChoiceDialog(SharedCol_UpdateAvailable, UpdateAvailabilityFollowup, SharedCol_VisitWebsite, VisitVideoFolderText, SharedCol_ExitNow, True)
-                    ' The zip address is the text handed to the download window.
-                    UpdateAvailabilityText = WebSiteZipAddress
-
                     Dim formupdateresult As DialogResult = FrmUpdate.ShowDialog
                     ' Yes opens the download window for the zip address. OK opens the install
                     ' address. Cancel and any other result go on with the load.
                     If formupdateresult = DialogResult.Yes Then
                         ' open zip address
                         Application.DoEvents()
-                        Dim NewWindow As New DownloadForm(UpdateAvailabilityText, UpdateAvailabilityText1)
+                        Dim NewWindow As New DownloadForm(WebSiteZipAddress, UpdateAvailabilityText)
 
                         Try
                             NewWindow.Show()
@@ -571,8 +565,7 @@ Partial Public Class FrmMain
     End Function
 
     Private Function ConfirmSaveChanges() As DialogResult
-        Dim reslt As DialogResult = MessageBox.Show("Save changes to current project?", TrussSession.FileName, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
-        Return reslt
+        Return MessageBox.Show("Save changes to current project?", TrussSession.FileName, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
     End Function
 
     Private Sub OpenNodeEditor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NodeMenuItem2.Click
@@ -583,7 +576,7 @@ Partial Public Class FrmMain
     Private Sub RemovePickedNode(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NodeMenuItem3.Click
         ' The model is changed first, then repainted, then the change is recorded.
         ' RecordModelChange therefore sees the updated model.
-        ModelAndAnalysis.Model.RemoveNode(CLng(_pickedNode), False)
+        ModelAndAnalysis.Model.RemoveNode(_pickedNode, False)
         ModelRenderer.PaintToPictureBox(PictureBoxDisplay, TrussSession.CurrentInput, TrussSession.Display)
         ViewHelpers.RecordModelChange()
     End Sub
@@ -595,7 +588,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub ClearPickedNodalLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NodeMenuItem6.Click
-        ModelAndAnalysis.Model.ClearNodalLoad(CLng(_pickedNode))
+        ModelAndAnalysis.Model.ClearNodalLoad(_pickedNode)
         ModelRenderer.PaintToPictureBox(PictureBoxDisplay, TrussSession.CurrentInput, TrussSession.Display)
         ViewHelpers.RecordModelChange()
     End Sub
@@ -607,13 +600,13 @@ Partial Public Class FrmMain
 
     Private Sub FlipPickedMember(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ElementMenuItem3.Click
         ' This uses the same order as node edits: change, repaint, then record.
-        ModelAndAnalysis.Model.FlipElement(CLng(_pickedElement))
+        ModelAndAnalysis.Model.FlipElement(_pickedElement)
         ModelRenderer.PaintToPictureBox(PictureBoxDisplay, TrussSession.CurrentInput, TrussSession.Display)
         ViewHelpers.RecordModelChange()
     End Sub
 
     Private Sub ApplyMemberRemoval(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ElementMenuItem4.Click
-        ModelAndAnalysis.Model.RemoveElement(CLng(_pickedElement))
+        ModelAndAnalysis.Model.RemoveElement(_pickedElement)
         ModelRenderer.PaintToPictureBox(PictureBoxDisplay, TrussSession.CurrentInput, TrussSession.Display)
         ViewHelpers.RecordModelChange()
     End Sub
@@ -624,7 +617,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub ClearPickedMemberLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ElementMenuItem7.Click
-        ModelAndAnalysis.Model.ClearElementalLoad(CLng(_pickedElement))
+        ModelAndAnalysis.Model.ClearElementalLoad(_pickedElement)
         ModelRenderer.PaintToPictureBox(PictureBoxDisplay, TrussSession.CurrentInput, TrussSession.Display)
         ViewHelpers.RecordModelChange()
     End Sub

@@ -44,13 +44,13 @@ Partial Public Class FrmMain
             GetNodeMenuItem4().Visible = True
             GetNodeMenuItem5().Visible = True
             If SettingsAccess.GetSettings().DrawModel_NodABCNumbering = True Then
-                abcnodenumber = TextHelpers.ToColumnName(CLng(_pickedNode))
+                abcnodenumber = TextHelpers.ToColumnName(_pickedNode)
             Else
                 abcnodenumber = _pickedNode
             End If
             ' The sixth item exists only for nodes that carry a nodal load, and the fifth item's text
             ' depends on the same test.
-            If ModelAndAnalysis.Model.HasNodalLoad(CLng(_pickedNode)) = True Then
+            If ModelAndAnalysis.Model.HasNodalLoad(_pickedNode) = True Then
                 GetNodeMenuItem6().Visible = True
             Else
                 GetNodeMenuItem6().Visible = False
@@ -60,7 +60,7 @@ Partial Public Class FrmMain
             GetNodeMenuItem2().Text = TextDecoder.DecodeString(-1800214401) & abcnodenumber & TextDecoder.DecodeString(-1800213853)
             GetNodeMenuItem3().Text = TextDecoder.DecodeString(-1800213840) & abcnodenumber
             GetNodeMenuItem4().Text = TextDecoder.DecodeString(-1800213819) & abcnodenumber
-            If ModelAndAnalysis.Model.HasNodalLoad(CLng(_pickedNode)) = True Then
+            If ModelAndAnalysis.Model.HasNodalLoad(_pickedNode) = True Then
                 GetNodeMenuItem5().Text = TextDecoder.DecodeString(-1800213819) & abcnodenumber & TextDecoder.DecodeString(-1800213853)
                 GetNodeMenuItem6().Text = TextDecoder.DecodeString(-1800213784) & abcnodenumber
             Else
@@ -86,14 +86,14 @@ Partial Public Class FrmMain
             GetElementMenuItem6().Visible = True
 
             If SettingsAccess.GetSettings().DrawModel_EleABCNumbering = True Then
-                abcelementnumber = TextHelpers.ToColumnName(CLng(_pickedElement))
+                abcelementnumber = TextHelpers.ToColumnName(_pickedElement)
             Else
                 abcelementnumber = _pickedElement
             End If
 
             ' The seventh item exists only for elements that carry a load, and the sixth item's
             ' text depends on the same test.
-            If ModelAndAnalysis.Model.HasElementalLoad(CLng(_pickedElement)) = True Then
+            If ModelAndAnalysis.Model.HasElementalLoad(_pickedElement) = True Then
                 GetElementMenuItem7().Visible = True
             Else
                 GetElementMenuItem7().Visible = False
@@ -105,7 +105,7 @@ Partial Public Class FrmMain
             GetElementMenuItem4().Text = TextDecoder.DecodeString(-1800213954) & abcelementnumber
             GetElementMenuItem5().Text = TextDecoder.DecodeString(-1800213921) & abcelementnumber
 
-            If ModelAndAnalysis.Model.HasElementalLoad(CLng(_pickedElement)) = True Then
+            If ModelAndAnalysis.Model.HasElementalLoad(_pickedElement) = True Then
                 GetElementMenuItem6().Text = TextDecoder.DecodeString(-1800213921) & abcelementnumber & TextDecoder.DecodeString(-1800213853)
                 GetElementMenuItem7().Text = TextDecoder.DecodeString(-1800213913) & abcelementnumber
             Else
@@ -390,7 +390,7 @@ Partial Public Class FrmMain
 
                 ' The start and end nodes must differ, so no element connects a node to itself.
                 If _isNodePicked = True AndAlso _pickedNode <> _lineStartNode Then
-                    ModelAndAnalysis.Model.AddElement(ModelAndAnalysis.Model.DefaultMaterial, ModelAndAnalysis.Model.DefaultSection, CLng(_lineStartNode), CLng(_pickedNode))
+                    ModelAndAnalysis.Model.AddElement(ModelAndAnalysis.Model.DefaultMaterial, ModelAndAnalysis.Model.DefaultSection, _lineStartNode, _pickedNode)
                 End If
                 ' Released on empty space, so the end node is created here at the snapped or raw
                 ' model coordinates.
@@ -403,7 +403,7 @@ Partial Public Class FrmMain
 
                     ' The end index is read back right after the point is created, before anything
                     ' else can add one.
-                    ModelAndAnalysis.Model.AddElement(ModelAndAnalysis.Model.DefaultMaterial, ModelAndAnalysis.Model.DefaultSection, CLng(_lineStartNode), ModelAndAnalysis.Model.NodeCount())
+                    ModelAndAnalysis.Model.AddElement(ModelAndAnalysis.Model.DefaultMaterial, ModelAndAnalysis.Model.DefaultSection, _lineStartNode, ModelAndAnalysis.Model.NodeCount())
                 End If
 
                 ' Both flags are reset so the next press starts a fresh line or zoom window.

@@ -39,7 +39,7 @@ Partial Public Class FrmMain
         ' page corner.
         ModelRenderer.RenderToBuffer(Picture1, TrussSession.CurrentInput, TrussSession.Display)
         '寫入真正的產品圖
-        b.Graphics.DrawImage(CType(TrussSession.DrawBuffer, Image), 100, 100)
+        b.Graphics.DrawImage(TrussSession.DrawBuffer, 100, 100)
     End Sub
 
 End Class
