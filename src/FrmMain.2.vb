@@ -257,12 +257,12 @@ Partial Public Class FrmMain
 
         ' This runs whether or not Ctrl is held, so Ctrl+F3, Ctrl+F7 and Ctrl+F9 toggle as well.
         Select Case b.KeyValue
-            Case 27 ' ESCAPE KEY
+            Case Keys.Escape
                 ' Escape always returns to the pointer tool.
                 TrussSession.CurrentLoad = TrussSession.ToolMode.Normal
                 Me.PictureBoxDisplay.Cursor = Cursors.Cross
                 b.Handled = True
-            Case 114 ' F3
+            Case Keys.F3
                 ' The toggle is written straight to the settings. The button colour mirrors it:
                 ' ControlText means on and InactiveCaption means off.
                 My.Settings.DrawGeneral_SnapToNodeOption = Not My.Settings.DrawGeneral_SnapToNodeOption
@@ -275,7 +275,7 @@ Partial Public Class FrmMain
                 ApplySettingsToControls(1)
                 ModelRenderer.PaintToPictureBox(PictureBoxDisplay, TrussSession.CurrentInput, TrussSession.Display)
                 b.Handled = True
-            Case 118 ' F7
+            Case Keys.F7
                 My.Settings.DrawGeneral_ShowGrid = Not My.Settings.DrawGeneral_ShowGrid
                 If My.Settings.DrawGeneral_ShowGrid Then
                     tsbGrid.ForeColor = SystemColors.ControlText
@@ -286,7 +286,7 @@ Partial Public Class FrmMain
                 ApplySettingsToControls(1)
                 ModelRenderer.PaintToPictureBox(PictureBoxDisplay, TrussSession.CurrentInput, TrussSession.Display)
                 b.Handled = True
-            Case 120 ' F9
+            Case Keys.F9
                 My.Settings.DrawGeneral_SnapModeOption = Not My.Settings.DrawGeneral_SnapModeOption
                 If My.Settings.DrawGeneral_SnapModeOption Then
                     tsbSnapToGrid.ForeColor = SystemColors.ControlText

@@ -319,15 +319,15 @@ Partial Public Class FrmMain
                             elementResults = ModelAndAnalysis.Model.ElementAxialStressesInUnits(Me._pickedElement)
                             Select Case TrussSession.Display
                                 Case TrussSession.ViewMode.ColorForces
-                                    plotColor = ModelRenderer.ElementColor(Me._pickedElement, 4)
+                                    plotColor = ModelRenderer.ElementColor(Me._pickedElement, TrussSession.ViewMode.ColorForces)
                                     valueText = MathUtils.FormatFixed(elementResults(0), ModelAndAnalysis.Model.Decimals.Force)
                                     If SettingsAccess.GetSettings().DrawModel_ShowUnitsOnDrawing Then valueText &= TextHelpers.PrefixIfNotEmpty(ModelAndAnalysis.Model.Units.Force)
                                 Case TrussSession.ViewMode.ColorStresses
-                                    plotColor = ModelRenderer.ElementColor(Me._pickedElement, 5)
+                                    plotColor = ModelRenderer.ElementColor(Me._pickedElement, TrussSession.ViewMode.ColorStresses)
                                     valueText = MathUtils.FormatFixed(elementResults(1), ModelAndAnalysis.Model.Decimals.Stress)
                                     If SettingsAccess.GetSettings().DrawModel_ShowUnitsOnDrawing Then valueText &= TextHelpers.PrefixIfNotEmpty(ModelAndAnalysis.Model.Units.Stress)
                                 Case TrussSession.ViewMode.ColorStrains
-                                    plotColor = ModelRenderer.ElementColor(Me._pickedElement, 6)
+                                    plotColor = ModelRenderer.ElementColor(Me._pickedElement, TrussSession.ViewMode.ColorStrains)
                                     valueText = MathUtils.FormatFixed(elementResults(2), ModelAndAnalysis.Model.Decimals.Strain)
                                     If SettingsAccess.GetSettings().DrawModel_ShowUnitsOnDrawing Then valueText &= TextHelpers.PrefixIfNotEmpty(ModelAndAnalysis.Model.Units.Strain)
                             End Select
@@ -346,7 +346,7 @@ Partial Public Class FrmMain
                             ' The utilization range -1..1 is paired with scaleBottom.Y (290) and
                             ' scaleTop.Y (40), so a higher value places the marker higher on the
                             ' scale.
-                            scaleLevel = CSng(MathUtils.Interpolate(-1, ModelRenderer.ElementUtilization(Me._pickedElement, 4), 1, scaleBottom.Y, scaleTop.Y))
+                            scaleLevel = CSng(MathUtils.Interpolate(-1, ModelRenderer.ElementUtilization(Me._pickedElement, TrussSession.ViewMode.ColorForces), 1, scaleBottom.Y, scaleTop.Y))
                             e.Graphics.DrawLine(scalePen, scaleBottom.X - 30, scaleLevel, scaleBottom.X, scaleLevel)
 
                             Dim plotBrush As SolidBrush = New SolidBrush(plotColor)
