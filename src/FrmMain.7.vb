@@ -218,8 +218,9 @@ Partial Public Class FrmMain
             cb_DrawDiagrams_ShowIntermediateValues.Checked = SettingsAccess.GetSettings().DrawDiagrams_ShowIntermediateValues
             cb_DrawDiagrams_ShowIntermediateLines.Checked = SettingsAccess.GetSettings().DrawDiagrams_ShowIntermediateLines
             cb_DrawDiagrams_ShowFill.Checked = SettingsAccess.GetSettings().DrawDiagrams_ShowFill
-            ' Same complementary pair for the positive-direction choice. RadioButton31 shows the
-            ' setting as stored and RadioButton30 shows its negation.
+            ' Same complementary pair for the positive-direction choice.
+            ' rb_DrawDiagrams_Shear_Bending_Axial shows the setting as stored and
+            ' rb_DrawDiagrams_Shear_Bending_Combined shows its negation.
             rb_DrawDiagrams_Shear_Bending_Axial.Checked = SettingsAccess.GetSettings().DrawDiagrams_ALLPositiveDirectionBottomFiber
             rb_DrawDiagrams_Shear_Bending_Combined.Checked = Not SettingsAccess.GetSettings().DrawDiagrams_ALLPositiveDirectionBottomFiber
 
