@@ -11,8 +11,8 @@ Partial Public Class FrmElements
         Dim Col As DataGridViewColumn
 
         'Coloca os Cabeçalhos da Tabela
-        LblNodalPitchY.Text = Model.Units.Coordinates
-        LblNodalPitchX.Text = Model.Units.Coordinates
+        LblOffsetXUnit.Text = Model.Units.Coordinates
+        LblOffsetYUnit.Text = Model.Units.Coordinates
         With DataGridView1
             'LENGTH - COMPRIMENTO
             Col = .Columns(4)
@@ -74,7 +74,7 @@ Partial Public Class FrmElements
 
     'EDITAR CÉLULAS
 
-    Private Sub OnDeleteElementsClick(sender As Object, e As EventArgs) Handles BtnOKSavePreferences.Click
+    Private Sub OnDeleteElementsClick(sender As Object, e As EventArgs) Handles BtnDeleteElements.Click
         DeleteSelectedElements()
         DrawSelectedElements()
         ViewHelpers.RecordModelChange()
@@ -334,7 +334,7 @@ Partial Public Class FrmElements
         End If
     End Sub
 
-    Private Sub OnAddElementClick(sender As Object, e As EventArgs) Handles BtnCancelLoadPreferences.Click
+    Private Sub OnAddElementClick(sender As Object, e As EventArgs) Handles BtnAddElement.Click
         Dim MaxDig As String
         ' MaxDig is the highest node number in the display form chosen by the settings. It is used
         ' only in the error messages.

@@ -22,16 +22,16 @@ Partial Public Class FrmElements
 		' ======================================
 		If e.RowIndex <> -1 AndAlso e.ColumnIndex <> -1 AndAlso
 			DataGridView1.SelectedCells.Contains(DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex)) Then
-			ReloadToolStripMenuItem.Enabled = True
+			CopyToolStripMenuItem.Enabled = True
 		Else
-			ReloadToolStripMenuItem.Enabled = False
+			CopyToolStripMenuItem.Enabled = False
 		End If
 
 		' ======================================
 		If GetSelectedElementNumbers() Is Nothing Then
-			EditToolStripMenuItem1.Enabled = False
+			DeleteToolStripMenuItem.Enabled = False
 		Else
-			EditToolStripMenuItem1.Enabled = True
+			DeleteToolStripMenuItem.Enabled = True
 		End If
 
 	End Sub
@@ -173,7 +173,7 @@ ErrorExit:
 	Private Sub CopySelectionClick(
 		ByVal sender As Object,
 		ByVal e As EventArgs
-		) Handles ReloadToolStripMenuItem.Click
+		) Handles CopyToolStripMenuItem.Click
 
 		CopyDgvSelectionToClipboard()
 
@@ -196,7 +196,7 @@ ErrorExit:
 '--------------------------------------------------------------------------------------------------
 ' Menu Edit Delete
 '--------------------------------------------------------------------------------------------------
-	Private Sub DeleteSelectedClick(sender As Object, e As EventArgs) Handles EditToolStripMenuItem1.Click
+	Private Sub DeleteSelectedClick(sender As Object, e As EventArgs) Handles DeleteToolStripMenuItem.Click
 
 		' The elements are removed before the change is recorded and the navigation buttons are
 		' updated, so both see the reduced model.
@@ -211,7 +211,7 @@ ErrorExit:
 	Private Sub CopyElementsWithOffset(
 		ByVal sender As Object,
 		ByVal e As EventArgs
-		) Handles BtnGridPlus.Click
+		) Handles BtnMoveOrCopy.Click
 
 		Dim rows() As Object = CType(GetSelectedElementNumbers(), Object())
 		Dim iI, iJ As Long
@@ -370,7 +370,7 @@ ErrorExit:
 		End If
 		' ========================================================================
 		If RadioButton2.Checked Then
-			Dim nTimes As Integer = CInt(NumSpacingY.Value)
+			Dim nTimes As Integer = CInt(NumCopies.Value)
 			Dim PX As Double = tX
 			Dim PY As Double = tY
 
@@ -441,7 +441,7 @@ ErrorExit:
 						ModelAndAnalysis.Model.AddElement(Material, Section, [iN], Nj)
 					End If
 
-					If CheckSpacingNumbers.Checked Then
+					If CheckCopyLoads.Checked Then
 						' The last element is the copy just added, so its elemental load is taken
 						' from the source element i.
 						ModelAndAnalysis.Model.ElementalLoad(ModelAndAnalysis.Model.NumELEMENTS - 1).ForceX.GivenValue = ModelAndAnalysis.Model.ElementalLoad(i - 1).ForceX.GivenValue
@@ -460,7 +460,7 @@ ErrorExit:
 
 			' The newest nTotal elements are the copies; with 20 elements after copying 2 elements
 			' 3 times, nTotal is 6 and rows 15 to 20 are selected.
-			nTotal = CLng(nCount * NumSpacingY.Value)
+			nTotal = CLng(nCount * NumCopies.Value)
 			For nMulti = 1 To nTotal
 				NewNodeNum = ModelAndAnalysis.Model.NumELEMENTS - nTotal + nMulti
 				DataGridView1.Rows(NewNodeNum - 1).Selected = True
@@ -479,7 +479,7 @@ ErrorExit:
 	Private Sub DeselectByFilter(
 		ByVal sender As Object,
 		ByVal e As EventArgs
-		) Handles BtnCopy.Click
+		) Handles BtnDeselectByFilter.Click
 
 		Dim D1 As Integer = ComboBox3.SelectedIndex
 		Dim D2 As Integer = ComboBox4.SelectedIndex
@@ -521,7 +521,7 @@ ErrorExit:
 	Private Sub SelectByFilter(
 		ByVal sender As Object,
 		ByVal e As EventArgs
-		) Handles BtnPaste.Click
+		) Handles BtnSelectByFilter.Click
 
 		Dim D1 As Integer = ComboBox3.SelectedIndex
 		Dim D2 As Integer = ComboBox4.SelectedIndex
@@ -562,7 +562,7 @@ ErrorExit:
 '--------------------------------------------------------------------------------------------------
 ' Handles the Unselect Event handler 
 '--------------------------------------------------------------------------------------------------
-	Private Sub ClearSelectionClick(sender As Object, e As EventArgs) Handles BtnRotateLeft.Click
+	Private Sub ClearSelectionClick(sender As Object, e As EventArgs) Handles BtnClearSelection.Click
 
 		' The drawing is redone so the model view stops highlighting the elements.
 		DataGridView1.ClearSelection()

@@ -4,7 +4,7 @@ Imports PeltaTra.ModelAndAnalysis
 Partial Public Class FrmElements
     Inherits Form
 
-    Private Sub MirrorSelectedElements(ByVal sender As Object, ByVal e As EventArgs) Handles BtnGridAdd.Click
+    Private Sub MirrorSelectedElements(ByVal sender As Object, ByVal e As EventArgs) Handles BtnSort.Click
         '' Modify Elements
         ''''''
         ' If list is empty, get out...
@@ -196,7 +196,7 @@ Partial Public Class FrmElements
         UpdateNavigationButtons()
     End Sub
 
-    Private Sub SelectAllElements(ByVal sender As Object, ByVal e As EventArgs) Handles BtnRotateRight.Click
+    Private Sub SelectAllElements(ByVal sender As Object, ByVal e As EventArgs) Handles BtnSelectAll.Click
         '' Select all
         '''''''''''''
         '
@@ -208,11 +208,11 @@ Partial Public Class FrmElements
     Private Sub SetChildControlsEnabled(ByVal sender As Object, ByVal e As EventArgs) Handles RadioButton2.CheckedChanged
         ' Both dependent controls follow the check box state.
         If RadioButton2.Checked Then
-            NumSpacingY.Enabled = True
-            CheckSpacingNumbers.Enabled = True
+            NumCopies.Enabled = True
+            CheckCopyLoads.Enabled = True
         Else
-            NumSpacingY.Enabled = False
-            CheckSpacingNumbers.Enabled = False
+            NumCopies.Enabled = False
+            CheckCopyLoads.Enabled = False
         End If
     End Sub
 
@@ -310,14 +310,14 @@ Partial Public Class FrmElements
         Next
     End Sub
 
-    Private Sub ResetCountDefaults(ByVal sender As Object, ByVal e As EventArgs) Handles NumSpacingX.Leave
+    Private Sub ResetCountDefaults(ByVal sender As Object, ByVal e As EventArgs) Handles NumPieces.Leave
         ' State update
         ''''''''''''''
-        If NumSpacingX.Controls(1).Text = String.Empty Then
+        If NumPieces.Controls(1).Text = String.Empty Then
             ' An empty edit box gets the placeholder text back and a count of 2. That is the
             ' smallest count for which the subdivision adds elements.
-            NumSpacingX.Controls(1).Text = "Select ..."
-            NumSpacingX.Value = CDec(2)
+            NumPieces.Controls(1).Text = "Select ..."
+            NumPieces.Value = CDec(2)
         End If
     End Sub
 
@@ -338,7 +338,7 @@ Partial Public Class FrmElements
         End If
     End Sub
 
-    Private Sub CopyElementsRepeated(ByVal sender As Object, ByVal e As EventArgs) Handles BtnNodeMinus.Click
+    Private Sub CopyElementsRepeated(ByVal sender As Object, ByVal e As EventArgs) Handles BtnSubdivide.Click
         '' Subdivide Selected Elements
         '''''''''''''''''''''''''''''
         Dim w() As Object
@@ -352,7 +352,7 @@ Partial Public Class FrmElements
         ''
         Dim RowsStep As Integer
         ' The Decimal value is converted to Integer and taken as the number of pieces per element.
-        RowsStep = NumSpacingX.Value
+        RowsStep = NumPieces.Value
         ''
         Dim i As Integer
         For i = 1 To NumSelectedElements

@@ -16,8 +16,8 @@ Partial Class FrmElements
         Dim DataGridViewCellStyle6 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Me.toolTip1 = New System.Windows.Forms.ToolTip(Me.components)
         Me.BtnESC = New System.Windows.Forms.Button()
-        Me.BtnOKSavePreferences = New System.Windows.Forms.Button()
-        Me.BtnCancelLoadPreferences = New System.Windows.Forms.Button()
+        Me.BtnDeleteElements = New System.Windows.Forms.Button()
+        Me.BtnAddElement = New System.Windows.Forms.Button()
         Me.TextBox2 = New System.Windows.Forms.TextBox()
         Me.TextBox1 = New System.Windows.Forms.TextBox()
         Me.ComboBox1 = New System.Windows.Forms.ComboBox()
@@ -25,27 +25,27 @@ Partial Class FrmElements
         Me.ComboBox4 = New System.Windows.Forms.ComboBox()
         Me.ComboBox3 = New System.Windows.Forms.ComboBox()
         Me.CheckBox1 = New System.Windows.Forms.CheckBox()
-        Me.BtnCopy = New System.Windows.Forms.Button()
-        Me.BtnPaste = New System.Windows.Forms.Button()
+        Me.BtnDeselectByFilter = New System.Windows.Forms.Button()
+        Me.BtnSelectByFilter = New System.Windows.Forms.Button()
         Me.CheckBox2 = New System.Windows.Forms.CheckBox()
-        Me.BtnRotateLeft = New System.Windows.Forms.Button()
-        Me.BtnRotateRight = New System.Windows.Forms.Button()
+        Me.BtnClearSelection = New System.Windows.Forms.Button()
+        Me.BtnSelectAll = New System.Windows.Forms.Button()
         Me.BtnMirrorExtremes = New System.Windows.Forms.Button()
         Me.RadioButton1 = New System.Windows.Forms.RadioButton()
         Me.TextBox4 = New System.Windows.Forms.TextBox()
         Me.RadioButton2 = New System.Windows.Forms.RadioButton()
         Me.TextBox5 = New System.Windows.Forms.TextBox()
-        Me.BtnGridPlus = New System.Windows.Forms.Button()
+        Me.BtnMoveOrCopy = New System.Windows.Forms.Button()
         Me.BtnGridMinus = New System.Windows.Forms.Button()
         Me.BtnGridDel = New System.Windows.Forms.Button()
-        Me.BtnGridAdd = New System.Windows.Forms.Button()
-        Me.NumSpacingY = New System.Windows.Forms.NumericUpDown()
-        Me.CheckSpacingNumbers = New System.Windows.Forms.CheckBox()
+        Me.BtnSort = New System.Windows.Forms.Button()
+        Me.NumCopies = New System.Windows.Forms.NumericUpDown()
+        Me.CheckCopyLoads = New System.Windows.Forms.CheckBox()
         Me.BtnNodePlus = New System.Windows.Forms.Button()
-        Me.BtnNodeMinus = New System.Windows.Forms.Button()
-        Me.NumSpacingX = New System.Windows.Forms.NumericUpDown()
-        Me.LblNodalPitchY = New System.Windows.Forms.Label()
-        Me.LblNodalPitchX = New System.Windows.Forms.Label()
+        Me.BtnSubdivide = New System.Windows.Forms.Button()
+        Me.NumPieces = New System.Windows.Forms.NumericUpDown()
+        Me.LblOffsetXUnit = New System.Windows.Forms.Label()
+        Me.LblOffsetYUnit = New System.Windows.Forms.Label()
         Me.DataGridView1 = New System.Windows.Forms.DataGridView()
         Me.DataGridViewComboBoxColumn1 = New System.Windows.Forms.DataGridViewComboBoxColumn()
         Me.DataGridViewComboBoxColumn2 = New System.Windows.Forms.DataGridViewComboBoxColumn()
@@ -58,8 +58,8 @@ Partial Class FrmElements
         Me.DataGridViewTextBoxColumn7 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.DataGridViewTextBoxColumn8 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.ContextMenuStrip1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
-        Me.EditToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ReloadToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.DeleteToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.CopyToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.Label4 = New System.Windows.Forms.Label()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.Label1 = New System.Windows.Forms.Label()
@@ -90,8 +90,8 @@ Partial Class FrmElements
         Me.Label19 = New System.Windows.Forms.Label()
         Me.ErrorProvider1 = New System.Windows.Forms.ErrorProvider(Me.components)
         Me.HelpProvider = New System.Windows.Forms.HelpProvider()
-        CType(Me.NumSpacingY, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.NumSpacingX, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.NumCopies, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.NumPieces, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.ContextMenuStrip1.SuspendLayout()
         Me.TabControl2.SuspendLayout()
@@ -118,27 +118,27 @@ Partial Class FrmElements
         Me.toolTip1.SetToolTip(Me.BtnESC, "Close")
         Me.BtnESC.UseVisualStyleBackColor = True
         '
-        'BtnOKSavePreferences
+        'BtnDeleteElements
         '
-        Me.BtnOKSavePreferences.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.BtnOKSavePreferences.Location = New System.Drawing.Point(60, 35)
-        Me.BtnOKSavePreferences.Name = "BtnOKSavePreferences"
-        Me.BtnOKSavePreferences.Size = New System.Drawing.Size(79, 27)
-        Me.BtnOKSavePreferences.TabIndex = 30
-        Me.BtnOKSavePreferences.Text = "Supports"
-        Me.toolTip1.SetToolTip(Me.BtnOKSavePreferences, "Save new preferences")
-        Me.BtnOKSavePreferences.UseVisualStyleBackColor = True
+        Me.BtnDeleteElements.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.BtnDeleteElements.Location = New System.Drawing.Point(60, 35)
+        Me.BtnDeleteElements.Name = "BtnDeleteElements"
+        Me.BtnDeleteElements.Size = New System.Drawing.Size(79, 27)
+        Me.BtnDeleteElements.TabIndex = 30
+        Me.BtnDeleteElements.Text = "Supports"
+        Me.toolTip1.SetToolTip(Me.BtnDeleteElements, "Save new preferences")
+        Me.BtnDeleteElements.UseVisualStyleBackColor = True
         '
-        'BtnCancelLoadPreferences
+        'BtnAddElement
         '
-        Me.BtnCancelLoadPreferences.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!)
-        Me.BtnCancelLoadPreferences.Location = New System.Drawing.Point(323, 34)
-        Me.BtnCancelLoadPreferences.Name = "BtnCancelLoadPreferences"
-        Me.BtnCancelLoadPreferences.Size = New System.Drawing.Size(75, 27)
-        Me.BtnCancelLoadPreferences.TabIndex = 2
-        Me.BtnCancelLoadPreferences.Text = "&Load"
-        Me.toolTip1.SetToolTip(Me.BtnCancelLoadPreferences, "Load preferences")
-        Me.BtnCancelLoadPreferences.UseVisualStyleBackColor = True
+        Me.BtnAddElement.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!)
+        Me.BtnAddElement.Location = New System.Drawing.Point(323, 34)
+        Me.BtnAddElement.Name = "BtnAddElement"
+        Me.BtnAddElement.Size = New System.Drawing.Size(75, 27)
+        Me.BtnAddElement.TabIndex = 2
+        Me.BtnAddElement.Text = "&Load"
+        Me.toolTip1.SetToolTip(Me.BtnAddElement, "Load preferences")
+        Me.BtnAddElement.UseVisualStyleBackColor = True
         '
         'TextBox2
         '
@@ -209,27 +209,27 @@ Partial Class FrmElements
         Me.toolTip1.SetToolTip(Me.CheckBox1, "Add supports")
         Me.CheckBox1.UseVisualStyleBackColor = True
         '
-        'BtnCopy
+        'BtnDeselectByFilter
         '
-        Me.BtnCopy.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!)
-        Me.BtnCopy.Location = New System.Drawing.Point(207, 55)
-        Me.BtnCopy.Name = "BtnCopy"
-        Me.BtnCopy.Size = New System.Drawing.Size(84, 23)
-        Me.BtnCopy.TabIndex = 14
-        Me.BtnCopy.Text = "Copy"
-        Me.toolTip1.SetToolTip(Me.BtnCopy, "Copy selected cells")
-        Me.BtnCopy.UseVisualStyleBackColor = True
+        Me.BtnDeselectByFilter.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!)
+        Me.BtnDeselectByFilter.Location = New System.Drawing.Point(207, 55)
+        Me.BtnDeselectByFilter.Name = "BtnDeselectByFilter"
+        Me.BtnDeselectByFilter.Size = New System.Drawing.Size(84, 23)
+        Me.BtnDeselectByFilter.TabIndex = 14
+        Me.BtnDeselectByFilter.Text = "Copy"
+        Me.toolTip1.SetToolTip(Me.BtnDeselectByFilter, "Copy selected cells")
+        Me.BtnDeselectByFilter.UseVisualStyleBackColor = True
         '
-        'BtnPaste
+        'BtnSelectByFilter
         '
-        Me.BtnPaste.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!)
-        Me.BtnPaste.Location = New System.Drawing.Point(207, 26)
-        Me.BtnPaste.Name = "BtnPaste"
-        Me.BtnPaste.Size = New System.Drawing.Size(84, 23)
-        Me.BtnPaste.TabIndex = 13
-        Me.BtnPaste.Text = "Paste"
-        Me.toolTip1.SetToolTip(Me.BtnPaste, "Paste clipboard on selected cells")
-        Me.BtnPaste.UseVisualStyleBackColor = True
+        Me.BtnSelectByFilter.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!)
+        Me.BtnSelectByFilter.Location = New System.Drawing.Point(207, 26)
+        Me.BtnSelectByFilter.Name = "BtnSelectByFilter"
+        Me.BtnSelectByFilter.Size = New System.Drawing.Size(84, 23)
+        Me.BtnSelectByFilter.TabIndex = 13
+        Me.BtnSelectByFilter.Text = "Paste"
+        Me.toolTip1.SetToolTip(Me.BtnSelectByFilter, "Paste clipboard on selected cells")
+        Me.BtnSelectByFilter.UseVisualStyleBackColor = True
         '
         'CheckBox2
         '
@@ -242,27 +242,27 @@ Partial Class FrmElements
         Me.toolTip1.SetToolTip(Me.CheckBox2, "Add spring coefficients")
         Me.CheckBox2.UseVisualStyleBackColor = True
         '
-        'BtnRotateLeft
+        'BtnClearSelection
         '
-        Me.BtnRotateLeft.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!)
-        Me.BtnRotateLeft.Location = New System.Drawing.Point(410, 46)
-        Me.BtnRotateLeft.Name = "BtnRotateLeft"
-        Me.BtnRotateLeft.Size = New System.Drawing.Size(90, 27)
-        Me.BtnRotateLeft.TabIndex = 16
-        Me.BtnRotateLeft.Text = "⟲ -90°"
-        Me.toolTip1.SetToolTip(Me.BtnRotateLeft, "Estremi del collegamento invertiti")
-        Me.BtnRotateLeft.UseVisualStyleBackColor = True
+        Me.BtnClearSelection.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!)
+        Me.BtnClearSelection.Location = New System.Drawing.Point(410, 46)
+        Me.BtnClearSelection.Name = "BtnClearSelection"
+        Me.BtnClearSelection.Size = New System.Drawing.Size(90, 27)
+        Me.BtnClearSelection.TabIndex = 16
+        Me.BtnClearSelection.Text = "⟲ -90°"
+        Me.toolTip1.SetToolTip(Me.BtnClearSelection, "Estremi del collegamento invertiti")
+        Me.BtnClearSelection.UseVisualStyleBackColor = True
         '
-        'BtnRotateRight
+        'BtnSelectAll
         '
-        Me.BtnRotateRight.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!)
-        Me.BtnRotateRight.Location = New System.Drawing.Point(410, 15)
-        Me.BtnRotateRight.Name = "BtnRotateRight"
-        Me.BtnRotateRight.Size = New System.Drawing.Size(90, 27)
-        Me.BtnRotateRight.TabIndex = 15
-        Me.BtnRotateRight.Text = "⟳ +90°"
-        Me.toolTip1.SetToolTip(Me.BtnRotateRight, "Orientamento scheda invertito")
-        Me.BtnRotateRight.UseVisualStyleBackColor = True
+        Me.BtnSelectAll.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!)
+        Me.BtnSelectAll.Location = New System.Drawing.Point(410, 15)
+        Me.BtnSelectAll.Name = "BtnSelectAll"
+        Me.BtnSelectAll.Size = New System.Drawing.Size(90, 27)
+        Me.BtnSelectAll.TabIndex = 15
+        Me.BtnSelectAll.Text = "⟳ +90°"
+        Me.toolTip1.SetToolTip(Me.BtnSelectAll, "Orientamento scheda invertito")
+        Me.BtnSelectAll.UseVisualStyleBackColor = True
         '
         'BtnMirrorExtremes
         '
@@ -318,16 +318,16 @@ Partial Class FrmElements
         Me.TextBox5.TabIndex = 21
         Me.toolTip1.SetToolTip(Me.TextBox5, "Force fy")
         '
-        'BtnGridPlus
+        'BtnMoveOrCopy
         '
-        Me.BtnGridPlus.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.BtnGridPlus.Location = New System.Drawing.Point(405, 35)
-        Me.BtnGridPlus.Name = "BtnGridPlus"
-        Me.BtnGridPlus.Size = New System.Drawing.Size(79, 27)
-        Me.BtnGridPlus.TabIndex = 27
-        Me.BtnGridPlus.Text = "70%"
-        Me.toolTip1.SetToolTip(Me.BtnGridPlus, "Zoom 70%")
-        Me.BtnGridPlus.UseVisualStyleBackColor = True
+        Me.BtnMoveOrCopy.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.BtnMoveOrCopy.Location = New System.Drawing.Point(405, 35)
+        Me.BtnMoveOrCopy.Name = "BtnMoveOrCopy"
+        Me.BtnMoveOrCopy.Size = New System.Drawing.Size(79, 27)
+        Me.BtnMoveOrCopy.TabIndex = 27
+        Me.BtnMoveOrCopy.Text = "70%"
+        Me.toolTip1.SetToolTip(Me.BtnMoveOrCopy, "Zoom 70%")
+        Me.BtnMoveOrCopy.UseVisualStyleBackColor = True
         '
         'BtnGridMinus
         '
@@ -355,40 +355,40 @@ Partial Class FrmElements
         Me.toolTip1.SetToolTip(Me.BtnGridDel, "Move grid left")
         Me.BtnGridDel.UseVisualStyleBackColor = True
         '
-        'BtnGridAdd
+        'BtnSort
         '
-        Me.BtnGridAdd.Location = New System.Drawing.Point(313, 32)
-        Me.BtnGridAdd.Name = "BtnGridAdd"
-        Me.BtnGridAdd.Size = New System.Drawing.Size(75, 27)
-        Me.BtnGridAdd.TabIndex = 20
-        Me.BtnGridAdd.Text = "Loads"
-        Me.toolTip1.SetToolTip(Me.BtnGridAdd, "Create new node grid")
-        Me.BtnGridAdd.UseVisualStyleBackColor = True
+        Me.BtnSort.Location = New System.Drawing.Point(313, 32)
+        Me.BtnSort.Name = "BtnSort"
+        Me.BtnSort.Size = New System.Drawing.Size(75, 27)
+        Me.BtnSort.TabIndex = 20
+        Me.BtnSort.Text = "Loads"
+        Me.toolTip1.SetToolTip(Me.BtnSort, "Create new node grid")
+        Me.BtnSort.UseVisualStyleBackColor = True
         '
-        'NumSpacingY
+        'NumCopies
         '
-        Me.NumSpacingY.Enabled = False
-        Me.NumSpacingY.Location = New System.Drawing.Point(317, 41)
-        Me.NumSpacingY.Maximum = New Decimal(New Integer() {50, 0, 0, 0})
-        Me.NumSpacingY.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
-        Me.NumSpacingY.Name = "NumSpacingY"
-        Me.NumSpacingY.Size = New System.Drawing.Size(42, 22)
-        Me.NumSpacingY.TabIndex = 25
-        Me.toolTip1.SetToolTip(Me.NumSpacingY, "Spacing between grid lines")
-        Me.NumSpacingY.Value = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.NumCopies.Enabled = False
+        Me.NumCopies.Location = New System.Drawing.Point(317, 41)
+        Me.NumCopies.Maximum = New Decimal(New Integer() {50, 0, 0, 0})
+        Me.NumCopies.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.NumCopies.Name = "NumCopies"
+        Me.NumCopies.Size = New System.Drawing.Size(42, 22)
+        Me.NumCopies.TabIndex = 25
+        Me.toolTip1.SetToolTip(Me.NumCopies, "Spacing between grid lines")
+        Me.NumCopies.Value = New Decimal(New Integer() {1, 0, 0, 0})
         '
-        'CheckSpacingNumbers
+        'CheckCopyLoads
         '
-        Me.CheckSpacingNumbers.Checked = True
-        Me.CheckSpacingNumbers.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.CheckSpacingNumbers.Enabled = False
-        Me.CheckSpacingNumbers.Location = New System.Drawing.Point(247, 68)
-        Me.CheckSpacingNumbers.Name = "CheckSpacingNumbers"
-        Me.CheckSpacingNumbers.Size = New System.Drawing.Size(163, 17)
-        Me.CheckSpacingNumbers.TabIndex = 26
-        Me.CheckSpacingNumbers.Text = "Spacing numbers"
-        Me.toolTip1.SetToolTip(Me.CheckSpacingNumbers, "Show/hide spacing numbers")
-        Me.CheckSpacingNumbers.UseVisualStyleBackColor = True
+        Me.CheckCopyLoads.Checked = True
+        Me.CheckCopyLoads.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.CheckCopyLoads.Enabled = False
+        Me.CheckCopyLoads.Location = New System.Drawing.Point(247, 68)
+        Me.CheckCopyLoads.Name = "CheckCopyLoads"
+        Me.CheckCopyLoads.Size = New System.Drawing.Size(163, 17)
+        Me.CheckCopyLoads.TabIndex = 26
+        Me.CheckCopyLoads.Text = "Spacing numbers"
+        Me.toolTip1.SetToolTip(Me.CheckCopyLoads, "Show/hide spacing numbers")
+        Me.CheckCopyLoads.UseVisualStyleBackColor = True
         '
         'BtnNodePlus
         '
@@ -402,49 +402,49 @@ Partial Class FrmElements
         Me.BtnNodePlus.UseVisualStyleBackColor = True
         Me.BtnNodePlus.Visible = False
         '
-        'BtnNodeMinus
+        'BtnSubdivide
         '
-        Me.BtnNodeMinus.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.BtnNodeMinus.Location = New System.Drawing.Point(166, 27)
-        Me.BtnNodeMinus.Name = "BtnNodeMinus"
-        Me.BtnNodeMinus.Size = New System.Drawing.Size(79, 27)
-        Me.BtnNodeMinus.TabIndex = 29
-        Me.BtnNodeMinus.Text = "Release"
-        Me.toolTip1.SetToolTip(Me.BtnNodeMinus, "Delete end node")
-        Me.BtnNodeMinus.UseVisualStyleBackColor = True
+        Me.BtnSubdivide.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.BtnSubdivide.Location = New System.Drawing.Point(166, 27)
+        Me.BtnSubdivide.Name = "BtnSubdivide"
+        Me.BtnSubdivide.Size = New System.Drawing.Size(79, 27)
+        Me.BtnSubdivide.TabIndex = 29
+        Me.BtnSubdivide.Text = "Release"
+        Me.toolTip1.SetToolTip(Me.BtnSubdivide, "Delete end node")
+        Me.BtnSubdivide.UseVisualStyleBackColor = True
         '
-        'NumSpacingX
+        'NumPieces
         '
-        Me.NumSpacingX.Location = New System.Drawing.Point(109, 30)
-        Me.NumSpacingX.Maximum = New Decimal(New Integer() {40, 0, 0, 0})
-        Me.NumSpacingX.Minimum = New Decimal(New Integer() {2, 0, 0, 0})
-        Me.NumSpacingX.Name = "NumSpacingX"
-        Me.NumSpacingX.Size = New System.Drawing.Size(42, 22)
-        Me.NumSpacingX.TabIndex = 28
-        Me.toolTip1.SetToolTip(Me.NumSpacingX, "Spacing between grid lines")
-        Me.NumSpacingX.Value = New Decimal(New Integer() {2, 0, 0, 0})
+        Me.NumPieces.Location = New System.Drawing.Point(109, 30)
+        Me.NumPieces.Maximum = New Decimal(New Integer() {40, 0, 0, 0})
+        Me.NumPieces.Minimum = New Decimal(New Integer() {2, 0, 0, 0})
+        Me.NumPieces.Name = "NumPieces"
+        Me.NumPieces.Size = New System.Drawing.Size(42, 22)
+        Me.NumPieces.TabIndex = 28
+        Me.toolTip1.SetToolTip(Me.NumPieces, "Spacing between grid lines")
+        Me.NumPieces.Value = New Decimal(New Integer() {2, 0, 0, 0})
         '
-        'LblNodalPitchY
+        'LblOffsetXUnit
         '
-        Me.LblNodalPitchY.AutoSize = True
-        Me.LblNodalPitchY.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.LblNodalPitchY.Location = New System.Drawing.Point(147, 31)
-        Me.LblNodalPitchY.Name = "LblNodalPitchY"
-        Me.LblNodalPitchY.Size = New System.Drawing.Size(16, 13)
-        Me.LblNodalPitchY.TabIndex = 49
-        Me.LblNodalPitchY.Text = "0.5"
-        Me.toolTip1.SetToolTip(Me.LblNodalPitchY, "Spacing between grid lines")
+        Me.LblOffsetXUnit.AutoSize = True
+        Me.LblOffsetXUnit.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.LblOffsetXUnit.Location = New System.Drawing.Point(147, 31)
+        Me.LblOffsetXUnit.Name = "LblOffsetXUnit"
+        Me.LblOffsetXUnit.Size = New System.Drawing.Size(16, 13)
+        Me.LblOffsetXUnit.TabIndex = 49
+        Me.LblOffsetXUnit.Text = "0.5"
+        Me.toolTip1.SetToolTip(Me.LblOffsetXUnit, "Spacing between grid lines")
         '
-        'LblNodalPitchX
+        'LblOffsetYUnit
         '
-        Me.LblNodalPitchX.AutoSize = True
-        Me.LblNodalPitchX.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.LblNodalPitchX.Location = New System.Drawing.Point(147, 57)
-        Me.LblNodalPitchX.Name = "LblNodalPitchX"
-        Me.LblNodalPitchX.Size = New System.Drawing.Size(16, 13)
-        Me.LblNodalPitchX.TabIndex = 48
-        Me.LblNodalPitchX.Text = "0.5"
-        Me.toolTip1.SetToolTip(Me.LblNodalPitchX, "Spacing between grid lines")
+        Me.LblOffsetYUnit.AutoSize = True
+        Me.LblOffsetYUnit.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.LblOffsetYUnit.Location = New System.Drawing.Point(147, 57)
+        Me.LblOffsetYUnit.Name = "LblOffsetYUnit"
+        Me.LblOffsetYUnit.Size = New System.Drawing.Size(16, 13)
+        Me.LblOffsetYUnit.TabIndex = 48
+        Me.LblOffsetYUnit.Text = "0.5"
+        Me.toolTip1.SetToolTip(Me.LblOffsetYUnit, "Spacing between grid lines")
         '
         'DataGridView1
         '
@@ -570,21 +570,21 @@ Partial Class FrmElements
         '
         'ContextMenuStrip1
         '
-        Me.ContextMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EditToolStripMenuItem1, Me.ReloadToolStripMenuItem})
+        Me.ContextMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DeleteToolStripMenuItem, Me.CopyToolStripMenuItem})
         Me.ContextMenuStrip1.Name = "ContextMenuStrip1"
         Me.ContextMenuStrip1.Size = New System.Drawing.Size(168, 48)
         '
-        'EditToolStripMenuItem1
+        'DeleteToolStripMenuItem
         '
-        Me.EditToolStripMenuItem1.Name = "EditToolStripMenuItem1"
-        Me.EditToolStripMenuItem1.Size = New System.Drawing.Size(167, 22)
-        Me.EditToolStripMenuItem1.Text = "Cancella &tutto"
+        Me.DeleteToolStripMenuItem.Name = "DeleteToolStripMenuItem"
+        Me.DeleteToolStripMenuItem.Size = New System.Drawing.Size(167, 22)
+        Me.DeleteToolStripMenuItem.Text = "Cancella &tutto"
         '
-        'ReloadToolStripMenuItem
+        'CopyToolStripMenuItem
         '
-        Me.ReloadToolStripMenuItem.Name = "ReloadToolStripMenuItem"
-        Me.ReloadToolStripMenuItem.Size = New System.Drawing.Size(167, 22)
-        Me.ReloadToolStripMenuItem.Text = "&Documento nuovo"
+        Me.CopyToolStripMenuItem.Name = "CopyToolStripMenuItem"
+        Me.CopyToolStripMenuItem.Size = New System.Drawing.Size(167, 22)
+        Me.CopyToolStripMenuItem.Text = "&Documento nuovo"
         '
         'Label4
         '
@@ -659,7 +659,7 @@ Partial Class FrmElements
         'TabPage1
         '
         Me.TabPage1.Controls.Add(Me.Label17)
-        Me.TabPage1.Controls.Add(Me.BtnCancelLoadPreferences)
+        Me.TabPage1.Controls.Add(Me.BtnAddElement)
         Me.TabPage1.Controls.Add(Me.ComboBox1)
         Me.TabPage1.Controls.Add(Me.ComboBox2)
         Me.TabPage1.Controls.Add(Me.TextBox1)
@@ -688,14 +688,14 @@ Partial Class FrmElements
         '
         'TabPage2
         '
-        Me.TabPage2.Controls.Add(Me.BtnRotateRight)
-        Me.TabPage2.Controls.Add(Me.BtnRotateLeft)
+        Me.TabPage2.Controls.Add(Me.BtnSelectAll)
+        Me.TabPage2.Controls.Add(Me.BtnClearSelection)
         Me.TabPage2.Controls.Add(Me.Label18)
         Me.TabPage2.Controls.Add(Me.CheckBox2)
-        Me.TabPage2.Controls.Add(Me.BtnPaste)
+        Me.TabPage2.Controls.Add(Me.BtnSelectByFilter)
         Me.TabPage2.Controls.Add(Me.CheckBox1)
         Me.TabPage2.Controls.Add(Me.ComboBox4)
-        Me.TabPage2.Controls.Add(Me.BtnCopy)
+        Me.TabPage2.Controls.Add(Me.BtnDeselectByFilter)
         Me.TabPage2.Controls.Add(Me.ComboBox3)
         Me.TabPage2.Location = New System.Drawing.Point(4, 22)
         Me.TabPage2.Name = "TabPage2"
@@ -718,7 +718,7 @@ Partial Class FrmElements
         '
         Me.TabPage3.Controls.Add(Me.Label23)
         Me.TabPage3.Controls.Add(Me.Label24)
-        Me.TabPage3.Controls.Add(Me.BtnGridAdd)
+        Me.TabPage3.Controls.Add(Me.BtnSort)
         Me.TabPage3.Controls.Add(Me.Label25)
         Me.TabPage3.Controls.Add(Me.RadioButton3)
         Me.TabPage3.Controls.Add(Me.RadioButton4)
@@ -791,14 +791,14 @@ Partial Class FrmElements
         '
         'TabPage5
         '
-        Me.TabPage5.Controls.Add(Me.LblNodalPitchY)
-        Me.TabPage5.Controls.Add(Me.LblNodalPitchX)
-        Me.TabPage5.Controls.Add(Me.CheckSpacingNumbers)
-        Me.TabPage5.Controls.Add(Me.NumSpacingY)
+        Me.TabPage5.Controls.Add(Me.LblOffsetXUnit)
+        Me.TabPage5.Controls.Add(Me.LblOffsetYUnit)
+        Me.TabPage5.Controls.Add(Me.CheckCopyLoads)
+        Me.TabPage5.Controls.Add(Me.NumCopies)
         Me.TabPage5.Controls.Add(Me.BtnCoord)
         Me.TabPage5.Controls.Add(Me.BtnAdjustCoord)
         Me.TabPage5.Controls.Add(Me.BtnAdjustNodeCoordSpacing)
-        Me.TabPage5.Controls.Add(Me.BtnGridPlus)
+        Me.TabPage5.Controls.Add(Me.BtnMoveOrCopy)
         Me.TabPage5.Controls.Add(Me.TextBox5)
         Me.TabPage5.Controls.Add(Me.RadioButton2)
         Me.TabPage5.Controls.Add(Me.Label21)
@@ -865,8 +865,8 @@ Partial Class FrmElements
         '
         'GroupBox2
         '
-        Me.GroupBox2.Controls.Add(Me.BtnNodeMinus)
-        Me.GroupBox2.Controls.Add(Me.NumSpacingX)
+        Me.GroupBox2.Controls.Add(Me.BtnSubdivide)
+        Me.GroupBox2.Controls.Add(Me.NumPieces)
         Me.GroupBox2.Controls.Add(Me.Label26)
         Me.GroupBox2.Location = New System.Drawing.Point(3, 6)
         Me.GroupBox2.Name = "GroupBox2"
@@ -899,7 +899,7 @@ Partial Class FrmElements
         'TabPage4
         '
         Me.TabPage4.Controls.Add(Me.Label19)
-        Me.TabPage4.Controls.Add(Me.BtnOKSavePreferences)
+        Me.TabPage4.Controls.Add(Me.BtnDeleteElements)
         Me.TabPage4.Location = New System.Drawing.Point(4, 22)
         Me.TabPage4.Name = "TabPage4"
         Me.TabPage4.Size = New System.Drawing.Size(659, 88)
@@ -948,8 +948,8 @@ Partial Class FrmElements
         Me.HelpProvider.SetShowHelp(Me, True)
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Trusses"
-        CType(Me.NumSpacingY, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.NumSpacingX, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.NumCopies, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.NumPieces, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ContextMenuStrip1.ResumeLayout(False)
         Me.TabControl2.ResumeLayout(False)
@@ -974,8 +974,8 @@ Partial Class FrmElements
 
     Friend WithEvents toolTip1 As System.Windows.Forms.ToolTip
     Friend WithEvents BtnESC As System.Windows.Forms.Button
-    Friend WithEvents BtnOKSavePreferences As System.Windows.Forms.Button
-    Friend WithEvents BtnCancelLoadPreferences As System.Windows.Forms.Button
+    Friend WithEvents BtnDeleteElements As System.Windows.Forms.Button
+    Friend WithEvents BtnAddElement As System.Windows.Forms.Button
     Friend WithEvents TextBox2 As System.Windows.Forms.TextBox
     Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
     Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
@@ -983,27 +983,27 @@ Partial Class FrmElements
     Friend WithEvents ComboBox4 As System.Windows.Forms.ComboBox
     Friend WithEvents ComboBox3 As System.Windows.Forms.ComboBox
     Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
-    Friend WithEvents BtnCopy As System.Windows.Forms.Button
-    Friend WithEvents BtnPaste As System.Windows.Forms.Button
+    Friend WithEvents BtnDeselectByFilter As System.Windows.Forms.Button
+    Friend WithEvents BtnSelectByFilter As System.Windows.Forms.Button
     Friend WithEvents CheckBox2 As System.Windows.Forms.CheckBox
-    Friend WithEvents BtnRotateLeft As System.Windows.Forms.Button
-    Friend WithEvents BtnRotateRight As System.Windows.Forms.Button
+    Friend WithEvents BtnClearSelection As System.Windows.Forms.Button
+    Friend WithEvents BtnSelectAll As System.Windows.Forms.Button
     Friend WithEvents BtnMirrorExtremes As System.Windows.Forms.Button
     Friend WithEvents RadioButton1 As System.Windows.Forms.RadioButton
     Friend WithEvents TextBox4 As System.Windows.Forms.TextBox
     Friend WithEvents RadioButton2 As System.Windows.Forms.RadioButton
     Friend WithEvents TextBox5 As System.Windows.Forms.TextBox
-    Friend WithEvents BtnGridPlus As System.Windows.Forms.Button
+    Friend WithEvents BtnMoveOrCopy As System.Windows.Forms.Button
     Friend WithEvents BtnGridMinus As System.Windows.Forms.Button
     Friend WithEvents BtnGridDel As System.Windows.Forms.Button
-    Friend WithEvents BtnGridAdd As System.Windows.Forms.Button
-    Friend WithEvents NumSpacingY As System.Windows.Forms.NumericUpDown
-    Friend WithEvents CheckSpacingNumbers As System.Windows.Forms.CheckBox
+    Friend WithEvents BtnSort As System.Windows.Forms.Button
+    Friend WithEvents NumCopies As System.Windows.Forms.NumericUpDown
+    Friend WithEvents CheckCopyLoads As System.Windows.Forms.CheckBox
     Friend WithEvents BtnNodePlus As System.Windows.Forms.Button
-    Friend WithEvents BtnNodeMinus As System.Windows.Forms.Button
-    Friend WithEvents NumSpacingX As System.Windows.Forms.NumericUpDown
-    Friend WithEvents LblNodalPitchY As System.Windows.Forms.Label
-    Friend WithEvents LblNodalPitchX As System.Windows.Forms.Label
+    Friend WithEvents BtnSubdivide As System.Windows.Forms.Button
+    Friend WithEvents NumPieces As System.Windows.Forms.NumericUpDown
+    Friend WithEvents LblOffsetXUnit As System.Windows.Forms.Label
+    Friend WithEvents LblOffsetYUnit As System.Windows.Forms.Label
     Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
     Friend WithEvents DataGridViewComboBoxColumn1 As System.Windows.Forms.DataGridViewComboBoxColumn
     Friend WithEvents DataGridViewComboBoxColumn2 As System.Windows.Forms.DataGridViewComboBoxColumn
@@ -1016,8 +1016,8 @@ Partial Class FrmElements
     Friend WithEvents DataGridViewTextBoxColumn7 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents DataGridViewTextBoxColumn8 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
-    Friend WithEvents EditToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ReloadToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeleteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CopyToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents Label1 As System.Windows.Forms.Label

@@ -142,9 +142,9 @@ Public Class ElementsDialogTests
             Model.ElementalLoad(0).ForceY.GivenValue = -2
             SelectRows(f, 0)
             f.RadioButton2.Checked = True
-            Assert.True(f.NumSpacingY.Enabled)
-            f.NumSpacingY.Value = 2
-            f.CheckSpacingNumbers.Checked = True
+            Assert.True(f.NumCopies.Enabled)
+            f.NumCopies.Value = 2
+            f.CheckCopyLoads.Checked = True
             f.TextBox5.Text = "0"
             f.TextBox4.Text = "1,5"
             Assert.Equal("1.5", f.TextBox4.Text)
@@ -161,7 +161,7 @@ Public Class ElementsDialogTests
     Public Sub SubdivideSplitsTheSelectedMemberIntoTheGivenNumberOfPieces()
         Using f = OpenDialog()
             SelectRows(f, 0)
-            f.NumSpacingX.Value = 4
+            f.NumPieces.Value = 4
             Run(f, "CopyElementsRepeated")
             Assert.Equal(4L, Model.NumELEMENTS)
             Assert.Equal(6L, Model.NodeCount())
