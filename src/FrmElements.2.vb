@@ -86,7 +86,7 @@ Partial Public Class FrmElements
         Dim colIndex As Integer = e.ColumnIndex
         ' Stores the cell's value before editing as the baseline OnCellValueChanged compares
         ' against.
-        _currentElementName = DataGridView1.Item(colIndex, rowIndex).Value
+        _cellValueBeforeEdit = DataGridView1.Item(colIndex, rowIndex).Value
     End Sub
 
     Private Sub OnCellValidating(sender As Object, e As DataGridViewCellValidatingEventArgs) Handles DataGridView1.CellValidating
@@ -160,20 +160,20 @@ Partial Public Class FrmElements
         ' Only the editable columns 0 to 3 are edits; writes made by code are not.
         If _loading OrElse colIndex > 3 OrElse rowIndex < 0 Then Exit Sub
         Dim NewCell As Object = DataGridView1.Item(colIndex, rowIndex).Value
-        If _currentElementName = NewCell Then
+        If _cellValueBeforeEdit = NewCell Then
         Else  'limpando as linhas caso seja digitado algum número errado e não seja validado (exemplo: digitar caracteres no lugar de números)
             ' A node typed as a number over a letter label, or as a letter over a number, that
             ' resolves to the same node index is not treated as an edit. The old text is put back
             ' and nothing is recorded. Writing the old text raises this event again, and that call
             ' falls into the unchanged branch above.
-            If IsNumeric(_currentElementName) AndAlso Not IsNumeric(NewCell) Then
-                If Val(_currentElementName) = TextHelpers.ParseIndex(NewCell) Then
-                    DataGridView1.Item(colIndex, rowIndex).Value = _currentElementName
+            If IsNumeric(_cellValueBeforeEdit) AndAlso Not IsNumeric(NewCell) Then
+                If Val(_cellValueBeforeEdit) = TextHelpers.ParseIndex(NewCell) Then
+                    DataGridView1.Item(colIndex, rowIndex).Value = _cellValueBeforeEdit
                     Exit Sub
                 End If
-            ElseIf Not IsNumeric(_currentElementName) AndAlso IsNumeric(NewCell) Then
-                If TextHelpers.ParseIndex(_currentElementName) = Val(NewCell) Then
-                    DataGridView1.Item(colIndex, rowIndex).Value = _currentElementName
+            ElseIf Not IsNumeric(_cellValueBeforeEdit) AndAlso IsNumeric(NewCell) Then
+                If TextHelpers.ParseIndex(_cellValueBeforeEdit) = Val(NewCell) Then
+                    DataGridView1.Item(colIndex, rowIndex).Value = _cellValueBeforeEdit
                     Exit Sub
                 End If
             End If

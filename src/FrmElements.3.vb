@@ -208,7 +208,7 @@ ErrorExit:
 '--------------------------------------------------------------------------------------------------
 ' Move or copy the selected elements by a translation
 '--------------------------------------------------------------------------------------------------
-	Private Sub CopyElementsWithOffset(
+	Private Sub MoveOrCopyElements(
 		ByVal sender As Object,
 		ByVal e As EventArgs
 		) Handles BtnMoveOrCopy.Click

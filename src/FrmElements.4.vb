@@ -4,7 +4,7 @@ Imports PeltaTra.ModelAndAnalysis
 Partial Public Class FrmElements
     Inherits Form
 
-    Private Sub MirrorSelectedElements(ByVal sender As Object, ByVal e As EventArgs) Handles BtnSort.Click
+    Private Sub SortSelectedElements(ByVal sender As Object, ByVal e As EventArgs) Handles BtnSort.Click
         '' Modify Elements
         ''''''
         ' If list is empty, get out...
@@ -205,7 +205,7 @@ Partial Public Class FrmElements
         DrawSelectedElements()
     End Sub
 
-    Private Sub SetChildControlsEnabled(ByVal sender As Object, ByVal e As EventArgs) Handles RadioButton2.CheckedChanged
+    Private Sub SetCopyOptionsEnabled(ByVal sender As Object, ByVal e As EventArgs) Handles RadioButton2.CheckedChanged
         ' Both dependent controls follow the check box state.
         If RadioButton2.Checked Then
             NumCopies.Enabled = True
@@ -237,14 +237,14 @@ Partial Public Class FrmElements
         UpdateNavigationButtons()
     End Sub
 
-    Private Sub HandleSectionsEdited(ByVal sender As Object, ByVal e As EventArgs) Handles BtnGridDel.Click
+    Private Sub UndoModelChange(ByVal sender As Object, ByVal e As EventArgs) Handles BtnGridDel.Click
         ' Steps back one saved model state. The restored state may lack sections or materials, so
         ' the form checks whether it must close.
         AppUtilities.MoveToPreviousModel()
         CloseIfModelEmpty()
     End Sub
 
-    Private Sub HandleMaterialsEdited(ByVal sender As Object, ByVal e As EventArgs) Handles BtnGridMinus.Click
+    Private Sub RedoModelChange(ByVal sender As Object, ByVal e As EventArgs) Handles BtnGridMinus.Click
         ' Steps forward one saved model state, followed by the same emptiness check.
         AppUtilities.MoveToNextModel()
         CloseIfModelEmpty()
@@ -338,7 +338,7 @@ Partial Public Class FrmElements
         End If
     End Sub
 
-    Private Sub CopyElementsRepeated(ByVal sender As Object, ByVal e As EventArgs) Handles BtnSubdivide.Click
+    Private Sub SubdivideSelectedElements(ByVal sender As Object, ByVal e As EventArgs) Handles BtnSubdivide.Click
         '' Subdivide Selected Elements
         '''''''''''''''''''''''''''''
         Dim w() As Object
@@ -401,7 +401,7 @@ Partial Public Class FrmElements
         DrawSelectedElements()
     End Sub
 
-    Private Sub PaintHighlightedCells(ByVal sender As Object, ByVal e As DataGridViewCellPaintingEventArgs) Handles DataGridView1.CellPainting
+    Private Sub PaintColumnSeparators(ByVal sender As Object, ByVal e As DataGridViewCellPaintingEventArgs) Handles DataGridView1.CellPainting
         ' Handle painting of select columns. 
         ' Mark cell background and border using the DatagridView selection background color 
         ' and the borders the same color as cell styles SelectionBackColor.

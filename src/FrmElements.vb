@@ -91,10 +91,10 @@ Partial Public Class FrmElements
 
 #Region "Form Variables"
     ''' <summary>
-    ''' Starts as Nothing, not as an empty string, until a name is assigned. Code that reads it must
+    ''' Starts as Nothing, not as an empty string, until a value is stored. Code that reads it must
     ''' handle Nothing as well as empty.
     ''' </summary>
-    Private _currentElementName As String
+    Private _cellValueBeforeEdit As String
     ' True while the grid is written by code, so OnCellValueChanged does not take it for an edit.
     Private _loading As Boolean
 #End Region

@@ -112,9 +112,9 @@ Public Class ElementsDialogTests
             Assert.Equal(2L, Model.Element(0).NodeI)
             Assert.Equal(1, f.DataGridView1.Rows.Count)
             Assert.True(f.BtnGridDel.Enabled)
-            Run(f, "HandleSectionsEdited")
+            Run(f, "UndoModelChange")
             Assert.Equal(1L, Model.Element(0).NodeI)
-            Run(f, "HandleMaterialsEdited")
+            Run(f, "RedoModelChange")
             Assert.Equal(2L, Model.Element(0).NodeI)
         End Using
     End Sub
@@ -125,7 +125,7 @@ Public Class ElementsDialogTests
             SelectRows(f, 0)
             f.TextBox5.Text = "0"
             f.TextBox4.Text = "3"
-            Run(f, "CopyElementsWithOffset")
+            Run(f, "MoveOrCopyElements")
             ' (0,0)-(4,0) moved to (0,3)-(4,3): node 3 is reused, a node is added at (0,3), and
             ' the freed nodes 1 and 2 are removed.
             Assert.Equal(2L, Model.NodeCount())
@@ -148,7 +148,7 @@ Public Class ElementsDialogTests
             f.TextBox5.Text = "0"
             f.TextBox4.Text = "1,5"
             Assert.Equal("1.5", f.TextBox4.Text)
-            Run(f, "CopyElementsWithOffset")
+            Run(f, "MoveOrCopyElements")
             Assert.Equal(3L, Model.NumELEMENTS)
             Assert.Equal(6L, Model.NodeCount())
             Assert.Equal(3.0, Model.Node(CInt(Model.Element(2).NodeJ) - 1).Y.GivenValue)
@@ -162,7 +162,7 @@ Public Class ElementsDialogTests
         Using f = OpenDialog()
             SelectRows(f, 0)
             f.NumPieces.Value = 4
-            Run(f, "CopyElementsRepeated")
+            Run(f, "SubdivideSelectedElements")
             Assert.Equal(4L, Model.NumELEMENTS)
             Assert.Equal(6L, Model.NodeCount())
             Assert.Equal(4, f.DataGridView1.Rows.Count)
