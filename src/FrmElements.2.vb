@@ -447,14 +447,14 @@ Partial Public Class FrmElements
                     ' Grid row n matches model element n, both 0-based, so the new element's row
                     ' is NumELEMENTS - 1. Every index used here relies on the rows and elements
                     ' staying in step.
-                    Dim ColIndex As Integer = Model.NumELEMENTS - 1
-                    Dim cell As DataGridViewComboBoxCell = DataGridView1.Rows(ColIndex).Cells(0)
+                    Dim RowIndex As Integer = Model.NumELEMENTS - 1
+                    Dim cell As DataGridViewComboBoxCell = DataGridView1.Rows(RowIndex).Cells(0)
                     ' The item text "n: Name" must match the format OnCellValueChanged searches
                     ' for when a combo value changes.
                     For indexM As Integer = 0 To Model.NumMATERIALS - 1
                         cell.Items.Add((indexM + 1) & ": " & Model.Material(indexM).Name)
                     Next indexM
-                    cell.Value = cell.Items.Item(Model.Element(ColIndex).Material - 1).ToString
+                    cell.Value = cell.Items.Item(Model.Element(RowIndex).Material - 1).ToString
                     ' cell now points at the section combo; its value is set after the
                     ' calculations.
                     cell = DataGridView1.Rows(Model.NumELEMENTS - 1).Cells(1)
@@ -462,8 +462,8 @@ Partial Public Class FrmElements
                         cell.Items.Add((indexS + 1) & ": " & Model.Section(indexS).Name)
                     Next indexS
 
-                    Dim ElementMaterial As Long = Model.Element(ColIndex).Material
-                    Dim ElementSection As Long = Model.Element(ColIndex).Section
+                    Dim ElementMaterial As Long = Model.Element(RowIndex).Material
+                    Dim ElementSection As Long = Model.Element(RowIndex).Section
                     Dim Emod As Double = Model.Material(ElementMaterial - 1).ElasticModulus2.ConvertTo(QuantityKind.ElasticModulus, Model.Units)
                     Dim gamma As Double = Model.Material(ElementMaterial - 1).Density2.ConvertTo(QuantityKind.Density, Model.Units)
                     Dim pUy As Double = Model.Material(ElementMaterial - 1).YieldStress.ConvertTo(QuantityKind.Stress, Model.Units)
@@ -472,8 +472,8 @@ Partial Public Class FrmElements
 
                     '-------------CÁLCULOS-------------
 
-                    Dim L As Double = Model.ElementLength(ColIndex + 1)
-                    Dim LC As Double = Model.ElementLengthInUnits(ColIndex + 1)
+                    Dim L As Double = Model.ElementLength(RowIndex + 1)
+                    Dim LC As Double = Model.ElementLengthInUnits(RowIndex + 1)
                     Dim Vol As Double = L * A
                     Dim Mass As Double = Vol * gamma
                     Dim nForce As Double = pUy
@@ -488,21 +488,21 @@ Partial Public Class FrmElements
 
                     Dim nForceC As Double = UnitConversionTables.ConvertToDisplayUnits(nForce, QuantityKind.Stress, Model.Units)
                     Dim pcrC As Double = UnitConversionTables.ConvertToDisplayUnits(pcrStress, QuantityKind.Stress, Model.Units)
-                    Dim gamma_RadC As Double = Model.ElementVectorLengthInUnits(ColIndex + 1)   'LOCAL x GLOBAL
+                    Dim gamma_RadC As Double = Model.ElementVectorLengthInUnits(RowIndex + 1)   'LOCAL x GLOBAL
 
                     '----------------------------------
 
                     cell.Value = cell.Items.Item(ElementSection - 1).ToString
 
-                    DataGridView1.Item(4, ColIndex).Value = MathUtils.FormatFixed(LC, Model.Decimals.Length1)
-                    DataGridView1.Item(5, ColIndex).Value = MathUtils.FormatFixed(gamma_RadC, Model.Decimals.Angle)
-                    DataGridView1.Item(6, ColIndex).Value = MathUtils.FormatFixed(VolC, Model.Decimals.Volume)
-                    DataGridView1.Item(7, ColIndex).Value = MathUtils.FormatFixed(MassC, Model.Decimals.Mass)
-                    DataGridView1.Item(8, ColIndex).Value = MathUtils.FormatFixed(ForceC, Model.Decimals.Force)
-                    DataGridView1.Item(9, ColIndex).Value = MathUtils.FormatFixed(BkForceC, Model.Decimals.Force)
+                    DataGridView1.Item(4, RowIndex).Value = MathUtils.FormatFixed(LC, Model.Decimals.Length1)
+                    DataGridView1.Item(5, RowIndex).Value = MathUtils.FormatFixed(gamma_RadC, Model.Decimals.Angle)
+                    DataGridView1.Item(6, RowIndex).Value = MathUtils.FormatFixed(VolC, Model.Decimals.Volume)
+                    DataGridView1.Item(7, RowIndex).Value = MathUtils.FormatFixed(MassC, Model.Decimals.Mass)
+                    DataGridView1.Item(8, RowIndex).Value = MathUtils.FormatFixed(ForceC, Model.Decimals.Force)
+                    DataGridView1.Item(9, RowIndex).Value = MathUtils.FormatFixed(BkForceC, Model.Decimals.Force)
                     ' The row header shows the 1-based number of the new last member.
-                    DataGridView1.Rows(ColIndex).HeaderCell.Value = ElementLabel(Model.NumELEMENTS)
-                    DataGridView1.Rows(ColIndex).HeaderCell.Style.Font = New Font(DefaultFont, FontStyle.Bold)
+                    DataGridView1.Rows(RowIndex).HeaderCell.Value = ElementLabel(Model.NumELEMENTS)
+                    DataGridView1.Rows(RowIndex).HeaderCell.Style.Font = New Font(DefaultFont, FontStyle.Bold)
 
                     ModelRenderer.PaintToPictureBox(My.Forms.FrmMain.PictureBox1, TrussSession.CurrentInput, TrussSession.Display)
                     DrawSelectedElements()
@@ -516,15 +516,15 @@ Partial Public Class FrmElements
                     ' Aquamarine marks the editable columns 0 to 3. Column 4 is coloured
                     ' separately: red for zero length, grey otherwise.
                     For IndexCell As Integer = 0 To 3
-                        DataGridView1.Item(IndexCell, ColIndex).Style.BackColor = Color.Aquamarine
+                        DataGridView1.Item(IndexCell, RowIndex).Style.BackColor = Color.Aquamarine
                     Next
                     If L = 0 Then
                         ViewHelpers.ShowStatusMessage(Label20, "the member length is 0", ViewHelpers.HighlightLevel.Warning, 4)
-                        DataGridView1.Item(4, ColIndex).Style.BackColor = Color.Tomato
+                        DataGridView1.Item(4, RowIndex).Style.BackColor = Color.Tomato
                     Else
-                        DataGridView1.Item(4, ColIndex).Style.BackColor = Color.LightGray
+                        DataGridView1.Item(4, RowIndex).Style.BackColor = Color.LightGray
                     End If
-                    DataGridView1.CurrentCell = DataGridView1.Rows(ColIndex).Cells(0)
+                    DataGridView1.CurrentCell = DataGridView1.Rows(RowIndex).Cells(0)
                     _loading = False
                 End If
             End If

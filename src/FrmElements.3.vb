@@ -228,7 +228,7 @@ ErrorExit:
 		Dim tX, tY As Double
 		Dim newNi, newNJ As Long
 		Dim Ni, Nj As Long
-		Dim NewNodeNum As Long
+		Dim NewElementNum As Long
 		Dim nTotal As Long
 
 		nCount = rows.Length
@@ -462,8 +462,8 @@ ErrorExit:
 			' 3 times, nTotal is 6 and rows 15 to 20 are selected.
 			nTotal = CLng(nCount * NumCopies.Value)
 			For nMulti = 1 To nTotal
-				NewNodeNum = ModelAndAnalysis.Model.NumELEMENTS - nTotal + nMulti
-				DataGridView1.Rows(NewNodeNum - 1).Selected = True
+				NewElementNum = ModelAndAnalysis.Model.NumELEMENTS - nTotal + nMulti
+				DataGridView1.Rows(NewElementNum - 1).Selected = True
 			Next
 		End If
 

@@ -23,11 +23,11 @@ Partial Public Class FrmElements
         Dim SortValues() As Double = New Double(NumSelectedElements - 1) {}
         '
         ' Copy Model data structure to carry out parent user defined changes
-        Dim CreateStruct As ModelStructure
+        Dim OriginalModel As ModelStructure
         ' The copy is the read source for the permutation below. The write loop overwrites Model
         ' elements that later iterations still need to read. With selection 3,5 sorted to 5,3,
         ' element 3 takes element 5's data and element 5 must still get element 3's original data.
-        CreateStruct = ModelAndAnalysis.DeepCopy(Of ModelStructure)(ModelAndAnalysis.Model)
+        OriginalModel = ModelAndAnalysis.DeepCopy(Of ModelStructure)(ModelAndAnalysis.Model)
         '
         ' Retrieve modified data and load it into the structure
         '
@@ -136,7 +136,7 @@ Partial Public Class FrmElements
         '' Sort load list by increasing order
         MathUtils.SortWithKeys(SortValues, ElementNumbers)
         '
-        Dim CurrNodeIndex, NewNodeIndex As Long
+        Dim SourceElement, TargetElement As Long
 
         For i = 1 To NumSelectedElements
             ''
@@ -144,17 +144,17 @@ Partial Public Class FrmElements
             '' Manual SORT data entries in model data structure based upon selected field and then
             '' apply this order to all other structure fields
             ''^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^
-            '' Get current and new index nodes
-            CurrNodeIndex = ElementNumbers(i - 1)
+            '' Get source and target element numbers
+            SourceElement = ElementNumbers(i - 1)
             ' Data for the i-th sorted element is written into the slot of the i-th selected
             ' element. The set of element numbers stays the same and only their contents move, so
             ' the result depends on the order of SelectedElements.
-            NewNodeIndex = SelectedElements(i - 1)
+            TargetElement = SelectedElements(i - 1)
             '
-            ModelAndAnalysis.Model.Element(NewNodeIndex - 1).NodeI = CreateStruct.Element(CurrNodeIndex - 1).NodeI
-            ModelAndAnalysis.Model.Element(NewNodeIndex - 1).NodeJ = CreateStruct.Element(CurrNodeIndex - 1).NodeJ
-            ModelAndAnalysis.Model.Element(NewNodeIndex - 1).Material = CreateStruct.Element(CurrNodeIndex - 1).Material
-            ModelAndAnalysis.Model.Element(NewNodeIndex - 1).Section = CreateStruct.Element(CurrNodeIndex - 1).Section
+            ModelAndAnalysis.Model.Element(TargetElement - 1).NodeI = OriginalModel.Element(SourceElement - 1).NodeI
+            ModelAndAnalysis.Model.Element(TargetElement - 1).NodeJ = OriginalModel.Element(SourceElement - 1).NodeJ
+            ModelAndAnalysis.Model.Element(TargetElement - 1).Material = OriginalModel.Element(SourceElement - 1).Material
+            ModelAndAnalysis.Model.Element(TargetElement - 1).Section = OriginalModel.Element(SourceElement - 1).Section
         Next
         '
         For i = 1 To NumSelectedElements
@@ -163,12 +163,12 @@ Partial Public Class FrmElements
             '' Manual SORT data entries in model data structure based upon selected field and then
             '' apply this order to all other structure fields
             ''^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^
-            '' Get current and new index nodes
-            CurrNodeIndex = ElementNumbers(i - 1)
-            NewNodeIndex = SelectedElements(i - 1)
+            '' Get source and target element numbers
+            SourceElement = ElementNumbers(i - 1)
+            TargetElement = SelectedElements(i - 1)
             ''
-            ModelAndAnalysis.Model.ElementalLoad(NewNodeIndex - 1).ForceX.GivenValue = CreateStruct.ElementalLoad(CurrNodeIndex - 1).ForceX.GivenValue
-            ModelAndAnalysis.Model.ElementalLoad(NewNodeIndex - 1).ForceY.GivenValue = CreateStruct.ElementalLoad(CurrNodeIndex - 1).ForceY.GivenValue
+            ModelAndAnalysis.Model.ElementalLoad(TargetElement - 1).ForceX.GivenValue = OriginalModel.ElementalLoad(SourceElement - 1).ForceX.GivenValue
+            ModelAndAnalysis.Model.ElementalLoad(TargetElement - 1).ForceY.GivenValue = OriginalModel.ElementalLoad(SourceElement - 1).ForceY.GivenValue
         Next
         ''^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^^
 
@@ -350,13 +350,13 @@ Partial Public Class FrmElements
         Dim NumSelectedElements As Long
         NumSelectedElements = w.Length
         ''
-        Dim RowsStep As Integer
+        Dim PiecesPerElement As Integer
         ' The Decimal value is converted to Integer and taken as the number of pieces per element.
-        RowsStep = NumPieces.Value
+        PiecesPerElement = NumPieces.Value
         ''
         Dim i As Integer
         For i = 1 To NumSelectedElements
-            ModelAndAnalysis.Model.SubdivideElement(w(i - 1), RowsStep)
+            ModelAndAnalysis.Model.SubdivideElement(w(i - 1), PiecesPerElement)
         Next
         ''
         TrussSession.Display = TrussSession.ViewMode.Model
@@ -374,16 +374,16 @@ Partial Public Class FrmElements
         DataGridView1.CurrentCell = DataGridView1.Rows(CInt(ModelAndAnalysis.Model.NumELEMENTS - 1)).Cells(0)
         '
         ' Keep multiple list selections, after list modification
-        Dim DuplicatedElements As Object
+        Dim SelectedElement As Object
         For i = 1 To NumSelectedElements
-            DuplicatedElements = w(i - 1)
-            DataGridView1.Rows(DuplicatedElements - 1).Selected = True
+            SelectedElement = w(i - 1)
+            DataGridView1.Rows(SelectedElement - 1).Selected = True
         Next
         ' Remember newly inserted elements
         Dim NumNewElements As Long
-        ' Splitting one element into RowsStep pieces adds RowsStep - 1 elements. For example, 2
+        ' Splitting one element into PiecesPerElement pieces adds PiecesPerElement - 1 elements. For example, 2
         ' selected elements with 3 pieces each give 4 new elements.
-        NumNewElements = NumSelectedElements * (RowsStep - 1)
+        NumNewElements = NumSelectedElements * (PiecesPerElement - 1)
         For j As Integer = 1 To NumNewElements
             Dim NewRowIndex As Long
             ' This selects the last NumNewElements rows of the table. For example, with 10
