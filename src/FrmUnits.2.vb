@@ -61,29 +61,29 @@ Partial Public Class FrmUnits
 
     Private Sub LoadDecimals()
         'Display the values of the decimals on the form:
-        Me.TrussNumeric08.Value = ModelAndAnalysis.Model.Decimals.Coordinates
+        Me.CoordinatesPrecision.Value = ModelAndAnalysis.Model.Decimals.Coordinates
         ' Setting a NumericUpDown value throws ArgumentOutOfRangeException when it falls outside
         ' the control's Minimum and Maximum. Each control's range must therefore cover every
         ' decimal count the model can hold, or the form fails while loading.
         Me.AccelerationPrecision2.Value = ModelAndAnalysis.Model.Decimals.Acceleration
         Me.ElasticModulusPrecision2.Value = ModelAndAnalysis.Model.Decimals.ElasticModulus
         Me.DensityPrecision.Value = ModelAndAnalysis.Model.Decimals.Density
-        Me.TrussNumeric05.Value = ModelAndAnalysis.Model.Decimals.Stress
+        Me.StressPrecision.Value = ModelAndAnalysis.Model.Decimals.Stress
         Me.AreaPrecision.Value = ModelAndAnalysis.Model.Decimals.Area
         Me.MomentOfInertiaPrecision.Value = ModelAndAnalysis.Model.Decimals.MomentOfInertia
         Me.SectionDimsPrecision.Value = ModelAndAnalysis.Model.Decimals.SectionDims
         Me.StiffnessPrecision.Value = ModelAndAnalysis.Model.Decimals.Stiffness
-        Me.TrussNumeric11.Value = ModelAndAnalysis.Model.Decimals.Force
+        Me.ForcePrecision.Value = ModelAndAnalysis.Model.Decimals.Force
         Me.DistributedLoadPrecision.Value = ModelAndAnalysis.Model.Decimals.DistributedLoad
         Me.AnglePrecision.Value = ModelAndAnalysis.Model.Decimals.Angle
-        Me.TrussNumeric10.Value = ModelAndAnalysis.Model.Decimals.Length1
-        Me.TrussNumeric07.Value = ModelAndAnalysis.Model.Decimals.Volume
-        Me.TrussNumeric06.Value = ModelAndAnalysis.Model.Decimals.Mass
-        Me.TrussNumeric02.Value = ModelAndAnalysis.Model.Decimals.Moment
-        Me.TrussNumeric09.Value = ModelAndAnalysis.Model.Decimals.Displacement
-        Me.TrussNumeric01.Value = ModelAndAnalysis.Model.Decimals.Energy
-        Me.TrussNumeric04.Value = ModelAndAnalysis.Model.Decimals.Strain
-        Me.TrussNumeric03.Value = ModelAndAnalysis.Model.Decimals.Utilization
+        Me.LengthPrecision.Value = ModelAndAnalysis.Model.Decimals.Length1
+        Me.VolumePrecision.Value = ModelAndAnalysis.Model.Decimals.Volume
+        Me.MassPrecision.Value = ModelAndAnalysis.Model.Decimals.Mass
+        Me.MomentPrecision.Value = ModelAndAnalysis.Model.Decimals.Moment
+        Me.DisplacementPrecision.Value = ModelAndAnalysis.Model.Decimals.Displacement
+        Me.EnergyPrecision.Value = ModelAndAnalysis.Model.Decimals.Energy
+        Me.StrainPrecision.Value = ModelAndAnalysis.Model.Decimals.Strain
+        Me.UtilizationPrecision.Value = ModelAndAnalysis.Model.Decimals.Utilization
     End Sub
 
     ''' <summary>
@@ -92,26 +92,26 @@ Partial Public Class FrmUnits
 
     Private Sub LoadUnitLabels()
         'Display the values from the units on the form:
-        Me.TrussCombo05.Text = ModelAndAnalysis.Model.Units.Coordinates
+        Me.CoordinatesBox.Text = ModelAndAnalysis.Model.Units.Coordinates
         ' The box paired with each quantity here must match the pairing in SaveUnits. A mismatch
         ' would write one quantity's label onto another when the form is saved.
-        Me.TrussCombo07.Text = ModelAndAnalysis.Model.Units.Acceleration
-        Me.TrussCombo02.Text = ModelAndAnalysis.Model.Units.ElasticModulus
-        Me.TrussCombo01.Text = ModelAndAnalysis.Model.Units.Density
-        Me.TrussCombo03.Text = ModelAndAnalysis.Model.Units.Stress
-        Me.TrussCombo04.Text = ModelAndAnalysis.Model.Units.Area
-        Me.TrussCombo06.Text = ModelAndAnalysis.Model.Units.MomentOfInertia
-        Me.TrussCombo14.Text = ModelAndAnalysis.Model.Units.SectionDims
-        Me.TrussCombo09.Text = ModelAndAnalysis.Model.Units.Stiffness
-        Me.TrussCombo16.Text = ModelAndAnalysis.Model.Units.Force
-        Me.TrussCombo08.Text = ModelAndAnalysis.Model.Units.DistributedLoad
-        Me.TrussCombo11.Text = ModelAndAnalysis.Model.Units.Angle
-        Me.TrussCombo15.Text = ModelAndAnalysis.Model.Units.Length1
+        Me.AccelerationBox.Text = ModelAndAnalysis.Model.Units.Acceleration
+        Me.ElasticModulusBox.Text = ModelAndAnalysis.Model.Units.ElasticModulus
+        Me.DensityBox.Text = ModelAndAnalysis.Model.Units.Density
+        Me.StressBox.Text = ModelAndAnalysis.Model.Units.Stress
+        Me.AreaBox.Text = ModelAndAnalysis.Model.Units.Area
+        Me.MomentOfInertiaBox.Text = ModelAndAnalysis.Model.Units.MomentOfInertia
+        Me.SectionDimsBox.Text = ModelAndAnalysis.Model.Units.SectionDims
+        Me.StiffnessBox.Text = ModelAndAnalysis.Model.Units.Stiffness
+        Me.ForceBox.Text = ModelAndAnalysis.Model.Units.Force
+        Me.DistributedLoadBox.Text = ModelAndAnalysis.Model.Units.DistributedLoad
+        Me.AngleBox.Text = ModelAndAnalysis.Model.Units.Angle
+        Me.LengthBox.Text = ModelAndAnalysis.Model.Units.Length1
         Me.VolumeBox2.Text = ModelAndAnalysis.Model.Units.Volume
         Me.MassBox.Text = ModelAndAnalysis.Model.Units.Mass
-        Me.TrussCombo10.Text = ModelAndAnalysis.Model.Units.Moment
-        Me.TrussCombo12.Text = ModelAndAnalysis.Model.Units.Displacement
-        Me.TrussCombo13.Text = ModelAndAnalysis.Model.Units.Energy
+        Me.MomentBox.Text = ModelAndAnalysis.Model.Units.Moment
+        Me.DisplacementBox.Text = ModelAndAnalysis.Model.Units.Displacement
+        Me.EnergyBox.Text = ModelAndAnalysis.Model.Units.Energy
         Me.StrainBox.Text = ModelAndAnalysis.Model.Units.Strain
         Me.UtilizationBox.Text = ModelAndAnalysis.Model.Units.Utilization
     End Sub
@@ -122,26 +122,26 @@ Partial Public Class FrmUnits
 
     Private Sub SaveUnits()
         'Save the values from the form on the units:
-        ModelAndAnalysis.Model.Units.Coordinates = Me.TrussCombo05.Text
+        ModelAndAnalysis.Model.Units.Coordinates = Me.CoordinatesBox.Text
         ' Labels are copied verbatim, including empty or typed-in text. No check is made that the
         ' text names a known unit.
-        ModelAndAnalysis.Model.Units.Acceleration = Me.TrussCombo07.Text
-        ModelAndAnalysis.Model.Units.ElasticModulus = Me.TrussCombo02.Text
-        ModelAndAnalysis.Model.Units.Density = Me.TrussCombo01.Text
-        ModelAndAnalysis.Model.Units.Stress = Me.TrussCombo03.Text
-        ModelAndAnalysis.Model.Units.Area = Me.TrussCombo04.Text
-        ModelAndAnalysis.Model.Units.MomentOfInertia = Me.TrussCombo06.Text
-        ModelAndAnalysis.Model.Units.SectionDims = Me.TrussCombo14.Text
-        ModelAndAnalysis.Model.Units.Stiffness = Me.TrussCombo09.Text
-        ModelAndAnalysis.Model.Units.Force = Me.TrussCombo16.Text
-        ModelAndAnalysis.Model.Units.DistributedLoad = Me.TrussCombo08.Text
-        ModelAndAnalysis.Model.Units.Angle = Me.TrussCombo11.Text
-        ModelAndAnalysis.Model.Units.Length1 = Me.TrussCombo15.Text
+        ModelAndAnalysis.Model.Units.Acceleration = Me.AccelerationBox.Text
+        ModelAndAnalysis.Model.Units.ElasticModulus = Me.ElasticModulusBox.Text
+        ModelAndAnalysis.Model.Units.Density = Me.DensityBox.Text
+        ModelAndAnalysis.Model.Units.Stress = Me.StressBox.Text
+        ModelAndAnalysis.Model.Units.Area = Me.AreaBox.Text
+        ModelAndAnalysis.Model.Units.MomentOfInertia = Me.MomentOfInertiaBox.Text
+        ModelAndAnalysis.Model.Units.SectionDims = Me.SectionDimsBox.Text
+        ModelAndAnalysis.Model.Units.Stiffness = Me.StiffnessBox.Text
+        ModelAndAnalysis.Model.Units.Force = Me.ForceBox.Text
+        ModelAndAnalysis.Model.Units.DistributedLoad = Me.DistributedLoadBox.Text
+        ModelAndAnalysis.Model.Units.Angle = Me.AngleBox.Text
+        ModelAndAnalysis.Model.Units.Length1 = Me.LengthBox.Text
         ModelAndAnalysis.Model.Units.Volume = Me.VolumeBox2.Text
         ModelAndAnalysis.Model.Units.Mass = Me.MassBox.Text
-        ModelAndAnalysis.Model.Units.Moment = Me.TrussCombo10.Text
-        ModelAndAnalysis.Model.Units.Displacement = Me.TrussCombo12.Text
-        ModelAndAnalysis.Model.Units.Energy = Me.TrussCombo13.Text
+        ModelAndAnalysis.Model.Units.Moment = Me.MomentBox.Text
+        ModelAndAnalysis.Model.Units.Displacement = Me.DisplacementBox.Text
+        ModelAndAnalysis.Model.Units.Energy = Me.EnergyBox.Text
         ModelAndAnalysis.Model.Units.Strain = Me.StrainBox.Text
         ModelAndAnalysis.Model.Units.Utilization = Me.UtilizationBox.Text
     End Sub

@@ -8,24 +8,24 @@ Partial Public Class FrmUnits
     ''' </summary>
     Private Sub ShowStandardUnits(ByVal sender As Object, ByVal e As EventArgs) Handles Option2Radio.CheckedChanged
         If Option2Radio.Checked Then
-            TrussCombo05.Text = ModelAndAnalysis.ExtendedUnits.Coordinates
-            TrussCombo07.Text = ModelAndAnalysis.ExtendedUnits.Acceleration
-            TrussCombo02.Text = ModelAndAnalysis.ExtendedUnits.ElasticModulus
-            TrussCombo01.Text = ModelAndAnalysis.ExtendedUnits.Density
-            TrussCombo03.Text = ModelAndAnalysis.ExtendedUnits.Stress
-            TrussCombo04.Text = ModelAndAnalysis.ExtendedUnits.Area
-            TrussCombo06.Text = ModelAndAnalysis.ExtendedUnits.MomentOfInertia
-            TrussCombo14.Text = ModelAndAnalysis.ExtendedUnits.SectionDims
-            TrussCombo09.Text = ModelAndAnalysis.ExtendedUnits.Stiffness
-            TrussCombo16.Text = ModelAndAnalysis.ExtendedUnits.Force
-            TrussCombo08.Text = ModelAndAnalysis.ExtendedUnits.DistributedLoad
-            TrussCombo11.Text = ModelAndAnalysis.ExtendedUnits.Angle
-            TrussCombo15.Text = ModelAndAnalysis.ExtendedUnits.Length1
+            CoordinatesBox.Text = ModelAndAnalysis.ExtendedUnits.Coordinates
+            AccelerationBox.Text = ModelAndAnalysis.ExtendedUnits.Acceleration
+            ElasticModulusBox.Text = ModelAndAnalysis.ExtendedUnits.ElasticModulus
+            DensityBox.Text = ModelAndAnalysis.ExtendedUnits.Density
+            StressBox.Text = ModelAndAnalysis.ExtendedUnits.Stress
+            AreaBox.Text = ModelAndAnalysis.ExtendedUnits.Area
+            MomentOfInertiaBox.Text = ModelAndAnalysis.ExtendedUnits.MomentOfInertia
+            SectionDimsBox.Text = ModelAndAnalysis.ExtendedUnits.SectionDims
+            StiffnessBox.Text = ModelAndAnalysis.ExtendedUnits.Stiffness
+            ForceBox.Text = ModelAndAnalysis.ExtendedUnits.Force
+            DistributedLoadBox.Text = ModelAndAnalysis.ExtendedUnits.DistributedLoad
+            AngleBox.Text = ModelAndAnalysis.ExtendedUnits.Angle
+            LengthBox.Text = ModelAndAnalysis.ExtendedUnits.Length1
             VolumeBox2.Text = ModelAndAnalysis.ExtendedUnits.Volume
             MassBox.Text = ModelAndAnalysis.ExtendedUnits.Mass
-            TrussCombo10.Text = ModelAndAnalysis.ExtendedUnits.Moment
-            TrussCombo12.Text = ModelAndAnalysis.ExtendedUnits.Displacement
-            TrussCombo13.Text = ModelAndAnalysis.ExtendedUnits.Energy
+            MomentBox.Text = ModelAndAnalysis.ExtendedUnits.Moment
+            DisplacementBox.Text = ModelAndAnalysis.ExtendedUnits.Displacement
+            EnergyBox.Text = ModelAndAnalysis.ExtendedUnits.Energy
             StrainBox.Text = ModelAndAnalysis.ExtendedUnits.Strain
             UtilizationBox.Text = ModelAndAnalysis.ExtendedUnits.Utilization
             ' The fields are locked only after they are filled, so a preset can never be edited
@@ -38,26 +38,26 @@ Partial Public Class FrmUnits
                 If JustLoadedForm = False Then
                     ' This preset takes its decimals from ImperialDecimals, not from the unit set
                     ' used above.
-                    TrussNumeric08.Value = ModelAndAnalysis.ImperialDecimals.Coordinates
+                    CoordinatesPrecision.Value = ModelAndAnalysis.ImperialDecimals.Coordinates
                     AccelerationPrecision2.Value = ModelAndAnalysis.ImperialDecimals.Acceleration
                     ElasticModulusPrecision2.Value = ModelAndAnalysis.ImperialDecimals.ElasticModulus
                     DensityPrecision.Value = ModelAndAnalysis.ImperialDecimals.Density
-                    TrussNumeric05.Value = ModelAndAnalysis.ImperialDecimals.Stress
+                    StressPrecision.Value = ModelAndAnalysis.ImperialDecimals.Stress
                     AreaPrecision.Value = ModelAndAnalysis.ImperialDecimals.Area
                     MomentOfInertiaPrecision.Value = ModelAndAnalysis.ImperialDecimals.MomentOfInertia
                     SectionDimsPrecision.Value = ModelAndAnalysis.ImperialDecimals.SectionDims
                     StiffnessPrecision.Value = ModelAndAnalysis.ImperialDecimals.Stiffness
-                    TrussNumeric11.Value = ModelAndAnalysis.ImperialDecimals.Force
+                    ForcePrecision.Value = ModelAndAnalysis.ImperialDecimals.Force
                     DistributedLoadPrecision.Value = ModelAndAnalysis.ImperialDecimals.DistributedLoad
                     AnglePrecision.Value = ModelAndAnalysis.ImperialDecimals.Angle
-                    TrussNumeric10.Value = ModelAndAnalysis.ImperialDecimals.Length1
-                    TrussNumeric07.Value = ModelAndAnalysis.ImperialDecimals.Volume
-                    TrussNumeric06.Value = ModelAndAnalysis.ImperialDecimals.Mass
-                    TrussNumeric02.Value = ModelAndAnalysis.ImperialDecimals.Moment
-                    TrussNumeric09.Value = ModelAndAnalysis.ImperialDecimals.Displacement
-                    TrussNumeric01.Value = ModelAndAnalysis.ImperialDecimals.Energy
-                    TrussNumeric04.Value = ModelAndAnalysis.ImperialDecimals.Strain
-                    TrussNumeric03.Value = ModelAndAnalysis.ImperialDecimals.Utilization
+                    LengthPrecision.Value = ModelAndAnalysis.ImperialDecimals.Length1
+                    VolumePrecision.Value = ModelAndAnalysis.ImperialDecimals.Volume
+                    MassPrecision.Value = ModelAndAnalysis.ImperialDecimals.Mass
+                    MomentPrecision.Value = ModelAndAnalysis.ImperialDecimals.Moment
+                    DisplacementPrecision.Value = ModelAndAnalysis.ImperialDecimals.Displacement
+                    EnergyPrecision.Value = ModelAndAnalysis.ImperialDecimals.Energy
+                    StrainPrecision.Value = ModelAndAnalysis.ImperialDecimals.Strain
+                    UtilizationPrecision.Value = ModelAndAnalysis.ImperialDecimals.Utilization
                 End If
             End If
         End If
@@ -70,49 +70,49 @@ Partial Public Class FrmUnits
     ''' </summary>
     Private Sub ShowAlternateUnits(ByVal sender As Object, ByVal e As EventArgs) Handles Option3Radio.CheckedChanged
         If Option3Radio.Checked Then
-            TrussCombo05.Text = ModelAndAnalysis.MetricUnits.Coordinates
-            TrussCombo07.Text = ModelAndAnalysis.MetricUnits.Acceleration
-            TrussCombo02.Text = ModelAndAnalysis.MetricUnits.ElasticModulus
-            TrussCombo01.Text = ModelAndAnalysis.MetricUnits.Density
-            TrussCombo03.Text = ModelAndAnalysis.MetricUnits.Stress
-            TrussCombo04.Text = ModelAndAnalysis.MetricUnits.Area
-            TrussCombo06.Text = ModelAndAnalysis.MetricUnits.MomentOfInertia
-            TrussCombo14.Text = ModelAndAnalysis.MetricUnits.SectionDims
-            TrussCombo09.Text = ModelAndAnalysis.MetricUnits.Stiffness
-            TrussCombo16.Text = ModelAndAnalysis.MetricUnits.Force
-            TrussCombo08.Text = ModelAndAnalysis.MetricUnits.DistributedLoad
-            TrussCombo11.Text = ModelAndAnalysis.MetricUnits.Angle
-            TrussCombo15.Text = ModelAndAnalysis.MetricUnits.Length1
+            CoordinatesBox.Text = ModelAndAnalysis.MetricUnits.Coordinates
+            AccelerationBox.Text = ModelAndAnalysis.MetricUnits.Acceleration
+            ElasticModulusBox.Text = ModelAndAnalysis.MetricUnits.ElasticModulus
+            DensityBox.Text = ModelAndAnalysis.MetricUnits.Density
+            StressBox.Text = ModelAndAnalysis.MetricUnits.Stress
+            AreaBox.Text = ModelAndAnalysis.MetricUnits.Area
+            MomentOfInertiaBox.Text = ModelAndAnalysis.MetricUnits.MomentOfInertia
+            SectionDimsBox.Text = ModelAndAnalysis.MetricUnits.SectionDims
+            StiffnessBox.Text = ModelAndAnalysis.MetricUnits.Stiffness
+            ForceBox.Text = ModelAndAnalysis.MetricUnits.Force
+            DistributedLoadBox.Text = ModelAndAnalysis.MetricUnits.DistributedLoad
+            AngleBox.Text = ModelAndAnalysis.MetricUnits.Angle
+            LengthBox.Text = ModelAndAnalysis.MetricUnits.Length1
             VolumeBox2.Text = ModelAndAnalysis.MetricUnits.Volume
             MassBox.Text = ModelAndAnalysis.MetricUnits.Mass
-            TrussCombo10.Text = ModelAndAnalysis.MetricUnits.Moment
-            TrussCombo12.Text = ModelAndAnalysis.MetricUnits.Displacement
-            TrussCombo13.Text = ModelAndAnalysis.MetricUnits.Energy
+            MomentBox.Text = ModelAndAnalysis.MetricUnits.Moment
+            DisplacementBox.Text = ModelAndAnalysis.MetricUnits.Displacement
+            EnergyBox.Text = ModelAndAnalysis.MetricUnits.Energy
             StrainBox.Text = ModelAndAnalysis.MetricUnits.Strain
             UtilizationBox.Text = ModelAndAnalysis.MetricUnits.Utilization
             DisableInputControls()
             If AutoDecimalsCheck.Checked Then
                 If JustLoadedForm = False Then
-                    TrussNumeric08.Value = ModelAndAnalysis.ReportDecimals.Coordinates
+                    CoordinatesPrecision.Value = ModelAndAnalysis.ReportDecimals.Coordinates
                     AccelerationPrecision2.Value = ModelAndAnalysis.ReportDecimals.Acceleration
                     ElasticModulusPrecision2.Value = ModelAndAnalysis.ReportDecimals.ElasticModulus
                     DensityPrecision.Value = ModelAndAnalysis.ReportDecimals.Density
-                    TrussNumeric05.Value = ModelAndAnalysis.ReportDecimals.Stress
+                    StressPrecision.Value = ModelAndAnalysis.ReportDecimals.Stress
                     AreaPrecision.Value = ModelAndAnalysis.ReportDecimals.Area
                     MomentOfInertiaPrecision.Value = ModelAndAnalysis.ReportDecimals.MomentOfInertia
                     SectionDimsPrecision.Value = ModelAndAnalysis.ReportDecimals.SectionDims
                     StiffnessPrecision.Value = ModelAndAnalysis.ReportDecimals.Stiffness
-                    TrussNumeric11.Value = ModelAndAnalysis.ReportDecimals.Force
+                    ForcePrecision.Value = ModelAndAnalysis.ReportDecimals.Force
                     DistributedLoadPrecision.Value = ModelAndAnalysis.ReportDecimals.DistributedLoad
                     AnglePrecision.Value = ModelAndAnalysis.ReportDecimals.Angle
-                    TrussNumeric10.Value = ModelAndAnalysis.ReportDecimals.Length1
-                    TrussNumeric07.Value = ModelAndAnalysis.ReportDecimals.Volume
-                    TrussNumeric06.Value = ModelAndAnalysis.ReportDecimals.Mass
-                    TrussNumeric02.Value = ModelAndAnalysis.ReportDecimals.Moment
-                    TrussNumeric09.Value = ModelAndAnalysis.ReportDecimals.Displacement
-                    TrussNumeric01.Value = ModelAndAnalysis.ReportDecimals.Energy
-                    TrussNumeric04.Value = ModelAndAnalysis.ReportDecimals.Strain
-                    TrussNumeric03.Value = ModelAndAnalysis.ReportDecimals.Utilization
+                    LengthPrecision.Value = ModelAndAnalysis.ReportDecimals.Length1
+                    VolumePrecision.Value = ModelAndAnalysis.ReportDecimals.Volume
+                    MassPrecision.Value = ModelAndAnalysis.ReportDecimals.Mass
+                    MomentPrecision.Value = ModelAndAnalysis.ReportDecimals.Moment
+                    DisplacementPrecision.Value = ModelAndAnalysis.ReportDecimals.Displacement
+                    EnergyPrecision.Value = ModelAndAnalysis.ReportDecimals.Energy
+                    StrainPrecision.Value = ModelAndAnalysis.ReportDecimals.Strain
+                    UtilizationPrecision.Value = ModelAndAnalysis.ReportDecimals.Utilization
                 End If
             End If
         End If
@@ -133,12 +133,12 @@ Partial Public Class FrmUnits
     ''' UtilizationBox, is empty.
     ''' </summary>
     Public Function Are20ComboBoxesEmpty() As Boolean
-        If TrussCombo05.Text = String.Empty AndAlso TrussCombo07.Text = String.Empty AndAlso TrussCombo02.Text = String.Empty _
-            AndAlso TrussCombo01.Text = String.Empty AndAlso TrussCombo03.Text = String.Empty AndAlso TrussCombo04.Text = String.Empty _
-            AndAlso TrussCombo06.Text = String.Empty AndAlso TrussCombo14.Text = String.Empty AndAlso TrussCombo09.Text = String.Empty _
-            AndAlso TrussCombo16.Text = String.Empty AndAlso TrussCombo08.Text = String.Empty AndAlso TrussCombo11.Text = String.Empty _
-            AndAlso TrussCombo15.Text = String.Empty AndAlso VolumeBox2.Text = String.Empty AndAlso MassBox.Text = String.Empty _
-            AndAlso TrussCombo10.Text = String.Empty AndAlso TrussCombo12.Text = String.Empty AndAlso TrussCombo13.Text = String.Empty _
+        If CoordinatesBox.Text = String.Empty AndAlso AccelerationBox.Text = String.Empty AndAlso ElasticModulusBox.Text = String.Empty _
+            AndAlso DensityBox.Text = String.Empty AndAlso StressBox.Text = String.Empty AndAlso AreaBox.Text = String.Empty _
+            AndAlso MomentOfInertiaBox.Text = String.Empty AndAlso SectionDimsBox.Text = String.Empty AndAlso StiffnessBox.Text = String.Empty _
+            AndAlso ForceBox.Text = String.Empty AndAlso DistributedLoadBox.Text = String.Empty AndAlso AngleBox.Text = String.Empty _
+            AndAlso LengthBox.Text = String.Empty AndAlso VolumeBox2.Text = String.Empty AndAlso MassBox.Text = String.Empty _
+            AndAlso MomentBox.Text = String.Empty AndAlso DisplacementBox.Text = String.Empty AndAlso EnergyBox.Text = String.Empty _
              AndAlso StrainBox.Text = String.Empty AndAlso UtilizationBox.Text = String.Empty Then
             Return True
         Else
@@ -156,12 +156,12 @@ Partial Public Class FrmUnits
         Else
             ' StrainBox and UtilizationBox are not part of this test. With the other eighteen
             ' filled, the result is True even if both of them are empty.
-            If TrussCombo05.Text <> String.Empty AndAlso TrussCombo07.Text <> String.Empty AndAlso TrussCombo02.Text <> String.Empty _
-AndAlso TrussCombo01.Text <> String.Empty AndAlso TrussCombo03.Text <> String.Empty AndAlso TrussCombo04.Text <> String.Empty _
-AndAlso TrussCombo06.Text <> String.Empty AndAlso TrussCombo14.Text <> String.Empty AndAlso TrussCombo09.Text <> String.Empty _
-AndAlso TrussCombo16.Text <> String.Empty AndAlso TrussCombo08.Text <> String.Empty AndAlso TrussCombo11.Text <> String.Empty _
-AndAlso TrussCombo15.Text <> String.Empty AndAlso VolumeBox2.Text <> String.Empty AndAlso MassBox.Text <> String.Empty _
-AndAlso TrussCombo10.Text <> String.Empty AndAlso TrussCombo12.Text <> String.Empty AndAlso TrussCombo13.Text <> String.Empty Then
+            If CoordinatesBox.Text <> String.Empty AndAlso AccelerationBox.Text <> String.Empty AndAlso ElasticModulusBox.Text <> String.Empty _
+AndAlso DensityBox.Text <> String.Empty AndAlso StressBox.Text <> String.Empty AndAlso AreaBox.Text <> String.Empty _
+AndAlso MomentOfInertiaBox.Text <> String.Empty AndAlso SectionDimsBox.Text <> String.Empty AndAlso StiffnessBox.Text <> String.Empty _
+AndAlso ForceBox.Text <> String.Empty AndAlso DistributedLoadBox.Text <> String.Empty AndAlso AngleBox.Text <> String.Empty _
+AndAlso LengthBox.Text <> String.Empty AndAlso VolumeBox2.Text <> String.Empty AndAlso MassBox.Text <> String.Empty _
+AndAlso MomentBox.Text <> String.Empty AndAlso DisplacementBox.Text <> String.Empty AndAlso EnergyBox.Text <> String.Empty Then
                 Return True
             End If
         End If
@@ -173,80 +173,80 @@ AndAlso TrussCombo10.Text <> String.Empty AndAlso TrussCombo12.Text <> String.Em
     ''' blank form stays uncoloured, matching the all-empty case that AreComboBoxesAcceptable
     ''' accepts.
     ''' </summary>
-    Private Sub HighlightEmptyComboBoxes(ByVal sender As Object, ByVal e As EventArgs) Handles TrussCombo05.SelectedIndexChanged, TrussCombo07.SelectedIndexChanged, TrussCombo02.SelectedIndexChanged, TrussCombo01.SelectedIndexChanged, TrussCombo03.SelectedIndexChanged, TrussCombo04.SelectedIndexChanged, TrussCombo06.SelectedIndexChanged, TrussCombo14.SelectedIndexChanged, TrussCombo09.SelectedIndexChanged, TrussCombo16.SelectedIndexChanged, TrussCombo08.SelectedIndexChanged, TrussCombo11.SelectedIndexChanged, TrussCombo15.SelectedIndexChanged, VolumeBox2.SelectedIndexChanged, MassBox.SelectedIndexChanged, TrussCombo10.SelectedIndexChanged, TrussCombo12.SelectedIndexChanged, TrussCombo13.SelectedIndexChanged
+    Private Sub HighlightEmptyComboBoxes(ByVal sender As Object, ByVal e As EventArgs) Handles CoordinatesBox.SelectedIndexChanged, AccelerationBox.SelectedIndexChanged, ElasticModulusBox.SelectedIndexChanged, DensityBox.SelectedIndexChanged, StressBox.SelectedIndexChanged, AreaBox.SelectedIndexChanged, MomentOfInertiaBox.SelectedIndexChanged, SectionDimsBox.SelectedIndexChanged, StiffnessBox.SelectedIndexChanged, ForceBox.SelectedIndexChanged, DistributedLoadBox.SelectedIndexChanged, AngleBox.SelectedIndexChanged, LengthBox.SelectedIndexChanged, VolumeBox2.SelectedIndexChanged, MassBox.SelectedIndexChanged, MomentBox.SelectedIndexChanged, DisplacementBox.SelectedIndexChanged, EnergyBox.SelectedIndexChanged
         ' The all-empty state is read once before any colour changes, so every field below is
         ' judged against the same snapshot.
         Dim Are20Empty As Boolean = Are20ComboBoxesEmpty()
         ' This nested form gives the same result as the single AndAlso test used for the fields
         ' below.
-        If TrussCombo05.Text = String.Empty Then
+        If CoordinatesBox.Text = String.Empty Then
             If Are20Empty = False Then
-                TrussCombo05.BackColor = Color.Tomato
+                CoordinatesBox.BackColor = Color.Tomato
             Else
-                TrussCombo05.BackColor = SystemColors.Window
+                CoordinatesBox.BackColor = SystemColors.Window
             End If
         Else
-            TrussCombo05.BackColor = SystemColors.Window
+            CoordinatesBox.BackColor = SystemColors.Window
         End If
-        If TrussCombo07.Text = String.Empty AndAlso Are20Empty = False Then
-            TrussCombo07.BackColor = Color.Tomato
+        If AccelerationBox.Text = String.Empty AndAlso Are20Empty = False Then
+            AccelerationBox.BackColor = Color.Tomato
         Else
-            TrussCombo07.BackColor = SystemColors.Window
+            AccelerationBox.BackColor = SystemColors.Window
         End If
-        If TrussCombo02.Text = String.Empty AndAlso Are20Empty = False Then
-            TrussCombo02.BackColor = Color.Tomato
+        If ElasticModulusBox.Text = String.Empty AndAlso Are20Empty = False Then
+            ElasticModulusBox.BackColor = Color.Tomato
         Else
-            TrussCombo02.BackColor = SystemColors.Window
+            ElasticModulusBox.BackColor = SystemColors.Window
         End If
-        If TrussCombo01.Text = String.Empty AndAlso Are20Empty = False Then
-            TrussCombo01.BackColor = Color.Tomato
+        If DensityBox.Text = String.Empty AndAlso Are20Empty = False Then
+            DensityBox.BackColor = Color.Tomato
         Else
-            TrussCombo01.BackColor = SystemColors.Window
+            DensityBox.BackColor = SystemColors.Window
         End If
-        If TrussCombo03.Text = String.Empty AndAlso Are20Empty = False Then
-            TrussCombo03.BackColor = Color.Tomato
+        If StressBox.Text = String.Empty AndAlso Are20Empty = False Then
+            StressBox.BackColor = Color.Tomato
         Else
-            TrussCombo03.BackColor = SystemColors.Window
+            StressBox.BackColor = SystemColors.Window
         End If
-        If TrussCombo04.Text = String.Empty AndAlso Are20Empty = False Then
-            TrussCombo04.BackColor = Color.Tomato
+        If AreaBox.Text = String.Empty AndAlso Are20Empty = False Then
+            AreaBox.BackColor = Color.Tomato
         Else
-            TrussCombo04.BackColor = SystemColors.Window
+            AreaBox.BackColor = SystemColors.Window
         End If
-        If TrussCombo06.Text = String.Empty AndAlso Are20Empty = False Then
-            TrussCombo06.BackColor = Color.Tomato
+        If MomentOfInertiaBox.Text = String.Empty AndAlso Are20Empty = False Then
+            MomentOfInertiaBox.BackColor = Color.Tomato
         Else
-            TrussCombo06.BackColor = SystemColors.Window
+            MomentOfInertiaBox.BackColor = SystemColors.Window
         End If
-        If TrussCombo14.Text = String.Empty AndAlso Are20Empty = False Then
-            TrussCombo14.BackColor = Color.Tomato
+        If SectionDimsBox.Text = String.Empty AndAlso Are20Empty = False Then
+            SectionDimsBox.BackColor = Color.Tomato
         Else
-            TrussCombo14.BackColor = SystemColors.Window
+            SectionDimsBox.BackColor = SystemColors.Window
         End If
-        If TrussCombo09.Text = String.Empty AndAlso Are20Empty = False Then
-            TrussCombo09.BackColor = Color.Tomato
+        If StiffnessBox.Text = String.Empty AndAlso Are20Empty = False Then
+            StiffnessBox.BackColor = Color.Tomato
         Else
-            TrussCombo09.BackColor = SystemColors.Window
+            StiffnessBox.BackColor = SystemColors.Window
         End If
-        If TrussCombo16.Text = String.Empty AndAlso Are20Empty = False Then
-            TrussCombo16.BackColor = Color.Tomato
+        If ForceBox.Text = String.Empty AndAlso Are20Empty = False Then
+            ForceBox.BackColor = Color.Tomato
         Else
-            TrussCombo16.BackColor = SystemColors.Window
+            ForceBox.BackColor = SystemColors.Window
         End If
-        If TrussCombo08.Text = String.Empty AndAlso Are20Empty = False Then
-            TrussCombo08.BackColor = Color.Tomato
+        If DistributedLoadBox.Text = String.Empty AndAlso Are20Empty = False Then
+            DistributedLoadBox.BackColor = Color.Tomato
         Else
-            TrussCombo08.BackColor = SystemColors.Window
+            DistributedLoadBox.BackColor = SystemColors.Window
         End If
-        If TrussCombo11.Text = String.Empty AndAlso Are20Empty = False Then
-            TrussCombo11.BackColor = Color.Tomato
+        If AngleBox.Text = String.Empty AndAlso Are20Empty = False Then
+            AngleBox.BackColor = Color.Tomato
         Else
-            TrussCombo11.BackColor = SystemColors.Window
+            AngleBox.BackColor = SystemColors.Window
         End If
-        If TrussCombo15.Text = String.Empty AndAlso Are20Empty = False Then
-            TrussCombo15.BackColor = Color.Tomato
+        If LengthBox.Text = String.Empty AndAlso Are20Empty = False Then
+            LengthBox.BackColor = Color.Tomato
         Else
-            TrussCombo15.BackColor = SystemColors.Window
+            LengthBox.BackColor = SystemColors.Window
         End If
         If VolumeBox2.Text = String.Empty AndAlso Are20Empty = False Then
             VolumeBox2.BackColor = Color.Tomato
@@ -258,20 +258,20 @@ AndAlso TrussCombo10.Text <> String.Empty AndAlso TrussCombo12.Text <> String.Em
         Else
             MassBox.BackColor = SystemColors.Window
         End If
-        If TrussCombo10.Text = String.Empty AndAlso Are20Empty = False Then
-            TrussCombo10.BackColor = Color.Tomato
+        If MomentBox.Text = String.Empty AndAlso Are20Empty = False Then
+            MomentBox.BackColor = Color.Tomato
         Else
-            TrussCombo10.BackColor = SystemColors.Window
+            MomentBox.BackColor = SystemColors.Window
         End If
-        If TrussCombo12.Text = String.Empty AndAlso Are20Empty = False Then
-            TrussCombo12.BackColor = Color.Tomato
+        If DisplacementBox.Text = String.Empty AndAlso Are20Empty = False Then
+            DisplacementBox.BackColor = Color.Tomato
         Else
-            TrussCombo12.BackColor = SystemColors.Window
+            DisplacementBox.BackColor = SystemColors.Window
         End If
-        If TrussCombo13.Text = String.Empty AndAlso Are20Empty = False Then
-            TrussCombo13.BackColor = Color.Tomato
+        If EnergyBox.Text = String.Empty AndAlso Are20Empty = False Then
+            EnergyBox.BackColor = Color.Tomato
         Else
-            TrussCombo13.BackColor = SystemColors.Window
+            EnergyBox.BackColor = SystemColors.Window
         End If
     End Sub
 
@@ -292,24 +292,24 @@ AndAlso TrussCombo10.Text <> String.Empty AndAlso TrussCombo12.Text <> String.Em
         ' Every field of the structure is assigned below, so the comparison never depends on a
         ' field left at its default.
         Dim units As ModelAndAnalysis.UnitsStructure
-        units.Coordinates = TrussCombo05.Text
-        units.Acceleration = TrussCombo07.Text
-        units.ElasticModulus = TrussCombo02.Text
-        units.Density = TrussCombo01.Text
-        units.Stress = TrussCombo03.Text
-        units.Area = TrussCombo04.Text
-        units.MomentOfInertia = TrussCombo06.Text
-        units.SectionDims = TrussCombo14.Text
-        units.Stiffness = TrussCombo09.Text
-        units.Force = TrussCombo16.Text
-        units.DistributedLoad = TrussCombo08.Text
-        units.Angle = TrussCombo11.Text
-        units.Length1 = TrussCombo15.Text
+        units.Coordinates = CoordinatesBox.Text
+        units.Acceleration = AccelerationBox.Text
+        units.ElasticModulus = ElasticModulusBox.Text
+        units.Density = DensityBox.Text
+        units.Stress = StressBox.Text
+        units.Area = AreaBox.Text
+        units.MomentOfInertia = MomentOfInertiaBox.Text
+        units.SectionDims = SectionDimsBox.Text
+        units.Stiffness = StiffnessBox.Text
+        units.Force = ForceBox.Text
+        units.DistributedLoad = DistributedLoadBox.Text
+        units.Angle = AngleBox.Text
+        units.Length1 = LengthBox.Text
         units.Volume = VolumeBox2.Text
         units.Mass = MassBox.Text
-        units.Moment = TrussCombo10.Text
-        units.Displacement = TrussCombo12.Text
-        units.Energy = TrussCombo13.Text
+        units.Moment = MomentBox.Text
+        units.Displacement = DisplacementBox.Text
+        units.Energy = EnergyBox.Text
         units.Strain = StrainBox.Text
         units.Utilization = UtilizationBox.Text
         ' Equality here uses the = operator defined for UnitsStructure and covers all twenty
@@ -329,11 +329,11 @@ AndAlso TrussCombo10.Text <> String.Empty AndAlso TrussCombo12.Text <> String.Em
     Private Function AnyOfFirstNineUnitsChanged() As Object
         ' SectionDims, Length1, Angle and the remaining fields are not compared. Changing only
         ' Length1, for example, still returns False.
-        If TrussCombo05.Text <> ModelAndAnalysis.Model.Units.Coordinates OrElse TrussCombo07.Text <> ModelAndAnalysis.Model.Units.Acceleration _
-            OrElse TrussCombo02.Text <> ModelAndAnalysis.Model.Units.ElasticModulus OrElse TrussCombo01.Text <> ModelAndAnalysis.Model.Units.Density _
-            OrElse TrussCombo03.Text <> ModelAndAnalysis.Model.Units.Stress OrElse TrussCombo04.Text <> ModelAndAnalysis.Model.Units.Area _
-            OrElse TrussCombo06.Text <> ModelAndAnalysis.Model.Units.MomentOfInertia OrElse TrussCombo09.Text <> ModelAndAnalysis.Model.Units.Stiffness _
-            OrElse TrussCombo16.Text <> ModelAndAnalysis.Model.Units.Force OrElse TrussCombo08.Text <> ModelAndAnalysis.Model.Units.DistributedLoad Then
+        If CoordinatesBox.Text <> ModelAndAnalysis.Model.Units.Coordinates OrElse AccelerationBox.Text <> ModelAndAnalysis.Model.Units.Acceleration _
+            OrElse ElasticModulusBox.Text <> ModelAndAnalysis.Model.Units.ElasticModulus OrElse DensityBox.Text <> ModelAndAnalysis.Model.Units.Density _
+            OrElse StressBox.Text <> ModelAndAnalysis.Model.Units.Stress OrElse AreaBox.Text <> ModelAndAnalysis.Model.Units.Area _
+            OrElse MomentOfInertiaBox.Text <> ModelAndAnalysis.Model.Units.MomentOfInertia OrElse StiffnessBox.Text <> ModelAndAnalysis.Model.Units.Stiffness _
+            OrElse ForceBox.Text <> ModelAndAnalysis.Model.Units.Force OrElse DistributedLoadBox.Text <> ModelAndAnalysis.Model.Units.DistributedLoad Then
             Return True
         Else
             Return False

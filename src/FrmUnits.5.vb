@@ -89,14 +89,14 @@ Partial Public Class FrmUnits
             Me.Dispose()
             TrussSession.ShowGrid = True
         ElseIf Not AnyOfFirstNineUnitsChanged() Then
-            ModelAndAnalysis.Model.Units.SectionDims = TrussCombo14.Text
-            ModelAndAnalysis.Model.Units.Angle = TrussCombo11.Text
-            ModelAndAnalysis.Model.Units.Length1 = TrussCombo15.Text
+            ModelAndAnalysis.Model.Units.SectionDims = SectionDimsBox.Text
+            ModelAndAnalysis.Model.Units.Angle = AngleBox.Text
+            ModelAndAnalysis.Model.Units.Length1 = LengthBox.Text
             ModelAndAnalysis.Model.Units.Volume = VolumeBox2.Text
             ModelAndAnalysis.Model.Units.Mass = MassBox.Text
-            ModelAndAnalysis.Model.Units.Moment = TrussCombo10.Text
-            ModelAndAnalysis.Model.Units.Displacement = TrussCombo12.Text
-            ModelAndAnalysis.Model.Units.Energy = TrussCombo13.Text
+            ModelAndAnalysis.Model.Units.Moment = MomentBox.Text
+            ModelAndAnalysis.Model.Units.Displacement = DisplacementBox.Text
+            ModelAndAnalysis.Model.Units.Energy = EnergyBox.Text
             ModelAndAnalysis.Model.Units.Strain = StrainBox.Text
             ModelAndAnalysis.Model.Units.Utilization = UtilizationBox.Text
             ReadDecimalSettings()
@@ -107,24 +107,24 @@ Partial Public Class FrmUnits
             Me.Dispose()
         Else
             Dim NewUnitsOptions As ModelAndAnalysis.UnitsStructure
-            NewUnitsOptions.Coordinates = TrussCombo05.Text
-            NewUnitsOptions.Acceleration = TrussCombo07.Text
-            NewUnitsOptions.ElasticModulus = TrussCombo02.Text
-            NewUnitsOptions.Density = TrussCombo01.Text
-            NewUnitsOptions.Stress = TrussCombo03.Text
-            NewUnitsOptions.Area = TrussCombo04.Text
-            NewUnitsOptions.MomentOfInertia = TrussCombo06.Text
-            NewUnitsOptions.SectionDims = TrussCombo14.Text
-            NewUnitsOptions.Stiffness = TrussCombo09.Text
-            NewUnitsOptions.Force = TrussCombo16.Text
-            NewUnitsOptions.DistributedLoad = TrussCombo08.Text
-            NewUnitsOptions.Angle = TrussCombo11.Text
-            NewUnitsOptions.Length1 = TrussCombo15.Text
+            NewUnitsOptions.Coordinates = CoordinatesBox.Text
+            NewUnitsOptions.Acceleration = AccelerationBox.Text
+            NewUnitsOptions.ElasticModulus = ElasticModulusBox.Text
+            NewUnitsOptions.Density = DensityBox.Text
+            NewUnitsOptions.Stress = StressBox.Text
+            NewUnitsOptions.Area = AreaBox.Text
+            NewUnitsOptions.MomentOfInertia = MomentOfInertiaBox.Text
+            NewUnitsOptions.SectionDims = SectionDimsBox.Text
+            NewUnitsOptions.Stiffness = StiffnessBox.Text
+            NewUnitsOptions.Force = ForceBox.Text
+            NewUnitsOptions.DistributedLoad = DistributedLoadBox.Text
+            NewUnitsOptions.Angle = AngleBox.Text
+            NewUnitsOptions.Length1 = LengthBox.Text
             NewUnitsOptions.Volume = VolumeBox2.Text
             NewUnitsOptions.Mass = MassBox.Text
-            NewUnitsOptions.Moment = TrussCombo10.Text
-            NewUnitsOptions.Displacement = TrussCombo12.Text
-            NewUnitsOptions.Energy = TrussCombo13.Text
+            NewUnitsOptions.Moment = MomentBox.Text
+            NewUnitsOptions.Displacement = DisplacementBox.Text
+            NewUnitsOptions.Energy = EnergyBox.Text
             NewUnitsOptions.Strain = StrainBox.Text
             NewUnitsOptions.Utilization = UtilizationBox.Text
 

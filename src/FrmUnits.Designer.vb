@@ -13,50 +13,50 @@ Partial Class FrmUnits
         TrussLabel03 = New System.Windows.Forms.Label()
         TrussLabel04 = New System.Windows.Forms.Label()
         TrussLabel05 = New System.Windows.Forms.Label()
-        TrussCombo01 = New System.Windows.Forms.ComboBox()
-        TrussCombo02 = New System.Windows.Forms.ComboBox()
-        TrussCombo03 = New System.Windows.Forms.ComboBox()
-        TrussCombo04 = New System.Windows.Forms.ComboBox()
-        TrussCombo05 = New System.Windows.Forms.ComboBox()
-        TrussCombo06 = New System.Windows.Forms.ComboBox()
+        DensityBox = New System.Windows.Forms.ComboBox()
+        ElasticModulusBox = New System.Windows.Forms.ComboBox()
+        StressBox = New System.Windows.Forms.ComboBox()
+        AreaBox = New System.Windows.Forms.ComboBox()
+        CoordinatesBox = New System.Windows.Forms.ComboBox()
+        MomentOfInertiaBox = New System.Windows.Forms.ComboBox()
         TrussLabel06 = New System.Windows.Forms.Label()
-        TrussCombo07 = New System.Windows.Forms.ComboBox()
+        AccelerationBox = New System.Windows.Forms.ComboBox()
         TrussLabel07 = New System.Windows.Forms.Label()
-        TrussCombo08 = New System.Windows.Forms.ComboBox()
+        DistributedLoadBox = New System.Windows.Forms.ComboBox()
         TrussLabel08 = New System.Windows.Forms.Label()
-        TrussCombo09 = New System.Windows.Forms.ComboBox()
+        StiffnessBox = New System.Windows.Forms.ComboBox()
         TrussLabel09 = New System.Windows.Forms.Label()
-        TrussCombo10 = New System.Windows.Forms.ComboBox()
+        MomentBox = New System.Windows.Forms.ComboBox()
         TrussLabel10 = New System.Windows.Forms.Label()
-        TrussCombo11 = New System.Windows.Forms.ComboBox()
+        AngleBox = New System.Windows.Forms.ComboBox()
         TrussLabel11 = New System.Windows.Forms.Label()
-        TrussCombo12 = New System.Windows.Forms.ComboBox()
+        DisplacementBox = New System.Windows.Forms.ComboBox()
         TrussLabel12 = New System.Windows.Forms.Label()
-        TrussCombo13 = New System.Windows.Forms.ComboBox()
+        EnergyBox = New System.Windows.Forms.ComboBox()
         TrussLabel13 = New System.Windows.Forms.Label()
-        TrussNumeric01 = New System.Windows.Forms.NumericUpDown()
-        TrussNumeric02 = New System.Windows.Forms.NumericUpDown()
+        EnergyPrecision = New System.Windows.Forms.NumericUpDown()
+        MomentPrecision = New System.Windows.Forms.NumericUpDown()
         TrussLabel14 = New System.Windows.Forms.Label()
-        TrussNumeric03 = New System.Windows.Forms.NumericUpDown()
+        UtilizationPrecision = New System.Windows.Forms.NumericUpDown()
         TrussLabel15 = New System.Windows.Forms.Label()
-        TrussNumeric04 = New System.Windows.Forms.NumericUpDown()
-        TrussNumeric05 = New System.Windows.Forms.NumericUpDown()
+        StrainPrecision = New System.Windows.Forms.NumericUpDown()
+        StressPrecision = New System.Windows.Forms.NumericUpDown()
         TrussLabel16 = New System.Windows.Forms.Label()
-        TrussNumeric06 = New System.Windows.Forms.NumericUpDown()
+        MassPrecision = New System.Windows.Forms.NumericUpDown()
         TrussLabel17 = New System.Windows.Forms.Label()
-        TrussNumeric07 = New System.Windows.Forms.NumericUpDown()
-        TrussNumeric08 = New System.Windows.Forms.NumericUpDown()
-        TrussNumeric09 = New System.Windows.Forms.NumericUpDown()
-        TrussCombo14 = New System.Windows.Forms.ComboBox()
+        VolumePrecision = New System.Windows.Forms.NumericUpDown()
+        CoordinatesPrecision = New System.Windows.Forms.NumericUpDown()
+        DisplacementPrecision = New System.Windows.Forms.NumericUpDown()
+        SectionDimsBox = New System.Windows.Forms.ComboBox()
         TrussLabel18 = New System.Windows.Forms.Label()
         TrussLabel21 = New System.Windows.Forms.Label()
         TitleLabel2 = New System.Windows.Forms.Label()
         HeaderLabel2 = New System.Windows.Forms.Label()
-        TrussCombo16 = New System.Windows.Forms.ComboBox()
+        ForceBox = New System.Windows.Forms.ComboBox()
         TrussLabel20 = New System.Windows.Forms.Label()
-        TrussNumeric11 = New System.Windows.Forms.NumericUpDown()
-        TrussCombo15 = New System.Windows.Forms.ComboBox()
-        TrussNumeric10 = New System.Windows.Forms.NumericUpDown()
+        ForcePrecision = New System.Windows.Forms.NumericUpDown()
+        LengthBox = New System.Windows.Forms.ComboBox()
+        LengthPrecision = New System.Windows.Forms.NumericUpDown()
         TrussLabel19 = New System.Windows.Forms.Label()
         VolumeBox2 = New System.Windows.Forms.ComboBox()
         MassBox = New System.Windows.Forms.ComboBox()
@@ -86,17 +86,17 @@ Partial Class FrmUnits
         HelpToolTip2 = New System.Windows.Forms.ToolTip(_components)
         ConfirmButton = New System.Windows.Forms.Button()
         ResetButton = New System.Windows.Forms.Button()
-        CType(Me.TrussNumeric01, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TrussNumeric02, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TrussNumeric03, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TrussNumeric04, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TrussNumeric05, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TrussNumeric06, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TrussNumeric07, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TrussNumeric08, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TrussNumeric09, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TrussNumeric11, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TrussNumeric10, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.EnergyPrecision, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.MomentPrecision, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.UtilizationPrecision, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.StrainPrecision, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.StressPrecision, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.MassPrecision, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.VolumePrecision, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.CoordinatesPrecision, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.DisplacementPrecision, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ForcePrecision, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LengthPrecision, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.AccelerationPrecision2, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.AnglePrecision, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.DistributedLoadPrecision, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -160,71 +160,71 @@ Partial Class FrmUnits
         Me.TrussLabel05.Text = TextDecoder.DecodeString(-1800240922)
         Me.TrussLabel05.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
-        'TrussCombo01
+        'DensityBox
         '
-        Me.TrussCombo01.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.TrussCombo01.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.TrussCombo01.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800237833), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.TrussCombo01.FormattingEnabled = True
-        Me.TrussCombo01.Location = New System.Drawing.Point(146, 121)
-        Me.TrussCombo01.Name = TextDecoder.DecodeString(-1800244384)
-        Me.TrussCombo01.Size = New System.Drawing.Size(77, 23)
-        Me.TrussCombo01.TabIndex = 59
+        Me.DensityBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.DensityBox.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.DensityBox.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800237833), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.DensityBox.FormattingEnabled = True
+        Me.DensityBox.Location = New System.Drawing.Point(146, 121)
+        Me.DensityBox.Name = TextDecoder.DecodeString(-1800244384)
+        Me.DensityBox.Size = New System.Drawing.Size(77, 23)
+        Me.DensityBox.TabIndex = 59
         '
-        'TrussCombo02
+        'ElasticModulusBox
         '
-        Me.TrussCombo02.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.TrussCombo02.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.TrussCombo02.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800237833), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.TrussCombo02.FormattingEnabled = True
-        Me.TrussCombo02.Location = New System.Drawing.Point(146, 91)
-        Me.TrussCombo02.Name = TextDecoder.DecodeString(-1800244361)
-        Me.TrussCombo02.Size = New System.Drawing.Size(77, 23)
-        Me.TrussCombo02.TabIndex = 61
+        Me.ElasticModulusBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ElasticModulusBox.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.ElasticModulusBox.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800237833), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.ElasticModulusBox.FormattingEnabled = True
+        Me.ElasticModulusBox.Location = New System.Drawing.Point(146, 91)
+        Me.ElasticModulusBox.Name = TextDecoder.DecodeString(-1800244361)
+        Me.ElasticModulusBox.Size = New System.Drawing.Size(77, 23)
+        Me.ElasticModulusBox.TabIndex = 61
         '
-        'TrussCombo03
+        'StressBox
         '
-        Me.TrussCombo03.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.TrussCombo03.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.TrussCombo03.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800237833), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.TrussCombo03.FormattingEnabled = True
-        Me.TrussCombo03.Location = New System.Drawing.Point(146, 150)
-        Me.TrussCombo03.Name = TextDecoder.DecodeString(-1800244577)
-        Me.TrussCombo03.Size = New System.Drawing.Size(77, 23)
-        Me.TrussCombo03.TabIndex = 62
+        Me.StressBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.StressBox.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.StressBox.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800237833), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.StressBox.FormattingEnabled = True
+        Me.StressBox.Location = New System.Drawing.Point(146, 150)
+        Me.StressBox.Name = TextDecoder.DecodeString(-1800244577)
+        Me.StressBox.Size = New System.Drawing.Size(77, 23)
+        Me.StressBox.TabIndex = 62
         '
-        'TrussCombo04
+        'AreaBox
         '
-        Me.TrussCombo04.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.TrussCombo04.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.TrussCombo04.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800237833), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.TrussCombo04.FormattingEnabled = True
-        Me.TrussCombo04.Location = New System.Drawing.Point(146, 179)
-        Me.TrussCombo04.Name = TextDecoder.DecodeString(-1800244561)
-        Me.TrussCombo04.Size = New System.Drawing.Size(77, 23)
-        Me.TrussCombo04.TabIndex = 63
+        Me.AreaBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.AreaBox.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.AreaBox.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800237833), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.AreaBox.FormattingEnabled = True
+        Me.AreaBox.Location = New System.Drawing.Point(146, 179)
+        Me.AreaBox.Name = TextDecoder.DecodeString(-1800244561)
+        Me.AreaBox.Size = New System.Drawing.Size(77, 23)
+        Me.AreaBox.TabIndex = 63
         '
-        'TrussCombo05
+        'CoordinatesBox
         '
-        Me.TrussCombo05.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.TrussCombo05.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.TrussCombo05.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800237833), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.TrussCombo05.FormattingEnabled = True
-        Me.TrussCombo05.Location = New System.Drawing.Point(146, 33)
-        Me.TrussCombo05.Name = TextDecoder.DecodeString(-1800244551)
-        Me.TrussCombo05.Size = New System.Drawing.Size(77, 23)
-        Me.TrussCombo05.TabIndex = 64
+        Me.CoordinatesBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.CoordinatesBox.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.CoordinatesBox.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800237833), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.CoordinatesBox.FormattingEnabled = True
+        Me.CoordinatesBox.Location = New System.Drawing.Point(146, 33)
+        Me.CoordinatesBox.Name = TextDecoder.DecodeString(-1800244551)
+        Me.CoordinatesBox.Size = New System.Drawing.Size(77, 23)
+        Me.CoordinatesBox.TabIndex = 64
         '
-        'TrussCombo06
+        'MomentOfInertiaBox
         '
-        Me.TrussCombo06.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.TrussCombo06.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.TrussCombo06.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800237833), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.TrussCombo06.FormattingEnabled = True
-        Me.TrussCombo06.Location = New System.Drawing.Point(146, 208)
-        Me.TrussCombo06.Name = TextDecoder.DecodeString(-1800244532)
-        Me.TrussCombo06.Size = New System.Drawing.Size(77, 23)
-        Me.TrussCombo06.TabIndex = 71
+        Me.MomentOfInertiaBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.MomentOfInertiaBox.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.MomentOfInertiaBox.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800237833), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.MomentOfInertiaBox.FormattingEnabled = True
+        Me.MomentOfInertiaBox.Location = New System.Drawing.Point(146, 208)
+        Me.MomentOfInertiaBox.Name = TextDecoder.DecodeString(-1800244532)
+        Me.MomentOfInertiaBox.Size = New System.Drawing.Size(77, 23)
+        Me.MomentOfInertiaBox.TabIndex = 71
         '
         'TrussLabel06
         '
@@ -236,16 +236,16 @@ Partial Class FrmUnits
         Me.TrussLabel06.Text = TextDecoder.DecodeString(-1800239966)
         Me.TrussLabel06.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
-        'TrussCombo07
+        'AccelerationBox
         '
-        Me.TrussCombo07.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.TrussCombo07.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.TrussCombo07.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800237833), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.TrussCombo07.FormattingEnabled = True
-        Me.TrussCombo07.Location = New System.Drawing.Point(146, 62)
-        Me.TrussCombo07.Name = TextDecoder.DecodeString(-1800244501)
-        Me.TrussCombo07.Size = New System.Drawing.Size(77, 23)
-        Me.TrussCombo07.TabIndex = 81
+        Me.AccelerationBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.AccelerationBox.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.AccelerationBox.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800237833), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.AccelerationBox.FormattingEnabled = True
+        Me.AccelerationBox.Location = New System.Drawing.Point(146, 62)
+        Me.AccelerationBox.Name = TextDecoder.DecodeString(-1800244501)
+        Me.AccelerationBox.Size = New System.Drawing.Size(77, 23)
+        Me.AccelerationBox.TabIndex = 81
         '
         'TrussLabel07
         '
@@ -257,16 +257,16 @@ Partial Class FrmUnits
         Me.TrussLabel07.Text = TextDecoder.DecodeString(-1800237176)
         Me.TrussLabel07.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
-        'TrussCombo08
+        'DistributedLoadBox
         '
-        Me.TrussCombo08.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.TrussCombo08.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.TrussCombo08.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800237833), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.TrussCombo08.FormattingEnabled = True
-        Me.TrussCombo08.Location = New System.Drawing.Point(430, 33)
-        Me.TrussCombo08.Name = TextDecoder.DecodeString(-1800244483)
-        Me.TrussCombo08.Size = New System.Drawing.Size(77, 23)
-        Me.TrussCombo08.TabIndex = 89
+        Me.DistributedLoadBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.DistributedLoadBox.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.DistributedLoadBox.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800237833), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.DistributedLoadBox.FormattingEnabled = True
+        Me.DistributedLoadBox.Location = New System.Drawing.Point(430, 33)
+        Me.DistributedLoadBox.Name = TextDecoder.DecodeString(-1800244483)
+        Me.DistributedLoadBox.Size = New System.Drawing.Size(77, 23)
+        Me.DistributedLoadBox.TabIndex = 89
         '
         'TrussLabel08
         '
@@ -278,16 +278,16 @@ Partial Class FrmUnits
         Me.TrussLabel08.Text = TextDecoder.DecodeString(-1800239448)
         Me.TrussLabel08.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
-        'TrussCombo09
+        'StiffnessBox
         '
-        Me.TrussCombo09.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.TrussCombo09.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.TrussCombo09.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800237833), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.TrussCombo09.FormattingEnabled = True
-        Me.TrussCombo09.Location = New System.Drawing.Point(146, 266)
-        Me.TrussCombo09.Name = TextDecoder.DecodeString(-1800244732)
-        Me.TrussCombo09.Size = New System.Drawing.Size(77, 23)
-        Me.TrussCombo09.TabIndex = 92
+        Me.StiffnessBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.StiffnessBox.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.StiffnessBox.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800237833), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.StiffnessBox.FormattingEnabled = True
+        Me.StiffnessBox.Location = New System.Drawing.Point(146, 266)
+        Me.StiffnessBox.Name = TextDecoder.DecodeString(-1800244732)
+        Me.StiffnessBox.Size = New System.Drawing.Size(77, 23)
+        Me.StiffnessBox.TabIndex = 92
         '
         'TrussLabel09
         '
@@ -299,16 +299,16 @@ Partial Class FrmUnits
         Me.TrussLabel09.Text = TextDecoder.DecodeString(-1800239666)
         Me.TrussLabel09.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
-        'TrussCombo10
+        'MomentBox
         '
-        Me.TrussCombo10.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.TrussCombo10.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.TrussCombo10.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800237833), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.TrussCombo10.FormattingEnabled = True
-        Me.TrussCombo10.Location = New System.Drawing.Point(430, 178)
-        Me.TrussCombo10.Name = TextDecoder.DecodeString(-1800244695)
-        Me.TrussCombo10.Size = New System.Drawing.Size(77, 23)
-        Me.TrussCombo10.TabIndex = 95
+        Me.MomentBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.MomentBox.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.MomentBox.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800237833), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.MomentBox.FormattingEnabled = True
+        Me.MomentBox.Location = New System.Drawing.Point(430, 178)
+        Me.MomentBox.Name = TextDecoder.DecodeString(-1800244695)
+        Me.MomentBox.Size = New System.Drawing.Size(77, 23)
+        Me.MomentBox.TabIndex = 95
         '
         'TrussLabel10
         '
@@ -320,16 +320,16 @@ Partial Class FrmUnits
         Me.TrussLabel10.Text = TextDecoder.DecodeString(-1800234726)
         Me.TrussLabel10.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
-        'TrussCombo11
+        'AngleBox
         '
-        Me.TrussCombo11.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.TrussCombo11.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.TrussCombo11.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800237833), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.TrussCombo11.FormattingEnabled = True
-        Me.TrussCombo11.Location = New System.Drawing.Point(430, 62)
-        Me.TrussCombo11.Name = TextDecoder.DecodeString(-1800244679)
-        Me.TrussCombo11.Size = New System.Drawing.Size(77, 23)
-        Me.TrussCombo11.TabIndex = 101
+        Me.AngleBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.AngleBox.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.AngleBox.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800237833), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.AngleBox.FormattingEnabled = True
+        Me.AngleBox.Location = New System.Drawing.Point(430, 62)
+        Me.AngleBox.Name = TextDecoder.DecodeString(-1800244679)
+        Me.AngleBox.Size = New System.Drawing.Size(77, 23)
+        Me.AngleBox.TabIndex = 101
         '
         'TrussLabel11
         '
@@ -341,16 +341,16 @@ Partial Class FrmUnits
         Me.TrussLabel11.Text = TextDecoder.DecodeString(-1800240100)
         Me.TrussLabel11.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
-        'TrussCombo12
+        'DisplacementBox
         '
-        Me.TrussCombo12.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.TrussCombo12.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.TrussCombo12.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800237833), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.TrussCombo12.FormattingEnabled = True
-        Me.TrussCombo12.Location = New System.Drawing.Point(430, 207)
-        Me.TrussCombo12.Name = TextDecoder.DecodeString(-1800244662)
-        Me.TrussCombo12.Size = New System.Drawing.Size(77, 23)
-        Me.TrussCombo12.TabIndex = 104
+        Me.DisplacementBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.DisplacementBox.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.DisplacementBox.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800237833), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.DisplacementBox.FormattingEnabled = True
+        Me.DisplacementBox.Location = New System.Drawing.Point(430, 207)
+        Me.DisplacementBox.Name = TextDecoder.DecodeString(-1800244662)
+        Me.DisplacementBox.Size = New System.Drawing.Size(77, 23)
+        Me.DisplacementBox.TabIndex = 104
         '
         'TrussLabel12
         '
@@ -362,16 +362,16 @@ Partial Class FrmUnits
         Me.TrussLabel12.Text = TextDecoder.DecodeString(-1800234643)
         Me.TrussLabel12.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
-        'TrussCombo13
+        'EnergyBox
         '
-        Me.TrussCombo13.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.TrussCombo13.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.TrussCombo13.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800237833), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.TrussCombo13.FormattingEnabled = True
-        Me.TrussCombo13.Location = New System.Drawing.Point(430, 236)
-        Me.TrussCombo13.Name = TextDecoder.DecodeString(-1800244644)
-        Me.TrussCombo13.Size = New System.Drawing.Size(77, 23)
-        Me.TrussCombo13.TabIndex = 109
+        Me.EnergyBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.EnergyBox.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.EnergyBox.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800237833), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.EnergyBox.FormattingEnabled = True
+        Me.EnergyBox.Location = New System.Drawing.Point(430, 236)
+        Me.EnergyBox.Name = TextDecoder.DecodeString(-1800244644)
+        Me.EnergyBox.Size = New System.Drawing.Size(77, 23)
+        Me.EnergyBox.TabIndex = 109
         '
         'TrussLabel13
         '
@@ -383,27 +383,27 @@ Partial Class FrmUnits
         Me.TrussLabel13.Text = TextDecoder.DecodeString(-1800239421)
         Me.TrussLabel13.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
-        'TrussNumeric01
+        'EnergyPrecision
         '
-        Me.TrussNumeric01.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800238029), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.TrussNumeric01.Location = New System.Drawing.Point(520, 238)
-        Me.TrussNumeric01.Maximum = New Decimal(New Integer() {13, 0, 0, 0})
-        Me.TrussNumeric01.Name = TextDecoder.DecodeString(-1800244628)
-        Me.TrussNumeric01.Size = New System.Drawing.Size(42, 21)
-        Me.TrussNumeric01.TabIndex = 144
-        Me.HelpToolTip2.SetToolTip(Me.TrussNumeric01, TextDecoder.DecodeString(-1800244612))
-        Me.TrussNumeric01.Value = New Decimal(New Integer() {2, 0, 0, 0})
+        Me.EnergyPrecision.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800238029), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.EnergyPrecision.Location = New System.Drawing.Point(520, 238)
+        Me.EnergyPrecision.Maximum = New Decimal(New Integer() {13, 0, 0, 0})
+        Me.EnergyPrecision.Name = TextDecoder.DecodeString(-1800244628)
+        Me.EnergyPrecision.Size = New System.Drawing.Size(42, 21)
+        Me.EnergyPrecision.TabIndex = 144
+        Me.HelpToolTip2.SetToolTip(Me.EnergyPrecision, TextDecoder.DecodeString(-1800244612))
+        Me.EnergyPrecision.Value = New Decimal(New Integer() {2, 0, 0, 0})
         '
-        'TrussNumeric02
+        'MomentPrecision
         '
-        Me.TrussNumeric02.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800238029), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.TrussNumeric02.Location = New System.Drawing.Point(520, 180)
-        Me.TrussNumeric02.Maximum = New Decimal(New Integer() {13, 0, 0, 0})
-        Me.TrussNumeric02.Name = TextDecoder.DecodeString(-1800243819)
-        Me.TrussNumeric02.Size = New System.Drawing.Size(42, 21)
-        Me.TrussNumeric02.TabIndex = 142
-        Me.HelpToolTip2.SetToolTip(Me.TrussNumeric02, TextDecoder.DecodeString(-1800243803))
-        Me.TrussNumeric02.Value = New Decimal(New Integer() {2, 0, 0, 0})
+        Me.MomentPrecision.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800238029), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.MomentPrecision.Location = New System.Drawing.Point(520, 180)
+        Me.MomentPrecision.Maximum = New Decimal(New Integer() {13, 0, 0, 0})
+        Me.MomentPrecision.Name = TextDecoder.DecodeString(-1800243819)
+        Me.MomentPrecision.Size = New System.Drawing.Size(42, 21)
+        Me.MomentPrecision.TabIndex = 142
+        Me.HelpToolTip2.SetToolTip(Me.MomentPrecision, TextDecoder.DecodeString(-1800243803))
+        Me.MomentPrecision.Value = New Decimal(New Integer() {2, 0, 0, 0})
         '
         'TrussLabel14
         '
@@ -415,16 +415,16 @@ Partial Class FrmUnits
         Me.TrussLabel14.Text = TextDecoder.DecodeString(-1800241021)
         Me.TrussLabel14.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
-        'TrussNumeric03
+        'UtilizationPrecision
         '
-        Me.TrussNumeric03.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800238029), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.TrussNumeric03.Location = New System.Drawing.Point(520, 296)
-        Me.TrussNumeric03.Maximum = New Decimal(New Integer() {13, 0, 0, 0})
-        Me.TrussNumeric03.Name = TextDecoder.DecodeString(-1800243746)
-        Me.TrussNumeric03.Size = New System.Drawing.Size(42, 21)
-        Me.TrussNumeric03.TabIndex = 140
-        Me.HelpToolTip2.SetToolTip(Me.TrussNumeric03, TextDecoder.DecodeString(-1800243740))
-        Me.TrussNumeric03.Value = New Decimal(New Integer() {2, 0, 0, 0})
+        Me.UtilizationPrecision.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800238029), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.UtilizationPrecision.Location = New System.Drawing.Point(520, 296)
+        Me.UtilizationPrecision.Maximum = New Decimal(New Integer() {13, 0, 0, 0})
+        Me.UtilizationPrecision.Name = TextDecoder.DecodeString(-1800243746)
+        Me.UtilizationPrecision.Size = New System.Drawing.Size(42, 21)
+        Me.UtilizationPrecision.TabIndex = 140
+        Me.HelpToolTip2.SetToolTip(Me.UtilizationPrecision, TextDecoder.DecodeString(-1800243740))
+        Me.UtilizationPrecision.Value = New Decimal(New Integer() {2, 0, 0, 0})
         '
         'TrussLabel15
         '
@@ -436,27 +436,27 @@ Partial Class FrmUnits
         Me.TrussLabel15.Text = TextDecoder.DecodeString(-1800241098)
         Me.TrussLabel15.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
-        'TrussNumeric04
+        'StrainPrecision
         '
-        Me.TrussNumeric04.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800238029), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.TrussNumeric04.Location = New System.Drawing.Point(520, 267)
-        Me.TrussNumeric04.Maximum = New Decimal(New Integer() {13, 0, 0, 0})
-        Me.TrussNumeric04.Name = TextDecoder.DecodeString(-1800243926)
-        Me.TrussNumeric04.Size = New System.Drawing.Size(42, 21)
-        Me.TrussNumeric04.TabIndex = 138
-        Me.HelpToolTip2.SetToolTip(Me.TrussNumeric04, TextDecoder.DecodeString(-1800243910))
-        Me.TrussNumeric04.Value = New Decimal(New Integer() {2, 0, 0, 0})
+        Me.StrainPrecision.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800238029), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.StrainPrecision.Location = New System.Drawing.Point(520, 267)
+        Me.StrainPrecision.Maximum = New Decimal(New Integer() {13, 0, 0, 0})
+        Me.StrainPrecision.Name = TextDecoder.DecodeString(-1800243926)
+        Me.StrainPrecision.Size = New System.Drawing.Size(42, 21)
+        Me.StrainPrecision.TabIndex = 138
+        Me.HelpToolTip2.SetToolTip(Me.StrainPrecision, TextDecoder.DecodeString(-1800243910))
+        Me.StrainPrecision.Value = New Decimal(New Integer() {2, 0, 0, 0})
         '
-        'TrussNumeric05
+        'StressPrecision
         '
-        Me.TrussNumeric05.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800238029), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.TrussNumeric05.Location = New System.Drawing.Point(236, 152)
-        Me.TrussNumeric05.Maximum = New Decimal(New Integer() {13, 0, 0, 0})
-        Me.TrussNumeric05.Name = TextDecoder.DecodeString(-1800243885)
-        Me.TrussNumeric05.Size = New System.Drawing.Size(42, 21)
-        Me.TrussNumeric05.TabIndex = 136
-        Me.HelpToolTip2.SetToolTip(Me.TrussNumeric05, TextDecoder.DecodeString(-1800243869))
-        Me.TrussNumeric05.Value = New Decimal(New Integer() {2, 0, 0, 0})
+        Me.StressPrecision.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800238029), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.StressPrecision.Location = New System.Drawing.Point(236, 152)
+        Me.StressPrecision.Maximum = New Decimal(New Integer() {13, 0, 0, 0})
+        Me.StressPrecision.Name = TextDecoder.DecodeString(-1800243885)
+        Me.StressPrecision.Size = New System.Drawing.Size(42, 21)
+        Me.StressPrecision.TabIndex = 136
+        Me.HelpToolTip2.SetToolTip(Me.StressPrecision, TextDecoder.DecodeString(-1800243869))
+        Me.StressPrecision.Value = New Decimal(New Integer() {2, 0, 0, 0})
         '
         'TrussLabel16
         '
@@ -468,16 +468,16 @@ Partial Class FrmUnits
         Me.TrussLabel16.Text = TextDecoder.DecodeString(-1800240321)
         Me.TrussLabel16.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
-        'TrussNumeric06
+        'MassPrecision
         '
-        Me.TrussNumeric06.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800238029), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.TrussNumeric06.Location = New System.Drawing.Point(520, 151)
-        Me.TrussNumeric06.Maximum = New Decimal(New Integer() {13, 0, 0, 0})
-        Me.TrussNumeric06.Name = TextDecoder.DecodeString(-1800244092)
-        Me.TrussNumeric06.Size = New System.Drawing.Size(42, 21)
-        Me.TrussNumeric06.TabIndex = 134
-        Me.HelpToolTip2.SetToolTip(Me.TrussNumeric06, TextDecoder.DecodeString(-1800244074))
-        Me.TrussNumeric06.Value = New Decimal(New Integer() {2, 0, 0, 0})
+        Me.MassPrecision.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800238029), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.MassPrecision.Location = New System.Drawing.Point(520, 151)
+        Me.MassPrecision.Maximum = New Decimal(New Integer() {13, 0, 0, 0})
+        Me.MassPrecision.Name = TextDecoder.DecodeString(-1800244092)
+        Me.MassPrecision.Size = New System.Drawing.Size(42, 21)
+        Me.MassPrecision.TabIndex = 134
+        Me.HelpToolTip2.SetToolTip(Me.MassPrecision, TextDecoder.DecodeString(-1800244074))
+        Me.MassPrecision.Value = New Decimal(New Integer() {2, 0, 0, 0})
         '
         'TrussLabel17
         '
@@ -489,49 +489,49 @@ Partial Class FrmUnits
         Me.TrussLabel17.Text = TextDecoder.DecodeString(-1800239995)
         Me.TrussLabel17.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
-        'TrussNumeric07
+        'VolumePrecision
         '
-        Me.TrussNumeric07.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800238029), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.TrussNumeric07.Location = New System.Drawing.Point(520, 122)
-        Me.TrussNumeric07.Maximum = New Decimal(New Integer() {13, 0, 0, 0})
-        Me.TrussNumeric07.Name = TextDecoder.DecodeString(-1800244023)
-        Me.TrussNumeric07.Size = New System.Drawing.Size(42, 21)
-        Me.TrussNumeric07.TabIndex = 132
-        Me.HelpToolTip2.SetToolTip(Me.TrussNumeric07, TextDecoder.DecodeString(-1800244007))
-        Me.TrussNumeric07.Value = New Decimal(New Integer() {2, 0, 0, 0})
+        Me.VolumePrecision.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800238029), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.VolumePrecision.Location = New System.Drawing.Point(520, 122)
+        Me.VolumePrecision.Maximum = New Decimal(New Integer() {13, 0, 0, 0})
+        Me.VolumePrecision.Name = TextDecoder.DecodeString(-1800244023)
+        Me.VolumePrecision.Size = New System.Drawing.Size(42, 21)
+        Me.VolumePrecision.TabIndex = 132
+        Me.HelpToolTip2.SetToolTip(Me.VolumePrecision, TextDecoder.DecodeString(-1800244007))
+        Me.VolumePrecision.Value = New Decimal(New Integer() {2, 0, 0, 0})
         '
-        'TrussNumeric08
+        'CoordinatesPrecision
         '
-        Me.TrussNumeric08.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800238029), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.TrussNumeric08.Location = New System.Drawing.Point(236, 35)
-        Me.TrussNumeric08.Maximum = New Decimal(New Integer() {13, 0, 0, 0})
-        Me.TrussNumeric08.Name = TextDecoder.DecodeString(-1800243982)
-        Me.TrussNumeric08.Size = New System.Drawing.Size(42, 21)
-        Me.TrussNumeric08.TabIndex = 124
-        Me.HelpToolTip2.SetToolTip(Me.TrussNumeric08, TextDecoder.DecodeString(-1800244219))
-        Me.TrussNumeric08.Value = New Decimal(New Integer() {2, 0, 0, 0})
+        Me.CoordinatesPrecision.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800238029), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CoordinatesPrecision.Location = New System.Drawing.Point(236, 35)
+        Me.CoordinatesPrecision.Maximum = New Decimal(New Integer() {13, 0, 0, 0})
+        Me.CoordinatesPrecision.Name = TextDecoder.DecodeString(-1800243982)
+        Me.CoordinatesPrecision.Size = New System.Drawing.Size(42, 21)
+        Me.CoordinatesPrecision.TabIndex = 124
+        Me.HelpToolTip2.SetToolTip(Me.CoordinatesPrecision, TextDecoder.DecodeString(-1800244219))
+        Me.CoordinatesPrecision.Value = New Decimal(New Integer() {2, 0, 0, 0})
         '
-        'TrussNumeric09
+        'DisplacementPrecision
         '
-        Me.TrussNumeric09.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800238029), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.TrussNumeric09.Location = New System.Drawing.Point(520, 209)
-        Me.TrussNumeric09.Maximum = New Decimal(New Integer() {13, 0, 0, 0})
-        Me.TrussNumeric09.Name = TextDecoder.DecodeString(-1800244175)
-        Me.TrussNumeric09.Size = New System.Drawing.Size(42, 21)
-        Me.TrussNumeric09.TabIndex = 126
-        Me.HelpToolTip2.SetToolTip(Me.TrussNumeric09, TextDecoder.DecodeString(-1800244133))
-        Me.TrussNumeric09.Value = New Decimal(New Integer() {4, 0, 0, 0})
+        Me.DisplacementPrecision.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800238029), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.DisplacementPrecision.Location = New System.Drawing.Point(520, 209)
+        Me.DisplacementPrecision.Maximum = New Decimal(New Integer() {13, 0, 0, 0})
+        Me.DisplacementPrecision.Name = TextDecoder.DecodeString(-1800244175)
+        Me.DisplacementPrecision.Size = New System.Drawing.Size(42, 21)
+        Me.DisplacementPrecision.TabIndex = 126
+        Me.HelpToolTip2.SetToolTip(Me.DisplacementPrecision, TextDecoder.DecodeString(-1800244133))
+        Me.DisplacementPrecision.Value = New Decimal(New Integer() {4, 0, 0, 0})
         '
-        'TrussCombo14
+        'SectionDimsBox
         '
-        Me.TrussCombo14.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.TrussCombo14.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.TrussCombo14.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800237833), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.TrussCombo14.FormattingEnabled = True
-        Me.TrussCombo14.Location = New System.Drawing.Point(146, 237)
-        Me.TrussCombo14.Name = TextDecoder.DecodeString(-1800244106)
-        Me.TrussCombo14.Size = New System.Drawing.Size(77, 23)
-        Me.TrussCombo14.TabIndex = 146
+        Me.SectionDimsBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.SectionDimsBox.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.SectionDimsBox.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800237833), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.SectionDimsBox.FormattingEnabled = True
+        Me.SectionDimsBox.Location = New System.Drawing.Point(146, 237)
+        Me.SectionDimsBox.Name = TextDecoder.DecodeString(-1800244106)
+        Me.SectionDimsBox.Size = New System.Drawing.Size(77, 23)
+        Me.SectionDimsBox.TabIndex = 146
         '
         'TrussLabel18
         '
@@ -572,16 +572,16 @@ Partial Class FrmUnits
         Me.HeaderLabel2.Text = TextDecoder.DecodeString(-1800239583)
         Me.HeaderLabel2.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
-        'TrussCombo16
+        'ForceBox
         '
-        Me.TrussCombo16.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.TrussCombo16.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.TrussCombo16.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800237833), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.TrussCombo16.FormattingEnabled = True
-        Me.TrussCombo16.Location = New System.Drawing.Point(146, 295)
-        Me.TrussCombo16.Name = TextDecoder.DecodeString(-1800243303)
-        Me.TrussCombo16.Size = New System.Drawing.Size(77, 23)
-        Me.TrussCombo16.TabIndex = 129
+        Me.ForceBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ForceBox.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.ForceBox.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800237833), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.ForceBox.FormattingEnabled = True
+        Me.ForceBox.Location = New System.Drawing.Point(146, 295)
+        Me.ForceBox.Name = TextDecoder.DecodeString(-1800243303)
+        Me.ForceBox.Size = New System.Drawing.Size(77, 23)
+        Me.ForceBox.TabIndex = 129
         '
         'TrussLabel20
         '
@@ -593,38 +593,38 @@ Partial Class FrmUnits
         Me.TrussLabel20.Text = TextDecoder.DecodeString(-1800237512)
         Me.TrussLabel20.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
-        'TrussNumeric11
+        'ForcePrecision
         '
-        Me.TrussNumeric11.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800238029), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.TrussNumeric11.Location = New System.Drawing.Point(236, 297)
-        Me.TrussNumeric11.Maximum = New Decimal(New Integer() {13, 0, 0, 0})
-        Me.TrussNumeric11.Name = TextDecoder.DecodeString(-1800243286)
-        Me.TrussNumeric11.Size = New System.Drawing.Size(42, 21)
-        Me.TrussNumeric11.TabIndex = 130
-        Me.HelpToolTip2.SetToolTip(Me.TrussNumeric11, TextDecoder.DecodeString(-1800243269))
-        Me.TrussNumeric11.Value = New Decimal(New Integer() {2, 0, 0, 0})
+        Me.ForcePrecision.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800238029), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ForcePrecision.Location = New System.Drawing.Point(236, 297)
+        Me.ForcePrecision.Maximum = New Decimal(New Integer() {13, 0, 0, 0})
+        Me.ForcePrecision.Name = TextDecoder.DecodeString(-1800243286)
+        Me.ForcePrecision.Size = New System.Drawing.Size(42, 21)
+        Me.ForcePrecision.TabIndex = 130
+        Me.HelpToolTip2.SetToolTip(Me.ForcePrecision, TextDecoder.DecodeString(-1800243269))
+        Me.ForcePrecision.Value = New Decimal(New Integer() {2, 0, 0, 0})
         '
-        'TrussCombo15
+        'LengthBox
         '
-        Me.TrussCombo15.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.TrussCombo15.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.TrussCombo15.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800237833), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.TrussCombo15.FormattingEnabled = True
-        Me.TrussCombo15.Location = New System.Drawing.Point(430, 91)
-        Me.TrussCombo15.Name = TextDecoder.DecodeString(-1800243236)
-        Me.TrussCombo15.Size = New System.Drawing.Size(77, 23)
-        Me.TrussCombo15.TabIndex = 127
+        Me.LengthBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.LengthBox.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.LengthBox.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800237833), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.LengthBox.FormattingEnabled = True
+        Me.LengthBox.Location = New System.Drawing.Point(430, 91)
+        Me.LengthBox.Name = TextDecoder.DecodeString(-1800243236)
+        Me.LengthBox.Size = New System.Drawing.Size(77, 23)
+        Me.LengthBox.TabIndex = 127
         '
-        'TrussNumeric10
+        'LengthPrecision
         '
-        Me.TrussNumeric10.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800238029), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.TrussNumeric10.Location = New System.Drawing.Point(520, 93)
-        Me.TrussNumeric10.Maximum = New Decimal(New Integer() {13, 0, 0, 0})
-        Me.TrussNumeric10.Name = TextDecoder.DecodeString(-1800243220)
-        Me.TrussNumeric10.Size = New System.Drawing.Size(42, 21)
-        Me.TrussNumeric10.TabIndex = 129
-        Me.HelpToolTip2.SetToolTip(Me.TrussNumeric10, TextDecoder.DecodeString(-1800243204))
-        Me.TrussNumeric10.Value = New Decimal(New Integer() {2, 0, 0, 0})
+        Me.LengthPrecision.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800238029), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LengthPrecision.Location = New System.Drawing.Point(520, 93)
+        Me.LengthPrecision.Maximum = New Decimal(New Integer() {13, 0, 0, 0})
+        Me.LengthPrecision.Name = TextDecoder.DecodeString(-1800243220)
+        Me.LengthPrecision.Size = New System.Drawing.Size(42, 21)
+        Me.LengthPrecision.TabIndex = 129
+        Me.HelpToolTip2.SetToolTip(Me.LengthPrecision, TextDecoder.DecodeString(-1800243204))
+        Me.LengthPrecision.Value = New Decimal(New Integer() {2, 0, 0, 0})
         '
         'TrussLabel19
         '
@@ -860,17 +860,17 @@ Partial Class FrmUnits
         Me.OptionsPanel2.Controls.Add(Me.StrainBox)
         Me.OptionsPanel2.Controls.Add(Me.TrussLabel07)
         Me.OptionsPanel2.Controls.Add(Me.DensityPrecision)
-        Me.OptionsPanel2.Controls.Add(Me.TrussCombo07)
+        Me.OptionsPanel2.Controls.Add(Me.AccelerationBox)
         Me.OptionsPanel2.Controls.Add(Me.ElasticModulusPrecision2)
         Me.OptionsPanel2.Controls.Add(Me.TrussLabel01)
         Me.OptionsPanel2.Controls.Add(Me.AreaPrecision)
-        Me.OptionsPanel2.Controls.Add(Me.TrussNumeric05)
+        Me.OptionsPanel2.Controls.Add(Me.StressPrecision)
         Me.OptionsPanel2.Controls.Add(Me.MomentOfInertiaPrecision)
-        Me.OptionsPanel2.Controls.Add(Me.TrussNumeric11)
+        Me.OptionsPanel2.Controls.Add(Me.ForcePrecision)
         Me.OptionsPanel2.Controls.Add(Me.SectionDimsPrecision)
-        Me.OptionsPanel2.Controls.Add(Me.TrussCombo01)
+        Me.OptionsPanel2.Controls.Add(Me.DensityBox)
         Me.OptionsPanel2.Controls.Add(Me.StiffnessPrecision)
-        Me.OptionsPanel2.Controls.Add(Me.TrussNumeric08)
+        Me.OptionsPanel2.Controls.Add(Me.CoordinatesPrecision)
         Me.OptionsPanel2.Controls.Add(Me.DistributedLoadPrecision)
         Me.OptionsPanel2.Controls.Add(Me.TrussLabel02)
         Me.OptionsPanel2.Controls.Add(Me.AnglePrecision)
@@ -878,47 +878,47 @@ Partial Class FrmUnits
         Me.OptionsPanel2.Controls.Add(Me.AccelerationPrecision2)
         Me.OptionsPanel2.Controls.Add(Me.TrussLabel03)
         Me.OptionsPanel2.Controls.Add(Me.TrussLabel18)
-        Me.OptionsPanel2.Controls.Add(Me.TrussCombo02)
-        Me.OptionsPanel2.Controls.Add(Me.TrussCombo14)
+        Me.OptionsPanel2.Controls.Add(Me.ElasticModulusBox)
+        Me.OptionsPanel2.Controls.Add(Me.SectionDimsBox)
         Me.OptionsPanel2.Controls.Add(Me.MassBox)
-        Me.OptionsPanel2.Controls.Add(Me.TrussCombo16)
+        Me.OptionsPanel2.Controls.Add(Me.ForceBox)
         Me.OptionsPanel2.Controls.Add(Me.TrussLabel14)
-        Me.OptionsPanel2.Controls.Add(Me.TrussCombo03)
-        Me.OptionsPanel2.Controls.Add(Me.TrussCombo05)
-        Me.OptionsPanel2.Controls.Add(Me.TrussNumeric03)
+        Me.OptionsPanel2.Controls.Add(Me.StressBox)
+        Me.OptionsPanel2.Controls.Add(Me.CoordinatesBox)
+        Me.OptionsPanel2.Controls.Add(Me.UtilizationPrecision)
         Me.OptionsPanel2.Controls.Add(Me.TrussLabel05)
-        Me.OptionsPanel2.Controls.Add(Me.TrussCombo04)
+        Me.OptionsPanel2.Controls.Add(Me.AreaBox)
         Me.OptionsPanel2.Controls.Add(Me.TrussLabel15)
         Me.OptionsPanel2.Controls.Add(Me.TitleLabel2)
         Me.OptionsPanel2.Controls.Add(Me.VolumeBox2)
         Me.OptionsPanel2.Controls.Add(Me.TrussLabel04)
-        Me.OptionsPanel2.Controls.Add(Me.TrussNumeric04)
+        Me.OptionsPanel2.Controls.Add(Me.StrainPrecision)
         Me.OptionsPanel2.Controls.Add(Me.TrussLabel21)
         Me.OptionsPanel2.Controls.Add(Me.TrussLabel16)
-        Me.OptionsPanel2.Controls.Add(Me.TrussNumeric06)
-        Me.OptionsPanel2.Controls.Add(Me.TrussCombo09)
-        Me.OptionsPanel2.Controls.Add(Me.TrussCombo06)
-        Me.OptionsPanel2.Controls.Add(Me.TrussCombo15)
+        Me.OptionsPanel2.Controls.Add(Me.MassPrecision)
+        Me.OptionsPanel2.Controls.Add(Me.StiffnessBox)
+        Me.OptionsPanel2.Controls.Add(Me.MomentOfInertiaBox)
+        Me.OptionsPanel2.Controls.Add(Me.LengthBox)
         Me.OptionsPanel2.Controls.Add(Me.TrussLabel09)
-        Me.OptionsPanel2.Controls.Add(Me.TrussNumeric01)
+        Me.OptionsPanel2.Controls.Add(Me.EnergyPrecision)
         Me.OptionsPanel2.Controls.Add(Me.TrussLabel17)
         Me.OptionsPanel2.Controls.Add(Me.TrussLabel06)
         Me.OptionsPanel2.Controls.Add(Me.TrussLabel11)
-        Me.OptionsPanel2.Controls.Add(Me.TrussNumeric07)
-        Me.OptionsPanel2.Controls.Add(Me.TrussCombo11)
-        Me.OptionsPanel2.Controls.Add(Me.TrussNumeric10)
-        Me.OptionsPanel2.Controls.Add(Me.TrussCombo08)
-        Me.OptionsPanel2.Controls.Add(Me.TrussCombo13)
+        Me.OptionsPanel2.Controls.Add(Me.VolumePrecision)
+        Me.OptionsPanel2.Controls.Add(Me.AngleBox)
+        Me.OptionsPanel2.Controls.Add(Me.LengthPrecision)
+        Me.OptionsPanel2.Controls.Add(Me.DistributedLoadBox)
+        Me.OptionsPanel2.Controls.Add(Me.EnergyBox)
         Me.OptionsPanel2.Controls.Add(Me.TrussLabel08)
         Me.OptionsPanel2.Controls.Add(Me.TrussLabel13)
-        Me.OptionsPanel2.Controls.Add(Me.TrussNumeric09)
+        Me.OptionsPanel2.Controls.Add(Me.DisplacementPrecision)
         Me.OptionsPanel2.Controls.Add(Me.HeaderLabel2)
-        Me.OptionsPanel2.Controls.Add(Me.TrussNumeric02)
-        Me.OptionsPanel2.Controls.Add(Me.TrussCombo10)
+        Me.OptionsPanel2.Controls.Add(Me.MomentPrecision)
+        Me.OptionsPanel2.Controls.Add(Me.MomentBox)
         Me.OptionsPanel2.Controls.Add(Me.TrussLabel10)
         Me.OptionsPanel2.Controls.Add(Me.TrussLabel12)
         Me.OptionsPanel2.Controls.Add(Me.TrussLabel19)
-        Me.OptionsPanel2.Controls.Add(Me.TrussCombo12)
+        Me.OptionsPanel2.Controls.Add(Me.DisplacementBox)
         Me.OptionsPanel2.Location = New System.Drawing.Point(187, 12)
         Me.OptionsPanel2.Name = TextDecoder.DecodeString(-1800237852)
         Me.OptionsPanel2.Size = New System.Drawing.Size(579, 333)
@@ -1025,17 +1025,17 @@ Partial Class FrmUnits
         Me.Name = TextDecoder.DecodeString(-1800172973)
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.Text = TextDecoder.DecodeString(-1800172948)
-        CType(Me.TrussNumeric01, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TrussNumeric02, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TrussNumeric03, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TrussNumeric04, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TrussNumeric05, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TrussNumeric06, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TrussNumeric07, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TrussNumeric08, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TrussNumeric09, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TrussNumeric11, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TrussNumeric10, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.EnergyPrecision, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.MomentPrecision, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.UtilizationPrecision, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.StrainPrecision, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.StressPrecision, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.MassPrecision, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.VolumePrecision, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.CoordinatesPrecision, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.DisplacementPrecision, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ForcePrecision, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LengthPrecision, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.AccelerationPrecision2, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.AnglePrecision, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.DistributedLoadPrecision, System.ComponentModel.ISupportInitialize).EndInit()
@@ -1057,48 +1057,48 @@ Partial Class FrmUnits
     Friend WithEvents TrussLabel03 As System.Windows.Forms.Label
     Friend WithEvents TrussLabel04 As System.Windows.Forms.Label
     Friend WithEvents TrussLabel05 As System.Windows.Forms.Label
-    Friend WithEvents TrussCombo01 As System.Windows.Forms.ComboBox
-    Friend WithEvents TrussCombo02 As System.Windows.Forms.ComboBox
-    Friend WithEvents TrussCombo03 As System.Windows.Forms.ComboBox
-    Friend WithEvents TrussCombo04 As System.Windows.Forms.ComboBox
-    Friend WithEvents TrussCombo05 As System.Windows.Forms.ComboBox
-    Friend WithEvents TrussCombo06 As System.Windows.Forms.ComboBox
+    Friend WithEvents DensityBox As System.Windows.Forms.ComboBox
+    Friend WithEvents ElasticModulusBox As System.Windows.Forms.ComboBox
+    Friend WithEvents StressBox As System.Windows.Forms.ComboBox
+    Friend WithEvents AreaBox As System.Windows.Forms.ComboBox
+    Friend WithEvents CoordinatesBox As System.Windows.Forms.ComboBox
+    Friend WithEvents MomentOfInertiaBox As System.Windows.Forms.ComboBox
     Friend WithEvents TrussLabel06 As System.Windows.Forms.Label
-    Friend WithEvents TrussCombo07 As System.Windows.Forms.ComboBox
+    Friend WithEvents AccelerationBox As System.Windows.Forms.ComboBox
     Friend WithEvents TrussLabel07 As System.Windows.Forms.Label
-    Friend WithEvents TrussCombo08 As System.Windows.Forms.ComboBox
+    Friend WithEvents DistributedLoadBox As System.Windows.Forms.ComboBox
     Friend WithEvents TrussLabel08 As System.Windows.Forms.Label
-    Friend WithEvents TrussCombo09 As System.Windows.Forms.ComboBox
+    Friend WithEvents StiffnessBox As System.Windows.Forms.ComboBox
     Friend WithEvents TrussLabel09 As System.Windows.Forms.Label
-    Friend WithEvents TrussCombo10 As System.Windows.Forms.ComboBox
+    Friend WithEvents MomentBox As System.Windows.Forms.ComboBox
     Friend WithEvents TrussLabel10 As System.Windows.Forms.Label
-    Friend WithEvents TrussCombo11 As System.Windows.Forms.ComboBox
+    Friend WithEvents AngleBox As System.Windows.Forms.ComboBox
     Friend WithEvents TrussLabel11 As System.Windows.Forms.Label
-    Friend WithEvents TrussCombo12 As System.Windows.Forms.ComboBox
+    Friend WithEvents DisplacementBox As System.Windows.Forms.ComboBox
     Friend WithEvents TrussLabel12 As System.Windows.Forms.Label
-    Friend WithEvents TrussCombo13 As System.Windows.Forms.ComboBox
+    Friend WithEvents EnergyBox As System.Windows.Forms.ComboBox
     Friend WithEvents TrussLabel13 As System.Windows.Forms.Label
-    Friend WithEvents TrussNumeric01 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents TrussNumeric02 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents EnergyPrecision As System.Windows.Forms.NumericUpDown
+    Friend WithEvents MomentPrecision As System.Windows.Forms.NumericUpDown
     Friend WithEvents TrussLabel14 As System.Windows.Forms.Label
-    Friend WithEvents TrussNumeric03 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents UtilizationPrecision As System.Windows.Forms.NumericUpDown
     Friend WithEvents TrussLabel15 As System.Windows.Forms.Label
-    Friend WithEvents TrussNumeric04 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents TrussNumeric05 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents StrainPrecision As System.Windows.Forms.NumericUpDown
+    Friend WithEvents StressPrecision As System.Windows.Forms.NumericUpDown
     Friend WithEvents TrussLabel16 As System.Windows.Forms.Label
-    Friend WithEvents TrussNumeric06 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents MassPrecision As System.Windows.Forms.NumericUpDown
     Friend WithEvents TrussLabel17 As System.Windows.Forms.Label
-    Friend WithEvents TrussNumeric07 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents TrussNumeric08 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents TrussNumeric09 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents TrussCombo14 As System.Windows.Forms.ComboBox
+    Friend WithEvents VolumePrecision As System.Windows.Forms.NumericUpDown
+    Friend WithEvents CoordinatesPrecision As System.Windows.Forms.NumericUpDown
+    Friend WithEvents DisplacementPrecision As System.Windows.Forms.NumericUpDown
+    Friend WithEvents SectionDimsBox As System.Windows.Forms.ComboBox
     Friend WithEvents TrussLabel18 As System.Windows.Forms.Label
-    Friend WithEvents TrussCombo15 As System.Windows.Forms.ComboBox
-    Friend WithEvents TrussNumeric10 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents LengthBox As System.Windows.Forms.ComboBox
+    Friend WithEvents LengthPrecision As System.Windows.Forms.NumericUpDown
     Friend WithEvents TrussLabel19 As System.Windows.Forms.Label
-    Friend WithEvents TrussCombo16 As System.Windows.Forms.ComboBox
+    Friend WithEvents ForceBox As System.Windows.Forms.ComboBox
     Friend WithEvents TrussLabel20 As System.Windows.Forms.Label
-    Friend WithEvents TrussNumeric11 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents ForcePrecision As System.Windows.Forms.NumericUpDown
     Friend WithEvents TrussLabel21 As System.Windows.Forms.Label
     Friend WithEvents TrussLabel22 As System.Windows.Forms.Label
 End Class

@@ -86,9 +86,9 @@ Public Class UnitsAndAboutTests
         Dim m = LabelledModel()
         Try
             Dim f = OpenUnits()
-            f.TrussCombo04.SelectedIndex = 0
-            Assert.Equal(Color.Tomato, f.TrussCombo04.BackColor)
-            Assert.Equal(SystemColors.Window, f.TrussCombo05.BackColor)
+            f.AreaBox.SelectedIndex = 0
+            Assert.Equal(Color.Tomato, f.AreaBox.BackColor)
+            Assert.Equal(SystemColors.Window, f.CoordinatesBox.BackColor)
             Using dialogs As New ModalDialogs
                 f.ConfirmButton.PerformClick()
                 Assert.Single(dialogs.Texts)
@@ -153,9 +153,9 @@ Public Class UnitsAndAboutTests
             ' Each box takes one edit after the preset wrote it, as a user types once.
             RunUnitsDialog(Sub(f)
                                f.Option1Radio2.Checked = True
-                               f.TrussNumeric08.Text = "6"
+                               f.CoordinatesPrecision.Text = "6"
                                f.AccelerationPrecision2.Text = "99"
-                               f.TrussNumeric11.Text = "3"
+                               f.ForcePrecision.Text = "3"
                                f.ConfirmButton.PerformClick()
                            End Sub)
             Assert.Equal(6, m.Decimals.Coordinates)
@@ -164,7 +164,7 @@ Public Class UnitsAndAboutTests
             Assert.Equal(MetricDecimals.Area, m.Decimals.Area)
             Dim shown As String = Nothing
             RunUnitsDialog(Sub(f)
-                               shown = f.TrussNumeric08.Text
+                               shown = f.CoordinatesPrecision.Text
                                f.CancelButton.PerformClick()
                            End Sub)
             Assert.Equal("6", shown)
