@@ -30,7 +30,7 @@ Partial Public Class FrmUnits
     Friend WithEvents HelpToolTip2 As ToolTip
     Friend Shadows WithEvents CancelButton As Button
     Friend WithEvents AutoDecimalsCheck As CheckBox
-    Friend WithEvents ResetButton As Button
+    Friend WithEvents ShowHelpButton As Button
 
     ''' <summary>
     ''' Loads the user interface for this form.

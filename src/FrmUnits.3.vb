@@ -7,7 +7,7 @@ Partial Public Class FrmUnits
     ''' is Coordinates and ForcePrecision is Force in both places. Otherwise a preset would fill one
     ''' box and a different quantity would be saved from it.
     ''' </summary>
-    Private Sub ReadDecimalSettings()
+    Private Sub SaveDecimals()
 
         ModelAndAnalysis.Model.Decimals.Coordinates = CoordinatesPrecision.Value
         ModelAndAnalysis.Model.Decimals.Acceleration = AccelerationPrecision2.Value

@@ -122,7 +122,7 @@ Partial Public Class FrmUnits
     ''' Custom units only unlock the fields and leave their text alone. Whatever the last preset
     ''' wrote stays as the starting point for editing.
     ''' </summary>
-    Private Sub OnResetCheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Option4Radio.CheckedChanged
+    Private Sub OnCustomUnitsChecked(ByVal sender As Object, ByVal e As EventArgs) Handles Option4Radio.CheckedChanged
         If Option4Radio.Checked Then
             EnableInputControls()
         End If
@@ -276,11 +276,11 @@ AndAlso MomentBox.Text <> String.Empty AndAlso DisplacementBox.Text <> String.Em
     End Sub
 
     ''' <summary>
-    ''' Dispose runs after _initializing is cleared, so the closed form's resources are released on
+    ''' Dispose runs after _awaitingAnswer is cleared, so the closed form's resources are released on
     ''' close rather than left until collection.
     ''' </summary>
-    Private Sub HandleFormClosed(ByVal sender As Object, ByVal e As EventArgs) Handles CancelButton.Click
-        _initializing = False
+    Private Sub CancelButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CancelButton.Click
+        _awaitingAnswer = False
         Dispose()
     End Sub
 
@@ -326,7 +326,7 @@ AndAlso MomentBox.Text <> String.Empty AndAlso DisplacementBox.Text <> String.Em
     ''' Acceleration, ElasticModulus, Density, Stress, Area, MomentOfInertia, Stiffness, Force and
     ''' DistributedLoad.
     ''' </summary>
-    Private Function AnyOfFirstNineUnitsChanged() As Object
+    Private Function AnyConvertedUnitChanged() As Object
         ' SectionDims, Length1, Angle and the remaining fields are not compared. Changing only
         ' Length1, for example, still returns False.
         If CoordinatesBox.Text <> ModelAndAnalysis.Model.Units.Coordinates OrElse AccelerationBox.Text <> ModelAndAnalysis.Model.Units.Acceleration _

@@ -82,13 +82,13 @@ Partial Public Class FrmUnits
             MsgBox(TextDecoder.DecodeString(-1800172152), MsgBoxStyle.Exclamation, TrussSession.FileName)
             Exit Sub
         ElseIf Not UnitsDifferFromCurrent() Then
-            ReadDecimalSettings()
+            SaveDecimals()
             My.Forms.FrmMain.SetStatusBarItems()
-            _initializing = False
+            _awaitingAnswer = False
             Me.Close()
             Me.Dispose()
             TrussSession.ShowGrid = True
-        ElseIf Not AnyOfFirstNineUnitsChanged() Then
+        ElseIf Not AnyConvertedUnitChanged() Then
             ModelAndAnalysis.Model.Units.SectionDims = SectionDimsBox.Text
             ModelAndAnalysis.Model.Units.Angle = AngleBox.Text
             ModelAndAnalysis.Model.Units.Length1 = LengthBox.Text
@@ -99,10 +99,10 @@ Partial Public Class FrmUnits
             ModelAndAnalysis.Model.Units.Energy = EnergyBox.Text
             ModelAndAnalysis.Model.Units.Strain = StrainBox.Text
             ModelAndAnalysis.Model.Units.Utilization = UtilizationBox.Text
-            ReadDecimalSettings()
+            SaveDecimals()
             My.Forms.FrmMain.SetStatusBarItems()
             TrussSession.ShowGrid = True
-            _initializing = False
+            _awaitingAnswer = False
             Me.Close()
             Me.Dispose()
         Else
@@ -171,7 +171,7 @@ Partial Public Class FrmUnits
             ' An empty model has no values to convert, so the units are saved without asking.
             Select Case ModelAndAnalysis.Model.IsEmpty()
                 Case True
-                    ReadDecimalSettings()
+                    SaveDecimals()
                     SaveUnits()
                     TrussSession.ShowGrid = True
                 Case False
@@ -179,7 +179,7 @@ Partial Public Class FrmUnits
                     ' saved without converting any model values.
                     If ModelAndAnalysis.Model.Units.PresetIndex() = 0 Then
                         MessageBox.Show(TextDecoder.DecodeString(-1800172432), TrussSession.FileName, MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        ReadDecimalSettings()
+                        SaveDecimals()
                         SaveUnits()
                         TrussSession.ShowGrid = True
                     Else
@@ -187,14 +187,14 @@ Partial Public Class FrmUnits
                         ' likewise saved without converting.
                         If NewUnitsOptions.PresetIndex() = 0 Then
                             MessageBox.Show(TextDecoder.DecodeString(-1800171688), TrussSession.FileName, MessageBoxButtons.OK, MessageBoxIcon.Information)
-                            ReadDecimalSettings()
+                            SaveDecimals()
                             SaveUnits()
                             TrussSession.ShowGrid = True
                         Else
                             WindowTitleUpdater.Start(New String() {TextDecoder.DecodeString(-1800223085), TextDecoder.DecodeString(-1800171953), TextDecoder.DecodeString(-1800235681)})
                             Select Case MessageBox.Show(TextDecoder.DecodeString(-1800171964) & ListOfChanges & TextDecoder.DecodeString(-1800175319), TrussSession.FileName, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
                                 Case DialogResult.Yes
-                                    ReadDecimalSettings()
+                                    SaveDecimals()
                                     ' Each conversion reads Model.Units as the source units, so
                                     ' this must run while Model.Units still holds the old
                                     ' settings, which is why it comes before SaveUnits.
@@ -205,11 +205,11 @@ Partial Public Class FrmUnits
                                 ' Saves the new units but keeps the stored numbers unchanged, so
                                 ' they are read in the new units from now on.
                                 Case DialogResult.No
-                                    ReadDecimalSettings()
+                                    SaveDecimals()
                                     SaveUnits()
                                     TrussSession.ShowGrid = True
 
-                                ' Returns with the dialog open and _initializing still set. The
+                                ' Returns with the dialog open and _awaitingAnswer still set. The
                                 ' status bar is not refreshed and no units are saved.
                                 Case DialogResult.Cancel
                                     TrussSession.ShowGrid = False
@@ -221,7 +221,7 @@ Partial Public Class FrmUnits
             My.Forms.FrmMain.SetStatusBarItems()
             ' Clearing this stops the Closing handler from clicking CancelButton for a dialog that
             ' has already been accepted.
-            _initializing = False
+            _awaitingAnswer = False
             ' The view is redrawn only when coordinate units changed. The display mode is set to
             ' Model before animating and painting.
             If CooordinationChanged Then
@@ -236,7 +236,7 @@ Partial Public Class FrmUnits
     Private Sub FrmUnits_FormClosing(ByVal sender As Object, ByVal e As CancelEventArgs) Handles Me.Closing
         ' This runs on every close, whether or not the units were accepted.
         ViewHelpers.RecordModelChange()
-        If _initializing Then
+        If _awaitingAnswer Then
             CancelButton.PerformClick()
         End If
     End Sub
@@ -247,7 +247,7 @@ Partial Public Class FrmUnits
     Private Sub MarkLoadComplete(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
         JustLoadedForm = False
     End Sub
-    Private Sub HelpButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ResetButton.Click
+    Private Sub HelpButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ShowHelpButton.Click
         Help.ShowHelp(ParentForm, SettingsAccess.GetSettings().App_HelpFile, HelpNavigator.Topic, TextDecoder.DecodeString(-1800175365))
     End Sub
 End Class

@@ -85,7 +85,7 @@ Partial Class FrmUnits
         CancelButton = New System.Windows.Forms.Button()
         HelpToolTip2 = New System.Windows.Forms.ToolTip(_components)
         ConfirmButton = New System.Windows.Forms.Button()
-        ResetButton = New System.Windows.Forms.Button()
+        ShowHelpButton = New System.Windows.Forms.Button()
         CType(Me.EnergyPrecision, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.MomentPrecision, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.UtilizationPrecision, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -998,16 +998,16 @@ Partial Class FrmUnits
         Me.HelpToolTip2.SetToolTip(Me.ConfirmButton, TextDecoder.DecodeString(-1800173030))
         Me.ConfirmButton.UseVisualStyleBackColor = True
         '
-        'ResetButton
+        'ShowHelpButton
         '
-        Me.ResetButton.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800238029), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.ResetButton.Image = CType(resources.GetObject(TextDecoder.DecodeString(-1800173017)), System.Drawing.Image)
-        Me.ResetButton.Location = New System.Drawing.Point(187, 351)
-        Me.ResetButton.Name = TextDecoder.DecodeString(-1800172978)
-        Me.ResetButton.Size = New System.Drawing.Size(22, 22)
-        Me.ResetButton.TabIndex = 201
-        Me.HelpToolTip2.SetToolTip(Me.ResetButton, TextDecoder.DecodeString(-1800236774))
-        Me.ResetButton.UseVisualStyleBackColor = True
+        Me.ShowHelpButton.Font = New System.Drawing.Font(TextDecoder.DecodeString(-1800238029), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.ShowHelpButton.Image = CType(resources.GetObject(TextDecoder.DecodeString(-1800173017)), System.Drawing.Image)
+        Me.ShowHelpButton.Location = New System.Drawing.Point(187, 351)
+        Me.ShowHelpButton.Name = TextDecoder.DecodeString(-1800172978)
+        Me.ShowHelpButton.Size = New System.Drawing.Size(22, 22)
+        Me.ShowHelpButton.TabIndex = 201
+        Me.HelpToolTip2.SetToolTip(Me.ShowHelpButton, TextDecoder.DecodeString(-1800236774))
+        Me.ShowHelpButton.UseVisualStyleBackColor = True
         '
         'FrmUnits
         '
@@ -1015,7 +1015,7 @@ Partial Class FrmUnits
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         MyBase.CancelButton = Me.CancelButton
         Me.ClientSize = New System.Drawing.Size(774, 384)
-        Me.Controls.Add(Me.ResetButton)
+        Me.Controls.Add(Me.ShowHelpButton)
         Me.Controls.Add(Me.ConfirmButton)
         Me.Controls.Add(Me.CancelButton)
         Me.Controls.Add(Me.OptionsPanel2)

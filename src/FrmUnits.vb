@@ -113,7 +113,7 @@ Partial Public Class FrmUnits
     ''' Field initializers run before the constructor body, so this is already True when
     ''' InitializeComponent runs.
     ''' </summary>
-    Private _initializing As Boolean = True
+    Private _awaitingAnswer As Boolean = True
 
     ''' <summary>
     ''' Public and defaults to False; the constructor holds it True only during setup, so other code
