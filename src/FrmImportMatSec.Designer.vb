@@ -15,7 +15,7 @@ Partial Class FrmImportMatSec
     Friend WithEvents SectionsCheck As System.Windows.Forms.CheckBox
     Friend WithEvents MaterialValuesCheck As System.Windows.Forms.CheckBox
     Friend WithEvents HelpProv As System.Windows.Forms.HelpProvider
-    Friend WithEvents BrowseBtn As System.Windows.Forms.Button
+    Friend WithEvents HelpBtn As System.Windows.Forms.Button
     Friend WithEvents MaterialsGroup As System.Windows.Forms.GroupBox
     Friend WithEvents SectionsGroup As System.Windows.Forms.GroupBox
     Friend WithEvents SectionValuesCheck As System.Windows.Forms.CheckBox
@@ -32,7 +32,7 @@ Partial Class FrmImportMatSec
         Me.MaterialsCheck = New System.Windows.Forms.CheckBox
         Me.SectionsCheck = New System.Windows.Forms.CheckBox
         Me.MaterialValuesCheck = New System.Windows.Forms.CheckBox
-        Me.BrowseBtn = New System.Windows.Forms.Button
+        Me.HelpBtn = New System.Windows.Forms.Button
         Me.SectionValuesCheck = New System.Windows.Forms.CheckBox
         Me.InfoTextBox = New System.Windows.Forms.TextBox
         Me.HelpProv = New System.Windows.Forms.HelpProvider
@@ -119,17 +119,17 @@ Partial Class FrmImportMatSec
         Me.HintToolTip.SetToolTip(Me.MaterialValuesCheck, "All Materials will be overwritten. No changes will be done.")
         Me.MaterialValuesCheck.UseVisualStyleBackColor = True
         '
-        'BrowseBtn
+        'HelpBtn
         '
-        Me.BrowseBtn.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.BrowseBtn.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.BrowseBtn.Image = CType(resources.GetObject("BtnHelp.Image"), System.Drawing.Image)
-        Me.BrowseBtn.Location = New System.Drawing.Point(352, 117)
-        Me.BrowseBtn.Name = "BtnHelp"
-        Me.BrowseBtn.Size = New System.Drawing.Size(22, 22)
-        Me.BrowseBtn.TabIndex = 102
-        Me.HintToolTip.SetToolTip(Me.BrowseBtn, "Display program help")
-        Me.BrowseBtn.UseVisualStyleBackColor = True
+        Me.HelpBtn.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.HelpBtn.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.HelpBtn.Image = CType(resources.GetObject("BtnHelp.Image"), System.Drawing.Image)
+        Me.HelpBtn.Location = New System.Drawing.Point(352, 117)
+        Me.HelpBtn.Name = "BtnHelp"
+        Me.HelpBtn.Size = New System.Drawing.Size(22, 22)
+        Me.HelpBtn.TabIndex = 102
+        Me.HintToolTip.SetToolTip(Me.HelpBtn, "Display program help")
+        Me.HelpBtn.UseVisualStyleBackColor = True
         '
         'SectionValuesCheck
         '
@@ -192,7 +192,7 @@ Partial Class FrmImportMatSec
         Me.ClientSize = New System.Drawing.Size(436, 210)
         Me.Controls.Add(Me.SectionsGroup)
         Me.Controls.Add(Me.MaterialsGroup)
-        Me.Controls.Add(Me.BrowseBtn)
+        Me.Controls.Add(Me.HelpBtn)
         Me.Controls.Add(Me.OkBtn)
         Me.Controls.Add(Me.InfoTextBox)
         Me.Controls.Add(Me.CancelBtn)

@@ -9,7 +9,7 @@ Public Class FrmImportMatSec
     ''' <summary>
     ''' Every close of the form records a model change, whether or not anything was imported.
     ''' </summary>
-    Private Sub OnClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub OnFormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ViewHelpers.RecordModelChange()
         Me.Dispose()
     End Sub
@@ -24,7 +24,7 @@ Public Class FrmImportMatSec
 
     '****************************************************************************************
     'Show help
-    Private Sub Form_Help(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BrowseBtn.Click
+    Private Sub HelpClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpBtn.Click
         Dim helpProvider As System.Windows.Forms.HelpProvider = Me.HelpProv
         ' The help file path comes from the application settings, not from HelpProv.HelpNamespace.
         ' Only the topic keyword set on this form is reused.
@@ -34,7 +34,7 @@ Public Class FrmImportMatSec
 
     'Import Materials and Sections from Data Base*********************************************
     '*****************************************************************************************
-    Private Sub CancelClick1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OkBtn.Click
+    Private Sub ImportClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OkBtn.Click
 
         ' Handles OkBtn. It loads the database, picks a conversion mode, appends materials and
         ' sections in one of two modes, and reports how many were added.
