@@ -38,7 +38,7 @@ Public Class FrmImportMatSec
 
         ' Handles OkBtn. It loads the database, picks a conversion mode, appends materials and
         ' sections in one of two modes, and reports how many were added.
-        Dim FromDb As Boolean
+        Dim ConvertValues As Boolean
         Dim DbMessageLine As String = String.Empty
         Dim strMessage As String = String.Empty
         Dim ValuesChecked As Boolean = True
@@ -48,11 +48,11 @@ Public Class FrmImportMatSec
 
         Dim MY_MODELS_DATA_FROM_DATABASE As New ModelAndAnalysis.ModelStructure()
 
-        Dim SetReplace As TrussSession.AnalysisInput = Nothing
+        Dim InputFromDB As TrussSession.AnalysisInput = Nothing
         ' The database goes into its own structure, so the current model is untouched until the
         ' loops below. If loading returns False, the dialog closes before any session state
         ' changes.
-        If Not ModelFileIO.LoadModel(MY_MODELS_DATA_FROM_DATABASE, SetReplace, False, String.Empty, True, String.Empty) Then
+        If Not ModelFileIO.LoadModel(MY_MODELS_DATA_FROM_DATABASE, InputFromDB, False, String.Empty, True, String.Empty) Then
             Me.Close()
             Exit Sub
         End If
@@ -99,20 +99,20 @@ Public Class FrmImportMatSec
         End If
 
         ' The first true case wins, so SameUnits takes precedence over ReplaceUnits. Only the Case
-        ' Else path can set FromDb, and so only that path converts values. Every other case copies
+        ' Else path can set ConvertValues, and so only that path converts values. Every other case copies
         ' values unchanged.
         Select Case True
 
             Case SameUnits         'units from database materials are the same as the model materials
-                FromDb = False
+                ConvertValues = False
                 DbMessageLine = "Units are IDENTICAL Materials imported with same values."
 
             Case ReplaceUnits AndAlso ModelAndAnalysis.Model.HasDefaultUnits()
-                FromDb = False
+                ConvertValues = False
                 DbMessageLine = "Units are the same, Materials imported with units changed to be same with model in database"
 
             Case ReplaceUnits AndAlso Not ModelAndAnalysis.Model.HasDefaultUnits()
-                FromDb = False
+                ConvertValues = False
                 ' DbMessageLine is shown only in the combined report. In Case Else it stays empty.
                 DbMessageLine = "Working cubes modulus, bending tensile modulus and" & vbCrLf _
                    & "bending compressive modulus are converted in comp. unit system also." & vbCrLf _
@@ -120,7 +120,7 @@ Public Class FrmImportMatSec
 
             Case ModelAndAnalysis.Model.HasDefaultUnits() _
                 AndAlso Not ReplaceUnits
-                FromDb = False
+                ConvertValues = False
                 DbMessageLine = "Used in V 2.6 and before." & vbCrLf _
                     & "Using values from previous versions could generate errors." & vbCrLf _
                     & "Are you shure that the materials from database " & vbCrLf _
@@ -139,10 +139,10 @@ Public Class FrmImportMatSec
                         Exit Sub
 
                     Case System.Windows.Forms.DialogResult.Yes
-                        FromDb = True
+                        ConvertValues = True
 
                     Case System.Windows.Forms.DialogResult.No
-                        FromDb = False
+                        ConvertValues = False
                 End Select
 
         End Select
@@ -164,7 +164,7 @@ Public Class FrmImportMatSec
                     ' a database with 2 gives NumMATERIALS 5, and i = 1 and 2 write slots 3 and 4.
                     ' Only the name and the three given values are set on each new entry.
                     ModelAndAnalysis.Model.Material(CInt(ModelAndAnalysis.Model.NumMATERIALS - NumberOfMatsFromDB + i - 1)).Name = MY_MODELS_DATA_FROM_DATABASE.Material(i - 1).Name
-                    If FromDb = False Then
+                    If ConvertValues = False Then
                         ModelAndAnalysis.Model.Material(CInt(ModelAndAnalysis.Model.NumMATERIALS - NumberOfMatsFromDB + i - 1)).ElasticModulus2.GivenValue = MY_MODELS_DATA_FROM_DATABASE.Material(i - 1).ElasticModulus2.GivenValue
                         ModelAndAnalysis.Model.Material(CInt(ModelAndAnalysis.Model.NumMATERIALS - NumberOfMatsFromDB + i - 1)).Density2.GivenValue = MY_MODELS_DATA_FROM_DATABASE.Material(i - 1).Density2.GivenValue
                         ModelAndAnalysis.Model.Material(CInt(ModelAndAnalysis.Model.NumMATERIALS - NumberOfMatsFromDB + i - 1)).YieldStress.GivenValue = MY_MODELS_DATA_FROM_DATABASE.Material(i - 1).YieldStress.GivenValue
@@ -184,7 +184,7 @@ Public Class FrmImportMatSec
 
                     ' Values are converted before the comparison, so an existing entry matches
                     ' only in the model's units.
-                    If Not FromDb Then
+                    If Not ConvertValues Then
                         MatE = MY_MODELS_DATA_FROM_DATABASE.Material(matnb - 1).ElasticModulus2.GivenValue
                         MatDens = MY_MODELS_DATA_FROM_DATABASE.Material(matnb - 1).Density2.GivenValue
                         MatFy = MY_MODELS_DATA_FROM_DATABASE.Material(matnb - 1).YieldStress.GivenValue
@@ -249,7 +249,7 @@ Public Class FrmImportMatSec
                 For i As Integer = 1 To NumberOfSectsFromDB
                     ModelAndAnalysis.Model.Section(CInt(ModelAndAnalysis.Model.NumSECTIONS - NumberOfSectsFromDB + i - 1)).Name = MY_MODELS_DATA_FROM_DATABASE.Section(i - 1).Name
 
-                    If FromDb = False Then
+                    If ConvertValues = False Then
                         ModelAndAnalysis.Model.Section(CInt(ModelAndAnalysis.Model.NumSECTIONS - NumberOfSectsFromDB + i - 1)).Area.GivenValue = MY_MODELS_DATA_FROM_DATABASE.Section(i - 1).Area.GivenValue
                         ModelAndAnalysis.Model.Section(CInt(ModelAndAnalysis.Model.NumSECTIONS - NumberOfSectsFromDB + i - 1)).MomentOfInertia2.GivenValue = MY_MODELS_DATA_FROM_DATABASE.Section(i - 1).MomentOfInertia2.GivenValue
                     Else
@@ -264,7 +264,7 @@ Public Class FrmImportMatSec
                     Dim SectName As String = MY_MODELS_DATA_FROM_DATABASE.Section(sectnb - 1).Name
                     Dim SectArea, SectMoI As Double
 
-                    If Not FromDb Then
+                    If Not ConvertValues Then
                         SectArea = MY_MODELS_DATA_FROM_DATABASE.Section(sectnb - 1).Area.GivenValue
                         SectMoI = MY_MODELS_DATA_FROM_DATABASE.Section(sectnb - 1).MomentOfInertia2.GivenValue
                     Else
