@@ -38,10 +38,8 @@ Public NotInheritable Class FrmAbout
 
    Private Sub FrmAbout_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TitleLabel.MouseMove, MyBase.MouseMove, BuildDateLabel.MouseMove, CopyrightLabel.MouseMove, DescriptionLabel.MouseMove, StatusIcon.MouseMove, VersionLabel.MouseMove, AboutText.MouseMove, SubtitleLabel.MouseMove, UpdateStatusLabel.MouseMove, LatestVersionLabel.MouseMove, HeadingLabel.MouseMove, HeaderLogo.MouseMove, IconPicture.MouseMove
       If isDragging Then
-         Dim verticalPoint As Point = Cursor.Position
-         Top = verticalPoint.Y - offsetY
-         Dim horizontalPoint As Point = Cursor.Position
-         Left = horizontalPoint.X - Me.offsetX
+         Top = Cursor.Position.Y - offsetY
+         Left = Cursor.Position.X - Me.offsetX
       End If
    End Sub
    Private Sub FrmAbout_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TitleLabel.MouseUp, MyBase.MouseUp, BuildDateLabel.MouseUp, CopyrightLabel.MouseUp, DescriptionLabel.MouseUp, StatusIcon.MouseUp, VersionLabel.MouseUp, AboutText.MouseUp, SubtitleLabel.MouseUp, UpdateStatusLabel.MouseUp, LatestVersionLabel.MouseUp, HeadingLabel.MouseUp, HeaderLogo.MouseUp, IconPicture.MouseUp

@@ -25,11 +25,10 @@ Public Class FrmImportMatSec
     '****************************************************************************************
     'Show help
     Private Sub HelpClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpBtn.Click
-        Dim helpProvider As System.Windows.Forms.HelpProvider = Me.HelpProv
         ' The help file path comes from the application settings, not from HelpProv.HelpNamespace.
         ' Only the topic keyword set on this form is reused.
         System.Windows.Forms.Help.ShowHelp(Me.ParentForm, SettingsAccess.GetSettings().App_HelpFile, System.Windows.Forms.HelpNavigator.Topic, _
-                                           helpProvider.GetHelpKeyword(Me))
+                                           Me.HelpProv.GetHelpKeyword(Me))
     End Sub
 
     'Import Materials and Sections from Data Base*********************************************
