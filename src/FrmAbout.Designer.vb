@@ -30,7 +30,7 @@ Partial Class FrmAbout
         Me.SupportLink = New System.Windows.Forms.LinkLabel
         Me.SubtitleLabel = New System.Windows.Forms.Label
         Me.UpdateStatusLabel = New System.Windows.Forms.Label
-        Me.LatestVersionLabel = New System.Windows.Forms.Label
+        Me.CompanyFullNameLabel = New System.Windows.Forms.Label
         Me.HeadingLabel = New System.Windows.Forms.Label
         Me.CheckUpdateButton = New System.Windows.Forms.Button
         Me.ToolTips = New System.Windows.Forms.ToolTip(Me.components)
@@ -200,17 +200,17 @@ Partial Class FrmAbout
         Me.UpdateStatusLabel.Text = "ObmeVex Software Updates"
         Me.UpdateStatusLabel.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
-        'LatestVersionLabel
+        'CompanyFullNameLabel
         '
-        Me.LatestVersionLabel.BackColor = System.Drawing.Color.Transparent
-        Me.LatestVersionLabel.Font = New System.Drawing.Font("Verdana", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.LatestVersionLabel.ForeColor = System.Drawing.Color.MidnightBlue
-        Me.LatestVersionLabel.Location = New System.Drawing.Point(5, 115)
-        Me.LatestVersionLabel.Name = "lblCompanyFullName"
-        Me.LatestVersionLabel.Size = New System.Drawing.Size(169, 15)
-        Me.LatestVersionLabel.TabIndex = 32
-        Me.LatestVersionLabel.Text = "Centro de Estudios"
-        Me.LatestVersionLabel.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.CompanyFullNameLabel.BackColor = System.Drawing.Color.Transparent
+        Me.CompanyFullNameLabel.Font = New System.Drawing.Font("Verdana", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.CompanyFullNameLabel.ForeColor = System.Drawing.Color.MidnightBlue
+        Me.CompanyFullNameLabel.Location = New System.Drawing.Point(5, 115)
+        Me.CompanyFullNameLabel.Name = "lblCompanyFullName"
+        Me.CompanyFullNameLabel.Size = New System.Drawing.Size(169, 15)
+        Me.CompanyFullNameLabel.TabIndex = 32
+        Me.CompanyFullNameLabel.Text = "Centro de Estudios"
+        Me.CompanyFullNameLabel.TextAlign = System.Drawing.ContentAlignment.TopCenter
         '
         'HeadingLabel
         '
@@ -267,7 +267,7 @@ Partial Class FrmAbout
         Me.Controls.Add(Me.IconPicture)
         Me.Controls.Add(Me.HeaderLogo)
         Me.Controls.Add(Me.CheckUpdateButton)
-        Me.Controls.Add(Me.LatestVersionLabel)
+        Me.Controls.Add(Me.CompanyFullNameLabel)
         Me.Controls.Add(Me.HeadingLabel)
         Me.Controls.Add(Me.UpdateStatusLabel)
         Me.Controls.Add(Me.SupportLink)
@@ -318,7 +318,7 @@ Partial Class FrmAbout
     Friend WithEvents SupportLink As System.Windows.Forms.LinkLabel
     Friend WithEvents SubtitleLabel As System.Windows.Forms.Label
     Friend WithEvents UpdateStatusLabel As System.Windows.Forms.Label
-    Friend WithEvents LatestVersionLabel As System.Windows.Forms.Label
+    Friend WithEvents CompanyFullNameLabel As System.Windows.Forms.Label
     Friend WithEvents HeadingLabel As System.Windows.Forms.Label
     Friend WithEvents CheckUpdateButton As System.Windows.Forms.Button
     Friend WithEvents ToolTips As System.Windows.Forms.ToolTip

@@ -28,7 +28,7 @@ Public NotInheritable Class FrmAbout
    ''' This is shared by the form and most labels and pictures so the window can be dragged from
    ''' them. HomepageLogo and the links are left out so their clicks still open the sites.
    ''' </summary>
-   Private Sub FrmAbout_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TitleLabel.MouseDown, MyBase.MouseDown, BuildDateLabel.MouseDown, CopyrightLabel.MouseDown, DescriptionLabel.MouseDown, StatusIcon.MouseDown, VersionLabel.MouseDown, AboutText.MouseDown, SubtitleLabel.MouseDown, UpdateStatusLabel.MouseDown, LatestVersionLabel.MouseDown, HeadingLabel.MouseDown, HeaderLogo.MouseDown, IconPicture.MouseDown
+   Private Sub FrmAbout_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TitleLabel.MouseDown, MyBase.MouseDown, BuildDateLabel.MouseDown, CopyrightLabel.MouseDown, DescriptionLabel.MouseDown, StatusIcon.MouseDown, VersionLabel.MouseDown, AboutText.MouseDown, SubtitleLabel.MouseDown, UpdateStatusLabel.MouseDown, CompanyFullNameLabel.MouseDown, HeadingLabel.MouseDown, HeaderLogo.MouseDown, IconPicture.MouseDown
       isDragging = True
       ' Screen coordinates from Cursor.Position are used instead of e.Location. These handlers are
       ' shared by child controls, whose event coordinates are relative to each control.
@@ -36,13 +36,13 @@ Public NotInheritable Class FrmAbout
       Me.offsetY = Cursor.Position.Y - Top
    End Sub
 
-   Private Sub FrmAbout_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TitleLabel.MouseMove, MyBase.MouseMove, BuildDateLabel.MouseMove, CopyrightLabel.MouseMove, DescriptionLabel.MouseMove, StatusIcon.MouseMove, VersionLabel.MouseMove, AboutText.MouseMove, SubtitleLabel.MouseMove, UpdateStatusLabel.MouseMove, LatestVersionLabel.MouseMove, HeadingLabel.MouseMove, HeaderLogo.MouseMove, IconPicture.MouseMove
+   Private Sub FrmAbout_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TitleLabel.MouseMove, MyBase.MouseMove, BuildDateLabel.MouseMove, CopyrightLabel.MouseMove, DescriptionLabel.MouseMove, StatusIcon.MouseMove, VersionLabel.MouseMove, AboutText.MouseMove, SubtitleLabel.MouseMove, UpdateStatusLabel.MouseMove, CompanyFullNameLabel.MouseMove, HeadingLabel.MouseMove, HeaderLogo.MouseMove, IconPicture.MouseMove
       If isDragging Then
          Top = Cursor.Position.Y - offsetY
          Left = Cursor.Position.X - Me.offsetX
       End If
    End Sub
-   Private Sub FrmAbout_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TitleLabel.MouseUp, MyBase.MouseUp, BuildDateLabel.MouseUp, CopyrightLabel.MouseUp, DescriptionLabel.MouseUp, StatusIcon.MouseUp, VersionLabel.MouseUp, AboutText.MouseUp, SubtitleLabel.MouseUp, UpdateStatusLabel.MouseUp, LatestVersionLabel.MouseUp, HeadingLabel.MouseUp, HeaderLogo.MouseUp, IconPicture.MouseUp
+   Private Sub FrmAbout_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TitleLabel.MouseUp, MyBase.MouseUp, BuildDateLabel.MouseUp, CopyrightLabel.MouseUp, DescriptionLabel.MouseUp, StatusIcon.MouseUp, VersionLabel.MouseUp, AboutText.MouseUp, SubtitleLabel.MouseUp, UpdateStatusLabel.MouseUp, CompanyFullNameLabel.MouseUp, HeadingLabel.MouseUp, HeaderLogo.MouseUp, IconPicture.MouseUp
       isDragging = False
    End Sub
 
@@ -66,7 +66,7 @@ Public NotInheritable Class FrmAbout
       BuildDateLabel.Text = String.Concat(My.Resources.Text_UpTo, buildTime.ToString(My.Resources.Text_DateTime3))
       TitleLabel.Text = "Vista Previa del Logo"
       HeadingLabel.Visible = False
-      LatestVersionLabel.Visible = False
+      CompanyFullNameLabel.Visible = False
       CheckUpdateButton.Visible = False
       ' The network is contacted only when the user setting allows it.
       If SettingsAccess.GetSettings().Program_AllowToCheckForUpdates Then
@@ -96,22 +96,22 @@ Public NotInheritable Class FrmAbout
             Dim CompanyRootURLTextBox As String = AppUtilities.DecryptText(SettingsAccess.GetSettings().App_CompanyRootURL, My.Resources.Text_HttpComplete)
             infoLines(2).Trim()
             ' The first three lines are headers, so version entries start at index 3. For example,
-            ' 5 lines give count 2, and url takes infoLines(3) and infoLines(4).
+            ' 5 lines give count 2, and versionLines takes infoLines(3) and infoLines(4).
             Dim count As Integer = infoLines.Length - 3
             Const baseIndex As Integer = 1
 
-            Dim url() As String
-            ReDim url(count - baseIndex)
+            Dim versionLines() As String
+            ReDim versionLines(count - baseIndex)
 
             For rp As Integer = baseIndex To count
-               url(rp - baseIndex) = infoLines(rp + 2).Trim()
+               versionLines(rp - baseIndex) = infoLines(rp + 2).Trim()
             Next rp
 
             Dim versiones() As Version
             ReDim versiones(count - baseIndex)
 
             For i As Integer = baseIndex To count
-               versiones(i - baseIndex) = ModelFileIO.ParseVersion(url(i - baseIndex))
+               versiones(i - baseIndex) = ModelFileIO.ParseVersion(versionLines(i - baseIndex))
             Next
 
             ' Only the first version entry is compared, so the published list must have the newest
