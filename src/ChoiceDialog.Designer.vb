@@ -7,12 +7,12 @@ Partial Public NotInheritable Class ChoiceDialog
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(ChoiceDialog))
         Me.YesButton = New System.Windows.Forms.Button()
         Me.CancelButton = New System.Windows.Forms.Button()
-        Me.ButtonPanel = New System.Windows.Forms.Panel()
+        Me.MessagePanel = New System.Windows.Forms.Panel()
         Me.MessageLabel = New System.Windows.Forms.Label()
         Me.TitleLabel = New System.Windows.Forms.Label()
         Me.IconBox = New System.Windows.Forms.PictureBox()
         Me.OkButton = New System.Windows.Forms.Button()
-        Me.ButtonPanel.SuspendLayout()
+        Me.MessagePanel.SuspendLayout()
         CType(Me.IconBox, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
@@ -35,16 +35,16 @@ Partial Public NotInheritable Class ChoiceDialog
         Me.CancelButton.Text = "Cancel"
         Me.CancelButton.UseVisualStyleBackColor = True
         '
-        'ButtonPanel
+        'MessagePanel
         '
-        Me.ButtonPanel.BackColor = System.Drawing.SystemColors.Window
-        Me.ButtonPanel.Controls.Add(Me.MessageLabel)
-        Me.ButtonPanel.Controls.Add(Me.TitleLabel)
-        Me.ButtonPanel.Controls.Add(Me.IconBox)
-        Me.ButtonPanel.Location = New System.Drawing.Point(0, 0)
-        Me.ButtonPanel.Name = "om"
-        Me.ButtonPanel.Size = New System.Drawing.Size(482, 157)
-        Me.ButtonPanel.TabIndex = 3
+        Me.MessagePanel.BackColor = System.Drawing.SystemColors.Window
+        Me.MessagePanel.Controls.Add(Me.MessageLabel)
+        Me.MessagePanel.Controls.Add(Me.TitleLabel)
+        Me.MessagePanel.Controls.Add(Me.IconBox)
+        Me.MessagePanel.Location = New System.Drawing.Point(0, 0)
+        Me.MessagePanel.Name = "om"
+        Me.MessagePanel.Size = New System.Drawing.Size(482, 157)
+        Me.MessagePanel.TabIndex = 3
         '
         'MessageLabel
         '
@@ -91,7 +91,7 @@ Partial Public NotInheritable Class ChoiceDialog
         MyBase.CancelButton = Me.CancelButton
         Me.ClientSize = New System.Drawing.Size(482, 206)
         Me.Controls.Add(Me.OkButton)
-        Me.Controls.Add(Me.ButtonPanel)
+        Me.Controls.Add(Me.MessagePanel)
         Me.Controls.Add(Me.CancelButton)
         Me.Controls.Add(Me.YesButton)
         Me.Font = New System.Drawing.Font("Tahoma", 8.25!)
@@ -99,8 +99,8 @@ Partial Public NotInheritable Class ChoiceDialog
         Me.Name = "bp"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Question"
-        Me.ButtonPanel.ResumeLayout(False)
-        Me.ButtonPanel.PerformLayout()
+        Me.MessagePanel.ResumeLayout(False)
+        Me.MessagePanel.PerformLayout()
         CType(Me.IconBox, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
 
@@ -108,7 +108,7 @@ Partial Public NotInheritable Class ChoiceDialog
     Private components As System.ComponentModel.IContainer
     Friend WithEvents YesButton As System.Windows.Forms.Button
     Friend Shadows WithEvents CancelButton As System.Windows.Forms.Button
-    Friend WithEvents ButtonPanel As System.Windows.Forms.Panel
+    Friend WithEvents MessagePanel As System.Windows.Forms.Panel
     Friend WithEvents TitleLabel As System.Windows.Forms.Label
     Friend WithEvents IconBox As System.Windows.Forms.PictureBox
     Friend WithEvents MessageLabel As System.Windows.Forms.Label
