@@ -10,20 +10,20 @@ Partial Public Class FrmResults
     ''' a field detaches those handlers from the old control and attaches them to the new one.
     ''' Friend access lets any code in the assembly reach them.
     ''' </summary>
-    Friend WithEvents TabPageSummary As TabPage
-    Friend WithEvents SummaryGrid As DataGridView
-    Friend WithEvents TabPageLoads As TabPage
-    Friend WithEvents LoadsGrid As DataGridView
+    Friend WithEvents TabPageElementResults As TabPage
+    Friend WithEvents ElementResultsGrid As DataGridView
+    Friend WithEvents TabPageDisplacements As TabPage
+    Friend WithEvents DisplacementsGrid As DataGridView
     Friend WithEvents ResultsTabControl As TabControl
-    Friend WithEvents TabPageForces As TabPage
-    Friend WithEvents ForcesGrid As DataGridView
+    Friend WithEvents TabPageReactions As TabPage
+    Friend WithEvents SupportReactionsGrid As DataGridView
     Friend WithEvents GridMenu As ContextMenuStrip
     Friend WithEvents ExportMenuItem As ToolStripMenuItem
     Friend WithEvents StatusLabel As Label
-    Friend WithEvents TabPageDisplacements As TabPage
+    Friend WithEvents TabPageReport As TabPage
     Friend WithEvents NotesBox As RichTextBox
-    Friend WithEvents PrintButton2 As Button
-    Friend WithEvents SaveButton As Button
+    Friend WithEvents DisplacementsCloseButton As Button
+    Friend WithEvents DisplacementsResetOrderButton As Button
     Friend WithEvents HelpToolTip As ToolTip
     Friend WithEvents ResultLabel1 As Label
     Friend WithEvents ResultLabel2 As Label
@@ -33,7 +33,7 @@ Partial Public Class FrmResults
     Friend WithEvents ResultLabel6 As Label
     Friend WithEvents ResultLabel7 As Label
     Friend WithEvents ResultLabel8 As Label
-    Friend WithEvents ExportButton As Button
+    Friend WithEvents ReactionsResetOrderButton As Button
     Friend WithEvents ResetButton As Button
     ''' <summary>
     ''' Windows Forms makes radio buttons mutually exclusive only among siblings in the same parent
@@ -46,8 +46,8 @@ Partial Public Class FrmResults
     Friend WithEvents CheckOptionThree As CheckBox
     Friend WithEvents DiagramBox As PictureBox
     Friend WithEvents IconList As ImageList
-    Friend WithEvents RefreshButton As Button
-    Friend WithEvents PlotButton As Button
+    Friend WithEvents ElementResultsRegenerateButton As Button
+    Friend WithEvents DisplacementsRegenerateButton As Button
     Friend WithEvents ZoomButton As Button
     Friend WithEvents ClearButton As Button
     Friend WithEvents CheckOptionFour As CheckBox

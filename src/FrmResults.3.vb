@@ -5,11 +5,11 @@ Partial Public Class FrmResults
     ''' Only column 2 is painted here: full content plus a 2-pixel right border in the grid colour.
     ''' Handled stops the default painting from drawing over it.
     ''' </summary>
-    Private Sub PaintHighlightedCell(ByVal a As Object, ByVal b As System.Windows.Forms.DataGridViewCellPaintingEventArgs) Handles RestraintsGrid.CellPainting
+    Private Sub PaintHighlightedCell(ByVal a As Object, ByVal b As System.Windows.Forms.DataGridViewCellPaintingEventArgs) Handles ElementChecksGrid.CellPainting
         'this event is used to avoid the messy border between different area of the datagridview
-        If RestraintsGrid.Columns(2).Index = b.ColumnIndex Then
+        If ElementChecksGrid.Columns(2).Index = b.ColumnIndex Then
             b.Paint(b.CellBounds, DataGridViewPaintParts.All)
-            ControlPaint.DrawBorder(b.Graphics, b.CellBounds, RestraintsGrid.GridColor, 0, ButtonBorderStyle.Solid, RestraintsGrid.GridColor, 0, ButtonBorderStyle.Solid, RestraintsGrid.GridColor, 2, ButtonBorderStyle.Solid, RestraintsGrid.GridColor, 0, ButtonBorderStyle.Solid)
+            ControlPaint.DrawBorder(b.Graphics, b.CellBounds, ElementChecksGrid.GridColor, 0, ButtonBorderStyle.Solid, ElementChecksGrid.GridColor, 0, ButtonBorderStyle.Solid, ElementChecksGrid.GridColor, 2, ButtonBorderStyle.Solid, ElementChecksGrid.GridColor, 0, ButtonBorderStyle.Solid)
             b.Handled = True
         End If
     End Sub
@@ -21,49 +21,49 @@ Partial Public Class FrmResults
         MyBase.Dispose()
     End Sub
 
-    Private Sub HandleClearSortFirst(ByVal a As Object, ByVal b As System.EventArgs) Handles SaveButton.Click
+    Private Sub HandleClearSortFirst(ByVal a As Object, ByVal b As System.EventArgs) Handles DisplacementsResetOrderButton.Click
         ResetLoadsGridSorting()
 
         ' SortedColumn is Nothing when no column was sorted, so the arrow is cleared only if one
         ' exists.
-        If LoadsGrid.SortedColumn IsNot Nothing Then
-            LoadsGrid.SortedColumn.HeaderCell.SortGlyphDirection = SortOrder.None
+        If DisplacementsGrid.SortedColumn IsNot Nothing Then
+            DisplacementsGrid.SortedColumn.HeaderCell.SortGlyphDirection = SortOrder.None
         End If
     End Sub
 
-    Private Sub HandleClearSortSecond(ByVal a As Object, ByVal b As System.EventArgs) Handles ExportButton.Click
+    Private Sub HandleClearSortSecond(ByVal a As Object, ByVal b As System.EventArgs) Handles ReactionsResetOrderButton.Click
         ResetForcesGridSorting()
-        If ForcesGrid.SortedColumn IsNot Nothing Then
-            ForcesGrid.SortedColumn.HeaderCell.SortGlyphDirection = SortOrder.None
+        If SupportReactionsGrid.SortedColumn IsNot Nothing Then
+            SupportReactionsGrid.SortedColumn.HeaderCell.SortGlyphDirection = SortOrder.None
         End If
     End Sub
 
-    Private Sub HandleClearSortThird(ByVal a As Object, ByVal b As System.EventArgs) Handles SummaryNextButton.Click
+    Private Sub HandleClearSortThird(ByVal a As Object, ByVal b As System.EventArgs) Handles ElementResultsResetOrderButton.Click
         ResetSummaryGridSorting()
-        If SummaryGrid.SortedColumn IsNot Nothing Then
-            SummaryGrid.SortedColumn.HeaderCell.SortGlyphDirection = SortOrder.None
+        If ElementResultsGrid.SortedColumn IsNot Nothing Then
+            ElementResultsGrid.SortedColumn.HeaderCell.SortGlyphDirection = SortOrder.None
         End If
     End Sub
 
-    Private Sub HandleClearSortFourth(ByVal a As Object, ByVal b As System.EventArgs) Handles RestraintsNextButton.Click
+    Private Sub HandleClearSortFourth(ByVal a As Object, ByVal b As System.EventArgs) Handles ElementChecksResetOrderButton.Click
         ResetRestraintsGridSorting()
-        If RestraintsGrid.SortedColumn IsNot Nothing Then
-            RestraintsGrid.SortedColumn.HeaderCell.SortGlyphDirection = SortOrder.None
+        If ElementChecksGrid.SortedColumn IsNot Nothing Then
+            ElementChecksGrid.SortedColumn.HeaderCell.SortGlyphDirection = SortOrder.None
         End If
     End Sub
-    Private Sub HandleHelpTopicOne(ByVal a As Object, ByVal b As System.EventArgs) Handles TabPageLoads.HelpRequested
+    Private Sub HandleHelpTopicOne(ByVal a As Object, ByVal b As System.EventArgs) Handles TabPageDisplacements.HelpRequested
         Help.ShowHelp(Me.ParentForm, SettingsAccess.GetSettings().App_HelpFile, HelpNavigator.Topic, TextDecoder.DecodeString(-1800245432))
     End Sub
-    Private Sub HandleHelpTopicTwo(ByVal a As Object, ByVal b As System.EventArgs) Handles TabPageForces.HelpRequested
+    Private Sub HandleHelpTopicTwo(ByVal a As Object, ByVal b As System.EventArgs) Handles TabPageReactions.HelpRequested
         Help.ShowHelp(Me.ParentForm, SettingsAccess.GetSettings().App_HelpFile, HelpNavigator.Topic, TextDecoder.DecodeString(-1800245397))
     End Sub
-    Private Sub HandleHelpTopicThree(ByVal a As Object, ByVal b As System.EventArgs) Handles TabPageSummary.HelpRequested
+    Private Sub HandleHelpTopicThree(ByVal a As Object, ByVal b As System.EventArgs) Handles TabPageElementResults.HelpRequested
         Help.ShowHelp(Me.ParentForm, SettingsAccess.GetSettings().App_HelpFile, HelpNavigator.Topic, TextDecoder.DecodeString(-1800245385))
     End Sub
-    Private Sub HandleHelpTopicFour(ByVal a As Object, ByVal b As System.EventArgs) Handles TabPageRestraints.HelpRequested
+    Private Sub HandleHelpTopicFour(ByVal a As Object, ByVal b As System.EventArgs) Handles TabPageElementChecks.HelpRequested
         Help.ShowHelp(Me.ParentForm, SettingsAccess.GetSettings().App_HelpFile, HelpNavigator.Topic, TextDecoder.DecodeString(-1800245603))
     End Sub
-    Private Sub HandleHelpTopicFive(ByVal a As Object, ByVal b As System.EventArgs) Handles TabPageDisplacements.HelpRequested
+    Private Sub HandleHelpTopicFive(ByVal a As Object, ByVal b As System.EventArgs) Handles TabPageReport.HelpRequested
         Help.ShowHelp(Me.ParentForm, SettingsAccess.GetSettings().App_HelpFile, HelpNavigator.Topic, TextDecoder.DecodeString(-1800245596))
     End Sub
     ''' <summary>
@@ -213,7 +213,7 @@ Partial Public Class FrmResults
         Return {strForc, strCompForce, strTensUtil,
                 bTensYieldCheck.ToString, strStress, strCompStress, strCompUtil, bCompYieldCheck.ToString}
     End Function
-    Private Sub HandleGridKeyDown(ByVal a As Object, ByVal b As System.Windows.Forms.KeyEventArgs) Handles LoadsGrid.KeyDown, ForcesGrid.KeyDown, SummaryGrid.KeyDown, RestraintsGrid.KeyDown
+    Private Sub HandleGridKeyDown(ByVal a As Object, ByVal b As System.Windows.Forms.KeyEventArgs) Handles DisplacementsGrid.KeyDown, SupportReactionsGrid.KeyDown, ElementResultsGrid.KeyDown, ElementChecksGrid.KeyDown
         Dim dGdGv As DataGridView = CType(a, DataGridView)
         If (b.Control) Then
             Select Case b.KeyCode
@@ -226,7 +226,7 @@ Partial Public Class FrmResults
             End Select
         End If
     End Sub
-    Private Sub UpdateCopyMenuState(ByVal a As Object, ByVal b As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles LoadsGrid.CellMouseDown, ForcesGrid.CellMouseDown, SummaryGrid.CellMouseDown, RestraintsGrid.CellMouseDown
+    Private Sub UpdateCopyMenuState(ByVal a As Object, ByVal b As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DisplacementsGrid.CellMouseDown, SupportReactionsGrid.CellMouseDown, ElementResultsGrid.CellMouseDown, ElementChecksGrid.CellMouseDown
         Dim dGdGv As DataGridView = CType(a, DataGridView)
         ' Header clicks have index -1. The menu is enabled only when the clicked cell is part of
         ' the selection.
@@ -245,14 +245,14 @@ Partial Public Class FrmResults
         If Src Is ResultsTabControl Then Src = ResultsTabControl.SelectedTab.Controls.OfType(Of DataGridView)().FirstOrDefault()
         If TypeOf Src Is DataGridView Then
             CopyDgvSelectionToClipboard(CType(Src, DataGridView))
-        ElseIf LoadsGrid.Focused Then
-            CopyDgvSelectionToClipboard(LoadsGrid)
-        ElseIf ForcesGrid.Focused Then
-            CopyDgvSelectionToClipboard(ForcesGrid)
-        ElseIf SummaryGrid.Focused Then
-            CopyDgvSelectionToClipboard(SummaryGrid)
-        ElseIf RestraintsGrid.Focused Then
-            CopyDgvSelectionToClipboard(RestraintsGrid)
+        ElseIf DisplacementsGrid.Focused Then
+            CopyDgvSelectionToClipboard(DisplacementsGrid)
+        ElseIf SupportReactionsGrid.Focused Then
+            CopyDgvSelectionToClipboard(SupportReactionsGrid)
+        ElseIf ElementResultsGrid.Focused Then
+            CopyDgvSelectionToClipboard(ElementResultsGrid)
+        ElseIf ElementChecksGrid.Focused Then
+            CopyDgvSelectionToClipboard(ElementChecksGrid)
         End If
     End Sub
 
@@ -287,7 +287,7 @@ Partial Public Class FrmResults
     ''' text like "12.5 kN" counts as 12.5.
     ''' Non-numeric text counts as 0.
     ''' </summary>
-    Public Sub SortAllDGVByValue(ByVal sender As Object, ByVal e As DataGridViewSortCompareEventArgs) Handles LoadsGrid.SortCompare, ForcesGrid.SortCompare, SummaryGrid.SortCompare, RestraintsGrid.SortCompare
+    Public Sub SortAllDGVByValue(ByVal sender As Object, ByVal e As DataGridViewSortCompareEventArgs) Handles DisplacementsGrid.SortCompare, SupportReactionsGrid.SortCompare, ElementResultsGrid.SortCompare, ElementChecksGrid.SortCompare
         'sort string column as numeric values
         Dim s1, s2 As String
         Try
@@ -432,17 +432,17 @@ Partial Public Class FrmResults
         ViewHelpers.ShowStatusMessage(StatusLabel, TextDecoder.DecodeString(-1800245719), ViewHelpers.HighlightLevel.Ok, 4.0F)
     End Sub
 
-    Private Sub HandleResetFirstClick(ByVal a As Object, ByVal b As System.EventArgs) Handles PlotButton.Click
+    Private Sub HandleResetFirstClick(ByVal a As Object, ByVal b As System.EventArgs) Handles DisplacementsRegenerateButton.Click
         ResetLoadsGridSorting()
     End Sub
 
     Private Sub HandleResetSecondClick(ByVal a As Object, ByVal b As System.EventArgs) Handles ZoomButton.Click
         ResetForcesGridSorting()
     End Sub
-    Private Sub HandleResetThirdClick(ByVal a As Object, ByVal b As System.EventArgs) Handles RefreshButton.Click
+    Private Sub HandleResetThirdClick(ByVal a As Object, ByVal b As System.EventArgs) Handles ElementResultsRegenerateButton.Click
         ResetSummaryGridSorting()
     End Sub
-    Private Sub HandleResetFourthClick(ByVal a As Object, ByVal b As System.EventArgs) Handles RestraintsFirstButton.Click
+    Private Sub HandleResetFourthClick(ByVal a As Object, ByVal b As System.EventArgs) Handles ElementChecksRegenerateButton.Click
         ResetRestraintsGridSorting()
     End Sub
 
@@ -460,12 +460,12 @@ Partial Public Class FrmResults
     ''' stay empty.
     ''' </summary>
     Private Sub ResetLoadsGridSorting()
-        ClearGrid(LoadsGrid)
+        ClearGrid(DisplacementsGrid)
         If Not ModelAndAnalysis.Model.Analyzed Then Exit Sub
         For ix As Integer = 1 To CInt(ModelAndAnalysis.Model.NodeCount())
             Dim DX As Double = UnitConversionTables.ConvertToDisplayUnits(ModelAndAnalysis.Model.RESULTSNodesDisplacementsMAT.Item(ix - 1, 0), ModelAndAnalysis.QuantityKind.Displacement, ModelAndAnalysis.Model.Units)
             Dim DY As Double = UnitConversionTables.ConvertToDisplayUnits(ModelAndAnalysis.Model.RESULTSNodesDisplacementsMAT.Item(ix - 1, 1), ModelAndAnalysis.QuantityKind.Displacement, ModelAndAnalysis.Model.Units)
-            Dim Row As DataGridViewRow = AddGridRow(LoadsGrid, ModelAndAnalysis.NodeLabel(ix), MathUtils.FormatFixed(DX, ModelAndAnalysis.Model.Decimals.Displacement),
+            Dim Row As DataGridViewRow = AddGridRow(DisplacementsGrid, ModelAndAnalysis.NodeLabel(ix), MathUtils.FormatFixed(DX, ModelAndAnalysis.Model.Decimals.Displacement),
                 MathUtils.FormatFixed(DY, ModelAndAnalysis.Model.Decimals.Displacement), MathUtils.FormatFixed(Math.Sqrt(DX ^ 2 + DY ^ 2), ModelAndAnalysis.Model.Decimals.Displacement))
             Row.Cells(0).Style.BackColor = DofColor(ModelAndAnalysis.Model.Constraint(ix - 1).DXCon, ModelAndAnalysis.Model.Spring(ix - 1).KXStif.GivenValue)
             Row.Cells(1).Style.BackColor = DofColor(ModelAndAnalysis.Model.Constraint(ix - 1).DYCon, ModelAndAnalysis.Model.Spring(ix - 1).KYStif.GivenValue)
@@ -476,7 +476,7 @@ Partial Public Class FrmResults
     ''' Reactions: a row for each node supported in X or Y; a free direction stays blank.
     ''' </summary>
     Private Sub ResetForcesGridSorting()
-        ClearGrid(ForcesGrid)
+        ClearGrid(SupportReactionsGrid)
         If Not ModelAndAnalysis.Model.Analyzed Then Exit Sub
         For ix As Integer = 1 To CInt(ModelAndAnalysis.Model.NodeCount())
             Dim SupX As Boolean = ModelAndAnalysis.Model.Constraint(ix - 1).DXCon OrElse ModelAndAnalysis.Model.Spring(ix - 1).KXStif.GivenValue <> 0.0
@@ -484,7 +484,7 @@ Partial Public Class FrmResults
             If SupX OrElse SupY Then
                 Dim FX As Double = UnitConversionTables.ConvertToDisplayUnits(ModelAndAnalysis.Model.RESULTSConstraintSpringReactionsMAT.Item(ix - 1, 0), ModelAndAnalysis.QuantityKind.Force, ModelAndAnalysis.Model.Units)
                 Dim FY As Double = UnitConversionTables.ConvertToDisplayUnits(ModelAndAnalysis.Model.RESULTSConstraintSpringReactionsMAT.Item(ix - 1, 1), ModelAndAnalysis.QuantityKind.Force, ModelAndAnalysis.Model.Units)
-                Dim Row As DataGridViewRow = AddGridRow(ForcesGrid, ModelAndAnalysis.NodeLabel(ix), If(SupX, MathUtils.FormatFixed(FX, ModelAndAnalysis.Model.Decimals.Force), String.Empty),
+                Dim Row As DataGridViewRow = AddGridRow(SupportReactionsGrid, ModelAndAnalysis.NodeLabel(ix), If(SupX, MathUtils.FormatFixed(FX, ModelAndAnalysis.Model.Decimals.Force), String.Empty),
                     If(SupY, MathUtils.FormatFixed(FY, ModelAndAnalysis.Model.Decimals.Force), String.Empty), MathUtils.FormatFixed(Math.Sqrt(FX ^ 2 + FY ^ 2), ModelAndAnalysis.Model.Decimals.Force))
                 Row.Cells(0).Style.BackColor = DofColor(ModelAndAnalysis.Model.Constraint(ix - 1).DXCon, ModelAndAnalysis.Model.Spring(ix - 1).KXStif.GivenValue)
                 Row.Cells(1).Style.BackColor = DofColor(ModelAndAnalysis.Model.Constraint(ix - 1).DYCon, ModelAndAnalysis.Model.Spring(ix - 1).KYStif.GivenValue)
@@ -493,10 +493,10 @@ Partial Public Class FrmResults
     End Sub
 
     Private Sub ResetSummaryGridSorting()
-        ClearGrid(SummaryGrid)
+        ClearGrid(ElementResultsGrid)
         If Not ModelAndAnalysis.Model.Analyzed Then Exit Sub
         For ix As Integer = 1 To CInt(ModelAndAnalysis.Model.NumELEMENTS)
-            AddGridRow(SummaryGrid, ModelAndAnalysis.ElementLabel(ix), FormatElementResults(ix))
+            AddGridRow(ElementResultsGrid, ModelAndAnalysis.ElementLabel(ix), FormatElementResults(ix))
         Next
     End Sub
 
@@ -504,11 +504,11 @@ Partial Public Class FrmResults
     ''' Checks: N, Ncr, N/Ncr | stress, limit, stress/fy; a failed check marks its ratio in Tomato.
     ''' </summary>
     Private Sub ResetRestraintsGridSorting()
-        ClearGrid(RestraintsGrid)
+        ClearGrid(ElementChecksGrid)
         If Not ModelAndAnalysis.Model.Analyzed Then Exit Sub
         For ix As Integer = 1 To CInt(ModelAndAnalysis.Model.NumELEMENTS)
             Dim C() As String = BuildElementUtilizationRow(ix)
-            Dim Row As DataGridViewRow = AddGridRow(RestraintsGrid, ModelAndAnalysis.ElementLabel(ix), C(0), C(1), C(2), C(4), C(5), C(6))
+            Dim Row As DataGridViewRow = AddGridRow(ElementChecksGrid, ModelAndAnalysis.ElementLabel(ix), C(0), C(1), C(2), C(4), C(5), C(6))
             Row.Cells(2).Style.BackColor = FailColor(C(3))
             Row.Cells(5).Style.BackColor = FailColor(C(7))
         Next

@@ -177,27 +177,27 @@ Partial Public Class FrmResults
         MakeControlsFromSettings()
 
         ' The report reuses the grids' own captions. Each grid needs at least the columns indexed
-        ' here, up to index 5 in RestraintsGrid, or an ArgumentOutOfRangeException is thrown.
-        NodeDisplCol0Text = LoadsGrid.Columns(0).HeaderText
-        NodeDisplCol1Text = LoadsGrid.Columns(1).HeaderText
-        NodeDisplCol2Text = LoadsGrid.Columns(2).HeaderText
+        ' here, up to index 5 in ElementChecksGrid, or an ArgumentOutOfRangeException is thrown.
+        NodeDisplCol0Text = DisplacementsGrid.Columns(0).HeaderText
+        NodeDisplCol1Text = DisplacementsGrid.Columns(1).HeaderText
+        NodeDisplCol2Text = DisplacementsGrid.Columns(2).HeaderText
 
-        ReactionsCol0Text = ForcesGrid.Columns(0).HeaderText
-        ReactionsCol1Text = ForcesGrid.Columns(1).HeaderText
-        ReactionsCol2Text = ForcesGrid.Columns(2).HeaderText
+        ReactionsCol0Text = SupportReactionsGrid.Columns(0).HeaderText
+        ReactionsCol1Text = SupportReactionsGrid.Columns(1).HeaderText
+        ReactionsCol2Text = SupportReactionsGrid.Columns(2).HeaderText
 
-        ElemCol0Text = SummaryGrid.Columns(0).HeaderText
-        ElemCol1Text = SummaryGrid.Columns(1).HeaderText
-        ElemCol2Text = SummaryGrid.Columns(2).HeaderText
-        ElemCol3Text = SummaryGrid.Columns(3).HeaderText
-        ElemCol4Text = SummaryGrid.Columns(4).HeaderText
+        ElemCol0Text = ElementResultsGrid.Columns(0).HeaderText
+        ElemCol1Text = ElementResultsGrid.Columns(1).HeaderText
+        ElemCol2Text = ElementResultsGrid.Columns(2).HeaderText
+        ElemCol3Text = ElementResultsGrid.Columns(3).HeaderText
+        ElemCol4Text = ElementResultsGrid.Columns(4).HeaderText
 
-        ElemChecksCol0Text = RestraintsGrid.Columns(0).HeaderText
-        ElemChecksCol1Text = RestraintsGrid.Columns(1).HeaderText
-        ElemChecksCol2Text = RestraintsGrid.Columns(2).HeaderText
-        ElemChecksCol3Text = RestraintsGrid.Columns(3).HeaderText
-        ElemChecksCol4Text = RestraintsGrid.Columns(4).HeaderText
-        ElemChecksCol5Text = RestraintsGrid.Columns(5).HeaderText
+        ElemChecksCol0Text = ElementChecksGrid.Columns(0).HeaderText
+        ElemChecksCol1Text = ElementChecksGrid.Columns(1).HeaderText
+        ElemChecksCol2Text = ElementChecksGrid.Columns(2).HeaderText
+        ElemChecksCol3Text = ElementChecksGrid.Columns(3).HeaderText
+        ElemChecksCol4Text = ElementChecksGrid.Columns(4).HeaderText
+        ElemChecksCol5Text = ElementChecksGrid.Columns(5).HeaderText
 
         ' The grids are filled in model order.
         ResetLoadsGridSorting()

@@ -38,67 +38,67 @@ Partial Class FrmResults
         Dim DataGridViewCellStyle16 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim DataGridViewCellStyle17 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim DataGridViewCellStyle18 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
-        Me.TabPageSummary = New System.Windows.Forms.TabPage()
-        Me.SummaryCloseButton = New System.Windows.Forms.Button()
-        Me.SummaryTotalLabel = New System.Windows.Forms.Label()
-        Me.SummaryCaptionLabel = New System.Windows.Forms.Label()
-        Me.SummaryHeaderLabel = New System.Windows.Forms.Label()
-        Me.SummaryElementPicture = New System.Windows.Forms.PictureBox()
-        Me.SummaryTrussPicture = New System.Windows.Forms.PictureBox()
-        Me.SummaryNextButton = New System.Windows.Forms.Button()
-        Me.RefreshButton = New System.Windows.Forms.Button()
-        Me.SummaryGrid = New System.Windows.Forms.DataGridView()
-        Me.ElementIdColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.PhaseNameColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.YoungModulusColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.AreaColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.InertiaColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.TabPageElementResults = New System.Windows.Forms.TabPage()
+        Me.ElementResultsCloseButton = New System.Windows.Forms.Button()
+        Me.ElementResultsTotalLabel = New System.Windows.Forms.Label()
+        Me.ElementResultsCaptionLabel = New System.Windows.Forms.Label()
+        Me.ElementResultsHeaderLabel = New System.Windows.Forms.Label()
+        Me.ElementResultsBarPicture = New System.Windows.Forms.PictureBox()
+        Me.ElementResultsTrussPicture = New System.Windows.Forms.PictureBox()
+        Me.ElementResultsResetOrderButton = New System.Windows.Forms.Button()
+        Me.ElementResultsRegenerateButton = New System.Windows.Forms.Button()
+        Me.ElementResultsGrid = New System.Windows.Forms.DataGridView()
+        Me.ElementForceColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ElementStressColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ElementStrainColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ElementElongationColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ElementEnergyColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.GridMenu = New System.Windows.Forms.ContextMenuStrip(Me._components)
         Me.ExportMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.TabPageLoads = New System.Windows.Forms.TabPage()
-        Me.LoadsHeaderLabel = New System.Windows.Forms.Label()
-        Me.PlotButton = New System.Windows.Forms.Button()
-        Me.PrintButton2 = New System.Windows.Forms.Button()
+        Me.TabPageDisplacements = New System.Windows.Forms.TabPage()
+        Me.DisplacementsHeaderLabel = New System.Windows.Forms.Label()
+        Me.DisplacementsRegenerateButton = New System.Windows.Forms.Button()
+        Me.DisplacementsCloseButton = New System.Windows.Forms.Button()
         Me.DiagramBox = New System.Windows.Forms.PictureBox()
         Me.ResultLabel1 = New System.Windows.Forms.Label()
         Me.ResultLabel2 = New System.Windows.Forms.Label()
         Me.ResultLabel3 = New System.Windows.Forms.Label()
         Me.ResultLabel4 = New System.Windows.Forms.Label()
-        Me.SaveButton = New System.Windows.Forms.Button()
-        Me.LoadsGrid = New System.Windows.Forms.DataGridView()
-        Me.LoadXColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.LoadYColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.LoadNodeColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DisplacementsResetOrderButton = New System.Windows.Forms.Button()
+        Me.DisplacementsGrid = New System.Windows.Forms.DataGridView()
+        Me.DisplacementXColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DisplacementYColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DisplacementResultantColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.StatusLabel = New System.Windows.Forms.Label()
         Me.ResultsTabControl = New System.Windows.Forms.TabControl()
-        Me.TabPageForces = New System.Windows.Forms.TabPage()
-        Me.ForcesCloseButton = New System.Windows.Forms.Button()
-        Me.ForcesHeaderLabel = New System.Windows.Forms.Label()
-        Me.ForcesPicture = New System.Windows.Forms.PictureBox()
+        Me.TabPageReactions = New System.Windows.Forms.TabPage()
+        Me.ReactionsCloseButton = New System.Windows.Forms.Button()
+        Me.ReactionsHeaderLabel = New System.Windows.Forms.Label()
+        Me.ReactionsPicture = New System.Windows.Forms.PictureBox()
         Me.ZoomButton = New System.Windows.Forms.Button()
         Me.ResultLabel5 = New System.Windows.Forms.Label()
         Me.ResultLabel6 = New System.Windows.Forms.Label()
-        Me.ExportButton = New System.Windows.Forms.Button()
-        Me.ForcesGrid = New System.Windows.Forms.DataGridView()
+        Me.ReactionsResetOrderButton = New System.Windows.Forms.Button()
+        Me.SupportReactionsGrid = New System.Windows.Forms.DataGridView()
         Me.ResultLabel7 = New System.Windows.Forms.Label()
         Me.ResultLabel8 = New System.Windows.Forms.Label()
-        Me.TabPageRestraints = New System.Windows.Forms.TabPage()
-        Me.RestraintsCloseButton = New System.Windows.Forms.Button()
-        Me.RestraintsTotalLabel = New System.Windows.Forms.Label()
-        Me.RestraintsCaptionLabel = New System.Windows.Forms.Label()
-        Me.RestraintsHeaderLabel = New System.Windows.Forms.Label()
-        Me.RestraintsMaxPicture = New System.Windows.Forms.PictureBox()
-        Me.RestraintsPicture = New System.Windows.Forms.PictureBox()
-        Me.RestraintsFirstButton = New System.Windows.Forms.Button()
-        Me.RestraintsNextButton = New System.Windows.Forms.Button()
-        Me.RestraintsGrid = New System.Windows.Forms.DataGridView()
-        Me.RestraintElementColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.RestraintAttachedColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.RestraintIdColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.RestraintPhaseColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.RestraintAxisColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.RestraintForceColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.TabPageDisplacements = New System.Windows.Forms.TabPage()
+        Me.TabPageElementChecks = New System.Windows.Forms.TabPage()
+        Me.ElementChecksCloseButton = New System.Windows.Forms.Button()
+        Me.ElementChecksTotalLabel = New System.Windows.Forms.Label()
+        Me.ElementChecksCaptionLabel = New System.Windows.Forms.Label()
+        Me.ElementChecksHeaderLabel = New System.Windows.Forms.Label()
+        Me.ElementChecksMaxPicture = New System.Windows.Forms.PictureBox()
+        Me.ElementChecksPicture = New System.Windows.Forms.PictureBox()
+        Me.ElementChecksRegenerateButton = New System.Windows.Forms.Button()
+        Me.ElementChecksResetOrderButton = New System.Windows.Forms.Button()
+        Me.ElementChecksGrid = New System.Windows.Forms.DataGridView()
+        Me.ChecksForceColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ChecksBucklingLoadColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ChecksBucklingRatioColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ChecksStressColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ChecksYieldLimitColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ChecksYieldRatioColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.TabPageReport = New System.Windows.Forms.TabPage()
         Me.CheckOptionThirteen = New System.Windows.Forms.CheckBox()
         Me.SectionLabel3 = New System.Windows.Forms.Label()
         Me.CheckOptionEleven = New System.Windows.Forms.CheckBox()
@@ -129,206 +129,206 @@ Partial Class FrmResults
         Me.IconList = New System.Windows.Forms.ImageList(Me._components)
         Me.ResultsErrorProvider = New System.Windows.Forms.ErrorProvider(Me._components)
         Me.ResultsHelpProvider = New System.Windows.Forms.HelpProvider()
-        Me.DisplacementYColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.DisplacementXColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.AxialForceColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.TabPageSummary.SuspendLayout()
-        CType(Me.SummaryElementPicture, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.SummaryTrussPicture, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.SummaryGrid, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.ReactionXColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ReactionYColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ReactionResultantColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.TabPageElementResults.SuspendLayout()
+        CType(Me.ElementResultsBarPicture, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ElementResultsTrussPicture, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ElementResultsGrid, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.GridMenu.SuspendLayout()
-        Me.TabPageLoads.SuspendLayout()
-        CType(Me.DiagramBox, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.LoadsGrid, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.ResultsTabControl.SuspendLayout()
-        Me.TabPageForces.SuspendLayout()
-        CType(Me.ForcesPicture, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.ForcesGrid, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.TabPageRestraints.SuspendLayout()
-        CType(Me.RestraintsMaxPicture, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.RestraintsPicture, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.RestraintsGrid, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.TabPageDisplacements.SuspendLayout()
+        CType(Me.DiagramBox, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.DisplacementsGrid, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.ResultsTabControl.SuspendLayout()
+        Me.TabPageReactions.SuspendLayout()
+        CType(Me.ReactionsPicture, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.SupportReactionsGrid, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.TabPageElementChecks.SuspendLayout()
+        CType(Me.ElementChecksMaxPicture, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ElementChecksPicture, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ElementChecksGrid, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.TabPageReport.SuspendLayout()
         CType(Me.ResultsErrorProvider, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
-        'TabPageSummary
+        'TabPageElementResults
         '
-        Me.TabPageSummary.Controls.Add(Me.SummaryCloseButton)
-        Me.TabPageSummary.Controls.Add(Me.SummaryTotalLabel)
-        Me.TabPageSummary.Controls.Add(Me.SummaryCaptionLabel)
-        Me.TabPageSummary.Controls.Add(Me.SummaryHeaderLabel)
-        Me.TabPageSummary.Controls.Add(Me.SummaryElementPicture)
-        Me.TabPageSummary.Controls.Add(Me.SummaryTrussPicture)
-        Me.TabPageSummary.Controls.Add(Me.SummaryNextButton)
-        Me.TabPageSummary.Controls.Add(Me.RefreshButton)
-        Me.TabPageSummary.Controls.Add(Me.SummaryGrid)
-        Me.TabPageSummary.Location = New System.Drawing.Point(4, 22)
-        Me.TabPageSummary.Name = "Tpprops"
-        Me.TabPageSummary.Padding = New System.Windows.Forms.Padding(3)
-        Me.TabPageSummary.Size = New System.Drawing.Size(729, 452)
-        Me.TabPageSummary.TabIndex = 1
-        Me.TabPageSummary.Text = "Bars Properties"
-        Me.TabPageSummary.UseVisualStyleBackColor = True
+        Me.TabPageElementResults.Controls.Add(Me.ElementResultsCloseButton)
+        Me.TabPageElementResults.Controls.Add(Me.ElementResultsTotalLabel)
+        Me.TabPageElementResults.Controls.Add(Me.ElementResultsCaptionLabel)
+        Me.TabPageElementResults.Controls.Add(Me.ElementResultsHeaderLabel)
+        Me.TabPageElementResults.Controls.Add(Me.ElementResultsBarPicture)
+        Me.TabPageElementResults.Controls.Add(Me.ElementResultsTrussPicture)
+        Me.TabPageElementResults.Controls.Add(Me.ElementResultsResetOrderButton)
+        Me.TabPageElementResults.Controls.Add(Me.ElementResultsRegenerateButton)
+        Me.TabPageElementResults.Controls.Add(Me.ElementResultsGrid)
+        Me.TabPageElementResults.Location = New System.Drawing.Point(4, 22)
+        Me.TabPageElementResults.Name = "Tpprops"
+        Me.TabPageElementResults.Padding = New System.Windows.Forms.Padding(3)
+        Me.TabPageElementResults.Size = New System.Drawing.Size(729, 452)
+        Me.TabPageElementResults.TabIndex = 1
+        Me.TabPageElementResults.Text = "Bars Properties"
+        Me.TabPageElementResults.UseVisualStyleBackColor = True
         '
-        'SummaryCloseButton
+        'ElementResultsCloseButton
         '
-        Me.SummaryCloseButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.SummaryCloseButton.DialogResult = System.Windows.Forms.DialogResult.Cancel
-        Me.SummaryCloseButton.CausesValidation = False
-        Me.SummaryCloseButton.Location = New System.Drawing.Point(627, 416)
-        Me.SummaryCloseButton.Name = "btclose5"
-        Me.SummaryCloseButton.Size = New System.Drawing.Size(83, 27)
-        Me.SummaryCloseButton.TabIndex = 8
-        Me.SummaryCloseButton.Text = "Close"
-        Me.HelpToolTip.SetToolTip(Me.SummaryCloseButton, "Close Window")
-        Me.SummaryCloseButton.UseVisualStyleBackColor = True
+        Me.ElementResultsCloseButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ElementResultsCloseButton.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.ElementResultsCloseButton.CausesValidation = False
+        Me.ElementResultsCloseButton.Location = New System.Drawing.Point(627, 416)
+        Me.ElementResultsCloseButton.Name = "btclose5"
+        Me.ElementResultsCloseButton.Size = New System.Drawing.Size(83, 27)
+        Me.ElementResultsCloseButton.TabIndex = 8
+        Me.ElementResultsCloseButton.Text = "Close"
+        Me.HelpToolTip.SetToolTip(Me.ElementResultsCloseButton, "Close Window")
+        Me.ElementResultsCloseButton.UseVisualStyleBackColor = True
         '
-        'SummaryTotalLabel
+        'ElementResultsTotalLabel
         '
-        Me.SummaryTotalLabel.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.SummaryTotalLabel.AutoSize = True
-        Me.SummaryTotalLabel.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.SummaryTotalLabel.Location = New System.Drawing.Point(619, 102)
-        Me.SummaryTotalLabel.Name = "lblelementpropstotal"
-        Me.SummaryTotalLabel.Size = New System.Drawing.Size(87, 13)
-        Me.SummaryTotalLabel.TabIndex = 121
-        Me.SummaryTotalLabel.Text = "Total Elements"
+        Me.ElementResultsTotalLabel.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ElementResultsTotalLabel.AutoSize = True
+        Me.ElementResultsTotalLabel.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.ElementResultsTotalLabel.Location = New System.Drawing.Point(619, 102)
+        Me.ElementResultsTotalLabel.Name = "lblelementpropstotal"
+        Me.ElementResultsTotalLabel.Size = New System.Drawing.Size(87, 13)
+        Me.ElementResultsTotalLabel.TabIndex = 121
+        Me.ElementResultsTotalLabel.Text = "Total Elements"
         '
-        'SummaryCaptionLabel
+        'ElementResultsCaptionLabel
         '
-        Me.SummaryCaptionLabel.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.SummaryCaptionLabel.AutoSize = True
-        Me.SummaryCaptionLabel.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.SummaryCaptionLabel.Location = New System.Drawing.Point(629, 31)
-        Me.SummaryCaptionLabel.Name = "lblelementPropscaption"
-        Me.SummaryCaptionLabel.Size = New System.Drawing.Size(64, 13)
-        Me.SummaryCaptionLabel.TabIndex = 121
-        Me.SummaryCaptionLabel.Text = "Element N°"
+        Me.ElementResultsCaptionLabel.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ElementResultsCaptionLabel.AutoSize = True
+        Me.ElementResultsCaptionLabel.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.ElementResultsCaptionLabel.Location = New System.Drawing.Point(629, 31)
+        Me.ElementResultsCaptionLabel.Name = "lblelementPropscaption"
+        Me.ElementResultsCaptionLabel.Size = New System.Drawing.Size(64, 13)
+        Me.ElementResultsCaptionLabel.TabIndex = 121
+        Me.ElementResultsCaptionLabel.Text = "Element N°"
         '
-        'SummaryHeaderLabel
+        'ElementResultsHeaderLabel
         '
-        Me.SummaryHeaderLabel.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.SummaryHeaderLabel.AutoSize = True
-        Me.SummaryHeaderLabel.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.SummaryHeaderLabel.Location = New System.Drawing.Point(611, 7)
-        Me.SummaryHeaderLabel.Name = "SummaryHeaderLabel"
-        Me.SummaryHeaderLabel.Size = New System.Drawing.Size(94, 13)
-        Me.SummaryHeaderLabel.TabIndex = 120
-        Me.SummaryHeaderLabel.Text = "Total Elements"
+        Me.ElementResultsHeaderLabel.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ElementResultsHeaderLabel.AutoSize = True
+        Me.ElementResultsHeaderLabel.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.ElementResultsHeaderLabel.Location = New System.Drawing.Point(611, 7)
+        Me.ElementResultsHeaderLabel.Name = "SummaryHeaderLabel"
+        Me.ElementResultsHeaderLabel.Size = New System.Drawing.Size(94, 13)
+        Me.ElementResultsHeaderLabel.TabIndex = 120
+        Me.ElementResultsHeaderLabel.Text = "Total Elements"
         '
-        'SummaryElementPicture
+        'ElementResultsBarPicture
         '
-        Me.SummaryElementPicture.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.SummaryElementPicture.Image = CType(resources.GetObject("imgbarsel.Image"), System.Drawing.Image)
-        Me.SummaryElementPicture.Location = New System.Drawing.Point(630, 118)
-        Me.SummaryElementPicture.Name = "imgbarsel"
-        Me.SummaryElementPicture.Size = New System.Drawing.Size(60, 40)
-        Me.SummaryElementPicture.TabIndex = 119
-        Me.SummaryElementPicture.TabStop = False
-        Me.HelpToolTip.SetToolTip(Me.SummaryElementPicture, "Increment All")
+        Me.ElementResultsBarPicture.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ElementResultsBarPicture.Image = CType(resources.GetObject("imgbarsel.Image"), System.Drawing.Image)
+        Me.ElementResultsBarPicture.Location = New System.Drawing.Point(630, 118)
+        Me.ElementResultsBarPicture.Name = "imgbarsel"
+        Me.ElementResultsBarPicture.Size = New System.Drawing.Size(60, 40)
+        Me.ElementResultsBarPicture.TabIndex = 119
+        Me.ElementResultsBarPicture.TabStop = False
+        Me.HelpToolTip.SetToolTip(Me.ElementResultsBarPicture, "Increment All")
         '
-        'SummaryTrussPicture
+        'ElementResultsTrussPicture
         '
-        Me.SummaryTrussPicture.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.SummaryTrussPicture.Image = CType(resources.GetObject("imgtruss.Image"), System.Drawing.Image)
-        Me.SummaryTrussPicture.Location = New System.Drawing.Point(630, 47)
-        Me.SummaryTrussPicture.Name = "imgtruss"
-        Me.SummaryTrussPicture.Size = New System.Drawing.Size(60, 40)
-        Me.SummaryTrussPicture.TabIndex = 118
-        Me.SummaryTrussPicture.TabStop = False
-        Me.HelpToolTip.SetToolTip(Me.SummaryTrussPicture, "Increment All")
+        Me.ElementResultsTrussPicture.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ElementResultsTrussPicture.Image = CType(resources.GetObject("imgtruss.Image"), System.Drawing.Image)
+        Me.ElementResultsTrussPicture.Location = New System.Drawing.Point(630, 47)
+        Me.ElementResultsTrussPicture.Name = "imgtruss"
+        Me.ElementResultsTrussPicture.Size = New System.Drawing.Size(60, 40)
+        Me.ElementResultsTrussPicture.TabIndex = 118
+        Me.ElementResultsTrussPicture.TabStop = False
+        Me.HelpToolTip.SetToolTip(Me.ElementResultsTrussPicture, "Increment All")
         '
-        'SummaryNextButton
+        'ElementResultsResetOrderButton
         '
-        Me.SummaryNextButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.SummaryNextButton.Location = New System.Drawing.Point(624, 208)
-        Me.SummaryNextButton.Name = "btlbarlast"
-        Me.SummaryNextButton.Size = New System.Drawing.Size(71, 23)
-        Me.SummaryNextButton.TabIndex = 6
-        Me.SummaryNextButton.Text = "Next"
-        Me.HelpToolTip.SetToolTip(Me.SummaryNextButton, "Next Element ")
-        Me.SummaryNextButton.UseVisualStyleBackColor = True
+        Me.ElementResultsResetOrderButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ElementResultsResetOrderButton.Location = New System.Drawing.Point(624, 208)
+        Me.ElementResultsResetOrderButton.Name = "btlbarlast"
+        Me.ElementResultsResetOrderButton.Size = New System.Drawing.Size(71, 23)
+        Me.ElementResultsResetOrderButton.TabIndex = 6
+        Me.ElementResultsResetOrderButton.Text = "Next"
+        Me.HelpToolTip.SetToolTip(Me.ElementResultsResetOrderButton, "Next Element ")
+        Me.ElementResultsResetOrderButton.UseVisualStyleBackColor = True
         '
-        'RefreshButton
+        'ElementResultsRegenerateButton
         '
-        Me.RefreshButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.RefreshButton.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.RefreshButton.Image = CType(resources.GetObject("btlbarnext.Image"), System.Drawing.Image)
-        Me.RefreshButton.Location = New System.Drawing.Point(624, 237)
-        Me.RefreshButton.Name = "btlbarnext"
-        Me.RefreshButton.Size = New System.Drawing.Size(22, 22)
-        Me.RefreshButton.TabIndex = 7
-        Me.HelpToolTip.SetToolTip(Me.RefreshButton, "ReGenerate")
-        Me.RefreshButton.UseVisualStyleBackColor = True
+        Me.ElementResultsRegenerateButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ElementResultsRegenerateButton.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.ElementResultsRegenerateButton.Image = CType(resources.GetObject("btlbarnext.Image"), System.Drawing.Image)
+        Me.ElementResultsRegenerateButton.Location = New System.Drawing.Point(624, 237)
+        Me.ElementResultsRegenerateButton.Name = "btlbarnext"
+        Me.ElementResultsRegenerateButton.Size = New System.Drawing.Size(22, 22)
+        Me.ElementResultsRegenerateButton.TabIndex = 7
+        Me.HelpToolTip.SetToolTip(Me.ElementResultsRegenerateButton, "ReGenerate")
+        Me.ElementResultsRegenerateButton.UseVisualStyleBackColor = True
         '
-        'SummaryGrid
+        'ElementResultsGrid
         '
-        Me.SummaryGrid.AllowUserToAddRows = False
-        Me.SummaryGrid.AllowUserToDeleteRows = False
-        Me.SummaryGrid.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+        Me.ElementResultsGrid.AllowUserToAddRows = False
+        Me.ElementResultsGrid.AllowUserToDeleteRows = False
+        Me.ElementResultsGrid.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.SummaryGrid.ColumnHeadersHeight = 35
-        Me.SummaryGrid.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ElementIdColumn, Me.PhaseNameColumn, Me.YoungModulusColumn, Me.AreaColumn, Me.InertiaColumn})
-        Me.SummaryGrid.ContextMenuStrip = Me.GridMenu
-        Me.SummaryGrid.Location = New System.Drawing.Point(0, 0)
-        Me.SummaryGrid.Name = "dgbaropts"
-        Me.SummaryGrid.ReadOnly = True
-        Me.SummaryGrid.RowHeadersWidthSizeMode = System.Windows.Forms.DataGridViewRowHeadersWidthSizeMode.AutoSizeToDisplayedHeaders
-        Me.SummaryGrid.Size = New System.Drawing.Size(608, 463)
-        Me.SummaryGrid.TabIndex = 2
+        Me.ElementResultsGrid.ColumnHeadersHeight = 35
+        Me.ElementResultsGrid.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ElementForceColumn, Me.ElementStressColumn, Me.ElementStrainColumn, Me.ElementElongationColumn, Me.ElementEnergyColumn})
+        Me.ElementResultsGrid.ContextMenuStrip = Me.GridMenu
+        Me.ElementResultsGrid.Location = New System.Drawing.Point(0, 0)
+        Me.ElementResultsGrid.Name = "dgbaropts"
+        Me.ElementResultsGrid.ReadOnly = True
+        Me.ElementResultsGrid.RowHeadersWidthSizeMode = System.Windows.Forms.DataGridViewRowHeadersWidthSizeMode.AutoSizeToDisplayedHeaders
+        Me.ElementResultsGrid.Size = New System.Drawing.Size(608, 463)
+        Me.ElementResultsGrid.TabIndex = 2
         '
-        'ElementIdColumn
+        'ElementForceColumn
         '
         DataGridViewCellStyle1.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle1.Format = "#,##0;(#,##0)"
         DataGridViewCellStyle1.NullValue = Nothing
-        Me.ElementIdColumn.DefaultCellStyle = DataGridViewCellStyle1
-        Me.ElementIdColumn.HeaderText = "Element Id"
-        Me.ElementIdColumn.Name = "lblelempid"
-        Me.ElementIdColumn.ReadOnly = True
-        Me.ElementIdColumn.ToolTipText = "U-ID Element"
-        Me.ElementIdColumn.Width = 78
+        Me.ElementForceColumn.DefaultCellStyle = DataGridViewCellStyle1
+        Me.ElementForceColumn.HeaderText = "Element Id"
+        Me.ElementForceColumn.Name = "lblelempid"
+        Me.ElementForceColumn.ReadOnly = True
+        Me.ElementForceColumn.ToolTipText = "U-ID Element"
+        Me.ElementForceColumn.Width = 78
         '
-        'PhaseNameColumn
+        'ElementStressColumn
         '
         DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.PhaseNameColumn.DefaultCellStyle = DataGridViewCellStyle2
-        Me.PhaseNameColumn.HeaderText = "Phase Name"
-        Me.PhaseNameColumn.Name = "lblelementphasename"
-        Me.PhaseNameColumn.ReadOnly = True
-        Me.PhaseNameColumn.ToolTipText = "Material Used"
-        Me.PhaseNameColumn.Width = 78
+        Me.ElementStressColumn.DefaultCellStyle = DataGridViewCellStyle2
+        Me.ElementStressColumn.HeaderText = "Phase Name"
+        Me.ElementStressColumn.Name = "lblelementphasename"
+        Me.ElementStressColumn.ReadOnly = True
+        Me.ElementStressColumn.ToolTipText = "Material Used"
+        Me.ElementStressColumn.Width = 78
         '
-        'YoungModulusColumn
+        'ElementStrainColumn
         '
         DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.YoungModulusColumn.DefaultCellStyle = DataGridViewCellStyle3
-        Me.YoungModulusColumn.HeaderText = "Ym (N°/m²)"
-        Me.YoungModulusColumn.Name = "lblElementYmodui"
-        Me.YoungModulusColumn.ReadOnly = True
-        Me.YoungModulusColumn.ToolTipText = "Young Module Material"
-        Me.YoungModulusColumn.Width = 78
+        Me.ElementStrainColumn.DefaultCellStyle = DataGridViewCellStyle3
+        Me.ElementStrainColumn.HeaderText = "Ym (N°/m²)"
+        Me.ElementStrainColumn.Name = "lblElementYmodui"
+        Me.ElementStrainColumn.ReadOnly = True
+        Me.ElementStrainColumn.ToolTipText = "Young Module Material"
+        Me.ElementStrainColumn.Width = 78
         '
-        'AreaColumn
+        'ElementElongationColumn
         '
         DataGridViewCellStyle4.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.AreaColumn.DefaultCellStyle = DataGridViewCellStyle4
-        Me.AreaColumn.HeaderText = "Area A"
-        Me.AreaColumn.Name = "lblarea"
-        Me.AreaColumn.ReadOnly = True
-        Me.AreaColumn.ToolTipText = "Bar Area A"
-        Me.AreaColumn.Width = 78
+        Me.ElementElongationColumn.DefaultCellStyle = DataGridViewCellStyle4
+        Me.ElementElongationColumn.HeaderText = "Area A"
+        Me.ElementElongationColumn.Name = "lblarea"
+        Me.ElementElongationColumn.ReadOnly = True
+        Me.ElementElongationColumn.ToolTipText = "Bar Area A"
+        Me.ElementElongationColumn.Width = 78
         '
-        'InertiaColumn
+        'ElementEnergyColumn
         '
         DataGridViewCellStyle5.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.InertiaColumn.DefaultCellStyle = DataGridViewCellStyle5
-        Me.InertiaColumn.HeaderText = "Moment I"
-        Me.InertiaColumn.Name = "lblelementinertiamomement"
-        Me.InertiaColumn.ReadOnly = True
-        Me.InertiaColumn.ToolTipText = "Moment Inertia Whole Element"
+        Me.ElementEnergyColumn.DefaultCellStyle = DataGridViewCellStyle5
+        Me.ElementEnergyColumn.HeaderText = "Moment I"
+        Me.ElementEnergyColumn.Name = "lblelementinertiamomement"
+        Me.ElementEnergyColumn.ReadOnly = True
+        Me.ElementEnergyColumn.ToolTipText = "Moment Inertia Whole Element"
         '
         'GridMenu
         '
@@ -342,61 +342,61 @@ Partial Class FrmResults
         Me.ExportMenuItem.Size = New System.Drawing.Size(102, 22)
         Me.ExportMenuItem.Text = "Copy all"
         '
-        'TabPageLoads
+        'TabPageDisplacements
         '
-        Me.TabPageLoads.Controls.Add(Me.LoadsHeaderLabel)
-        Me.TabPageLoads.Controls.Add(Me.PlotButton)
-        Me.TabPageLoads.Controls.Add(Me.PrintButton2)
-        Me.TabPageLoads.Controls.Add(Me.DiagramBox)
-        Me.TabPageLoads.Controls.Add(Me.ResultLabel1)
-        Me.TabPageLoads.Controls.Add(Me.ResultLabel2)
-        Me.TabPageLoads.Controls.Add(Me.ResultLabel3)
-        Me.TabPageLoads.Controls.Add(Me.ResultLabel4)
-        Me.TabPageLoads.Controls.Add(Me.SaveButton)
-        Me.TabPageLoads.Controls.Add(Me.LoadsGrid)
-        Me.TabPageLoads.Location = New System.Drawing.Point(4, 22)
-        Me.TabPageLoads.Name = "TabPageLoads"
-        Me.TabPageLoads.Padding = New System.Windows.Forms.Padding(3)
-        Me.TabPageLoads.Size = New System.Drawing.Size(729, 452)
-        Me.TabPageLoads.TabIndex = 0
-        Me.TabPageLoads.Text = "Loads"
-        Me.TabPageLoads.UseVisualStyleBackColor = True
+        Me.TabPageDisplacements.Controls.Add(Me.DisplacementsHeaderLabel)
+        Me.TabPageDisplacements.Controls.Add(Me.DisplacementsRegenerateButton)
+        Me.TabPageDisplacements.Controls.Add(Me.DisplacementsCloseButton)
+        Me.TabPageDisplacements.Controls.Add(Me.DiagramBox)
+        Me.TabPageDisplacements.Controls.Add(Me.ResultLabel1)
+        Me.TabPageDisplacements.Controls.Add(Me.ResultLabel2)
+        Me.TabPageDisplacements.Controls.Add(Me.ResultLabel3)
+        Me.TabPageDisplacements.Controls.Add(Me.ResultLabel4)
+        Me.TabPageDisplacements.Controls.Add(Me.DisplacementsResetOrderButton)
+        Me.TabPageDisplacements.Controls.Add(Me.DisplacementsGrid)
+        Me.TabPageDisplacements.Location = New System.Drawing.Point(4, 22)
+        Me.TabPageDisplacements.Name = "TabPageLoads"
+        Me.TabPageDisplacements.Padding = New System.Windows.Forms.Padding(3)
+        Me.TabPageDisplacements.Size = New System.Drawing.Size(729, 452)
+        Me.TabPageDisplacements.TabIndex = 0
+        Me.TabPageDisplacements.Text = "Loads"
+        Me.TabPageDisplacements.UseVisualStyleBackColor = True
         '
-        'LoadsHeaderLabel
+        'DisplacementsHeaderLabel
         '
-        Me.LoadsHeaderLabel.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.LoadsHeaderLabel.AutoSize = True
-        Me.LoadsHeaderLabel.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.LoadsHeaderLabel.Location = New System.Drawing.Point(618, 7)
-        Me.LoadsHeaderLabel.Name = "LoadsHeaderLabel"
-        Me.LoadsHeaderLabel.Size = New System.Drawing.Size(94, 13)
-        Me.LoadsHeaderLabel.TabIndex = 103
-        Me.LoadsHeaderLabel.Text = "Total Elements"
+        Me.DisplacementsHeaderLabel.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.DisplacementsHeaderLabel.AutoSize = True
+        Me.DisplacementsHeaderLabel.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.DisplacementsHeaderLabel.Location = New System.Drawing.Point(618, 7)
+        Me.DisplacementsHeaderLabel.Name = "LoadsHeaderLabel"
+        Me.DisplacementsHeaderLabel.Size = New System.Drawing.Size(94, 13)
+        Me.DisplacementsHeaderLabel.TabIndex = 103
+        Me.DisplacementsHeaderLabel.Text = "Total Elements"
         '
-        'PlotButton
+        'DisplacementsRegenerateButton
         '
-        Me.PlotButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.PlotButton.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.PlotButton.Image = CType(resources.GetObject("Imgtrussdisp.Image"), System.Drawing.Image)
-        Me.PlotButton.Location = New System.Drawing.Point(632, 237)
-        Me.PlotButton.Name = "Imgtrussdisp"
-        Me.PlotButton.Size = New System.Drawing.Size(22, 22)
-        Me.PlotButton.TabIndex = 1
-        Me.HelpToolTip.SetToolTip(Me.PlotButton, "ReGenerate")
-        Me.PlotButton.UseVisualStyleBackColor = True
+        Me.DisplacementsRegenerateButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.DisplacementsRegenerateButton.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.DisplacementsRegenerateButton.Image = CType(resources.GetObject("Imgtrussdisp.Image"), System.Drawing.Image)
+        Me.DisplacementsRegenerateButton.Location = New System.Drawing.Point(632, 237)
+        Me.DisplacementsRegenerateButton.Name = "Imgtrussdisp"
+        Me.DisplacementsRegenerateButton.Size = New System.Drawing.Size(22, 22)
+        Me.DisplacementsRegenerateButton.TabIndex = 1
+        Me.HelpToolTip.SetToolTip(Me.DisplacementsRegenerateButton, "ReGenerate")
+        Me.DisplacementsRegenerateButton.UseVisualStyleBackColor = True
         '
-        'PrintButton2
+        'DisplacementsCloseButton
         '
-        Me.PrintButton2.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.PrintButton2.DialogResult = System.Windows.Forms.DialogResult.Cancel
-        Me.PrintButton2.CausesValidation = False
-        Me.PrintButton2.Location = New System.Drawing.Point(627, 416)
-        Me.PrintButton2.Name = "PrintButton2"
-        Me.PrintButton2.Size = New System.Drawing.Size(83, 27)
-        Me.PrintButton2.TabIndex = 2
-        Me.PrintButton2.Text = "Close"
-        Me.HelpToolTip.SetToolTip(Me.PrintButton2, "Close Window")
-        Me.PrintButton2.UseVisualStyleBackColor = True
+        Me.DisplacementsCloseButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.DisplacementsCloseButton.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.DisplacementsCloseButton.CausesValidation = False
+        Me.DisplacementsCloseButton.Location = New System.Drawing.Point(627, 416)
+        Me.DisplacementsCloseButton.Name = "PrintButton2"
+        Me.DisplacementsCloseButton.Size = New System.Drawing.Size(83, 27)
+        Me.DisplacementsCloseButton.TabIndex = 2
+        Me.DisplacementsCloseButton.Text = "Close"
+        Me.HelpToolTip.SetToolTip(Me.DisplacementsCloseButton, "Close Window")
+        Me.DisplacementsCloseButton.UseVisualStyleBackColor = True
         '
         'DiagramBox
         '
@@ -462,63 +462,63 @@ Partial Class FrmResults
         Me.ResultLabel4.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.HelpToolTip.SetToolTip(Me.ResultLabel4, "Truss Length")
         '
-        'SaveButton
+        'DisplacementsResetOrderButton
         '
-        Me.SaveButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.SaveButton.Location = New System.Drawing.Point(632, 208)
-        Me.SaveButton.Name = "BtnDispSave"
-        Me.SaveButton.Size = New System.Drawing.Size(71, 23)
-        Me.SaveButton.TabIndex = 0
-        Me.SaveButton.Text = "Next"
-        Me.HelpToolTip.SetToolTip(Me.SaveButton, "Next Element ")
-        Me.SaveButton.UseVisualStyleBackColor = True
+        Me.DisplacementsResetOrderButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.DisplacementsResetOrderButton.Location = New System.Drawing.Point(632, 208)
+        Me.DisplacementsResetOrderButton.Name = "BtnDispSave"
+        Me.DisplacementsResetOrderButton.Size = New System.Drawing.Size(71, 23)
+        Me.DisplacementsResetOrderButton.TabIndex = 0
+        Me.DisplacementsResetOrderButton.Text = "Next"
+        Me.HelpToolTip.SetToolTip(Me.DisplacementsResetOrderButton, "Next Element ")
+        Me.DisplacementsResetOrderButton.UseVisualStyleBackColor = True
         '
-        'LoadsGrid
+        'DisplacementsGrid
         '
-        Me.LoadsGrid.AllowUserToAddRows = False
-        Me.LoadsGrid.AllowUserToDeleteRows = False
-        Me.LoadsGrid.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+        Me.DisplacementsGrid.AllowUserToAddRows = False
+        Me.DisplacementsGrid.AllowUserToDeleteRows = False
+        Me.DisplacementsGrid.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.LoadsGrid.ColumnHeadersHeight = 35
-        Me.LoadsGrid.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.LoadXColumn, Me.LoadYColumn, Me.LoadNodeColumn})
-        Me.LoadsGrid.ContextMenuStrip = Me.GridMenu
-        Me.LoadsGrid.Location = New System.Drawing.Point(0, 0)
-        Me.LoadsGrid.Name = "LoadsGrid"
-        Me.LoadsGrid.ReadOnly = True
-        Me.LoadsGrid.RowHeadersWidthSizeMode = System.Windows.Forms.DataGridViewRowHeadersWidthSizeMode.AutoSizeToDisplayedHeaders
-        Me.LoadsGrid.Size = New System.Drawing.Size(608, 456)
-        Me.LoadsGrid.TabIndex = 1
+        Me.DisplacementsGrid.ColumnHeadersHeight = 35
+        Me.DisplacementsGrid.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DisplacementXColumn, Me.DisplacementYColumn, Me.DisplacementResultantColumn})
+        Me.DisplacementsGrid.ContextMenuStrip = Me.GridMenu
+        Me.DisplacementsGrid.Location = New System.Drawing.Point(0, 0)
+        Me.DisplacementsGrid.Name = "LoadsGrid"
+        Me.DisplacementsGrid.ReadOnly = True
+        Me.DisplacementsGrid.RowHeadersWidthSizeMode = System.Windows.Forms.DataGridViewRowHeadersWidthSizeMode.AutoSizeToDisplayedHeaders
+        Me.DisplacementsGrid.Size = New System.Drawing.Size(608, 456)
+        Me.DisplacementsGrid.TabIndex = 1
         '
-        'LoadXColumn
+        'DisplacementXColumn
         '
         DataGridViewCellStyle6.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.LoadXColumn.DefaultCellStyle = DataGridViewCellStyle6
-        Me.LoadXColumn.HeaderText = "Fx (N)"
-        Me.LoadXColumn.Name = "LoadXColumn"
-        Me.LoadXColumn.ReadOnly = True
-        Me.LoadXColumn.ToolTipText = "Load along X Axis"
-        Me.LoadXColumn.Width = 135
+        Me.DisplacementXColumn.DefaultCellStyle = DataGridViewCellStyle6
+        Me.DisplacementXColumn.HeaderText = "Fx (N)"
+        Me.DisplacementXColumn.Name = "LoadXColumn"
+        Me.DisplacementXColumn.ReadOnly = True
+        Me.DisplacementXColumn.ToolTipText = "Load along X Axis"
+        Me.DisplacementXColumn.Width = 135
         '
-        'LoadYColumn
+        'DisplacementYColumn
         '
         DataGridViewCellStyle7.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.LoadYColumn.DefaultCellStyle = DataGridViewCellStyle7
-        Me.LoadYColumn.HeaderText = "Fy (N)"
-        Me.LoadYColumn.Name = "LoadYColumn"
-        Me.LoadYColumn.ReadOnly = True
-        Me.LoadYColumn.ToolTipText = "Load along Y Axis"
-        Me.LoadYColumn.Width = 135
+        Me.DisplacementYColumn.DefaultCellStyle = DataGridViewCellStyle7
+        Me.DisplacementYColumn.HeaderText = "Fy (N)"
+        Me.DisplacementYColumn.Name = "LoadYColumn"
+        Me.DisplacementYColumn.ReadOnly = True
+        Me.DisplacementYColumn.ToolTipText = "Load along Y Axis"
+        Me.DisplacementYColumn.Width = 135
         '
-        'LoadNodeColumn
+        'DisplacementResultantColumn
         '
         DataGridViewCellStyle8.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.LoadNodeColumn.DefaultCellStyle = DataGridViewCellStyle8
-        Me.LoadNodeColumn.HeaderText = "Node"
-        Me.LoadNodeColumn.Name = "LoadNodeColumn"
-        Me.LoadNodeColumn.ReadOnly = True
-        Me.LoadNodeColumn.ToolTipText = "Node"
-        Me.LoadNodeColumn.Width = 135
+        Me.DisplacementResultantColumn.DefaultCellStyle = DataGridViewCellStyle8
+        Me.DisplacementResultantColumn.HeaderText = "Node"
+        Me.DisplacementResultantColumn.Name = "LoadNodeColumn"
+        Me.DisplacementResultantColumn.ReadOnly = True
+        Me.DisplacementResultantColumn.ToolTipText = "Node"
+        Me.DisplacementResultantColumn.Width = 135
         '
         'StatusLabel
         '
@@ -539,70 +539,70 @@ Partial Class FrmResults
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.ResultsTabControl.ContextMenuStrip = Me.GridMenu
-        Me.ResultsTabControl.Controls.Add(Me.TabPageLoads)
-        Me.ResultsTabControl.Controls.Add(Me.TabPageForces)
-        Me.ResultsTabControl.Controls.Add(Me.TabPageSummary)
-        Me.ResultsTabControl.Controls.Add(Me.TabPageRestraints)
         Me.ResultsTabControl.Controls.Add(Me.TabPageDisplacements)
+        Me.ResultsTabControl.Controls.Add(Me.TabPageReactions)
+        Me.ResultsTabControl.Controls.Add(Me.TabPageElementResults)
+        Me.ResultsTabControl.Controls.Add(Me.TabPageElementChecks)
+        Me.ResultsTabControl.Controls.Add(Me.TabPageReport)
         Me.ResultsTabControl.Location = New System.Drawing.Point(0, 0)
         Me.ResultsTabControl.Name = "TabControl1"
         Me.ResultsTabControl.SelectedIndex = 0
         Me.ResultsTabControl.Size = New System.Drawing.Size(737, 478)
         Me.ResultsTabControl.TabIndex = 0
         '
-        'TabPageForces
+        'TabPageReactions
         '
-        Me.TabPageForces.Controls.Add(Me.ForcesCloseButton)
-        Me.TabPageForces.Controls.Add(Me.ForcesHeaderLabel)
-        Me.TabPageForces.Controls.Add(Me.ForcesPicture)
-        Me.TabPageForces.Controls.Add(Me.ZoomButton)
-        Me.TabPageForces.Controls.Add(Me.ResultLabel5)
-        Me.TabPageForces.Controls.Add(Me.ResultLabel6)
-        Me.TabPageForces.Controls.Add(Me.ExportButton)
-        Me.TabPageForces.Controls.Add(Me.ForcesGrid)
-        Me.TabPageForces.Controls.Add(Me.ResultLabel7)
-        Me.TabPageForces.Controls.Add(Me.ResultLabel8)
-        Me.TabPageForces.Location = New System.Drawing.Point(4, 22)
-        Me.TabPageForces.Name = "Tpdisplacements"
-        Me.TabPageForces.Size = New System.Drawing.Size(729, 452)
-        Me.TabPageForces.TabIndex = 2
-        Me.TabPageForces.Text = "Displacements"
-        Me.TabPageForces.UseVisualStyleBackColor = True
+        Me.TabPageReactions.Controls.Add(Me.ReactionsCloseButton)
+        Me.TabPageReactions.Controls.Add(Me.ReactionsHeaderLabel)
+        Me.TabPageReactions.Controls.Add(Me.ReactionsPicture)
+        Me.TabPageReactions.Controls.Add(Me.ZoomButton)
+        Me.TabPageReactions.Controls.Add(Me.ResultLabel5)
+        Me.TabPageReactions.Controls.Add(Me.ResultLabel6)
+        Me.TabPageReactions.Controls.Add(Me.ReactionsResetOrderButton)
+        Me.TabPageReactions.Controls.Add(Me.SupportReactionsGrid)
+        Me.TabPageReactions.Controls.Add(Me.ResultLabel7)
+        Me.TabPageReactions.Controls.Add(Me.ResultLabel8)
+        Me.TabPageReactions.Location = New System.Drawing.Point(4, 22)
+        Me.TabPageReactions.Name = "Tpdisplacements"
+        Me.TabPageReactions.Size = New System.Drawing.Size(729, 452)
+        Me.TabPageReactions.TabIndex = 2
+        Me.TabPageReactions.Text = "Displacements"
+        Me.TabPageReactions.UseVisualStyleBackColor = True
         '
-        'ForcesCloseButton
+        'ReactionsCloseButton
         '
-        Me.ForcesCloseButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.ForcesCloseButton.DialogResult = System.Windows.Forms.DialogResult.Cancel
-        Me.ForcesCloseButton.CausesValidation = False
-        Me.ForcesCloseButton.Location = New System.Drawing.Point(627, 416)
-        Me.ForcesCloseButton.Name = "BtnclosedispTab"
-        Me.ForcesCloseButton.Size = New System.Drawing.Size(83, 27)
-        Me.ForcesCloseButton.TabIndex = 5
-        Me.ForcesCloseButton.Text = "Close"
-        Me.HelpToolTip.SetToolTip(Me.ForcesCloseButton, "Close Window")
-        Me.ForcesCloseButton.UseVisualStyleBackColor = True
+        Me.ReactionsCloseButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ReactionsCloseButton.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.ReactionsCloseButton.CausesValidation = False
+        Me.ReactionsCloseButton.Location = New System.Drawing.Point(627, 416)
+        Me.ReactionsCloseButton.Name = "BtnclosedispTab"
+        Me.ReactionsCloseButton.Size = New System.Drawing.Size(83, 27)
+        Me.ReactionsCloseButton.TabIndex = 5
+        Me.ReactionsCloseButton.Text = "Close"
+        Me.HelpToolTip.SetToolTip(Me.ReactionsCloseButton, "Close Window")
+        Me.ReactionsCloseButton.UseVisualStyleBackColor = True
         '
-        'ForcesHeaderLabel
+        'ReactionsHeaderLabel
         '
-        Me.ForcesHeaderLabel.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.ForcesHeaderLabel.AutoSize = True
-        Me.ForcesHeaderLabel.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.ForcesHeaderLabel.Location = New System.Drawing.Point(618, 7)
-        Me.ForcesHeaderLabel.Name = "LblDispCaption"
-        Me.ForcesHeaderLabel.Size = New System.Drawing.Size(94, 13)
-        Me.ForcesHeaderLabel.TabIndex = 104
-        Me.ForcesHeaderLabel.Text = "Total Elements"
+        Me.ReactionsHeaderLabel.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ReactionsHeaderLabel.AutoSize = True
+        Me.ReactionsHeaderLabel.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.ReactionsHeaderLabel.Location = New System.Drawing.Point(618, 7)
+        Me.ReactionsHeaderLabel.Name = "LblDispCaption"
+        Me.ReactionsHeaderLabel.Size = New System.Drawing.Size(94, 13)
+        Me.ReactionsHeaderLabel.TabIndex = 104
+        Me.ReactionsHeaderLabel.Text = "Total Elements"
         '
-        'ForcesPicture
+        'ReactionsPicture
         '
-        Me.ForcesPicture.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.ForcesPicture.Image = CType(resources.GetObject("lblmaxdispaxial.Image"), System.Drawing.Image)
-        Me.ForcesPicture.Location = New System.Drawing.Point(644, 29)
-        Me.ForcesPicture.Name = "lblmaxdispaxial"
-        Me.ForcesPicture.Size = New System.Drawing.Size(50, 50)
-        Me.ForcesPicture.TabIndex = 103
-        Me.ForcesPicture.TabStop = False
-        Me.HelpToolTip.SetToolTip(Me.ForcesPicture, "Increment All")
+        Me.ReactionsPicture.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ReactionsPicture.Image = CType(resources.GetObject("lblmaxdispaxial.Image"), System.Drawing.Image)
+        Me.ReactionsPicture.Location = New System.Drawing.Point(644, 29)
+        Me.ReactionsPicture.Name = "lblmaxdispaxial"
+        Me.ReactionsPicture.Size = New System.Drawing.Size(50, 50)
+        Me.ReactionsPicture.TabIndex = 103
+        Me.ReactionsPicture.TabStop = False
+        Me.HelpToolTip.SetToolTip(Me.ReactionsPicture, "Increment All")
         '
         'ZoomButton
         '
@@ -641,33 +641,33 @@ Partial Class FrmResults
         Me.ResultLabel6.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.HelpToolTip.SetToolTip(Me.ResultLabel6, "Next")
         '
-        'ExportButton
+        'ReactionsResetOrderButton
         '
-        Me.ExportButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.ExportButton.Location = New System.Drawing.Point(632, 208)
-        Me.ExportButton.Name = "ExportButton"
-        Me.ExportButton.Size = New System.Drawing.Size(71, 23)
-        Me.ExportButton.TabIndex = 3
-        Me.ExportButton.Text = "Next"
-        Me.HelpToolTip.SetToolTip(Me.ExportButton, "Next Element ")
-        Me.ExportButton.UseVisualStyleBackColor = True
+        Me.ReactionsResetOrderButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ReactionsResetOrderButton.Location = New System.Drawing.Point(632, 208)
+        Me.ReactionsResetOrderButton.Name = "ExportButton"
+        Me.ReactionsResetOrderButton.Size = New System.Drawing.Size(71, 23)
+        Me.ReactionsResetOrderButton.TabIndex = 3
+        Me.ReactionsResetOrderButton.Text = "Next"
+        Me.HelpToolTip.SetToolTip(Me.ReactionsResetOrderButton, "Next Element ")
+        Me.ReactionsResetOrderButton.UseVisualStyleBackColor = True
         '
-        'ForcesGrid
+        'SupportReactionsGrid
         '
-        Me.ForcesGrid.AllowUserToAddRows = False
-        Me.ForcesGrid.AllowUserToDeleteRows = False
-        Me.ForcesGrid.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+        Me.SupportReactionsGrid.AllowUserToAddRows = False
+        Me.SupportReactionsGrid.AllowUserToDeleteRows = False
+        Me.SupportReactionsGrid.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.ForcesGrid.ColumnHeadersHeight = 35
-        Me.ForcesGrid.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DisplacementYColumn, Me.DisplacementXColumn, Me.AxialForceColumn})
-        Me.ForcesGrid.ContextMenuStrip = Me.GridMenu
-        Me.ForcesGrid.Location = New System.Drawing.Point(0, 0)
-        Me.ForcesGrid.Name = "DGDisps"
-        Me.ForcesGrid.ReadOnly = True
-        Me.ForcesGrid.RowHeadersWidthSizeMode = System.Windows.Forms.DataGridViewRowHeadersWidthSizeMode.AutoSizeToDisplayedHeaders
-        Me.ForcesGrid.Size = New System.Drawing.Size(608, 456)
-        Me.ForcesGrid.TabIndex = 3
+        Me.SupportReactionsGrid.ColumnHeadersHeight = 35
+        Me.SupportReactionsGrid.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ReactionXColumn, Me.ReactionYColumn, Me.ReactionResultantColumn})
+        Me.SupportReactionsGrid.ContextMenuStrip = Me.GridMenu
+        Me.SupportReactionsGrid.Location = New System.Drawing.Point(0, 0)
+        Me.SupportReactionsGrid.Name = "DGDisps"
+        Me.SupportReactionsGrid.ReadOnly = True
+        Me.SupportReactionsGrid.RowHeadersWidthSizeMode = System.Windows.Forms.DataGridViewRowHeadersWidthSizeMode.AutoSizeToDisplayedHeaders
+        Me.SupportReactionsGrid.Size = New System.Drawing.Size(608, 456)
+        Me.SupportReactionsGrid.TabIndex = 3
         '
         'ResultLabel7
         '
@@ -697,126 +697,126 @@ Partial Class FrmResults
         Me.ResultLabel8.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.HelpToolTip.SetToolTip(Me.ResultLabel8, "Truss Length")
         '
-        'TabPageRestraints
+        'TabPageElementChecks
         '
-        Me.TabPageRestraints.Controls.Add(Me.RestraintsCloseButton)
-        Me.TabPageRestraints.Controls.Add(Me.RestraintsTotalLabel)
-        Me.TabPageRestraints.Controls.Add(Me.RestraintsCaptionLabel)
-        Me.TabPageRestraints.Controls.Add(Me.RestraintsHeaderLabel)
-        Me.TabPageRestraints.Controls.Add(Me.RestraintsMaxPicture)
-        Me.TabPageRestraints.Controls.Add(Me.RestraintsPicture)
-        Me.TabPageRestraints.Controls.Add(Me.RestraintsFirstButton)
-        Me.TabPageRestraints.Controls.Add(Me.RestraintsNextButton)
-        Me.TabPageRestraints.Controls.Add(Me.RestraintsGrid)
-        Me.TabPageRestraints.Location = New System.Drawing.Point(4, 22)
-        Me.TabPageRestraints.Name = "Tpreacts"
-        Me.TabPageRestraints.Padding = New System.Windows.Forms.Padding(3)
-        Me.TabPageRestraints.Size = New System.Drawing.Size(729, 452)
-        Me.TabPageRestraints.TabIndex = 5
-        Me.TabPageRestraints.Text = "Restraints"
-        Me.TabPageRestraints.UseVisualStyleBackColor = True
+        Me.TabPageElementChecks.Controls.Add(Me.ElementChecksCloseButton)
+        Me.TabPageElementChecks.Controls.Add(Me.ElementChecksTotalLabel)
+        Me.TabPageElementChecks.Controls.Add(Me.ElementChecksCaptionLabel)
+        Me.TabPageElementChecks.Controls.Add(Me.ElementChecksHeaderLabel)
+        Me.TabPageElementChecks.Controls.Add(Me.ElementChecksMaxPicture)
+        Me.TabPageElementChecks.Controls.Add(Me.ElementChecksPicture)
+        Me.TabPageElementChecks.Controls.Add(Me.ElementChecksRegenerateButton)
+        Me.TabPageElementChecks.Controls.Add(Me.ElementChecksResetOrderButton)
+        Me.TabPageElementChecks.Controls.Add(Me.ElementChecksGrid)
+        Me.TabPageElementChecks.Location = New System.Drawing.Point(4, 22)
+        Me.TabPageElementChecks.Name = "Tpreacts"
+        Me.TabPageElementChecks.Padding = New System.Windows.Forms.Padding(3)
+        Me.TabPageElementChecks.Size = New System.Drawing.Size(729, 452)
+        Me.TabPageElementChecks.TabIndex = 5
+        Me.TabPageElementChecks.Text = "Restraints"
+        Me.TabPageElementChecks.UseVisualStyleBackColor = True
         '
-        'RestraintsCloseButton
+        'ElementChecksCloseButton
         '
-        Me.RestraintsCloseButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.RestraintsCloseButton.DialogResult = System.Windows.Forms.DialogResult.Cancel
-        Me.RestraintsCloseButton.CausesValidation = False
-        Me.RestraintsCloseButton.Location = New System.Drawing.Point(617, 416)
-        Me.RestraintsCloseButton.Name = "Btnreactclose"
-        Me.RestraintsCloseButton.Size = New System.Drawing.Size(83, 27)
-        Me.RestraintsCloseButton.TabIndex = 11
-        Me.RestraintsCloseButton.Text = "Close"
-        Me.HelpToolTip.SetToolTip(Me.RestraintsCloseButton, "Close Window")
-        Me.RestraintsCloseButton.UseVisualStyleBackColor = True
+        Me.ElementChecksCloseButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ElementChecksCloseButton.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.ElementChecksCloseButton.CausesValidation = False
+        Me.ElementChecksCloseButton.Location = New System.Drawing.Point(617, 416)
+        Me.ElementChecksCloseButton.Name = "Btnreactclose"
+        Me.ElementChecksCloseButton.Size = New System.Drawing.Size(83, 27)
+        Me.ElementChecksCloseButton.TabIndex = 11
+        Me.ElementChecksCloseButton.Text = "Close"
+        Me.HelpToolTip.SetToolTip(Me.ElementChecksCloseButton, "Close Window")
+        Me.ElementChecksCloseButton.UseVisualStyleBackColor = True
         '
-        'RestraintsTotalLabel
+        'ElementChecksTotalLabel
         '
-        Me.RestraintsTotalLabel.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.RestraintsTotalLabel.AutoSize = True
-        Me.RestraintsTotalLabel.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.RestraintsTotalLabel.Location = New System.Drawing.Point(619, 102)
-        Me.RestraintsTotalLabel.Name = "lblreactconsttotal"
-        Me.RestraintsTotalLabel.Size = New System.Drawing.Size(87, 13)
-        Me.RestraintsTotalLabel.TabIndex = 126
-        Me.RestraintsTotalLabel.Text = "Total Elements"
+        Me.ElementChecksTotalLabel.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ElementChecksTotalLabel.AutoSize = True
+        Me.ElementChecksTotalLabel.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.ElementChecksTotalLabel.Location = New System.Drawing.Point(619, 102)
+        Me.ElementChecksTotalLabel.Name = "lblreactconsttotal"
+        Me.ElementChecksTotalLabel.Size = New System.Drawing.Size(87, 13)
+        Me.ElementChecksTotalLabel.TabIndex = 126
+        Me.ElementChecksTotalLabel.Text = "Total Elements"
         '
-        'RestraintsCaptionLabel
+        'ElementChecksCaptionLabel
         '
-        Me.RestraintsCaptionLabel.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.RestraintsCaptionLabel.AutoSize = True
-        Me.RestraintsCaptionLabel.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.RestraintsCaptionLabel.Location = New System.Drawing.Point(629, 31)
-        Me.RestraintsCaptionLabel.Name = "lblreacthsconstnumber"
-        Me.RestraintsCaptionLabel.Size = New System.Drawing.Size(64, 13)
-        Me.RestraintsCaptionLabel.TabIndex = 127
-        Me.RestraintsCaptionLabel.Text = "Element N°"
+        Me.ElementChecksCaptionLabel.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ElementChecksCaptionLabel.AutoSize = True
+        Me.ElementChecksCaptionLabel.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.ElementChecksCaptionLabel.Location = New System.Drawing.Point(629, 31)
+        Me.ElementChecksCaptionLabel.Name = "lblreacthsconstnumber"
+        Me.ElementChecksCaptionLabel.Size = New System.Drawing.Size(64, 13)
+        Me.ElementChecksCaptionLabel.TabIndex = 127
+        Me.ElementChecksCaptionLabel.Text = "Element N°"
         '
-        'RestraintsHeaderLabel
+        'ElementChecksHeaderLabel
         '
-        Me.RestraintsHeaderLabel.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.RestraintsHeaderLabel.AutoSize = True
-        Me.RestraintsHeaderLabel.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.RestraintsHeaderLabel.Location = New System.Drawing.Point(611, 7)
-        Me.RestraintsHeaderLabel.Name = "lblconstraintsreact"
-        Me.RestraintsHeaderLabel.Size = New System.Drawing.Size(94, 13)
-        Me.RestraintsHeaderLabel.TabIndex = 125
-        Me.RestraintsHeaderLabel.Text = "Total Elements"
+        Me.ElementChecksHeaderLabel.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ElementChecksHeaderLabel.AutoSize = True
+        Me.ElementChecksHeaderLabel.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.ElementChecksHeaderLabel.Location = New System.Drawing.Point(611, 7)
+        Me.ElementChecksHeaderLabel.Name = "lblconstraintsreact"
+        Me.ElementChecksHeaderLabel.Size = New System.Drawing.Size(94, 13)
+        Me.ElementChecksHeaderLabel.TabIndex = 125
+        Me.ElementChecksHeaderLabel.Text = "Total Elements"
         '
-        'RestraintsMaxPicture
+        'ElementChecksMaxPicture
         '
-        Me.RestraintsMaxPicture.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.RestraintsMaxPicture.Image = CType(resources.GetObject("Imgmaxreacts.Image"), System.Drawing.Image)
-        Me.RestraintsMaxPicture.Location = New System.Drawing.Point(630, 118)
-        Me.RestraintsMaxPicture.Name = "Imgmaxreacts"
-        Me.RestraintsMaxPicture.Size = New System.Drawing.Size(60, 40)
-        Me.RestraintsMaxPicture.TabIndex = 124
-        Me.RestraintsMaxPicture.TabStop = False
-        Me.HelpToolTip.SetToolTip(Me.RestraintsMaxPicture, "Increment All")
+        Me.ElementChecksMaxPicture.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ElementChecksMaxPicture.Image = CType(resources.GetObject("Imgmaxreacts.Image"), System.Drawing.Image)
+        Me.ElementChecksMaxPicture.Location = New System.Drawing.Point(630, 118)
+        Me.ElementChecksMaxPicture.Name = "Imgmaxreacts"
+        Me.ElementChecksMaxPicture.Size = New System.Drawing.Size(60, 40)
+        Me.ElementChecksMaxPicture.TabIndex = 124
+        Me.ElementChecksMaxPicture.TabStop = False
+        Me.HelpToolTip.SetToolTip(Me.ElementChecksMaxPicture, "Increment All")
         '
-        'RestraintsPicture
+        'ElementChecksPicture
         '
-        Me.RestraintsPicture.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.RestraintsPicture.Image = CType(resources.GetObject("Imgreactcons.Image"), System.Drawing.Image)
-        Me.RestraintsPicture.Location = New System.Drawing.Point(630, 47)
-        Me.RestraintsPicture.Name = "Imgreactcons"
-        Me.RestraintsPicture.Size = New System.Drawing.Size(60, 40)
-        Me.RestraintsPicture.TabIndex = 123
-        Me.RestraintsPicture.TabStop = False
-        Me.HelpToolTip.SetToolTip(Me.RestraintsPicture, "Increment All")
+        Me.ElementChecksPicture.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ElementChecksPicture.Image = CType(resources.GetObject("Imgreactcons.Image"), System.Drawing.Image)
+        Me.ElementChecksPicture.Location = New System.Drawing.Point(630, 47)
+        Me.ElementChecksPicture.Name = "Imgreactcons"
+        Me.ElementChecksPicture.Size = New System.Drawing.Size(60, 40)
+        Me.ElementChecksPicture.TabIndex = 123
+        Me.ElementChecksPicture.TabStop = False
+        Me.HelpToolTip.SetToolTip(Me.ElementChecksPicture, "Increment All")
         '
-        'RestraintsFirstButton
+        'ElementChecksRegenerateButton
         '
-        Me.RestraintsFirstButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.RestraintsFirstButton.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.RestraintsFirstButton.Image = CType(resources.GetObject("btnsavereact.Image"), System.Drawing.Image)
-        Me.RestraintsFirstButton.Location = New System.Drawing.Point(624, 237)
-        Me.RestraintsFirstButton.Name = "btnsavereact"
-        Me.RestraintsFirstButton.Size = New System.Drawing.Size(22, 22)
-        Me.RestraintsFirstButton.TabIndex = 10
-        Me.HelpToolTip.SetToolTip(Me.RestraintsFirstButton, "ReGenerate")
-        Me.RestraintsFirstButton.UseVisualStyleBackColor = True
+        Me.ElementChecksRegenerateButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ElementChecksRegenerateButton.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.ElementChecksRegenerateButton.Image = CType(resources.GetObject("btnsavereact.Image"), System.Drawing.Image)
+        Me.ElementChecksRegenerateButton.Location = New System.Drawing.Point(624, 237)
+        Me.ElementChecksRegenerateButton.Name = "btnsavereact"
+        Me.ElementChecksRegenerateButton.Size = New System.Drawing.Size(22, 22)
+        Me.ElementChecksRegenerateButton.TabIndex = 10
+        Me.HelpToolTip.SetToolTip(Me.ElementChecksRegenerateButton, "ReGenerate")
+        Me.ElementChecksRegenerateButton.UseVisualStyleBackColor = True
         '
-        'RestraintsNextButton
+        'ElementChecksResetOrderButton
         '
-        Me.RestraintsNextButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.RestraintsNextButton.Location = New System.Drawing.Point(624, 208)
-        Me.RestraintsNextButton.Name = "btlnextreact"
-        Me.RestraintsNextButton.Size = New System.Drawing.Size(71, 23)
-        Me.RestraintsNextButton.TabIndex = 9
-        Me.RestraintsNextButton.Text = "Next"
-        Me.HelpToolTip.SetToolTip(Me.RestraintsNextButton, "Next Element ")
-        Me.RestraintsNextButton.UseVisualStyleBackColor = True
+        Me.ElementChecksResetOrderButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ElementChecksResetOrderButton.Location = New System.Drawing.Point(624, 208)
+        Me.ElementChecksResetOrderButton.Name = "btlnextreact"
+        Me.ElementChecksResetOrderButton.Size = New System.Drawing.Size(71, 23)
+        Me.ElementChecksResetOrderButton.TabIndex = 9
+        Me.ElementChecksResetOrderButton.Text = "Next"
+        Me.HelpToolTip.SetToolTip(Me.ElementChecksResetOrderButton, "Next Element ")
+        Me.ElementChecksResetOrderButton.UseVisualStyleBackColor = True
         '
-        'RestraintsGrid
+        'ElementChecksGrid
         '
-        Me.RestraintsGrid.AllowUserToAddRows = False
-        Me.RestraintsGrid.AllowUserToDeleteRows = False
-        Me.RestraintsGrid.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+        Me.ElementChecksGrid.AllowUserToAddRows = False
+        Me.ElementChecksGrid.AllowUserToDeleteRows = False
+        Me.ElementChecksGrid.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.RestraintsGrid.ColumnHeadersHeight = 35
-        Me.RestraintsGrid.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.RestraintElementColumn, Me.RestraintAttachedColumn, Me.RestraintIdColumn, Me.RestraintPhaseColumn, Me.RestraintAxisColumn, Me.RestraintForceColumn})
-        Me.RestraintsGrid.ContextMenuStrip = Me.GridMenu
+        Me.ElementChecksGrid.ColumnHeadersHeight = 35
+        Me.ElementChecksGrid.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ChecksForceColumn, Me.ChecksBucklingLoadColumn, Me.ChecksBucklingRatioColumn, Me.ChecksStressColumn, Me.ChecksYieldLimitColumn, Me.ChecksYieldRatioColumn})
+        Me.ElementChecksGrid.ContextMenuStrip = Me.GridMenu
         DataGridViewCellStyle9.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle9.BackColor = System.Drawing.SystemColors.Window
         DataGridViewCellStyle9.Font = New System.Drawing.Font("Arial", 8.25!)
@@ -824,115 +824,115 @@ Partial Class FrmResults
         DataGridViewCellStyle9.SelectionBackColor = System.Drawing.SystemColors.Highlight
         DataGridViewCellStyle9.SelectionForeColor = System.Drawing.SystemColors.HighlightText
         DataGridViewCellStyle9.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.RestraintsGrid.DefaultCellStyle = DataGridViewCellStyle9
-        Me.RestraintsGrid.Location = New System.Drawing.Point(0, 0)
-        Me.RestraintsGrid.Name = "dgreacts"
-        Me.RestraintsGrid.ReadOnly = True
-        Me.RestraintsGrid.RowHeadersWidthSizeMode = System.Windows.Forms.DataGridViewRowHeadersWidthSizeMode.AutoSizeToDisplayedHeaders
-        Me.RestraintsGrid.Size = New System.Drawing.Size(608, 463)
-        Me.RestraintsGrid.TabIndex = 104
+        Me.ElementChecksGrid.DefaultCellStyle = DataGridViewCellStyle9
+        Me.ElementChecksGrid.Location = New System.Drawing.Point(0, 0)
+        Me.ElementChecksGrid.Name = "dgreacts"
+        Me.ElementChecksGrid.ReadOnly = True
+        Me.ElementChecksGrid.RowHeadersWidthSizeMode = System.Windows.Forms.DataGridViewRowHeadersWidthSizeMode.AutoSizeToDisplayedHeaders
+        Me.ElementChecksGrid.Size = New System.Drawing.Size(608, 463)
+        Me.ElementChecksGrid.TabIndex = 104
         '
-        'RestraintElementColumn
+        'ChecksForceColumn
         '
         DataGridViewCellStyle10.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle10.NullValue = Nothing
-        Me.RestraintElementColumn.DefaultCellStyle = DataGridViewCellStyle10
-        Me.RestraintElementColumn.Frozen = True
-        Me.RestraintElementColumn.HeaderText = "Element Id"
-        Me.RestraintElementColumn.Name = "lblreactsymbol"
-        Me.RestraintElementColumn.ReadOnly = True
-        Me.RestraintElementColumn.ToolTipText = "U-ID Element"
-        Me.RestraintElementColumn.Width = 85
+        Me.ChecksForceColumn.DefaultCellStyle = DataGridViewCellStyle10
+        Me.ChecksForceColumn.Frozen = True
+        Me.ChecksForceColumn.HeaderText = "Element Id"
+        Me.ChecksForceColumn.Name = "lblreactsymbol"
+        Me.ChecksForceColumn.ReadOnly = True
+        Me.ChecksForceColumn.ToolTipText = "U-ID Element"
+        Me.ChecksForceColumn.Width = 85
         '
-        'RestraintAttachedColumn
+        'ChecksBucklingLoadColumn
         '
         DataGridViewCellStyle11.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.RestraintAttachedColumn.DefaultCellStyle = DataGridViewCellStyle11
-        Me.RestraintAttachedColumn.Frozen = True
-        Me.RestraintAttachedColumn.HeaderText = "Element Attached Phase"
-        Me.RestraintAttachedColumn.Name = "lblreactmodule"
-        Me.RestraintAttachedColumn.ReadOnly = True
-        Me.RestraintAttachedColumn.ToolTipText = "Bar Attached to this Target"
-        Me.RestraintAttachedColumn.Width = 85
+        Me.ChecksBucklingLoadColumn.DefaultCellStyle = DataGridViewCellStyle11
+        Me.ChecksBucklingLoadColumn.Frozen = True
+        Me.ChecksBucklingLoadColumn.HeaderText = "Element Attached Phase"
+        Me.ChecksBucklingLoadColumn.Name = "lblreactmodule"
+        Me.ChecksBucklingLoadColumn.ReadOnly = True
+        Me.ChecksBucklingLoadColumn.ToolTipText = "Bar Attached to this Target"
+        Me.ChecksBucklingLoadColumn.Width = 85
         '
-        'RestraintIdColumn
+        'ChecksBucklingRatioColumn
         '
         DataGridViewCellStyle12.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.RestraintIdColumn.DefaultCellStyle = DataGridViewCellStyle12
-        Me.RestraintIdColumn.Frozen = True
-        Me.RestraintIdColumn.HeaderText = "Element ID"
-        Me.RestraintIdColumn.Name = "lblreactphasename"
-        Me.RestraintIdColumn.ReadOnly = True
-        Me.RestraintIdColumn.ToolTipText = "Calculated Relative Stress"
-        Me.RestraintIdColumn.Width = 85
+        Me.ChecksBucklingRatioColumn.DefaultCellStyle = DataGridViewCellStyle12
+        Me.ChecksBucklingRatioColumn.Frozen = True
+        Me.ChecksBucklingRatioColumn.HeaderText = "Element ID"
+        Me.ChecksBucklingRatioColumn.Name = "lblreactphasename"
+        Me.ChecksBucklingRatioColumn.ReadOnly = True
+        Me.ChecksBucklingRatioColumn.ToolTipText = "Calculated Relative Stress"
+        Me.ChecksBucklingRatioColumn.Width = 85
         '
-        'RestraintPhaseColumn
+        'ChecksStressColumn
         '
         DataGridViewCellStyle13.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.RestraintPhaseColumn.DefaultCellStyle = DataGridViewCellStyle13
-        Me.RestraintPhaseColumn.Frozen = True
-        Me.RestraintPhaseColumn.HeaderText = "Phase Name"
-        Me.RestraintPhaseColumn.Name = "lblreactkind"
-        Me.RestraintPhaseColumn.ReadOnly = True
-        Me.RestraintPhaseColumn.ToolTipText = "Material Used"
-        Me.RestraintPhaseColumn.Width = 85
+        Me.ChecksStressColumn.DefaultCellStyle = DataGridViewCellStyle13
+        Me.ChecksStressColumn.Frozen = True
+        Me.ChecksStressColumn.HeaderText = "Phase Name"
+        Me.ChecksStressColumn.Name = "lblreactkind"
+        Me.ChecksStressColumn.ReadOnly = True
+        Me.ChecksStressColumn.ToolTipText = "Material Used"
+        Me.ChecksStressColumn.Width = 85
         '
-        'RestraintAxisColumn
+        'ChecksYieldLimitColumn
         '
         DataGridViewCellStyle14.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.RestraintAxisColumn.DefaultCellStyle = DataGridViewCellStyle14
-        Me.RestraintAxisColumn.Frozen = True
-        Me.RestraintAxisColumn.HeaderText = "Axis"
-        Me.RestraintAxisColumn.Name = "lblreactaxistype"
-        Me.RestraintAxisColumn.ReadOnly = True
-        Me.RestraintAxisColumn.ToolTipText = "Axis"
-        Me.RestraintAxisColumn.Width = 85
+        Me.ChecksYieldLimitColumn.DefaultCellStyle = DataGridViewCellStyle14
+        Me.ChecksYieldLimitColumn.Frozen = True
+        Me.ChecksYieldLimitColumn.HeaderText = "Axis"
+        Me.ChecksYieldLimitColumn.Name = "lblreactaxistype"
+        Me.ChecksYieldLimitColumn.ReadOnly = True
+        Me.ChecksYieldLimitColumn.ToolTipText = "Axis"
+        Me.ChecksYieldLimitColumn.Width = 85
         '
-        'RestraintForceColumn
+        'ChecksYieldRatioColumn
         '
         DataGridViewCellStyle15.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.RestraintForceColumn.DefaultCellStyle = DataGridViewCellStyle15
-        Me.RestraintForceColumn.Frozen = True
-        Me.RestraintForceColumn.HeaderText = "Force Constant"
-        Me.RestraintForceColumn.Name = "lblreactforceconstant"
-        Me.RestraintForceColumn.ReadOnly = True
-        Me.RestraintForceColumn.ToolTipText = "Target Force"
-        Me.RestraintForceColumn.Width = 85
+        Me.ChecksYieldRatioColumn.DefaultCellStyle = DataGridViewCellStyle15
+        Me.ChecksYieldRatioColumn.Frozen = True
+        Me.ChecksYieldRatioColumn.HeaderText = "Force Constant"
+        Me.ChecksYieldRatioColumn.Name = "lblreactforceconstant"
+        Me.ChecksYieldRatioColumn.ReadOnly = True
+        Me.ChecksYieldRatioColumn.ToolTipText = "Target Force"
+        Me.ChecksYieldRatioColumn.Width = 85
         '
-        'TabPageDisplacements
+        'TabPageReport
         '
-        Me.TabPageDisplacements.Controls.Add(Me.CheckOptionThirteen)
-        Me.TabPageDisplacements.Controls.Add(Me.SectionLabel3)
-        Me.TabPageDisplacements.Controls.Add(Me.CheckOptionEleven)
-        Me.TabPageDisplacements.Controls.Add(Me.SectionLabel2)
-        Me.TabPageDisplacements.Controls.Add(Me.SectionLabel1)
-        Me.TabPageDisplacements.Controls.Add(Me.CheckOptionTwelve)
-        Me.TabPageDisplacements.Controls.Add(Me.ShowTabsLabel)
-        Me.TabPageDisplacements.Controls.Add(Me.OptionsCloseButton)
-        Me.TabPageDisplacements.Controls.Add(Me.CheckOptionTen)
-        Me.TabPageDisplacements.Controls.Add(Me.ApplyButton)
-        Me.TabPageDisplacements.Controls.Add(Me.ExtremeLabel)
-        Me.TabPageDisplacements.Controls.Add(Me.ExtremeTextBox)
-        Me.TabPageDisplacements.Controls.Add(Me.CheckOptionNine)
-        Me.TabPageDisplacements.Controls.Add(Me.CheckOptionFive)
-        Me.TabPageDisplacements.Controls.Add(Me.CheckOptionSix)
-        Me.TabPageDisplacements.Controls.Add(Me.CheckOptionSeven)
-        Me.TabPageDisplacements.Controls.Add(Me.CheckOptionEight)
-        Me.TabPageDisplacements.Controls.Add(Me.CheckOptionFour)
-        Me.TabPageDisplacements.Controls.Add(Me.ClearButton)
-        Me.TabPageDisplacements.Controls.Add(Me.CheckOptionOne)
-        Me.TabPageDisplacements.Controls.Add(Me.CheckOptionTwo)
-        Me.TabPageDisplacements.Controls.Add(Me.CheckOptionThree)
-        Me.TabPageDisplacements.Controls.Add(Me.RadioOptionOne)
-        Me.TabPageDisplacements.Controls.Add(Me.RadioOptionTwo)
-        Me.TabPageDisplacements.Controls.Add(Me.ResetButton)
-        Me.TabPageDisplacements.Controls.Add(Me.NotesBox)
-        Me.TabPageDisplacements.Location = New System.Drawing.Point(4, 22)
-        Me.TabPageDisplacements.Name = "Tpconsts"
-        Me.TabPageDisplacements.Size = New System.Drawing.Size(729, 452)
-        Me.TabPageDisplacements.TabIndex = 3
-        Me.TabPageDisplacements.Text = "Force Constants"
-        Me.TabPageDisplacements.UseVisualStyleBackColor = True
+        Me.TabPageReport.Controls.Add(Me.CheckOptionThirteen)
+        Me.TabPageReport.Controls.Add(Me.SectionLabel3)
+        Me.TabPageReport.Controls.Add(Me.CheckOptionEleven)
+        Me.TabPageReport.Controls.Add(Me.SectionLabel2)
+        Me.TabPageReport.Controls.Add(Me.SectionLabel1)
+        Me.TabPageReport.Controls.Add(Me.CheckOptionTwelve)
+        Me.TabPageReport.Controls.Add(Me.ShowTabsLabel)
+        Me.TabPageReport.Controls.Add(Me.OptionsCloseButton)
+        Me.TabPageReport.Controls.Add(Me.CheckOptionTen)
+        Me.TabPageReport.Controls.Add(Me.ApplyButton)
+        Me.TabPageReport.Controls.Add(Me.ExtremeLabel)
+        Me.TabPageReport.Controls.Add(Me.ExtremeTextBox)
+        Me.TabPageReport.Controls.Add(Me.CheckOptionNine)
+        Me.TabPageReport.Controls.Add(Me.CheckOptionFive)
+        Me.TabPageReport.Controls.Add(Me.CheckOptionSix)
+        Me.TabPageReport.Controls.Add(Me.CheckOptionSeven)
+        Me.TabPageReport.Controls.Add(Me.CheckOptionEight)
+        Me.TabPageReport.Controls.Add(Me.CheckOptionFour)
+        Me.TabPageReport.Controls.Add(Me.ClearButton)
+        Me.TabPageReport.Controls.Add(Me.CheckOptionOne)
+        Me.TabPageReport.Controls.Add(Me.CheckOptionTwo)
+        Me.TabPageReport.Controls.Add(Me.CheckOptionThree)
+        Me.TabPageReport.Controls.Add(Me.RadioOptionOne)
+        Me.TabPageReport.Controls.Add(Me.RadioOptionTwo)
+        Me.TabPageReport.Controls.Add(Me.ResetButton)
+        Me.TabPageReport.Controls.Add(Me.NotesBox)
+        Me.TabPageReport.Location = New System.Drawing.Point(4, 22)
+        Me.TabPageReport.Name = "Tpconsts"
+        Me.TabPageReport.Size = New System.Drawing.Size(729, 452)
+        Me.TabPageReport.TabIndex = 3
+        Me.TabPageReport.Text = "Force Constants"
+        Me.TabPageReport.UseVisualStyleBackColor = True
         '
         'CheckOptionThirteen
         '
@@ -1300,41 +1300,41 @@ Partial Class FrmResults
         '
         Me.ResultsHelpProvider.HelpNamespace = "http://results-help.example/content/view/1232955/Tabbed-Results.html"
         '
-        'DisplacementYColumn
+        'ReactionXColumn
         '
         DataGridViewCellStyle16.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.DisplacementYColumn.DefaultCellStyle = DataGridViewCellStyle16
-        Me.DisplacementYColumn.HeaderText = "Uy (mm)"
-        Me.DisplacementYColumn.Name = "ColumnY"
-        Me.DisplacementYColumn.ReadOnly = True
-        Me.DisplacementYColumn.ToolTipText = "Displacement Y Axis"
-        Me.DisplacementYColumn.Width = 135
+        Me.ReactionXColumn.DefaultCellStyle = DataGridViewCellStyle16
+        Me.ReactionXColumn.HeaderText = "Uy (mm)"
+        Me.ReactionXColumn.Name = "ColumnY"
+        Me.ReactionXColumn.ReadOnly = True
+        Me.ReactionXColumn.ToolTipText = "Displacement Y Axis"
+        Me.ReactionXColumn.Width = 135
         '
-        'DisplacementXColumn
+        'ReactionYColumn
         '
         DataGridViewCellStyle17.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.DisplacementXColumn.DefaultCellStyle = DataGridViewCellStyle17
-        Me.DisplacementXColumn.HeaderText = "Ux (mm)"
-        Me.DisplacementXColumn.Name = "ColumnX"
-        Me.DisplacementXColumn.ReadOnly = True
-        Me.DisplacementXColumn.ToolTipText = "Displacement X Axis"
-        Me.DisplacementXColumn.Width = 135
+        Me.ReactionYColumn.DefaultCellStyle = DataGridViewCellStyle17
+        Me.ReactionYColumn.HeaderText = "Ux (mm)"
+        Me.ReactionYColumn.Name = "ColumnX"
+        Me.ReactionYColumn.ReadOnly = True
+        Me.ReactionYColumn.ToolTipText = "Displacement X Axis"
+        Me.ReactionYColumn.Width = 135
         '
-        'AxialForceColumn
+        'ReactionResultantColumn
         '
         DataGridViewCellStyle18.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.AxialForceColumn.DefaultCellStyle = DataGridViewCellStyle18
-        Me.AxialForceColumn.HeaderText = "Axial Force P, N"
-        Me.AxialForceColumn.Name = "ColumnFY"
-        Me.AxialForceColumn.ReadOnly = True
-        Me.AxialForceColumn.ToolTipText = "Axial Force along X Axis"
-        Me.AxialForceColumn.Width = 135
+        Me.ReactionResultantColumn.DefaultCellStyle = DataGridViewCellStyle18
+        Me.ReactionResultantColumn.HeaderText = "Axial Force P, N"
+        Me.ReactionResultantColumn.Name = "ColumnFY"
+        Me.ReactionResultantColumn.ReadOnly = True
+        Me.ReactionResultantColumn.ToolTipText = "Axial Force along X Axis"
+        Me.ReactionResultantColumn.Width = 135
         '
         'FrmResults
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.CancelButton = Me.PrintButton2
+        Me.CancelButton = Me.DisplacementsCloseButton
         Me.ClientSize = New System.Drawing.Size(734, 477)
         Me.Controls.Add(Me.StatusLabel)
         Me.Controls.Add(Me.ResultsTabControl)
@@ -1347,67 +1347,67 @@ Partial Class FrmResults
         Me.Name = "Frmresults"
         Me.ResultsHelpProvider.SetShowHelp(Me, True)
         Me.Text = "Results"
-        Me.TabPageSummary.ResumeLayout(False)
-        Me.TabPageSummary.PerformLayout()
-        CType(Me.SummaryElementPicture, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.SummaryTrussPicture, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.SummaryGrid, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.TabPageElementResults.ResumeLayout(False)
+        Me.TabPageElementResults.PerformLayout()
+        CType(Me.ElementResultsBarPicture, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ElementResultsTrussPicture, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ElementResultsGrid, System.ComponentModel.ISupportInitialize).EndInit()
         Me.GridMenu.ResumeLayout(False)
-        Me.TabPageLoads.ResumeLayout(False)
-        Me.TabPageLoads.PerformLayout()
-        CType(Me.DiagramBox, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.LoadsGrid, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.ResultsTabControl.ResumeLayout(False)
-        Me.TabPageForces.ResumeLayout(False)
-        Me.TabPageForces.PerformLayout()
-        CType(Me.ForcesPicture, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.ForcesGrid, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.TabPageRestraints.ResumeLayout(False)
-        Me.TabPageRestraints.PerformLayout()
-        CType(Me.RestraintsMaxPicture, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.RestraintsPicture, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.RestraintsGrid, System.ComponentModel.ISupportInitialize).EndInit()
         Me.TabPageDisplacements.ResumeLayout(False)
         Me.TabPageDisplacements.PerformLayout()
+        CType(Me.DiagramBox, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.DisplacementsGrid, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResultsTabControl.ResumeLayout(False)
+        Me.TabPageReactions.ResumeLayout(False)
+        Me.TabPageReactions.PerformLayout()
+        CType(Me.ReactionsPicture, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.SupportReactionsGrid, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.TabPageElementChecks.ResumeLayout(False)
+        Me.TabPageElementChecks.PerformLayout()
+        CType(Me.ElementChecksMaxPicture, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ElementChecksPicture, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ElementChecksGrid, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.TabPageReport.ResumeLayout(False)
+        Me.TabPageReport.PerformLayout()
         CType(Me.ResultsErrorProvider, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents SummaryCloseButton As Button
-    Friend WithEvents SummaryTotalLabel As Label
-    Friend WithEvents SummaryCaptionLabel As Label
-    Friend WithEvents SummaryHeaderLabel As Label
-    Friend WithEvents SummaryElementPicture As PictureBox
-    Friend WithEvents SummaryTrussPicture As PictureBox
-    Friend WithEvents SummaryNextButton As Button
-    Friend WithEvents ElementIdColumn As DataGridViewTextBoxColumn
-    Friend WithEvents PhaseNameColumn As DataGridViewTextBoxColumn
-    Friend WithEvents YoungModulusColumn As DataGridViewTextBoxColumn
-    Friend WithEvents AreaColumn As DataGridViewTextBoxColumn
-    Friend WithEvents InertiaColumn As DataGridViewTextBoxColumn
-    Friend WithEvents LoadsHeaderLabel As Label
-    Friend WithEvents LoadXColumn As DataGridViewTextBoxColumn
-    Friend WithEvents LoadYColumn As DataGridViewTextBoxColumn
-    Friend WithEvents LoadNodeColumn As DataGridViewTextBoxColumn
-    Friend WithEvents ForcesCloseButton As Button
-    Friend WithEvents ForcesHeaderLabel As Label
-    Friend WithEvents ForcesPicture As PictureBox
-    Friend WithEvents TabPageRestraints As TabPage
-    Friend WithEvents RestraintsCloseButton As Button
-    Friend WithEvents RestraintsTotalLabel As Label
-    Friend WithEvents RestraintsCaptionLabel As Label
-    Friend WithEvents RestraintsHeaderLabel As Label
-    Friend WithEvents RestraintsMaxPicture As PictureBox
-    Friend WithEvents RestraintsPicture As PictureBox
-    Friend WithEvents RestraintsFirstButton As Button
-    Friend WithEvents RestraintsNextButton As Button
-    Friend WithEvents RestraintsGrid As DataGridView
-    Friend WithEvents RestraintElementColumn As DataGridViewTextBoxColumn
-    Friend WithEvents RestraintAttachedColumn As DataGridViewTextBoxColumn
-    Friend WithEvents RestraintIdColumn As DataGridViewTextBoxColumn
-    Friend WithEvents RestraintPhaseColumn As DataGridViewTextBoxColumn
-    Friend WithEvents RestraintAxisColumn As DataGridViewTextBoxColumn
-    Friend WithEvents RestraintForceColumn As DataGridViewTextBoxColumn
+    Friend WithEvents ElementResultsCloseButton As Button
+    Friend WithEvents ElementResultsTotalLabel As Label
+    Friend WithEvents ElementResultsCaptionLabel As Label
+    Friend WithEvents ElementResultsHeaderLabel As Label
+    Friend WithEvents ElementResultsBarPicture As PictureBox
+    Friend WithEvents ElementResultsTrussPicture As PictureBox
+    Friend WithEvents ElementResultsResetOrderButton As Button
+    Friend WithEvents ElementForceColumn As DataGridViewTextBoxColumn
+    Friend WithEvents ElementStressColumn As DataGridViewTextBoxColumn
+    Friend WithEvents ElementStrainColumn As DataGridViewTextBoxColumn
+    Friend WithEvents ElementElongationColumn As DataGridViewTextBoxColumn
+    Friend WithEvents ElementEnergyColumn As DataGridViewTextBoxColumn
+    Friend WithEvents DisplacementsHeaderLabel As Label
+    Friend WithEvents DisplacementXColumn As DataGridViewTextBoxColumn
+    Friend WithEvents DisplacementYColumn As DataGridViewTextBoxColumn
+    Friend WithEvents DisplacementResultantColumn As DataGridViewTextBoxColumn
+    Friend WithEvents ReactionsCloseButton As Button
+    Friend WithEvents ReactionsHeaderLabel As Label
+    Friend WithEvents ReactionsPicture As PictureBox
+    Friend WithEvents TabPageElementChecks As TabPage
+    Friend WithEvents ElementChecksCloseButton As Button
+    Friend WithEvents ElementChecksTotalLabel As Label
+    Friend WithEvents ElementChecksCaptionLabel As Label
+    Friend WithEvents ElementChecksHeaderLabel As Label
+    Friend WithEvents ElementChecksMaxPicture As PictureBox
+    Friend WithEvents ElementChecksPicture As PictureBox
+    Friend WithEvents ElementChecksRegenerateButton As Button
+    Friend WithEvents ElementChecksResetOrderButton As Button
+    Friend WithEvents ElementChecksGrid As DataGridView
+    Friend WithEvents ChecksForceColumn As DataGridViewTextBoxColumn
+    Friend WithEvents ChecksBucklingLoadColumn As DataGridViewTextBoxColumn
+    Friend WithEvents ChecksBucklingRatioColumn As DataGridViewTextBoxColumn
+    Friend WithEvents ChecksStressColumn As DataGridViewTextBoxColumn
+    Friend WithEvents ChecksYieldLimitColumn As DataGridViewTextBoxColumn
+    Friend WithEvents ChecksYieldRatioColumn As DataGridViewTextBoxColumn
     Friend WithEvents CheckOptionThirteen As CheckBox
     Friend WithEvents SectionLabel3 As Label
     Friend WithEvents CheckOptionEleven As CheckBox
@@ -1423,8 +1423,8 @@ Partial Class FrmResults
     Friend WithEvents CheckOptionNine As CheckBox
     Friend WithEvents ResultsErrorProvider As ErrorProvider
     Friend WithEvents ResultsHelpProvider As HelpProvider
-    Friend WithEvents DisplacementYColumn As DataGridViewTextBoxColumn
-    Friend WithEvents DisplacementXColumn As DataGridViewTextBoxColumn
-    Friend WithEvents AxialForceColumn As DataGridViewTextBoxColumn
+    Friend WithEvents ReactionXColumn As DataGridViewTextBoxColumn
+    Friend WithEvents ReactionYColumn As DataGridViewTextBoxColumn
+    Friend WithEvents ReactionResultantColumn As DataGridViewTextBoxColumn
 
 End Class

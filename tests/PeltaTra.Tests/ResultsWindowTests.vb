@@ -53,8 +53,8 @@ Public Class ResultsWindowTests
         Model.AddNode(8, 3)
         Using f As New FrmResults
             f.Show()
-            f.PlotButton.PerformClick()
-            For Each g In {f.LoadsGrid, f.ForcesGrid, f.SummaryGrid, f.RestraintsGrid}
+            f.DisplacementsRegenerateButton.PerformClick()
+            For Each g In {f.DisplacementsGrid, f.SupportReactionsGrid, f.ElementResultsGrid, f.ElementChecksGrid}
                 Assert.Equal(0, g.Rows.Count)
             Next
         End Using
@@ -65,68 +65,68 @@ Public Class ResultsWindowTests
         Dim d As MathMatrix.Matrix1 = Model.RESULTSNodesDisplacementsMAT
         Dim ux As Double = Shown(d.Item(1, 0), QuantityKind.Displacement), uy As Double = Shown(d.Item(1, 1), QuantityKind.Displacement)
         ' Displacements: every node, constrained directions marked.
-        Assert.Equal(NodeLabel(1) & "," & NodeLabel(2) & "," & NodeLabel(3), Order(Form.LoadsGrid))
-        Assert.Equal(ux, Double.Parse(Cell(Form.LoadsGrid, 1, 0)), 9)
-        Assert.Equal(uy, Double.Parse(Cell(Form.LoadsGrid, 1, 1)), 9)
-        Assert.Equal(Math.Sqrt(ux ^ 2 + uy ^ 2), Double.Parse(Cell(Form.LoadsGrid, 1, 2)), 9)
-        Assert.Equal(SettingsAccess.GetSettings().App_ColorConstrainedDOF, Form.LoadsGrid.Rows(2).Cells(1).Style.BackColor)
-        Assert.Equal(Color.Empty, Form.LoadsGrid.Rows(2).Cells(0).Style.BackColor)
+        Assert.Equal(NodeLabel(1) & "," & NodeLabel(2) & "," & NodeLabel(3), Order(Form.DisplacementsGrid))
+        Assert.Equal(ux, Double.Parse(Cell(Form.DisplacementsGrid, 1, 0)), 9)
+        Assert.Equal(uy, Double.Parse(Cell(Form.DisplacementsGrid, 1, 1)), 9)
+        Assert.Equal(Math.Sqrt(ux ^ 2 + uy ^ 2), Double.Parse(Cell(Form.DisplacementsGrid, 1, 2)), 9)
+        Assert.Equal(SettingsAccess.GetSettings().App_ColorConstrainedDOF, Form.DisplacementsGrid.Rows(2).Cells(1).Style.BackColor)
+        Assert.Equal(Color.Empty, Form.DisplacementsGrid.Rows(2).Cells(0).Style.BackColor)
         ' Reactions: only supported nodes; the roller's free direction is blank.
-        Assert.Equal(NodeLabel(1) & "," & NodeLabel(3), Order(Form.ForcesGrid))
-        Assert.Equal(Shown(-60000, QuantityKind.Force), Double.Parse(Cell(Form.ForcesGrid, 0, 0)), 6)
-        Assert.Equal("", Cell(Form.ForcesGrid, 1, 0))
-        Assert.Equal(Shown(172500, QuantityKind.Force), Double.Parse(Cell(Form.ForcesGrid, 1, 1)), 6)
+        Assert.Equal(NodeLabel(1) & "," & NodeLabel(3), Order(Form.SupportReactionsGrid))
+        Assert.Equal(Shown(-60000, QuantityKind.Force), Double.Parse(Cell(Form.SupportReactionsGrid, 0, 0)), 6)
+        Assert.Equal("", Cell(Form.SupportReactionsGrid, 1, 0))
+        Assert.Equal(Shown(172500, QuantityKind.Force), Double.Parse(Cell(Form.SupportReactionsGrid, 1, 1)), 6)
         ' Member results: N and N/A.
-        Assert.Equal(3, Form.SummaryGrid.Rows.Count)
-        Assert.Equal(Shown(-287500, QuantityKind.Force), Double.Parse(Cell(Form.SummaryGrid, 1, 0)), 6)
-        Assert.Equal(Shown(-287500000.0, QuantityKind.Stress), Double.Parse(Cell(Form.SummaryGrid, 1, 1)), 3)
+        Assert.Equal(3, Form.ElementResultsGrid.Rows.Count)
+        Assert.Equal(Shown(-287500, QuantityKind.Force), Double.Parse(Cell(Form.ElementResultsGrid, 1, 0)), 6)
+        Assert.Equal(Shown(-287500000.0, QuantityKind.Stress), Double.Parse(Cell(Form.ElementResultsGrid, 1, 1)), 3)
         ' Checks: buckling marks both compressed members, yielding only member 2; the member in
         ' tension has no buckling cells.
-        Assert.Equal(Color.Tomato, Form.RestraintsGrid.Rows(0).Cells(2).Style.BackColor)
-        Assert.Equal(Color.Empty, Form.RestraintsGrid.Rows(0).Cells(5).Style.BackColor)
-        Assert.Equal(Color.Tomato, Form.RestraintsGrid.Rows(1).Cells(5).Style.BackColor)
-        Assert.Equal("", Cell(Form.RestraintsGrid, 2, 1))
-        Assert.Equal(Color.Empty, Form.RestraintsGrid.Rows(2).Cells(5).Style.BackColor)
+        Assert.Equal(Color.Tomato, Form.ElementChecksGrid.Rows(0).Cells(2).Style.BackColor)
+        Assert.Equal(Color.Empty, Form.ElementChecksGrid.Rows(0).Cells(5).Style.BackColor)
+        Assert.Equal(Color.Tomato, Form.ElementChecksGrid.Rows(1).Cells(5).Style.BackColor)
+        Assert.Equal("", Cell(Form.ElementChecksGrid, 2, 1))
+        Assert.Equal(Color.Empty, Form.ElementChecksGrid.Rows(2).Cells(5).Style.BackColor)
     End Sub
 
     <Fact>
     Public Sub SortingOrdersByValueAndTheResetButtonRestoresModelOrder()
-        Form.SummaryGrid.Sort(Form.SummaryGrid.Columns(0), ListSortDirection.Ascending)
-        Assert.Equal("2,1,3", Order(Form.SummaryGrid)) ' -287500 < -212500 < 230000
-        Form.ResultsTabControl.SelectedTab = Form.TabPageSummary
-        Form.RefreshButton.PerformClick()
-        Assert.Equal("1,2,3", Order(Form.SummaryGrid))
-        Assert.Equal(SortOrder.None, Form.SummaryGrid.Columns(0).HeaderCell.SortGlyphDirection)
+        Form.ElementResultsGrid.Sort(Form.ElementResultsGrid.Columns(0), ListSortDirection.Ascending)
+        Assert.Equal("2,1,3", Order(Form.ElementResultsGrid)) ' -287500 < -212500 < 230000
+        Form.ResultsTabControl.SelectedTab = Form.TabPageElementResults
+        Form.ElementResultsRegenerateButton.PerformClick()
+        Assert.Equal("1,2,3", Order(Form.ElementResultsGrid))
+        Assert.Equal(SortOrder.None, Form.ElementResultsGrid.Columns(0).HeaderCell.SortGlyphDirection)
         ' The grids' compare: by value, and text after a number counts as that number.
         For Each pair In {({"10000", "900"}), ({"12.5 kN", "9"})}
-            Dim e As New DataGridViewSortCompareEventArgs(Form.SummaryGrid.Columns(0), pair(0), pair(1), 0, 1)
-            Form.SortAllDGVByValue(Form.SummaryGrid, e)
+            Dim e As New DataGridViewSortCompareEventArgs(Form.ElementResultsGrid.Columns(0), pair(0), pair(1), 0, 1)
+            Form.SortAllDGVByValue(Form.ElementResultsGrid, e)
             Assert.Equal(1, e.SortResult)
         Next
     End Sub
 
     <Fact>
     Public Sub CopyPutsTheSelectedCellsWithTheirHeadersOnTheClipboard()
-        Form.LoadsGrid.ClearSelection()
-        Form.LoadsGrid.Rows(1).Cells(0).Selected = True
-        Form.LoadsGrid.Rows(1).Cells(1).Selected = True
-        Form.LoadsGrid.Focus()
+        Form.DisplacementsGrid.ClearSelection()
+        Form.DisplacementsGrid.Rows(1).Cells(0).Selected = True
+        Form.DisplacementsGrid.Rows(1).Cells(1).Selected = True
+        Form.DisplacementsGrid.Focus()
         Form.ExportMenuItem.PerformClick()
         Dim lines() As String = Clipboard.GetText().Split({vbCrLf, vbLf}, StringSplitOptions.None)
-        Assert.Equal(vbTab & Form.LoadsGrid.Columns(0).HeaderText & vbTab & Form.LoadsGrid.Columns(1).HeaderText, lines(0))
-        Assert.Equal(NodeLabel(2) & vbTab & Cell(Form.LoadsGrid, 1, 0) & vbTab & Cell(Form.LoadsGrid, 1, 1), lines(1))
+        Assert.Equal(vbTab & Form.DisplacementsGrid.Columns(0).HeaderText & vbTab & Form.DisplacementsGrid.Columns(1).HeaderText, lines(0))
+        Assert.Equal(NodeLabel(2) & vbTab & Cell(Form.DisplacementsGrid, 1, 0) & vbTab & Cell(Form.DisplacementsGrid, 1, 1), lines(1))
     End Sub
 
     <Fact>
     Public Sub RefreshBuildsTheReportWithTheTickedTablesOnly()
         Form.CheckOptionOne.Checked = False ' reactions left out
-        Form.ResultsTabControl.SelectedTab = Form.TabPageDisplacements
+        Form.ResultsTabControl.SelectedTab = Form.TabPageReport
         Form.ApplyButton.PerformClick()
         Dim text As String = Form.NotesBox.Text
-        Assert.Contains(Cell(Form.LoadsGrid, 1, 1), text)
-        Assert.Contains(Cell(Form.SummaryGrid, 1, 1), text)
-        Assert.Contains(Cell(Form.RestraintsGrid, 1, 2), text)
-        Assert.DoesNotContain(Cell(Form.ForcesGrid, 0, 1), text)
+        Assert.Contains(Cell(Form.DisplacementsGrid, 1, 1), text)
+        Assert.Contains(Cell(Form.ElementResultsGrid, 1, 1), text)
+        Assert.Contains(Cell(Form.ElementChecksGrid, 1, 2), text)
+        Assert.DoesNotContain(Cell(Form.SupportReactionsGrid, 0, 1), text)
         Assert.StartsWith("{\rtf", Form.NotesBox.Rtf)
         ' Saved as an RTF file through the save button's file dialog.
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".rtf")
@@ -137,7 +137,7 @@ Public Class ResultsWindowTests
         Dim saved = IO.File.ReadAllText(file)
         IO.File.Delete(file)
         Assert.StartsWith("{\rtf", saved)
-        Assert.Contains(Cell(Form.SummaryGrid, 1, 1), saved)
+        Assert.Contains(Cell(Form.ElementResultsGrid, 1, 1), saved)
     End Sub
 
     <Fact>
