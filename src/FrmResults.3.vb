@@ -5,7 +5,7 @@ Partial Public Class FrmResults
     ''' Only column 2 is painted here: full content plus a 2-pixel right border in the grid colour.
     ''' Handled stops the default painting from drawing over it.
     ''' </summary>
-    Private Sub PaintHighlightedCell(ByVal a As Object, ByVal b As System.Windows.Forms.DataGridViewCellPaintingEventArgs) Handles ElementChecksGrid.CellPainting
+    Private Sub PaintChecksGroupBorder(ByVal a As Object, ByVal b As System.Windows.Forms.DataGridViewCellPaintingEventArgs) Handles ElementChecksGrid.CellPainting
         'this event is used to avoid the messy border between different area of the datagridview
         If ElementChecksGrid.Columns(2).Index = b.ColumnIndex Then
             b.Paint(b.CellBounds, DataGridViewPaintParts.All)
@@ -17,12 +17,12 @@ Partial Public Class FrmResults
     ''' <summary>
     ''' Wired to FormClosed: the closed window is disposed.
     ''' </summary>
-    Private Sub HandleCloseClick(ByVal a As Object, ByVal b As System.EventArgs) Handles Me.FormClosed
+    Private Sub DisposeOnFormClosed(ByVal a As Object, ByVal b As System.EventArgs) Handles Me.FormClosed
         MyBase.Dispose()
     End Sub
 
-    Private Sub HandleClearSortFirst(ByVal a As Object, ByVal b As System.EventArgs) Handles DisplacementsResetOrderButton.Click
-        ResetLoadsGridSorting()
+    Private Sub HandleDisplacementsResetOrderClick(ByVal a As Object, ByVal b As System.EventArgs) Handles DisplacementsResetOrderButton.Click
+        FillDisplacementsGrid()
 
         ' SortedColumn is Nothing when no column was sorted, so the arrow is cleared only if one
         ' exists.
@@ -31,39 +31,39 @@ Partial Public Class FrmResults
         End If
     End Sub
 
-    Private Sub HandleClearSortSecond(ByVal a As Object, ByVal b As System.EventArgs) Handles ReactionsResetOrderButton.Click
-        ResetForcesGridSorting()
+    Private Sub HandleReactionsResetOrderClick(ByVal a As Object, ByVal b As System.EventArgs) Handles ReactionsResetOrderButton.Click
+        FillSupportReactionsGrid()
         If SupportReactionsGrid.SortedColumn IsNot Nothing Then
             SupportReactionsGrid.SortedColumn.HeaderCell.SortGlyphDirection = SortOrder.None
         End If
     End Sub
 
-    Private Sub HandleClearSortThird(ByVal a As Object, ByVal b As System.EventArgs) Handles ElementResultsResetOrderButton.Click
-        ResetSummaryGridSorting()
+    Private Sub HandleElementResultsResetOrderClick(ByVal a As Object, ByVal b As System.EventArgs) Handles ElementResultsResetOrderButton.Click
+        FillElementResultsGrid()
         If ElementResultsGrid.SortedColumn IsNot Nothing Then
             ElementResultsGrid.SortedColumn.HeaderCell.SortGlyphDirection = SortOrder.None
         End If
     End Sub
 
-    Private Sub HandleClearSortFourth(ByVal a As Object, ByVal b As System.EventArgs) Handles ElementChecksResetOrderButton.Click
-        ResetRestraintsGridSorting()
+    Private Sub HandleElementChecksResetOrderClick(ByVal a As Object, ByVal b As System.EventArgs) Handles ElementChecksResetOrderButton.Click
+        FillElementChecksGrid()
         If ElementChecksGrid.SortedColumn IsNot Nothing Then
             ElementChecksGrid.SortedColumn.HeaderCell.SortGlyphDirection = SortOrder.None
         End If
     End Sub
-    Private Sub HandleHelpTopicOne(ByVal a As Object, ByVal b As System.EventArgs) Handles TabPageDisplacements.HelpRequested
+    Private Sub HandleDisplacementsHelp(ByVal a As Object, ByVal b As System.EventArgs) Handles TabPageDisplacements.HelpRequested
         Help.ShowHelp(Me.ParentForm, SettingsAccess.GetSettings().App_HelpFile, HelpNavigator.Topic, TextDecoder.DecodeString(-1800245432))
     End Sub
-    Private Sub HandleHelpTopicTwo(ByVal a As Object, ByVal b As System.EventArgs) Handles TabPageReactions.HelpRequested
+    Private Sub HandleReactionsHelp(ByVal a As Object, ByVal b As System.EventArgs) Handles TabPageReactions.HelpRequested
         Help.ShowHelp(Me.ParentForm, SettingsAccess.GetSettings().App_HelpFile, HelpNavigator.Topic, TextDecoder.DecodeString(-1800245397))
     End Sub
-    Private Sub HandleHelpTopicThree(ByVal a As Object, ByVal b As System.EventArgs) Handles TabPageElementResults.HelpRequested
+    Private Sub HandleElementResultsHelp(ByVal a As Object, ByVal b As System.EventArgs) Handles TabPageElementResults.HelpRequested
         Help.ShowHelp(Me.ParentForm, SettingsAccess.GetSettings().App_HelpFile, HelpNavigator.Topic, TextDecoder.DecodeString(-1800245385))
     End Sub
-    Private Sub HandleHelpTopicFour(ByVal a As Object, ByVal b As System.EventArgs) Handles TabPageElementChecks.HelpRequested
+    Private Sub HandleElementChecksHelp(ByVal a As Object, ByVal b As System.EventArgs) Handles TabPageElementChecks.HelpRequested
         Help.ShowHelp(Me.ParentForm, SettingsAccess.GetSettings().App_HelpFile, HelpNavigator.Topic, TextDecoder.DecodeString(-1800245603))
     End Sub
-    Private Sub HandleHelpTopicFive(ByVal a As Object, ByVal b As System.EventArgs) Handles TabPageReport.HelpRequested
+    Private Sub HandleReportHelp(ByVal a As Object, ByVal b As System.EventArgs) Handles TabPageReport.HelpRequested
         Help.ShowHelp(Me.ParentForm, SettingsAccess.GetSettings().App_HelpFile, HelpNavigator.Topic, TextDecoder.DecodeString(-1800245596))
     End Sub
     ''' <summary>
@@ -323,7 +323,7 @@ Partial Public Class FrmResults
             'do nothing
         End Try
     End Sub
-    Private Sub HandleSortAllClick(ByVal a As Object, ByVal b As System.EventArgs) Handles ApplyButton.Click
+    Private Sub HandleBuildReportClick(ByVal a As Object, ByVal b As System.EventArgs) Handles ApplyButton.Click
         BuildResultsReport()
 
     End Sub
@@ -432,18 +432,18 @@ Partial Public Class FrmResults
         ViewHelpers.ShowStatusMessage(StatusLabel, TextDecoder.DecodeString(-1800245719), ViewHelpers.HighlightLevel.Ok, 4.0F)
     End Sub
 
-    Private Sub HandleResetFirstClick(ByVal a As Object, ByVal b As System.EventArgs) Handles DisplacementsRegenerateButton.Click
-        ResetLoadsGridSorting()
+    Private Sub HandleDisplacementsRegenerateClick(ByVal a As Object, ByVal b As System.EventArgs) Handles DisplacementsRegenerateButton.Click
+        FillDisplacementsGrid()
     End Sub
 
-    Private Sub HandleResetSecondClick(ByVal a As Object, ByVal b As System.EventArgs) Handles ZoomButton.Click
-        ResetForcesGridSorting()
+    Private Sub HandleReactionsRegenerateClick(ByVal a As Object, ByVal b As System.EventArgs) Handles ZoomButton.Click
+        FillSupportReactionsGrid()
     End Sub
-    Private Sub HandleResetThirdClick(ByVal a As Object, ByVal b As System.EventArgs) Handles ElementResultsRegenerateButton.Click
-        ResetSummaryGridSorting()
+    Private Sub HandleElementResultsRegenerateClick(ByVal a As Object, ByVal b As System.EventArgs) Handles ElementResultsRegenerateButton.Click
+        FillElementResultsGrid()
     End Sub
-    Private Sub HandleResetFourthClick(ByVal a As Object, ByVal b As System.EventArgs) Handles ElementChecksRegenerateButton.Click
-        ResetRestraintsGridSorting()
+    Private Sub HandleElementChecksRegenerateClick(ByVal a As Object, ByVal b As System.EventArgs) Handles ElementChecksRegenerateButton.Click
+        FillElementChecksGrid()
     End Sub
 
     Private Sub HandleLeaveValidField(ByVal a As Object, ByVal b As System.EventArgs)
@@ -459,7 +459,7 @@ Partial Public Class FrmResults
     ''' the node or member labels. Before an analysis, or after a change that voids it, the grids
     ''' stay empty.
     ''' </summary>
-    Private Sub ResetLoadsGridSorting()
+    Private Sub FillDisplacementsGrid()
         ClearGrid(DisplacementsGrid)
         If Not ModelAndAnalysis.Model.Analyzed Then Exit Sub
         For ix As Integer = 1 To CInt(ModelAndAnalysis.Model.NodeCount())
@@ -475,7 +475,7 @@ Partial Public Class FrmResults
     ''' <summary>
     ''' Reactions: a row for each node supported in X or Y; a free direction stays blank.
     ''' </summary>
-    Private Sub ResetForcesGridSorting()
+    Private Sub FillSupportReactionsGrid()
         ClearGrid(SupportReactionsGrid)
         If Not ModelAndAnalysis.Model.Analyzed Then Exit Sub
         For ix As Integer = 1 To CInt(ModelAndAnalysis.Model.NodeCount())
@@ -492,7 +492,7 @@ Partial Public Class FrmResults
         Next
     End Sub
 
-    Private Sub ResetSummaryGridSorting()
+    Private Sub FillElementResultsGrid()
         ClearGrid(ElementResultsGrid)
         If Not ModelAndAnalysis.Model.Analyzed Then Exit Sub
         For ix As Integer = 1 To CInt(ModelAndAnalysis.Model.NumELEMENTS)
@@ -503,7 +503,7 @@ Partial Public Class FrmResults
     ''' <summary>
     ''' Checks: N, Ncr, N/Ncr | stress, limit, stress/fy; a failed check marks its ratio in Tomato.
     ''' </summary>
-    Private Sub ResetRestraintsGridSorting()
+    Private Sub FillElementChecksGrid()
         ClearGrid(ElementChecksGrid)
         If Not ModelAndAnalysis.Model.Analyzed Then Exit Sub
         For ix As Integer = 1 To CInt(ModelAndAnalysis.Model.NumELEMENTS)

@@ -200,10 +200,10 @@ Partial Public Class FrmResults
         ElemChecksCol5Text = ElementChecksGrid.Columns(5).HeaderText
 
         ' The grids are filled in model order.
-        ResetLoadsGridSorting()
-        ResetForcesGridSorting()
-        ResetSummaryGridSorting()
-        ResetRestraintsGridSorting()
+        FillDisplacementsGrid()
+        FillSupportReactionsGrid()
+        FillElementResultsGrid()
+        FillElementChecksGrid()
 
         ' Cleared only after the captions are read, so BuildResultsReport does nothing while
         ' settings are copied into the controls above.
