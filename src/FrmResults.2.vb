@@ -18,41 +18,41 @@ Partial Public Class FrmResults
     Friend WithEvents TabPageReactions As TabPage
     Friend WithEvents SupportReactionsGrid As DataGridView
     Friend WithEvents GridMenu As ContextMenuStrip
-    Friend WithEvents ExportMenuItem As ToolStripMenuItem
+    Friend WithEvents CopyMenuItem As ToolStripMenuItem
     Friend WithEvents StatusLabel As Label
     Friend WithEvents TabPageReport As TabPage
-    Friend WithEvents NotesBox As RichTextBox
+    Friend WithEvents ReportTextBox As RichTextBox
     Friend WithEvents DisplacementsCloseButton As Button
     Friend WithEvents DisplacementsResetOrderButton As Button
     Friend WithEvents HelpToolTip As ToolTip
     Friend WithEvents ResultLabel1 As Label
     Friend WithEvents ResultLabel2 As Label
-    Friend WithEvents ResultLabel3 As Label
-    Friend WithEvents ResultLabel4 As Label
+    Friend WithEvents DisplacementsSpringColorLabel As Label
+    Friend WithEvents DisplacementsConstrainedColorLabel As Label
     Friend WithEvents ResultLabel5 As Label
     Friend WithEvents ResultLabel6 As Label
-    Friend WithEvents ResultLabel7 As Label
-    Friend WithEvents ResultLabel8 As Label
+    Friend WithEvents ReactionsSpringColorLabel As Label
+    Friend WithEvents ReactionsConstrainedColorLabel As Label
     Friend WithEvents ReactionsResetOrderButton As Button
     Friend WithEvents ResetButton As Button
     ''' <summary>
     ''' Windows Forms makes radio buttons mutually exclusive only among siblings in the same parent
     ''' container.
     ''' </summary>
-    Friend WithEvents RadioOptionOne As RadioButton
-    Friend WithEvents RadioOptionTwo As RadioButton
-    Friend WithEvents CheckOptionOne As CheckBox
-    Friend WithEvents CheckOptionTwo As CheckBox
-    Friend WithEvents CheckOptionThree As CheckBox
+    Friend WithEvents NoColorsRadio As RadioButton
+    Friend WithEvents UseColorsRadio As RadioButton
+    Friend WithEvents ReactionsTableCheck As CheckBox
+    Friend WithEvents ElementResultsTableCheck As CheckBox
+    Friend WithEvents DisplacementsTableCheck As CheckBox
     Friend WithEvents DiagramBox As PictureBox
     Friend WithEvents IconList As ImageList
     Friend WithEvents ElementResultsRegenerateButton As Button
     Friend WithEvents DisplacementsRegenerateButton As Button
     Friend WithEvents ZoomButton As Button
     Friend WithEvents ClearButton As Button
-    Friend WithEvents CheckOptionFour As CheckBox
-    Friend WithEvents CheckOptionFive As CheckBox
-    Friend WithEvents CheckOptionSix As CheckBox
-    Friend WithEvents CheckOptionSeven As CheckBox
-    Friend WithEvents CheckOptionEight As CheckBox
+    Friend WithEvents ModelPictureCheck As CheckBox
+    Friend WithEvents DeformedPictureCheck As CheckBox
+    Friend WithEvents StrainDiagramCheck As CheckBox
+    Friend WithEvents StressDiagramCheck As CheckBox
+    Friend WithEvents ForceDiagramCheck As CheckBox
 End Class

@@ -238,7 +238,7 @@ Partial Public Class FrmResults
         End If
         GridMenu.Enabled = False
     End Sub
-    Private Sub HandleCopyClick(ByVal a As Object, ByVal b As System.EventArgs) Handles ExportMenuItem.Click
+    Private Sub HandleCopyClick(ByVal a As Object, ByVal b As System.EventArgs) Handles CopyMenuItem.Click
         ' Copy goes to the grid the menu was opened on (from the tab strip: the grid of the
         ' selected tab), else to whichever grid has focus. With none nothing is copied.
         Dim Src As Control = GridMenu.SourceControl
@@ -268,7 +268,7 @@ Partial Public Class FrmResults
                 ' A failed write is reported both in a message box and on the status line. The
                 ' dialog is not shown again.
                 Try
-                    NotesBox.SaveFile(sfd.FileName)
+                    ReportTextBox.SaveFile(sfd.FileName)
                     ViewHelpers.ShowStatusMessage(StatusLabel, TextDecoder.DecodeString(-1800238203) + IO.Path.GetFileName(sfile) + TextDecoder.DecodeString(-1800237921), ViewHelpers.HighlightLevel.Ok, 4.0F)
                 Catch ex As Exception
                     MsgBox(TextDecoder.DecodeString(-1800237915) + ex.Message, MsgBoxStyle.Critical)
@@ -329,7 +329,7 @@ Partial Public Class FrmResults
     End Sub
 
 
-    Private Sub HandleResultsCheckBoxChanged(ByVal a As Object, ByVal b As System.EventArgs) Handles CheckOptionOne.CheckedChanged, CheckOptionTwo.CheckedChanged, CheckOptionThree.CheckedChanged, CheckOptionFour.CheckedChanged, CheckOptionFive.CheckedChanged, CheckOptionSix.CheckedChanged, CheckOptionSeven.CheckedChanged, CheckOptionEight.CheckedChanged, CheckOptionNine.CheckedChanged, CheckOptionTen.CheckedChanged, CheckOptionEleven.CheckedChanged, CheckOptionTwelve.CheckedChanged, CheckOptionThirteen.CheckedChanged
+    Private Sub HandleResultsCheckBoxChanged(ByVal a As Object, ByVal b As System.EventArgs) Handles ReactionsTableCheck.CheckedChanged, ElementResultsTableCheck.CheckedChanged, DisplacementsTableCheck.CheckedChanged, ModelPictureCheck.CheckedChanged, DeformedPictureCheck.CheckedChanged, StrainDiagramCheck.CheckedChanged, StressDiagramCheck.CheckedChanged, ForceDiagramCheck.CheckedChanged, ReactionsPictureCheck.CheckedChanged, ElementChecksTableCheck.CheckedChanged, StressColorPlotCheck.CheckedChanged, ForceColorPlotCheck.CheckedChanged, StrainColorPlotCheck.CheckedChanged
         'this handles all the cvheckbox changes also, when the form is loading 
 
         If Not JustLoadedForm Then
@@ -338,43 +338,43 @@ Partial Public Class FrmResults
             ' silently not saved.
             Select Case cb.Name
                 Case TextDecoder.DecodeString(-1800212353)
-                    SettingsAccess.GetSettings().Results_Displacements_Checked = CheckOptionThree.Checked
+                    SettingsAccess.GetSettings().Results_Displacements_Checked = DisplacementsTableCheck.Checked
                 Case TextDecoder.DecodeString(-1800211584)
-                    SettingsAccess.GetSettings().Results_ConstrReactions_Checked = CheckOptionOne.Checked
+                    SettingsAccess.GetSettings().Results_ConstrReactions_Checked = ReactionsTableCheck.Checked
                 Case TextDecoder.DecodeString(-1800211538)
-                    SettingsAccess.GetSettings().Results_ElemResults_Checked = CheckOptionTwo.Checked
+                    SettingsAccess.GetSettings().Results_ElemResults_Checked = ElementResultsTableCheck.Checked
                 Case TextDecoder.DecodeString(-1800211535)
-                    SettingsAccess.GetSettings().Results_ElemChecks_Checked = CheckOptionTen.Checked
+                    SettingsAccess.GetSettings().Results_ElemChecks_Checked = ElementChecksTableCheck.Checked
                 Case TextDecoder.DecodeString(-1800211515)
-                    SettingsAccess.GetSettings().Results_Model_Checked = CheckOptionFour.Checked
+                    SettingsAccess.GetSettings().Results_Model_Checked = ModelPictureCheck.Checked
                 Case TextDecoder.DecodeString(-1800211498)
-                    SettingsAccess.GetSettings().Results_ForceDiagram_Checked = CheckOptionEight.Checked
+                    SettingsAccess.GetSettings().Results_ForceDiagram_Checked = ForceDiagramCheck.Checked
                 Case TextDecoder.DecodeString(-1800211464)
-                    SettingsAccess.GetSettings().Results_StressDiagram_Checked = CheckOptionSeven.Checked
+                    SettingsAccess.GetSettings().Results_StressDiagram_Checked = StressDiagramCheck.Checked
                 Case TextDecoder.DecodeString(-1800211711)
-                    SettingsAccess.GetSettings().Results_StrainDiagram_Checked = CheckOptionSix.Checked
+                    SettingsAccess.GetSettings().Results_StrainDiagram_Checked = StrainDiagramCheck.Checked
                 Case TextDecoder.DecodeString(-1800211670)
-                    SettingsAccess.GetSettings().Results_ForceColorPlot_Checked = CheckOptionTwelve.Checked
+                    SettingsAccess.GetSettings().Results_ForceColorPlot_Checked = ForceColorPlotCheck.Checked
                 Case TextDecoder.DecodeString(-1800211662)
-                    SettingsAccess.GetSettings().Results_StressColorPlot_Checked = CheckOptionEleven.Checked
+                    SettingsAccess.GetSettings().Results_StressColorPlot_Checked = StressColorPlotCheck.Checked
                 Case TextDecoder.DecodeString(-1800211623)
-                    SettingsAccess.GetSettings().Results_StrainColorPlot_Checked = CheckOptionThirteen.Checked
+                    SettingsAccess.GetSettings().Results_StrainColorPlot_Checked = StrainColorPlotCheck.Checked
                 Case TextDecoder.DecodeString(-1800211616)
-                    SettingsAccess.GetSettings().Results_D_Checked = CheckOptionFive.Checked
+                    SettingsAccess.GetSettings().Results_D_Checked = DeformedPictureCheck.Checked
                 Case TextDecoder.DecodeString(-1800211587)
-                    SettingsAccess.GetSettings().Results_FBD_Checked = CheckOptionNine.Checked
+                    SettingsAccess.GetSettings().Results_FBD_Checked = ReactionsPictureCheck.Checked
             End Select
             ViewHelpers.ShowStatusMessage(StatusLabel, TextDecoder.DecodeString(-1800245719), ViewHelpers.HighlightLevel.Ok, 4.0F)
         End If
     End Sub
-    Private Sub HandleAnalysisColorsChanged(ByVal a As Object, ByVal b As System.EventArgs) Handles RadioOptionOne.CheckedChanged, RadioOptionTwo.CheckedChanged
+    Private Sub HandleAnalysisColorsChanged(ByVal a As Object, ByVal b As System.EventArgs) Handles NoColorsRadio.CheckedChanged, UseColorsRadio.CheckedChanged
         ' Skipped while loading, so setting the radio button at load does not rewrite the setting.
         If Not JustLoadedForm Then
-            SettingsAccess.GetSettings().Results_AnalysisReportUseColors = RadioOptionTwo.Checked
+            SettingsAccess.GetSettings().Results_AnalysisReportUseColors = UseColorsRadio.Checked
             ViewHelpers.ShowStatusMessage(StatusLabel, TextDecoder.DecodeString(-1800245719), ViewHelpers.HighlightLevel.Ok, 4.0F)
         End If
     End Sub
-    Private Sub HandleTextBoxKeyDown(ByVal a As Object, ByVal b As System.Windows.Forms.KeyEventArgs) Handles ExtremeTextBox.KeyDown
+    Private Sub HandleTextBoxKeyDown(ByVal a As Object, ByVal b As System.Windows.Forms.KeyEventArgs) Handles PictSizeTextBox.KeyDown
         Dim TtB As TextBox = CType(a, TextBox)
 
         'If the current error is THIS textbox's error, clear it.
@@ -393,7 +393,7 @@ Partial Public Class FrmResults
         End If
     End Sub
 
-    Private Sub ValidateInputRange(sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ExtremeTextBox.Validating
+    Private Sub ValidateInputRange(sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles PictSizeTextBox.Validating
         Dim TtB As TextBox = CType(sender, TextBox)
         ' The valid size is a whole number from 600 to 1400 inclusive. "800" passes, while "800.5"
         ' and "1500" fail.
@@ -412,7 +412,7 @@ Partial Public Class FrmResults
         End If
     End Sub
 
-    Private Sub HandlePictSizeValidated(sender As Object, ByVal e As System.EventArgs) Handles ExtremeTextBox.Validated
+    Private Sub HandlePictSizeValidated(sender As Object, ByVal e As System.EventArgs) Handles PictSizeTextBox.Validated
         Dim TtB As TextBox = CType(sender, TextBox)
         'clear the error and change back color
         ResultsErrorProvider.SetError(TtB, String.Empty)
@@ -420,12 +420,12 @@ Partial Public Class FrmResults
 
         'Check for a change in value.
         'ValidatedTxtValue is an Integer -> no problem with the following test
-        SettingsAccess.GetSettings().Results_PictSize = CInt(Val(ExtremeTextBox.Text))
-        If ExtremeTextBox.Text <> ValidatedTxtValue Then
+        SettingsAccess.GetSettings().Results_PictSize = CInt(Val(PictSizeTextBox.Text))
+        If PictSizeTextBox.Text <> ValidatedTxtValue Then
             ViewHelpers.ShowStatusMessage(StatusLabel, TextDecoder.DecodeString(-1800209779) + CStr(SettingsAccess.GetSettings().Results_PictSize), ViewHelpers.HighlightLevel.Ok, 4.0F)
         End If
         ' Remember this value so the next validation can tell whether it changed.
-        ValidatedTxtValue = CInt(Val(ExtremeTextBox.Text))
+        ValidatedTxtValue = CInt(Val(PictSizeTextBox.Text))
         ErrorInTxt = False
         ' The report is rebuilt once the new size is valid and stored.
         HandleLeaveValidField(sender, e)

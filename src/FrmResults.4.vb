@@ -43,16 +43,16 @@ Partial Public Class FrmResults
             TextHelpers.AppendStyledText(RTB, System.DateTime.Now.ToLongTimeString & TextDecoder.DecodeString(-1800238318), SmallFont, RichBox1ForeColor, RichBox1BackColor, HorizontalAlignment.Left, False)
             ' The report sections always follow this order: displacements, reactions, element
             ' results, element checks. Each appears only when its box is checked.
-            If CheckOptionThree.Checked = True Then 'Displacements
+            If DisplacementsTableCheck.Checked = True Then 'Displacements
                 AddNodeDisplacementsToRichTextBox(RTB, ElemFontSize, HeaderFontSize)
             End If
-            If CheckOptionOne.Checked = True Then
+            If ReactionsTableCheck.Checked = True Then
                 AddSupportReactionsToRichTextBox(RTB, ElemFontSize, HeaderFontSize)
             End If
-            If CheckOptionTwo.Checked = True Then
+            If ElementResultsTableCheck.Checked = True Then
                 AddElementsToRichTextBox(RTB, ElemFontSize, HeaderFontSize)
             End If
-            If CheckOptionTen.Checked = True Then
+            If ElementChecksTableCheck.Checked = True Then
                 AddElementChecksToRichTextBox(RTB, ElemFontSize, HeaderFontSize)
             End If
             RTB.AppendText(TextDecoder.DecodeString(-1800238318))
@@ -131,7 +131,7 @@ Partial Public Class FrmResults
                 Clipboard.Clear()
             Next i
             'Pictures for the report <--
-            NotesBox.Rtf = RTB.Rtf
+            ReportTextBox.Rtf = RTB.Rtf
             RTB.Dispose()
             StatusLabel.Visible = False
         Catch ex As Exception
@@ -145,31 +145,31 @@ Partial Public Class FrmResults
         End If
     End Sub
     ''' <summary>
-    ''' Copies the saved settings into this form's controls. ExtremeTextBox gets the picture size as
+    ''' Copies the saved settings into this form's controls. PictSizeTextBox gets the picture size as
     ''' text.
     ''' </summary>
     Public Sub MakeControlsFromSettings()
-        ResultLabel4.BackColor = SettingsAccess.GetSettings().App_ColorConstrainedDOF
-        ResultLabel3.BackColor = SettingsAccess.GetSettings().App_ColorSpringDOF
-        ResultLabel8.BackColor = SettingsAccess.GetSettings().App_ColorConstrainedDOF
-        ResultLabel7.BackColor = SettingsAccess.GetSettings().App_ColorSpringDOF
-        RadioOptionTwo.Checked = SettingsAccess.GetSettings().Results_AnalysisReportUseColors
+        DisplacementsConstrainedColorLabel.BackColor = SettingsAccess.GetSettings().App_ColorConstrainedDOF
+        DisplacementsSpringColorLabel.BackColor = SettingsAccess.GetSettings().App_ColorSpringDOF
+        ReactionsConstrainedColorLabel.BackColor = SettingsAccess.GetSettings().App_ColorConstrainedDOF
+        ReactionsSpringColorLabel.BackColor = SettingsAccess.GetSettings().App_ColorSpringDOF
+        UseColorsRadio.Checked = SettingsAccess.GetSettings().Results_AnalysisReportUseColors
         ' Both radio buttons are set, so exactly one is checked whatever the prior state.
-        RadioOptionOne.Checked = Not SettingsAccess.GetSettings().Results_AnalysisReportUseColors
-        CheckOptionThree.Checked = SettingsAccess.GetSettings().Results_Displacements_Checked
-        CheckOptionOne.Checked = SettingsAccess.GetSettings().Results_ConstrReactions_Checked
-        CheckOptionTwo.Checked = SettingsAccess.GetSettings().Results_ElemResults_Checked
-        CheckOptionTen.Checked = SettingsAccess.GetSettings().Results_ElemChecks_Checked
-        CheckOptionFour.Checked = SettingsAccess.GetSettings().Results_Model_Checked
-        CheckOptionEight.Checked = SettingsAccess.GetSettings().Results_ForceDiagram_Checked
-        CheckOptionSeven.Checked = SettingsAccess.GetSettings().Results_StressDiagram_Checked
-        CheckOptionSix.Checked = SettingsAccess.GetSettings().Results_StrainDiagram_Checked
-        CheckOptionTwelve.Checked = SettingsAccess.GetSettings().Results_ForceColorPlot_Checked
-        CheckOptionEleven.Checked = SettingsAccess.GetSettings().Results_StressColorPlot_Checked
-        CheckOptionThirteen.Checked = SettingsAccess.GetSettings().Results_StrainColorPlot_Checked
-        CheckOptionFive.Checked = SettingsAccess.GetSettings().Results_D_Checked
-        CheckOptionNine.Checked = SettingsAccess.GetSettings().Results_FBD_Checked
-        ExtremeTextBox.Text = CStr(SettingsAccess.GetSettings().Results_PictSize)
+        NoColorsRadio.Checked = Not SettingsAccess.GetSettings().Results_AnalysisReportUseColors
+        DisplacementsTableCheck.Checked = SettingsAccess.GetSettings().Results_Displacements_Checked
+        ReactionsTableCheck.Checked = SettingsAccess.GetSettings().Results_ConstrReactions_Checked
+        ElementResultsTableCheck.Checked = SettingsAccess.GetSettings().Results_ElemResults_Checked
+        ElementChecksTableCheck.Checked = SettingsAccess.GetSettings().Results_ElemChecks_Checked
+        ModelPictureCheck.Checked = SettingsAccess.GetSettings().Results_Model_Checked
+        ForceDiagramCheck.Checked = SettingsAccess.GetSettings().Results_ForceDiagram_Checked
+        StressDiagramCheck.Checked = SettingsAccess.GetSettings().Results_StressDiagram_Checked
+        StrainDiagramCheck.Checked = SettingsAccess.GetSettings().Results_StrainDiagram_Checked
+        ForceColorPlotCheck.Checked = SettingsAccess.GetSettings().Results_ForceColorPlot_Checked
+        StressColorPlotCheck.Checked = SettingsAccess.GetSettings().Results_StressColorPlot_Checked
+        StrainColorPlotCheck.Checked = SettingsAccess.GetSettings().Results_StrainColorPlot_Checked
+        DeformedPictureCheck.Checked = SettingsAccess.GetSettings().Results_D_Checked
+        ReactionsPictureCheck.Checked = SettingsAccess.GetSettings().Results_FBD_Checked
+        PictSizeTextBox.Text = CStr(SettingsAccess.GetSettings().Results_PictSize)
         ValidatedTxtValue = SettingsAccess.GetSettings().Results_PictSize
     End Sub
     Private Sub OnFormLoad(a As Object, b As EventArgs) Handles MyBase.Load

@@ -111,9 +111,9 @@ Partial Public Class FrmResults
                                        MainFontFF, ColorText, ColorFore, HorizontalAlignment.Left, False)
         Next
         MyRichTextBox.AppendText(TextDecoder.DecodeString(-1800238318))
-        ' The legend appears only when colours are on and CheckOptionOne is unchecked. The
+        ' The legend appears only when colours are on and ReactionsTableCheck is unchecked. The
         ' reactions table tests colours alone.
-        If SettingsAccess.GetSettings().Results_AnalysisReportUseColors AndAlso CheckOptionOne().Checked = False Then
+        If SettingsAccess.GetSettings().Results_AnalysisReportUseColors AndAlso ReactionsTableCheck().Checked = False Then
             TextHelpers.AppendStyledText(MyRichTextBox, TextDecoder.DecodeString(-1800248924), SmallFont, ColorText, ColorBack, HorizontalAlignment.Left, True)
             TextHelpers.AppendStyledText(MyRichTextBox, vbTab & "Colored text represents specified or constrained D.O.F.", _
                                                        SmallFont, ColorText, ColorBack, HorizontalAlignment.Left, False)
@@ -243,7 +243,7 @@ Partial Public Class FrmResults
             End If
         Next
         MyRichTextBox.AppendText(TextDecoder.DecodeString(-1800238318))
-        ' Unlike the displacement table, this legend does not depend on CheckOptionOne.
+        ' Unlike the displacement table, this legend does not depend on ReactionsTableCheck.
         If SettingsAccess.GetSettings().Results_AnalysisReportUseColors Then
             TextHelpers.AppendStyledText(MyRichTextBox, TextDecoder.DecodeString(-1800248924), SmallFont, ColorText, ColorBack, HorizontalAlignment.Left, True)
             TextHelpers.AppendStyledText(MyRichTextBox, vbTab & "Colored text represents specified or constrained D.O.F.", _

@@ -54,7 +54,7 @@ Partial Class FrmResults
         Me.ElementElongationColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.ElementEnergyColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.GridMenu = New System.Windows.Forms.ContextMenuStrip(Me._components)
-        Me.ExportMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.CopyMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.TabPageDisplacements = New System.Windows.Forms.TabPage()
         Me.DisplacementsHeaderLabel = New System.Windows.Forms.Label()
         Me.DisplacementsRegenerateButton = New System.Windows.Forms.Button()
@@ -62,8 +62,8 @@ Partial Class FrmResults
         Me.DiagramBox = New System.Windows.Forms.PictureBox()
         Me.ResultLabel1 = New System.Windows.Forms.Label()
         Me.ResultLabel2 = New System.Windows.Forms.Label()
-        Me.ResultLabel3 = New System.Windows.Forms.Label()
-        Me.ResultLabel4 = New System.Windows.Forms.Label()
+        Me.DisplacementsSpringColorLabel = New System.Windows.Forms.Label()
+        Me.DisplacementsConstrainedColorLabel = New System.Windows.Forms.Label()
         Me.DisplacementsResetOrderButton = New System.Windows.Forms.Button()
         Me.DisplacementsGrid = New System.Windows.Forms.DataGridView()
         Me.DisplacementXColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
@@ -80,8 +80,8 @@ Partial Class FrmResults
         Me.ResultLabel6 = New System.Windows.Forms.Label()
         Me.ReactionsResetOrderButton = New System.Windows.Forms.Button()
         Me.SupportReactionsGrid = New System.Windows.Forms.DataGridView()
-        Me.ResultLabel7 = New System.Windows.Forms.Label()
-        Me.ResultLabel8 = New System.Windows.Forms.Label()
+        Me.ReactionsSpringColorLabel = New System.Windows.Forms.Label()
+        Me.ReactionsConstrainedColorLabel = New System.Windows.Forms.Label()
         Me.TabPageElementChecks = New System.Windows.Forms.TabPage()
         Me.ElementChecksCloseButton = New System.Windows.Forms.Button()
         Me.ElementChecksTotalLabel = New System.Windows.Forms.Label()
@@ -99,32 +99,32 @@ Partial Class FrmResults
         Me.ChecksYieldLimitColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.ChecksYieldRatioColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.TabPageReport = New System.Windows.Forms.TabPage()
-        Me.CheckOptionThirteen = New System.Windows.Forms.CheckBox()
+        Me.StrainColorPlotCheck = New System.Windows.Forms.CheckBox()
         Me.SectionLabel3 = New System.Windows.Forms.Label()
-        Me.CheckOptionEleven = New System.Windows.Forms.CheckBox()
+        Me.StressColorPlotCheck = New System.Windows.Forms.CheckBox()
         Me.SectionLabel2 = New System.Windows.Forms.Label()
         Me.SectionLabel1 = New System.Windows.Forms.Label()
-        Me.CheckOptionTwelve = New System.Windows.Forms.CheckBox()
+        Me.ForceColorPlotCheck = New System.Windows.Forms.CheckBox()
         Me.ShowTabsLabel = New System.Windows.Forms.Label()
         Me.OptionsCloseButton = New System.Windows.Forms.Button()
-        Me.CheckOptionTen = New System.Windows.Forms.CheckBox()
+        Me.ElementChecksTableCheck = New System.Windows.Forms.CheckBox()
         Me.ApplyButton = New System.Windows.Forms.Button()
         Me.ExtremeLabel = New System.Windows.Forms.Label()
-        Me.ExtremeTextBox = New System.Windows.Forms.TextBox()
-        Me.CheckOptionNine = New System.Windows.Forms.CheckBox()
-        Me.CheckOptionFive = New System.Windows.Forms.CheckBox()
-        Me.CheckOptionSix = New System.Windows.Forms.CheckBox()
-        Me.CheckOptionSeven = New System.Windows.Forms.CheckBox()
-        Me.CheckOptionEight = New System.Windows.Forms.CheckBox()
-        Me.CheckOptionFour = New System.Windows.Forms.CheckBox()
+        Me.PictSizeTextBox = New System.Windows.Forms.TextBox()
+        Me.ReactionsPictureCheck = New System.Windows.Forms.CheckBox()
+        Me.DeformedPictureCheck = New System.Windows.Forms.CheckBox()
+        Me.StrainDiagramCheck = New System.Windows.Forms.CheckBox()
+        Me.StressDiagramCheck = New System.Windows.Forms.CheckBox()
+        Me.ForceDiagramCheck = New System.Windows.Forms.CheckBox()
+        Me.ModelPictureCheck = New System.Windows.Forms.CheckBox()
         Me.ClearButton = New System.Windows.Forms.Button()
-        Me.CheckOptionOne = New System.Windows.Forms.CheckBox()
-        Me.CheckOptionTwo = New System.Windows.Forms.CheckBox()
-        Me.CheckOptionThree = New System.Windows.Forms.CheckBox()
-        Me.RadioOptionOne = New System.Windows.Forms.RadioButton()
-        Me.RadioOptionTwo = New System.Windows.Forms.RadioButton()
+        Me.ReactionsTableCheck = New System.Windows.Forms.CheckBox()
+        Me.ElementResultsTableCheck = New System.Windows.Forms.CheckBox()
+        Me.DisplacementsTableCheck = New System.Windows.Forms.CheckBox()
+        Me.NoColorsRadio = New System.Windows.Forms.RadioButton()
+        Me.UseColorsRadio = New System.Windows.Forms.RadioButton()
         Me.ResetButton = New System.Windows.Forms.Button()
-        Me.NotesBox = New System.Windows.Forms.RichTextBox()
+        Me.ReportTextBox = New System.Windows.Forms.RichTextBox()
         Me.HelpToolTip = New System.Windows.Forms.ToolTip(Me._components)
         Me.IconList = New System.Windows.Forms.ImageList(Me._components)
         Me.ResultsErrorProvider = New System.Windows.Forms.ErrorProvider(Me._components)
@@ -332,15 +332,15 @@ Partial Class FrmResults
         '
         'GridMenu
         '
-        Me.GridMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ExportMenuItem})
+        Me.GridMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CopyMenuItem})
         Me.GridMenu.Name = "cxoptions"
         Me.GridMenu.Size = New System.Drawing.Size(103, 26)
         '
-        'ExportMenuItem
+        'CopyMenuItem
         '
-        Me.ExportMenuItem.Name = "SelectAllToClipboardToolStripMenuItem"
-        Me.ExportMenuItem.Size = New System.Drawing.Size(102, 22)
-        Me.ExportMenuItem.Text = "Copy all"
+        Me.CopyMenuItem.Name = "SelectAllToClipboardToolStripMenuItem"
+        Me.CopyMenuItem.Size = New System.Drawing.Size(102, 22)
+        Me.CopyMenuItem.Text = "Copy all"
         '
         'TabPageDisplacements
         '
@@ -350,8 +350,8 @@ Partial Class FrmResults
         Me.TabPageDisplacements.Controls.Add(Me.DiagramBox)
         Me.TabPageDisplacements.Controls.Add(Me.ResultLabel1)
         Me.TabPageDisplacements.Controls.Add(Me.ResultLabel2)
-        Me.TabPageDisplacements.Controls.Add(Me.ResultLabel3)
-        Me.TabPageDisplacements.Controls.Add(Me.ResultLabel4)
+        Me.TabPageDisplacements.Controls.Add(Me.DisplacementsSpringColorLabel)
+        Me.TabPageDisplacements.Controls.Add(Me.DisplacementsConstrainedColorLabel)
         Me.TabPageDisplacements.Controls.Add(Me.DisplacementsResetOrderButton)
         Me.TabPageDisplacements.Controls.Add(Me.DisplacementsGrid)
         Me.TabPageDisplacements.Location = New System.Drawing.Point(4, 22)
@@ -434,33 +434,33 @@ Partial Class FrmResults
         Me.ResultLabel2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.HelpToolTip.SetToolTip(Me.ResultLabel2, "Next")
         '
-        'ResultLabel3
+        'DisplacementsSpringColorLabel
         '
-        Me.ResultLabel3.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.ResultLabel3.BackColor = System.Drawing.Color.White
-        Me.ResultLabel3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.ResultLabel3.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.ResultLabel3.Location = New System.Drawing.Point(632, 161)
-        Me.ResultLabel3.Name = "ResultLabel3"
-        Me.ResultLabel3.Size = New System.Drawing.Size(73, 22)
-        Me.ResultLabel3.TabIndex = 59
-        Me.ResultLabel3.Text = "Unavailable"
-        Me.ResultLabel3.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.HelpToolTip.SetToolTip(Me.ResultLabel3, "Previous")
+        Me.DisplacementsSpringColorLabel.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.DisplacementsSpringColorLabel.BackColor = System.Drawing.Color.White
+        Me.DisplacementsSpringColorLabel.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.DisplacementsSpringColorLabel.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.DisplacementsSpringColorLabel.Location = New System.Drawing.Point(632, 161)
+        Me.DisplacementsSpringColorLabel.Name = "ResultLabel3"
+        Me.DisplacementsSpringColorLabel.Size = New System.Drawing.Size(73, 22)
+        Me.DisplacementsSpringColorLabel.TabIndex = 59
+        Me.DisplacementsSpringColorLabel.Text = "Unavailable"
+        Me.DisplacementsSpringColorLabel.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.HelpToolTip.SetToolTip(Me.DisplacementsSpringColorLabel, "Previous")
         '
-        'ResultLabel4
+        'DisplacementsConstrainedColorLabel
         '
-        Me.ResultLabel4.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.ResultLabel4.BackColor = System.Drawing.Color.White
-        Me.ResultLabel4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.ResultLabel4.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.ResultLabel4.Location = New System.Drawing.Point(632, 138)
-        Me.ResultLabel4.Name = "ResultLabel4"
-        Me.ResultLabel4.Size = New System.Drawing.Size(73, 22)
-        Me.ResultLabel4.TabIndex = 58
-        Me.ResultLabel4.Text = "Unavailable"
-        Me.ResultLabel4.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.HelpToolTip.SetToolTip(Me.ResultLabel4, "Truss Length")
+        Me.DisplacementsConstrainedColorLabel.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.DisplacementsConstrainedColorLabel.BackColor = System.Drawing.Color.White
+        Me.DisplacementsConstrainedColorLabel.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.DisplacementsConstrainedColorLabel.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.DisplacementsConstrainedColorLabel.Location = New System.Drawing.Point(632, 138)
+        Me.DisplacementsConstrainedColorLabel.Name = "ResultLabel4"
+        Me.DisplacementsConstrainedColorLabel.Size = New System.Drawing.Size(73, 22)
+        Me.DisplacementsConstrainedColorLabel.TabIndex = 58
+        Me.DisplacementsConstrainedColorLabel.Text = "Unavailable"
+        Me.DisplacementsConstrainedColorLabel.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.HelpToolTip.SetToolTip(Me.DisplacementsConstrainedColorLabel, "Truss Length")
         '
         'DisplacementsResetOrderButton
         '
@@ -560,8 +560,8 @@ Partial Class FrmResults
         Me.TabPageReactions.Controls.Add(Me.ResultLabel6)
         Me.TabPageReactions.Controls.Add(Me.ReactionsResetOrderButton)
         Me.TabPageReactions.Controls.Add(Me.SupportReactionsGrid)
-        Me.TabPageReactions.Controls.Add(Me.ResultLabel7)
-        Me.TabPageReactions.Controls.Add(Me.ResultLabel8)
+        Me.TabPageReactions.Controls.Add(Me.ReactionsSpringColorLabel)
+        Me.TabPageReactions.Controls.Add(Me.ReactionsConstrainedColorLabel)
         Me.TabPageReactions.Location = New System.Drawing.Point(4, 22)
         Me.TabPageReactions.Name = "Tpdisplacements"
         Me.TabPageReactions.Size = New System.Drawing.Size(729, 452)
@@ -669,33 +669,33 @@ Partial Class FrmResults
         Me.SupportReactionsGrid.Size = New System.Drawing.Size(608, 456)
         Me.SupportReactionsGrid.TabIndex = 3
         '
-        'ResultLabel7
+        'ReactionsSpringColorLabel
         '
-        Me.ResultLabel7.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.ResultLabel7.BackColor = System.Drawing.Color.White
-        Me.ResultLabel7.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.ResultLabel7.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.ResultLabel7.Location = New System.Drawing.Point(632, 161)
-        Me.ResultLabel7.Name = "LblPrevreciprocal"
-        Me.ResultLabel7.Size = New System.Drawing.Size(73, 22)
-        Me.ResultLabel7.TabIndex = 64
-        Me.ResultLabel7.Text = "Unavailable"
-        Me.ResultLabel7.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.HelpToolTip.SetToolTip(Me.ResultLabel7, "Previous")
+        Me.ReactionsSpringColorLabel.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ReactionsSpringColorLabel.BackColor = System.Drawing.Color.White
+        Me.ReactionsSpringColorLabel.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.ReactionsSpringColorLabel.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.ReactionsSpringColorLabel.Location = New System.Drawing.Point(632, 161)
+        Me.ReactionsSpringColorLabel.Name = "LblPrevreciprocal"
+        Me.ReactionsSpringColorLabel.Size = New System.Drawing.Size(73, 22)
+        Me.ReactionsSpringColorLabel.TabIndex = 64
+        Me.ReactionsSpringColorLabel.Text = "Unavailable"
+        Me.ReactionsSpringColorLabel.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.HelpToolTip.SetToolTip(Me.ReactionsSpringColorLabel, "Previous")
         '
-        'ResultLabel8
+        'ReactionsConstrainedColorLabel
         '
-        Me.ResultLabel8.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.ResultLabel8.BackColor = System.Drawing.Color.White
-        Me.ResultLabel8.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.ResultLabel8.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.ResultLabel8.Location = New System.Drawing.Point(632, 138)
-        Me.ResultLabel8.Name = "LblAxialLength"
-        Me.ResultLabel8.Size = New System.Drawing.Size(73, 22)
-        Me.ResultLabel8.TabIndex = 63
-        Me.ResultLabel8.Text = "Unavailable"
-        Me.ResultLabel8.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.HelpToolTip.SetToolTip(Me.ResultLabel8, "Truss Length")
+        Me.ReactionsConstrainedColorLabel.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ReactionsConstrainedColorLabel.BackColor = System.Drawing.Color.White
+        Me.ReactionsConstrainedColorLabel.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.ReactionsConstrainedColorLabel.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.ReactionsConstrainedColorLabel.Location = New System.Drawing.Point(632, 138)
+        Me.ReactionsConstrainedColorLabel.Name = "LblAxialLength"
+        Me.ReactionsConstrainedColorLabel.Size = New System.Drawing.Size(73, 22)
+        Me.ReactionsConstrainedColorLabel.TabIndex = 63
+        Me.ReactionsConstrainedColorLabel.Text = "Unavailable"
+        Me.ReactionsConstrainedColorLabel.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.HelpToolTip.SetToolTip(Me.ReactionsConstrainedColorLabel, "Truss Length")
         '
         'TabPageElementChecks
         '
@@ -901,32 +901,32 @@ Partial Class FrmResults
         '
         'TabPageReport
         '
-        Me.TabPageReport.Controls.Add(Me.CheckOptionThirteen)
+        Me.TabPageReport.Controls.Add(Me.StrainColorPlotCheck)
         Me.TabPageReport.Controls.Add(Me.SectionLabel3)
-        Me.TabPageReport.Controls.Add(Me.CheckOptionEleven)
+        Me.TabPageReport.Controls.Add(Me.StressColorPlotCheck)
         Me.TabPageReport.Controls.Add(Me.SectionLabel2)
         Me.TabPageReport.Controls.Add(Me.SectionLabel1)
-        Me.TabPageReport.Controls.Add(Me.CheckOptionTwelve)
+        Me.TabPageReport.Controls.Add(Me.ForceColorPlotCheck)
         Me.TabPageReport.Controls.Add(Me.ShowTabsLabel)
         Me.TabPageReport.Controls.Add(Me.OptionsCloseButton)
-        Me.TabPageReport.Controls.Add(Me.CheckOptionTen)
+        Me.TabPageReport.Controls.Add(Me.ElementChecksTableCheck)
         Me.TabPageReport.Controls.Add(Me.ApplyButton)
         Me.TabPageReport.Controls.Add(Me.ExtremeLabel)
-        Me.TabPageReport.Controls.Add(Me.ExtremeTextBox)
-        Me.TabPageReport.Controls.Add(Me.CheckOptionNine)
-        Me.TabPageReport.Controls.Add(Me.CheckOptionFive)
-        Me.TabPageReport.Controls.Add(Me.CheckOptionSix)
-        Me.TabPageReport.Controls.Add(Me.CheckOptionSeven)
-        Me.TabPageReport.Controls.Add(Me.CheckOptionEight)
-        Me.TabPageReport.Controls.Add(Me.CheckOptionFour)
+        Me.TabPageReport.Controls.Add(Me.PictSizeTextBox)
+        Me.TabPageReport.Controls.Add(Me.ReactionsPictureCheck)
+        Me.TabPageReport.Controls.Add(Me.DeformedPictureCheck)
+        Me.TabPageReport.Controls.Add(Me.StrainDiagramCheck)
+        Me.TabPageReport.Controls.Add(Me.StressDiagramCheck)
+        Me.TabPageReport.Controls.Add(Me.ForceDiagramCheck)
+        Me.TabPageReport.Controls.Add(Me.ModelPictureCheck)
         Me.TabPageReport.Controls.Add(Me.ClearButton)
-        Me.TabPageReport.Controls.Add(Me.CheckOptionOne)
-        Me.TabPageReport.Controls.Add(Me.CheckOptionTwo)
-        Me.TabPageReport.Controls.Add(Me.CheckOptionThree)
-        Me.TabPageReport.Controls.Add(Me.RadioOptionOne)
-        Me.TabPageReport.Controls.Add(Me.RadioOptionTwo)
+        Me.TabPageReport.Controls.Add(Me.ReactionsTableCheck)
+        Me.TabPageReport.Controls.Add(Me.ElementResultsTableCheck)
+        Me.TabPageReport.Controls.Add(Me.DisplacementsTableCheck)
+        Me.TabPageReport.Controls.Add(Me.NoColorsRadio)
+        Me.TabPageReport.Controls.Add(Me.UseColorsRadio)
         Me.TabPageReport.Controls.Add(Me.ResetButton)
-        Me.TabPageReport.Controls.Add(Me.NotesBox)
+        Me.TabPageReport.Controls.Add(Me.ReportTextBox)
         Me.TabPageReport.Location = New System.Drawing.Point(4, 22)
         Me.TabPageReport.Name = "Tpconsts"
         Me.TabPageReport.Size = New System.Drawing.Size(729, 452)
@@ -934,18 +934,18 @@ Partial Class FrmResults
         Me.TabPageReport.Text = "Force Constants"
         Me.TabPageReport.UseVisualStyleBackColor = True
         '
-        'CheckOptionThirteen
+        'StrainColorPlotCheck
         '
-        Me.CheckOptionThirteen.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.CheckOptionThirteen.AutoSize = True
-        Me.CheckOptionThirteen.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.CheckOptionThirteen.Location = New System.Drawing.Point(648, 259)
-        Me.CheckOptionThirteen.Name = "CheckOptionThirteen"
-        Me.CheckOptionThirteen.Size = New System.Drawing.Size(77, 17)
-        Me.CheckOptionThirteen.TabIndex = 24
-        Me.CheckOptionThirteen.Text = "Values"
-        Me.HelpToolTip.SetToolTip(Me.CheckOptionThirteen, "Show Values")
-        Me.CheckOptionThirteen.UseVisualStyleBackColor = True
+        Me.StrainColorPlotCheck.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.StrainColorPlotCheck.AutoSize = True
+        Me.StrainColorPlotCheck.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.StrainColorPlotCheck.Location = New System.Drawing.Point(648, 259)
+        Me.StrainColorPlotCheck.Name = "CheckOptionThirteen"
+        Me.StrainColorPlotCheck.Size = New System.Drawing.Size(77, 17)
+        Me.StrainColorPlotCheck.TabIndex = 24
+        Me.StrainColorPlotCheck.Text = "Values"
+        Me.HelpToolTip.SetToolTip(Me.StrainColorPlotCheck, "Show Values")
+        Me.StrainColorPlotCheck.UseVisualStyleBackColor = True
         '
         'SectionLabel3
         '
@@ -958,20 +958,20 @@ Partial Class FrmResults
         Me.SectionLabel3.TabIndex = 135
         Me.SectionLabel3.Text = "Forces Diagram"
         '
-        'CheckOptionEleven
+        'StressColorPlotCheck
         '
-        Me.CheckOptionEleven.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.CheckOptionEleven.AutoSize = True
-        Me.CheckOptionEleven.Checked = True
-        Me.CheckOptionEleven.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.CheckOptionEleven.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.CheckOptionEleven.Location = New System.Drawing.Point(648, 220)
-        Me.CheckOptionEleven.Name = "CheckOptionEleven"
-        Me.CheckOptionEleven.Size = New System.Drawing.Size(77, 17)
-        Me.CheckOptionEleven.TabIndex = 22
-        Me.CheckOptionEleven.Text = "Values"
-        Me.HelpToolTip.SetToolTip(Me.CheckOptionEleven, "Show Values")
-        Me.CheckOptionEleven.UseVisualStyleBackColor = True
+        Me.StressColorPlotCheck.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.StressColorPlotCheck.AutoSize = True
+        Me.StressColorPlotCheck.Checked = True
+        Me.StressColorPlotCheck.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.StressColorPlotCheck.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.StressColorPlotCheck.Location = New System.Drawing.Point(648, 220)
+        Me.StressColorPlotCheck.Name = "CheckOptionEleven"
+        Me.StressColorPlotCheck.Size = New System.Drawing.Size(77, 17)
+        Me.StressColorPlotCheck.TabIndex = 22
+        Me.StressColorPlotCheck.Text = "Values"
+        Me.HelpToolTip.SetToolTip(Me.StressColorPlotCheck, "Show Values")
+        Me.StressColorPlotCheck.UseVisualStyleBackColor = True
         '
         'SectionLabel2
         '
@@ -995,20 +995,20 @@ Partial Class FrmResults
         Me.SectionLabel1.TabIndex = 132
         Me.SectionLabel1.Text = "Loads Diagram"
         '
-        'CheckOptionTwelve
+        'ForceColorPlotCheck
         '
-        Me.CheckOptionTwelve.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.CheckOptionTwelve.AutoSize = True
-        Me.CheckOptionTwelve.Checked = True
-        Me.CheckOptionTwelve.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.CheckOptionTwelve.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.CheckOptionTwelve.Location = New System.Drawing.Point(648, 181)
-        Me.CheckOptionTwelve.Name = "CheckOptionTwelve"
-        Me.CheckOptionTwelve.Size = New System.Drawing.Size(77, 17)
-        Me.CheckOptionTwelve.TabIndex = 20
-        Me.CheckOptionTwelve.Text = "Values"
-        Me.HelpToolTip.SetToolTip(Me.CheckOptionTwelve, "Show Values")
-        Me.CheckOptionTwelve.UseVisualStyleBackColor = True
+        Me.ForceColorPlotCheck.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ForceColorPlotCheck.AutoSize = True
+        Me.ForceColorPlotCheck.Checked = True
+        Me.ForceColorPlotCheck.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.ForceColorPlotCheck.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.ForceColorPlotCheck.Location = New System.Drawing.Point(648, 181)
+        Me.ForceColorPlotCheck.Name = "CheckOptionTwelve"
+        Me.ForceColorPlotCheck.Size = New System.Drawing.Size(77, 17)
+        Me.ForceColorPlotCheck.TabIndex = 20
+        Me.ForceColorPlotCheck.Text = "Values"
+        Me.HelpToolTip.SetToolTip(Me.ForceColorPlotCheck, "Show Values")
+        Me.ForceColorPlotCheck.UseVisualStyleBackColor = True
         '
         'ShowTabsLabel
         '
@@ -1034,20 +1034,20 @@ Partial Class FrmResults
         Me.HelpToolTip.SetToolTip(Me.OptionsCloseButton, "Close Window")
         Me.OptionsCloseButton.UseVisualStyleBackColor = True
         '
-        'CheckOptionTen
+        'ElementChecksTableCheck
         '
-        Me.CheckOptionTen.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.CheckOptionTen.AutoSize = True
-        Me.CheckOptionTen.Checked = True
-        Me.CheckOptionTen.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.CheckOptionTen.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.CheckOptionTen.Location = New System.Drawing.Point(578, 114)
-        Me.CheckOptionTen.Name = "lblxconstshowtex"
-        Me.CheckOptionTen.Size = New System.Drawing.Size(106, 17)
-        Me.CheckOptionTen.TabIndex = 17
-        Me.CheckOptionTen.Text = "Restraints"
-        Me.HelpToolTip.SetToolTip(Me.CheckOptionTen, "Show Tag Quantity")
-        Me.CheckOptionTen.UseVisualStyleBackColor = True
+        Me.ElementChecksTableCheck.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ElementChecksTableCheck.AutoSize = True
+        Me.ElementChecksTableCheck.Checked = True
+        Me.ElementChecksTableCheck.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.ElementChecksTableCheck.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.ElementChecksTableCheck.Location = New System.Drawing.Point(578, 114)
+        Me.ElementChecksTableCheck.Name = "lblxconstshowtex"
+        Me.ElementChecksTableCheck.Size = New System.Drawing.Size(106, 17)
+        Me.ElementChecksTableCheck.TabIndex = 17
+        Me.ElementChecksTableCheck.Text = "Restraints"
+        Me.HelpToolTip.SetToolTip(Me.ElementChecksTableCheck, "Show Tag Quantity")
+        Me.ElementChecksTableCheck.UseVisualStyleBackColor = True
         '
         'ApplyButton
         '
@@ -1071,103 +1071,103 @@ Partial Class FrmResults
         Me.ExtremeLabel.TabIndex = 119
         Me.ExtremeLabel.Text = "Show Force Extreme"
         '
-        'ExtremeTextBox
+        'PictSizeTextBox
         '
-        Me.ExtremeTextBox.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.ExtremeTextBox.Location = New System.Drawing.Point(678, 336)
-        Me.ExtremeTextBox.Name = "lblconsttypeconstsshowtext"
-        Me.ExtremeTextBox.Size = New System.Drawing.Size(40, 22)
-        Me.ExtremeTextBox.TabIndex = 27
-        Me.ExtremeTextBox.Text = "5"
-        Me.HelpToolTip.SetToolTip(Me.ExtremeTextBox, "Input Extreme Values")
+        Me.PictSizeTextBox.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.PictSizeTextBox.Location = New System.Drawing.Point(678, 336)
+        Me.PictSizeTextBox.Name = "lblconsttypeconstsshowtext"
+        Me.PictSizeTextBox.Size = New System.Drawing.Size(40, 22)
+        Me.PictSizeTextBox.TabIndex = 27
+        Me.PictSizeTextBox.Text = "5"
+        Me.HelpToolTip.SetToolTip(Me.PictSizeTextBox, "Input Extreme Values")
         '
-        'CheckOptionNine
+        'ReactionsPictureCheck
         '
-        Me.CheckOptionNine.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.CheckOptionNine.AutoSize = True
-        Me.CheckOptionNine.Checked = True
-        Me.CheckOptionNine.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.CheckOptionNine.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.CheckOptionNine.Location = New System.Drawing.Point(578, 309)
-        Me.CheckOptionNine.Name = "lblconstindicatorsshowtext"
-        Me.CheckOptionNine.Size = New System.Drawing.Size(122, 17)
-        Me.CheckOptionNine.TabIndex = 26
-        Me.CheckOptionNine.Text = "Show indicators"
-        Me.HelpToolTip.SetToolTip(Me.CheckOptionNine, "Show Elements and Values")
-        Me.CheckOptionNine.UseVisualStyleBackColor = True
+        Me.ReactionsPictureCheck.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ReactionsPictureCheck.AutoSize = True
+        Me.ReactionsPictureCheck.Checked = True
+        Me.ReactionsPictureCheck.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.ReactionsPictureCheck.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.ReactionsPictureCheck.Location = New System.Drawing.Point(578, 309)
+        Me.ReactionsPictureCheck.Name = "lblconstindicatorsshowtext"
+        Me.ReactionsPictureCheck.Size = New System.Drawing.Size(122, 17)
+        Me.ReactionsPictureCheck.TabIndex = 26
+        Me.ReactionsPictureCheck.Text = "Show indicators"
+        Me.HelpToolTip.SetToolTip(Me.ReactionsPictureCheck, "Show Elements and Values")
+        Me.ReactionsPictureCheck.UseVisualStyleBackColor = True
         '
-        'CheckOptionFive
+        'DeformedPictureCheck
         '
-        Me.CheckOptionFive.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.CheckOptionFive.AutoSize = True
-        Me.CheckOptionFive.Checked = True
-        Me.CheckOptionFive.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.CheckOptionFive.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.CheckOptionFive.Location = New System.Drawing.Point(578, 288)
-        Me.CheckOptionFive.Name = "lblxval"
-        Me.CheckOptionFive.Size = New System.Drawing.Size(138, 17)
-        Me.CheckOptionFive.TabIndex = 25
-        Me.CheckOptionFive.Text = "Show Constants"
-        Me.HelpToolTip.SetToolTip(Me.CheckOptionFive, "Show Constants")
-        Me.CheckOptionFive.UseVisualStyleBackColor = True
+        Me.DeformedPictureCheck.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.DeformedPictureCheck.AutoSize = True
+        Me.DeformedPictureCheck.Checked = True
+        Me.DeformedPictureCheck.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.DeformedPictureCheck.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.DeformedPictureCheck.Location = New System.Drawing.Point(578, 288)
+        Me.DeformedPictureCheck.Name = "lblxval"
+        Me.DeformedPictureCheck.Size = New System.Drawing.Size(138, 17)
+        Me.DeformedPictureCheck.TabIndex = 25
+        Me.DeformedPictureCheck.Text = "Show Constants"
+        Me.HelpToolTip.SetToolTip(Me.DeformedPictureCheck, "Show Constants")
+        Me.DeformedPictureCheck.UseVisualStyleBackColor = True
         '
-        'CheckOptionSix
+        'StrainDiagramCheck
         '
-        Me.CheckOptionSix.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.CheckOptionSix.AutoSize = True
-        Me.CheckOptionSix.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.CheckOptionSix.Location = New System.Drawing.Point(578, 259)
-        Me.CheckOptionSix.Name = "Lblyval"
-        Me.CheckOptionSix.Size = New System.Drawing.Size(69, 17)
-        Me.CheckOptionSix.TabIndex = 23
-        Me.CheckOptionSix.Text = "Node N°"
-        Me.HelpToolTip.SetToolTip(Me.CheckOptionSix, "Nodes Numbers")
-        Me.CheckOptionSix.UseVisualStyleBackColor = True
+        Me.StrainDiagramCheck.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.StrainDiagramCheck.AutoSize = True
+        Me.StrainDiagramCheck.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.StrainDiagramCheck.Location = New System.Drawing.Point(578, 259)
+        Me.StrainDiagramCheck.Name = "Lblyval"
+        Me.StrainDiagramCheck.Size = New System.Drawing.Size(69, 17)
+        Me.StrainDiagramCheck.TabIndex = 23
+        Me.StrainDiagramCheck.Text = "Node N°"
+        Me.HelpToolTip.SetToolTip(Me.StrainDiagramCheck, "Nodes Numbers")
+        Me.StrainDiagramCheck.UseVisualStyleBackColor = True
         '
-        'CheckOptionSeven
+        'StressDiagramCheck
         '
-        Me.CheckOptionSeven.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.CheckOptionSeven.AutoSize = True
-        Me.CheckOptionSeven.Checked = True
-        Me.CheckOptionSeven.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.CheckOptionSeven.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.CheckOptionSeven.Location = New System.Drawing.Point(578, 220)
-        Me.CheckOptionSeven.Name = "btnokconst"
-        Me.CheckOptionSeven.Size = New System.Drawing.Size(69, 17)
-        Me.CheckOptionSeven.TabIndex = 21
-        Me.CheckOptionSeven.Text = "Node N°"
-        Me.HelpToolTip.SetToolTip(Me.CheckOptionSeven, "Show Node Numbers")
-        Me.CheckOptionSeven.UseVisualStyleBackColor = True
+        Me.StressDiagramCheck.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.StressDiagramCheck.AutoSize = True
+        Me.StressDiagramCheck.Checked = True
+        Me.StressDiagramCheck.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.StressDiagramCheck.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.StressDiagramCheck.Location = New System.Drawing.Point(578, 220)
+        Me.StressDiagramCheck.Name = "btnokconst"
+        Me.StressDiagramCheck.Size = New System.Drawing.Size(69, 17)
+        Me.StressDiagramCheck.TabIndex = 21
+        Me.StressDiagramCheck.Text = "Node N°"
+        Me.HelpToolTip.SetToolTip(Me.StressDiagramCheck, "Show Node Numbers")
+        Me.StressDiagramCheck.UseVisualStyleBackColor = True
         '
-        'CheckOptionEight
+        'ForceDiagramCheck
         '
-        Me.CheckOptionEight.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.CheckOptionEight.AutoSize = True
-        Me.CheckOptionEight.Checked = True
-        Me.CheckOptionEight.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.CheckOptionEight.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.CheckOptionEight.Location = New System.Drawing.Point(578, 181)
-        Me.CheckOptionEight.Name = "CheckOptionEight"
-        Me.CheckOptionEight.Size = New System.Drawing.Size(69, 17)
-        Me.CheckOptionEight.TabIndex = 19
-        Me.CheckOptionEight.Text = "Node N°"
-        Me.HelpToolTip.SetToolTip(Me.CheckOptionEight, "Show Values")
-        Me.CheckOptionEight.UseVisualStyleBackColor = True
+        Me.ForceDiagramCheck.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ForceDiagramCheck.AutoSize = True
+        Me.ForceDiagramCheck.Checked = True
+        Me.ForceDiagramCheck.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.ForceDiagramCheck.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.ForceDiagramCheck.Location = New System.Drawing.Point(578, 181)
+        Me.ForceDiagramCheck.Name = "CheckOptionEight"
+        Me.ForceDiagramCheck.Size = New System.Drawing.Size(69, 17)
+        Me.ForceDiagramCheck.TabIndex = 19
+        Me.ForceDiagramCheck.Text = "Node N°"
+        Me.HelpToolTip.SetToolTip(Me.ForceDiagramCheck, "Show Values")
+        Me.ForceDiagramCheck.UseVisualStyleBackColor = True
         '
-        'CheckOptionFour
+        'ModelPictureCheck
         '
-        Me.CheckOptionFour.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.CheckOptionFour.AutoSize = True
-        Me.CheckOptionFour.Checked = True
-        Me.CheckOptionFour.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.CheckOptionFour.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.CheckOptionFour.Location = New System.Drawing.Point(578, 140)
-        Me.CheckOptionFour.Name = "CheckOptionFour"
-        Me.CheckOptionFour.Size = New System.Drawing.Size(106, 17)
-        Me.CheckOptionFour.TabIndex = 18
-        Me.CheckOptionFour.Text = "Summary"
-        Me.HelpToolTip.SetToolTip(Me.CheckOptionFour, "Show Summary")
-        Me.CheckOptionFour.UseVisualStyleBackColor = True
+        Me.ModelPictureCheck.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ModelPictureCheck.AutoSize = True
+        Me.ModelPictureCheck.Checked = True
+        Me.ModelPictureCheck.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.ModelPictureCheck.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.ModelPictureCheck.Location = New System.Drawing.Point(578, 140)
+        Me.ModelPictureCheck.Name = "CheckOptionFour"
+        Me.ModelPictureCheck.Size = New System.Drawing.Size(106, 17)
+        Me.ModelPictureCheck.TabIndex = 18
+        Me.ModelPictureCheck.Text = "Summary"
+        Me.HelpToolTip.SetToolTip(Me.ModelPictureCheck, "Show Summary")
+        Me.ModelPictureCheck.UseVisualStyleBackColor = True
         '
         'ClearButton
         '
@@ -1181,78 +1181,78 @@ Partial Class FrmResults
         Me.HelpToolTip.SetToolTip(Me.ClearButton, "ReGenerate")
         Me.ClearButton.UseVisualStyleBackColor = True
         '
-        'CheckOptionOne
+        'ReactionsTableCheck
         '
-        Me.CheckOptionOne.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.CheckOptionOne.AutoSize = True
-        Me.CheckOptionOne.Checked = True
-        Me.CheckOptionOne.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.CheckOptionOne.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.CheckOptionOne.Location = New System.Drawing.Point(578, 82)
-        Me.CheckOptionOne.Name = "CheckOptionOne"
-        Me.CheckOptionOne.Size = New System.Drawing.Size(121, 17)
-        Me.CheckOptionOne.TabIndex = 15
-        Me.CheckOptionOne.Text = "Displacements"
-        Me.HelpToolTip.SetToolTip(Me.CheckOptionOne, "Show Displacements Tab")
-        Me.CheckOptionOne.UseVisualStyleBackColor = True
+        Me.ReactionsTableCheck.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ReactionsTableCheck.AutoSize = True
+        Me.ReactionsTableCheck.Checked = True
+        Me.ReactionsTableCheck.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.ReactionsTableCheck.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.ReactionsTableCheck.Location = New System.Drawing.Point(578, 82)
+        Me.ReactionsTableCheck.Name = "CheckOptionOne"
+        Me.ReactionsTableCheck.Size = New System.Drawing.Size(121, 17)
+        Me.ReactionsTableCheck.TabIndex = 15
+        Me.ReactionsTableCheck.Text = "Displacements"
+        Me.HelpToolTip.SetToolTip(Me.ReactionsTableCheck, "Show Displacements Tab")
+        Me.ReactionsTableCheck.UseVisualStyleBackColor = True
         '
-        'CheckOptionTwo
+        'ElementResultsTableCheck
         '
-        Me.CheckOptionTwo.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.CheckOptionTwo.AutoSize = True
-        Me.CheckOptionTwo.Checked = True
-        Me.CheckOptionTwo.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.CheckOptionTwo.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.CheckOptionTwo.Location = New System.Drawing.Point(578, 98)
-        Me.CheckOptionTwo.Name = "CheckOptionTwo"
-        Me.CheckOptionTwo.Size = New System.Drawing.Size(107, 17)
-        Me.CheckOptionTwo.TabIndex = 16
-        Me.CheckOptionTwo.Text = "Bars Properties"
-        Me.HelpToolTip.SetToolTip(Me.CheckOptionTwo, "Show Bars Properties Tab")
-        Me.CheckOptionTwo.UseVisualStyleBackColor = True
+        Me.ElementResultsTableCheck.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ElementResultsTableCheck.AutoSize = True
+        Me.ElementResultsTableCheck.Checked = True
+        Me.ElementResultsTableCheck.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.ElementResultsTableCheck.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.ElementResultsTableCheck.Location = New System.Drawing.Point(578, 98)
+        Me.ElementResultsTableCheck.Name = "CheckOptionTwo"
+        Me.ElementResultsTableCheck.Size = New System.Drawing.Size(107, 17)
+        Me.ElementResultsTableCheck.TabIndex = 16
+        Me.ElementResultsTableCheck.Text = "Bars Properties"
+        Me.HelpToolTip.SetToolTip(Me.ElementResultsTableCheck, "Show Bars Properties Tab")
+        Me.ElementResultsTableCheck.UseVisualStyleBackColor = True
         '
-        'CheckOptionThree
+        'DisplacementsTableCheck
         '
-        Me.CheckOptionThree.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.CheckOptionThree.AutoSize = True
-        Me.CheckOptionThree.Checked = True
-        Me.CheckOptionThree.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.CheckOptionThree.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.CheckOptionThree.Location = New System.Drawing.Point(578, 66)
-        Me.CheckOptionThree.Name = "CheckOptionThree"
-        Me.CheckOptionThree.Size = New System.Drawing.Size(131, 17)
-        Me.CheckOptionThree.TabIndex = 14
-        Me.CheckOptionThree.Text = "Loads"
-        Me.HelpToolTip.SetToolTip(Me.CheckOptionThree, "Show Loads Tab")
-        Me.CheckOptionThree.UseVisualStyleBackColor = True
+        Me.DisplacementsTableCheck.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.DisplacementsTableCheck.AutoSize = True
+        Me.DisplacementsTableCheck.Checked = True
+        Me.DisplacementsTableCheck.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.DisplacementsTableCheck.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.DisplacementsTableCheck.Location = New System.Drawing.Point(578, 66)
+        Me.DisplacementsTableCheck.Name = "CheckOptionThree"
+        Me.DisplacementsTableCheck.Size = New System.Drawing.Size(131, 17)
+        Me.DisplacementsTableCheck.TabIndex = 14
+        Me.DisplacementsTableCheck.Text = "Loads"
+        Me.HelpToolTip.SetToolTip(Me.DisplacementsTableCheck, "Show Loads Tab")
+        Me.DisplacementsTableCheck.UseVisualStyleBackColor = True
         '
-        'RadioOptionOne
+        'NoColorsRadio
         '
-        Me.RadioOptionOne.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.RadioOptionOne.AutoSize = True
-        Me.RadioOptionOne.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.RadioOptionOne.Location = New System.Drawing.Point(579, 23)
-        Me.RadioOptionOne.Name = "rbtconst"
-        Me.RadioOptionOne.Size = New System.Drawing.Size(109, 17)
-        Me.RadioOptionOne.TabIndex = 13
-        Me.RadioOptionOne.Text = "Constant Loads"
-        Me.HelpToolTip.SetToolTip(Me.RadioOptionOne, "Constant Loads Calculated by User Input")
-        Me.RadioOptionOne.UseVisualStyleBackColor = True
+        Me.NoColorsRadio.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.NoColorsRadio.AutoSize = True
+        Me.NoColorsRadio.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.NoColorsRadio.Location = New System.Drawing.Point(579, 23)
+        Me.NoColorsRadio.Name = "rbtconst"
+        Me.NoColorsRadio.Size = New System.Drawing.Size(109, 17)
+        Me.NoColorsRadio.TabIndex = 13
+        Me.NoColorsRadio.Text = "Constant Loads"
+        Me.HelpToolTip.SetToolTip(Me.NoColorsRadio, "Constant Loads Calculated by User Input")
+        Me.NoColorsRadio.UseVisualStyleBackColor = True
         '
-        'RadioOptionTwo
+        'UseColorsRadio
         '
-        Me.RadioOptionTwo.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.RadioOptionTwo.AutoSize = True
-        Me.RadioOptionTwo.Checked = True
-        Me.RadioOptionTwo.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.RadioOptionTwo.Location = New System.Drawing.Point(579, 6)
-        Me.RadioOptionTwo.Name = "rbtheor"
-        Me.RadioOptionTwo.Size = New System.Drawing.Size(129, 17)
-        Me.RadioOptionTwo.TabIndex = 12
-        Me.RadioOptionTwo.TabStop = True
-        Me.RadioOptionTwo.Text = "Current Load"
-        Me.HelpToolTip.SetToolTip(Me.RadioOptionTwo, "Theoretical Loads")
-        Me.RadioOptionTwo.UseVisualStyleBackColor = True
+        Me.UseColorsRadio.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.UseColorsRadio.AutoSize = True
+        Me.UseColorsRadio.Checked = True
+        Me.UseColorsRadio.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.UseColorsRadio.Location = New System.Drawing.Point(579, 6)
+        Me.UseColorsRadio.Name = "rbtheor"
+        Me.UseColorsRadio.Size = New System.Drawing.Size(129, 17)
+        Me.UseColorsRadio.TabIndex = 12
+        Me.UseColorsRadio.TabStop = True
+        Me.UseColorsRadio.Text = "Current Load"
+        Me.HelpToolTip.SetToolTip(Me.UseColorsRadio, "Theoretical Loads")
+        Me.UseColorsRadio.UseVisualStyleBackColor = True
         '
         'ResetButton
         '
@@ -1266,20 +1266,20 @@ Partial Class FrmResults
         Me.HelpToolTip.SetToolTip(Me.ResetButton, "Reset")
         Me.ResetButton.UseVisualStyleBackColor = True
         '
-        'NotesBox
+        'ReportTextBox
         '
-        Me.NotesBox.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+        Me.ReportTextBox.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.NotesBox.BackColor = System.Drawing.SystemColors.Window
-        Me.NotesBox.BorderStyle = System.Windows.Forms.BorderStyle.None
-        Me.NotesBox.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
-        Me.NotesBox.Location = New System.Drawing.Point(0, 0)
-        Me.NotesBox.Name = "rtbloadinfo"
-        Me.NotesBox.Size = New System.Drawing.Size(565, 456)
-        Me.NotesBox.TabIndex = 47
-        Me.NotesBox.Text = ""
-        Me.NotesBox.WordWrap = False
+        Me.ReportTextBox.BackColor = System.Drawing.SystemColors.Window
+        Me.ReportTextBox.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.ReportTextBox.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
+        Me.ReportTextBox.Location = New System.Drawing.Point(0, 0)
+        Me.ReportTextBox.Name = "rtbloadinfo"
+        Me.ReportTextBox.Size = New System.Drawing.Size(565, 456)
+        Me.ReportTextBox.TabIndex = 47
+        Me.ReportTextBox.Text = ""
+        Me.ReportTextBox.WordWrap = False
         '
         'IconList
         '
@@ -1408,19 +1408,19 @@ Partial Class FrmResults
     Friend WithEvents ChecksStressColumn As DataGridViewTextBoxColumn
     Friend WithEvents ChecksYieldLimitColumn As DataGridViewTextBoxColumn
     Friend WithEvents ChecksYieldRatioColumn As DataGridViewTextBoxColumn
-    Friend WithEvents CheckOptionThirteen As CheckBox
+    Friend WithEvents StrainColorPlotCheck As CheckBox
     Friend WithEvents SectionLabel3 As Label
-    Friend WithEvents CheckOptionEleven As CheckBox
+    Friend WithEvents StressColorPlotCheck As CheckBox
     Friend WithEvents SectionLabel2 As Label
     Friend WithEvents SectionLabel1 As Label
-    Friend WithEvents CheckOptionTwelve As CheckBox
+    Friend WithEvents ForceColorPlotCheck As CheckBox
     Friend WithEvents ShowTabsLabel As Label
     Friend WithEvents OptionsCloseButton As Button
-    Friend WithEvents CheckOptionTen As CheckBox
+    Friend WithEvents ElementChecksTableCheck As CheckBox
     Friend WithEvents ApplyButton As Button
     Friend WithEvents ExtremeLabel As Label
-    Friend WithEvents ExtremeTextBox As TextBox
-    Friend WithEvents CheckOptionNine As CheckBox
+    Friend WithEvents PictSizeTextBox As TextBox
+    Friend WithEvents ReactionsPictureCheck As CheckBox
     Friend WithEvents ResultsErrorProvider As ErrorProvider
     Friend WithEvents ResultsHelpProvider As HelpProvider
     Friend WithEvents ReactionXColumn As DataGridViewTextBoxColumn

@@ -111,7 +111,7 @@ Public Class ResultsWindowTests
         Form.DisplacementsGrid.Rows(1).Cells(0).Selected = True
         Form.DisplacementsGrid.Rows(1).Cells(1).Selected = True
         Form.DisplacementsGrid.Focus()
-        Form.ExportMenuItem.PerformClick()
+        Form.CopyMenuItem.PerformClick()
         Dim lines() As String = Clipboard.GetText().Split({vbCrLf, vbLf}, StringSplitOptions.None)
         Assert.Equal(vbTab & Form.DisplacementsGrid.Columns(0).HeaderText & vbTab & Form.DisplacementsGrid.Columns(1).HeaderText, lines(0))
         Assert.Equal(NodeLabel(2) & vbTab & Cell(Form.DisplacementsGrid, 1, 0) & vbTab & Cell(Form.DisplacementsGrid, 1, 1), lines(1))
@@ -119,15 +119,15 @@ Public Class ResultsWindowTests
 
     <Fact>
     Public Sub RefreshBuildsTheReportWithTheTickedTablesOnly()
-        Form.CheckOptionOne.Checked = False ' reactions left out
+        Form.ReactionsTableCheck.Checked = False ' reactions left out
         Form.ResultsTabControl.SelectedTab = Form.TabPageReport
         Form.ApplyButton.PerformClick()
-        Dim text As String = Form.NotesBox.Text
+        Dim text As String = Form.ReportTextBox.Text
         Assert.Contains(Cell(Form.DisplacementsGrid, 1, 1), text)
         Assert.Contains(Cell(Form.ElementResultsGrid, 1, 1), text)
         Assert.Contains(Cell(Form.ElementChecksGrid, 1, 2), text)
         Assert.DoesNotContain(Cell(Form.SupportReactionsGrid, 0, 1), text)
-        Assert.StartsWith("{\rtf", Form.NotesBox.Rtf)
+        Assert.StartsWith("{\rtf", Form.ReportTextBox.Rtf)
         ' Saved as an RTF file through the save button's file dialog.
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".rtf")
         Dialogs.Dispose()
@@ -142,15 +142,15 @@ Public Class ResultsWindowTests
 
     <Fact>
     Public Sub PictureSizeOutsideTheRangeIsRefusedAndAValidOneIsStored()
-        Form.ExtremeTextBox.Text = "1500"
+        Form.PictSizeTextBox.Text = "1500"
         Form.ValidateChildren()
-        Assert.NotEqual("", Form.ResultsErrorProvider.GetError(Form.ExtremeTextBox))
+        Assert.NotEqual("", Form.ResultsErrorProvider.GetError(Form.PictSizeTextBox))
         Assert.True(Form.ErrorInTxt)
-        Form.ExtremeTextBox.Text = "1000"
+        Form.PictSizeTextBox.Text = "1000"
         Form.ValidateChildren()
-        Assert.Equal("", Form.ResultsErrorProvider.GetError(Form.ExtremeTextBox))
+        Assert.Equal("", Form.ResultsErrorProvider.GetError(Form.PictSizeTextBox))
         Assert.Equal(1000, SettingsAccess.GetSettings().Results_PictSize)
-        Assert.NotEqual("", Form.NotesBox.Text) ' the report is rebuilt with the new size
+        Assert.NotEqual("", Form.ReportTextBox.Text) ' the report is rebuilt with the new size
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
