@@ -397,15 +397,15 @@ Partial Public Class FrmResults
         Dim TtB As TextBox = CType(sender, TextBox)
         ' The valid size is a whole number from 600 to 1400 inclusive. "800" passes, while "800.5"
         ' and "1500" fail.
-        Const d0 As Integer = 600
-        Const d4 As Integer = 1400
+        Const MinPictSize As Integer = 600
+        Const MaxPictSize As Integer = 1400
         'If the textbox text is invalid:
-        If Not IsNumeric(TtB.Text) OrElse Val(TtB.Text) < d0 OrElse Val(TtB.Text) > d4 OrElse Val(TtB.Text) <> Int(Val(TtB.Text)) Then
+        If Not IsNumeric(TtB.Text) OrElse Val(TtB.Text) < MinPictSize OrElse Val(TtB.Text) > MaxPictSize OrElse Val(TtB.Text) <> Int(Val(TtB.Text)) Then
             'Cancel the event and select the text to be corrected by the user.
             e.Cancel = True
             TtB.Select(0, TtB.Text.Length)
             'Set the error status and color for this textbox.
-            ResultsErrorProvider.SetError(TtB, TextDecoder.DecodeString(-1800209444) + CStr(d0) + TextDecoder.DecodeString(-1800209657) + CStr(d4))
+            ResultsErrorProvider.SetError(TtB, TextDecoder.DecodeString(-1800209444) + CStr(MinPictSize) + TextDecoder.DecodeString(-1800209657) + CStr(MaxPictSize))
             TtB.BackColor = Color.LightCoral
             ' While this is set, leaving a field does not rebuild the report.
             ErrorInTxt = True
