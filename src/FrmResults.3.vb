@@ -75,37 +75,37 @@ Partial Public Class FrmResults
         'creates a string array, produces only the results in actual engineering UNITS (not SI)
         ' a is the actual member  not the index
 
-        Dim L, A1, EcE, fy, EI As Double
+        Dim L, A1, EcE, fy, I1 As Double
         Dim Ncr As Double
-        Dim d1, d2 As Double
+        Dim dStress, dForce As Double
         ' Material and section numbers are 1-based, hence the -1 on every lookup.
         EcE = ModelAndAnalysis.Model.Material(ModelAndAnalysis.Model.Element(a - 1).Material - 1).ElasticModulus2.ConvertTo(ModelAndAnalysis.QuantityKind.ElasticModulus, ModelAndAnalysis.Model.Units)
         fy = ModelAndAnalysis.Model.Material(ModelAndAnalysis.Model.Element(a - 1).Material - 1).YieldStress.ConvertTo(ModelAndAnalysis.QuantityKind.Stress, ModelAndAnalysis.Model.Units)
         A1 = ModelAndAnalysis.Model.Section(ModelAndAnalysis.Model.Element(a - 1).Section - 1).Area.ConvertTo(ModelAndAnalysis.QuantityKind.Area, ModelAndAnalysis.Model.Units)
-        EI = ModelAndAnalysis.Model.Section(ModelAndAnalysis.Model.Element(a - 1).Section - 1).MomentOfInertia2.ConvertTo(ModelAndAnalysis.QuantityKind.MomentOfInertia, ModelAndAnalysis.Model.Units)
+        I1 = ModelAndAnalysis.Model.Section(ModelAndAnalysis.Model.Element(a - 1).Section - 1).MomentOfInertia2.ConvertTo(ModelAndAnalysis.QuantityKind.MomentOfInertia, ModelAndAnalysis.Model.Units)
         L = ModelAndAnalysis.Model.ElementLength(a)
 
 
         ' Column 1 of row a-1 is the member's axial force. A negative value means compression.
-        d2 = ModelAndAnalysis.Model.RESULTSElementLocalForcesMAT.Item(a - 1, 1)
+        dForce = ModelAndAnalysis.Model.RESULTSElementLocalForcesMAT.Item(a - 1, 1)
         ' Axial stress N/A. A zero area gives Infinity or NaN, not an exception.
-        d1 = d2 / A1
-        Dim dStrain As Double = d1 / EcE
+        dStress = dForce / A1
+        Dim dStrain As Double = dStress / EcE
 
         ' Elongation = length times strain.
         Dim dUc As Double = L * dStrain
         ' Strain energy N²L/(2EA). Example: N=10000, L=2000, E=200000, A=1000 gives
         ' 0.5*1e8*2000/2e8 = 500.
-        Dim dUe As Double = 0.5 * d2 ^ 2 * L / (EcE * A1)
-        ' Euler load pi²EI/L², made negative to match the compression sign of d2, so N/Ncr comes
+        Dim dUe As Double = 0.5 * dForce ^ 2 * L / (EcE * A1)
+        ' Euler load pi²EI/L², made negative to match the compression sign of dForce, so N/Ncr comes
         ' out positive for compressed members. Example: E=200000, I=1e6, L=5000 gives about
-        ' -78957, and d2=-39478 gives a ratio of 0.5.
-        Ncr = -Math.PI ^ 2 * EcE * EI / L ^ 2
-        Dim dLpCR As Double = d2 / Ncr
+        ' -78957, and dForce=-39478 gives a ratio of 0.5.
+        Ncr = -Math.PI ^ 2 * EcE * I1 / L ^ 2
+        Dim dLpCR As Double = dForce / Ncr
         ' Yield utilization |σ/fy|. Example: σ=-180, fy=250 gives 0.72.
-        Dim dUtil As Double = Math.Abs(d1 / fy)
-        Return {MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(d2, ModelAndAnalysis.QuantityKind.Force, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Force),
-                MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(d1, ModelAndAnalysis.QuantityKind.Stress, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Stress),
+        Dim dUtil As Double = Math.Abs(dStress / fy)
+        Return {MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(dForce, ModelAndAnalysis.QuantityKind.Force, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Force),
+                MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(dStress, ModelAndAnalysis.QuantityKind.Stress, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Stress),
                 MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(dStrain, ModelAndAnalysis.QuantityKind.Strain, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Strain),
                 MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(dUc, ModelAndAnalysis.QuantityKind.Displacement, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Displacement),
                 MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(dUe, ModelAndAnalysis.QuantityKind.Energy, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Energy)}
@@ -119,99 +119,99 @@ Partial Public Class FrmResults
         'creates a string array, produces only the results in actual engineering UNITS (not SI)
         ' a is the actual member  not the index
 
-        Dim L, A1, EcE, fy, EI As Double
+        Dim L, A1, EcE, fy, I1 As Double
         Dim Ncr As Double
-        Dim d1, d2 As Double
-        Dim strCompForce As String = String.Empty
-        Dim strCompStress As String = String.Empty
-        Dim strCompUtil As String = String.Empty
-        Dim bCompYieldCheck As Boolean = False
+        Dim dStress, dForce As Double
+        Dim strBucklingLoad As String = String.Empty
+        Dim strYieldLimit As String = String.Empty
+        Dim strYieldUtil As String = String.Empty
+        Dim bYieldCheck As Boolean = False
 
-        Dim strTensUtil As String = String.Empty
-        Dim bTensYieldCheck As Boolean = False
+        Dim strBucklingRatio As String = String.Empty
+        Dim bBucklingCheck As Boolean = False
 
         EcE = ModelAndAnalysis.Model.Material(ModelAndAnalysis.Model.Element(a - 1).Material - 1).ElasticModulus2.ConvertTo(ModelAndAnalysis.QuantityKind.ElasticModulus, ModelAndAnalysis.Model.Units)
         fy = ModelAndAnalysis.Model.Material(ModelAndAnalysis.Model.Element(a - 1).Material - 1).YieldStress.ConvertTo(ModelAndAnalysis.QuantityKind.Stress, ModelAndAnalysis.Model.Units)
         A1 = ModelAndAnalysis.Model.Section(ModelAndAnalysis.Model.Element(a - 1).Section - 1).Area.ConvertTo(ModelAndAnalysis.QuantityKind.Area, ModelAndAnalysis.Model.Units)
-        EI = ModelAndAnalysis.Model.Section(ModelAndAnalysis.Model.Element(a - 1).Section - 1).MomentOfInertia2.ConvertTo(ModelAndAnalysis.QuantityKind.MomentOfInertia, ModelAndAnalysis.Model.Units)
+        I1 = ModelAndAnalysis.Model.Section(ModelAndAnalysis.Model.Element(a - 1).Section - 1).MomentOfInertia2.ConvertTo(ModelAndAnalysis.QuantityKind.MomentOfInertia, ModelAndAnalysis.Model.Units)
         L = ModelAndAnalysis.Model.ElementLength(a)
 
-        d2 = ModelAndAnalysis.Model.RESULTSElementLocalForcesMAT.Item(a - 1, 1)
-        d1 = d2 / A1
-        Dim dUe As Double = 0.5 * d2 ^ 2 * L / (EcE * A1)
-        ' Euler load pi²EI/L², negative like compressive d2. With EI=0 this is zero and the ratio
+        dForce = ModelAndAnalysis.Model.RESULTSElementLocalForcesMAT.Item(a - 1, 1)
+        dStress = dForce / A1
+        Dim dUe As Double = 0.5 * dForce ^ 2 * L / (EcE * A1)
+        ' Euler load pi²EI/L², negative like compressive dForce. With I1=0 this is zero and the ratio
         ' below becomes infinite.
-        Ncr = -Math.PI ^ 2 * EcE * EI / L ^ 2
-        Dim dLpCR As Double = d2 / Ncr
-        Dim dUtil As Double = Math.Abs(d1 / fy)
+        Ncr = -Math.PI ^ 2 * EcE * I1 / L ^ 2
+        Dim dLpCR As Double = dForce / Ncr
+        Dim dUtil As Double = Math.Abs(dStress / fy)
 
-        Dim strForc As String = MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(d2, ModelAndAnalysis.QuantityKind.Force, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Force)
-        ' Only compressed members get a buckling load. A zero EI shows the fixed text instead.
-        If d2 < 0.0 Then
-            If EI = 0 Then
-                strCompForce = TextDecoder.DecodeString(-1800245454)
+        Dim strForc As String = MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(dForce, ModelAndAnalysis.QuantityKind.Force, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Force)
+        ' Only compressed members get a buckling load. A zero I1 shows the fixed text instead.
+        If dForce < 0.0 Then
+            If I1 = 0 Then
+                strBucklingLoad = TextDecoder.DecodeString(-1800245454)
             Else
-                strCompForce = MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(Ncr, ModelAndAnalysis.QuantityKind.Force, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Force)
+                strBucklingLoad = MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(Ncr, ModelAndAnalysis.QuantityKind.Force, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Force)
             End If
         Else
-            strCompForce = String.Empty
+            strBucklingLoad = String.Empty
         End If
 
-        Dim strStress As String = MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(d1, ModelAndAnalysis.QuantityKind.Stress, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Stress)
+        Dim strStress As String = MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(dStress, ModelAndAnalysis.QuantityKind.Stress, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Stress)
 
-        strCompStress = String.Empty
+        strYieldLimit = String.Empty
         ' With a zero fy the fixed text replaces the limit. Otherwise the limit takes the stress
         ' sign: +fy for tension, -fy for compression.
         If fy = 0 Then
-            strCompStress = TextDecoder.DecodeString(-1800245454)
-        ElseIf d2 >= 0.0 Then
-            strCompStress = MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(fy, ModelAndAnalysis.QuantityKind.Stress, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Stress)
+            strYieldLimit = TextDecoder.DecodeString(-1800245454)
+        ElseIf dForce >= 0.0 Then
+            strYieldLimit = MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(fy, ModelAndAnalysis.QuantityKind.Stress, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Stress)
         Else
-            strCompStress = MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(-fy, ModelAndAnalysis.QuantityKind.Stress, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Stress)
+            strYieldLimit = MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(-fy, ModelAndAnalysis.QuantityKind.Stress, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Stress)
         End If
 
 
 
-        strCompUtil = String.Empty
+        strYieldUtil = String.Empty
         If fy = 0 Then
-            strCompUtil = TextDecoder.DecodeString(-1800245454)
+            strYieldUtil = TextDecoder.DecodeString(-1800245454)
         Else
-            strCompUtil = MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(dUtil, ModelAndAnalysis.QuantityKind.Utilization, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Utilization)
+            strYieldUtil = MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(dUtil, ModelAndAnalysis.QuantityKind.Utilization, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Utilization)
         End If
 
         ' fy > 0 keeps a zero yield stress, whose utilization is infinite, from raising the flag.
         If dUtil >= 1.0# AndAlso fy > 0.0 Then
-            bCompYieldCheck = True
+            bYieldCheck = True
         Else
-            bCompYieldCheck = False
+            bYieldCheck = False
         End If
 
 
-        strTensUtil = String.Empty
-        ' Despite its name, this cell holds the buckling ratio N/Ncr. It is filled only for
-        ' compressed members (d2 < 0).
-        If d2 < 0 Then
-            If EI = 0 Then
-                strTensUtil = TextDecoder.DecodeString(-1800245454)
+        strBucklingRatio = String.Empty
+        ' This cell holds the buckling ratio N/Ncr. It is filled only for
+        ' compressed members (dForce < 0).
+        If dForce < 0 Then
+            If I1 = 0 Then
+                strBucklingRatio = TextDecoder.DecodeString(-1800245454)
             Else
-                strTensUtil = MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(dLpCR, ModelAndAnalysis.QuantityKind.Utilization, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Utilization)
+                strBucklingRatio = MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(dLpCR, ModelAndAnalysis.QuantityKind.Utilization, ModelAndAnalysis.Model.Units), ModelAndAnalysis.Model.Decimals.Utilization)
             End If
 
-            ' EI > 0 keeps a zero-inertia member from being flagged by its infinite ratio.
-            If dLpCR >= 1.0# AndAlso EI > 0 Then
-                bTensYieldCheck = True
+            ' I1 > 0 keeps a zero-inertia member from being flagged by its infinite ratio.
+            If dLpCR >= 1.0# AndAlso I1 > 0 Then
+                bBucklingCheck = True
             Else
-                bTensYieldCheck = False
+                bBucklingCheck = False
             End If
         Else
-            strTensUtil = String.Empty
-            bTensYieldCheck = False
+            strBucklingRatio = String.Empty
+            bBucklingCheck = False
         End If
 
         ' Callers rely on this order: force, buckling load, N/Ncr, buckling flag, stress, yield
         ' limit, yield utilization, yield flag. The flags are the Boolean text "True" or "False".
-        Return {strForc, strCompForce, strTensUtil,
-                bTensYieldCheck.ToString, strStress, strCompStress, strCompUtil, bCompYieldCheck.ToString}
+        Return {strForc, strBucklingLoad, strBucklingRatio,
+                bBucklingCheck.ToString, strStress, strYieldLimit, strYieldUtil, bYieldCheck.ToString}
     End Function
     Private Sub HandleGridKeyDown(ByVal a As Object, ByVal b As System.Windows.Forms.KeyEventArgs) Handles DisplacementsGrid.KeyDown, SupportReactionsGrid.KeyDown, ElementResultsGrid.KeyDown, ElementChecksGrid.KeyDown
         Dim dGdGv As DataGridView = CType(a, DataGridView)
