@@ -281,7 +281,7 @@ Partial Public Class FrmResults
         Dim ix As Integer
         Dim ColorBack As Color
         Dim ColorText As Color
-        Dim TextNode As String, TextForce As String
+        Dim TextElement As String, TextForce As String
         Dim TextStress As String, TextStrain As String, TextDisp As String, TextEnergy As String
         Dim MaxTextLength As Integer
         Dim ColLength As Integer
@@ -314,13 +314,13 @@ Partial Public Class FrmResults
             TextRow = FormatElementResults(ix)
             ' The label comes from ElementLabel, not from the formatted row, and is not included
             ' in the width measurement.
-            TextNode = ModelAndAnalysis.ElementLabel(ix)
+            TextElement = ModelAndAnalysis.ElementLabel(ix)
             TextForce = TextRow(0)
             TextStress = TextRow(1)
             TextStrain = TextRow(2)
             TextDisp = TextRow(3)
             TextEnergy = TextRow(4)
-            TextHelpers.AppendStyledText(MyRichTextBox, TextNode.PadLeft(ColLength), MainFontFF, ColorText, ColorBack, HorizontalAlignment.Left, True)
+            TextHelpers.AppendStyledText(MyRichTextBox, TextElement.PadLeft(ColLength), MainFontFF, ColorText, ColorBack, HorizontalAlignment.Left, True)
             TextHelpers.AppendStyledText(MyRichTextBox, TextForce.PadLeft(ColLength), MainFontFF, ColorText, ColorBack, HorizontalAlignment.Left, False)
             TextHelpers.AppendStyledText(MyRichTextBox, TextStress.PadLeft(ColLength), MainFontFF, ColorText, ColorBack, HorizontalAlignment.Left, False)
             TextHelpers.AppendStyledText(MyRichTextBox, TextStrain.PadLeft(ColLength), MainFontFF, ColorText, ColorBack, HorizontalAlignment.Left, False)
@@ -351,10 +351,10 @@ Partial Public Class FrmResults
         Dim ColorFore As Color
         Dim ColorBack As Color
         Dim ColorText As Color
-        Dim TextNode As String, TextForce As String
+        Dim TextElement As String, TextForce As String
         Dim TextStress As String, TextUnity As String
-        Dim ForceFailed As Boolean, COForce As String, COUnity As String
-        Dim TextCriticalOutput As String
+        Dim ForceFailed As Boolean, TextCriticalForce As String, TextStressUnity As String
+        Dim TextCriticalStress As String
         Dim MaxTextLength As Integer
         Dim ColLength As Integer
         Dim TextRow() As String
@@ -385,25 +385,25 @@ Partial Public Class FrmResults
         TextHelpers.AppendStyledText(MyRichTextBox, RowText, BoldUnderlineMainFont, ColorText, ColorBack, HorizontalAlignment.Left, True)
         For ix = 1 To CInt(ModelAndAnalysis.Model.NumELEMENTS)
             TextRow = BuildElementUtilizationRow(ix)
-            TextNode = ModelAndAnalysis.ElementLabel(ix)
+            TextElement = ModelAndAnalysis.ElementLabel(ix)
             TextForce = TextRow(0)
-            COForce = TextRow(1)
+            TextCriticalForce = TextRow(1)
             TextUnity = TextRow(2)
             ' The flags are stored as text and parsed with Convert.ToBoolean. They must read
             ' "True" or "False", in any case, or the parse throws FormatException. A null entry
             ' reads as False.
             ForceFailed = Convert.ToBoolean(TextRow(3))
             TextStress = TextRow(4)
-            TextCriticalOutput = TextRow(5)
-            COUnity = TextRow(6)
+            TextCriticalStress = TextRow(5)
+            TextStressUnity = TextRow(6)
             ' Entry 7 is the stress check flag, and it colours the last column.
             Dim StressFailed As Boolean = Convert.ToBoolean(TextRow(7))
             ' Reset here so that the plain cells before the first check do not carry a colour left
             ' over from the previous row.
             ColorFore = ColorBack
-            TextHelpers.AppendStyledText(MyRichTextBox, TextNode.PadLeft(ColLength), MainFontFF, ColorText, ColorBack, HorizontalAlignment.Left, True)
+            TextHelpers.AppendStyledText(MyRichTextBox, TextElement.PadLeft(ColLength), MainFontFF, ColorText, ColorBack, HorizontalAlignment.Left, True)
             TextHelpers.AppendStyledText(MyRichTextBox, TextForce.PadLeft(ColLength), MainFontFF, ColorText, ColorBack, HorizontalAlignment.Left, False)
-            TextHelpers.AppendStyledText(MyRichTextBox, COForce.PadLeft(ColLength), MainFontFF, ColorText, ColorBack, HorizontalAlignment.Left, False)
+            TextHelpers.AppendStyledText(MyRichTextBox, TextCriticalForce.PadLeft(ColLength), MainFontFF, ColorText, ColorBack, HorizontalAlignment.Left, False)
             ' A failed force check marks only the force utilization cell, in Tomato.
             If ForceFailed = True Then
                 ColorFore = Color.Tomato
@@ -417,7 +417,7 @@ Partial Public Class FrmResults
             End If
             TextHelpers.AppendStyledText(MyRichTextBox, TextUnity.PadLeft(ColLength), MainFontFF, ColorText, ColorFore, HorizontalAlignment.Left, False)
             TextHelpers.AppendStyledText(MyRichTextBox, TextStress.PadLeft(ColLength), MainFontFF, ColorText, ColorBack, HorizontalAlignment.Left, False)
-            TextHelpers.AppendStyledText(MyRichTextBox, TextCriticalOutput.PadLeft(ColLength), MainFontFF, ColorText, ColorBack, HorizontalAlignment.Left, False)
+            TextHelpers.AppendStyledText(MyRichTextBox, TextCriticalStress.PadLeft(ColLength), MainFontFF, ColorText, ColorBack, HorizontalAlignment.Left, False)
             ' The stress flag colours the stress utilization column, not the stress value itself.
             If StressFailed = True Then
                 ColorFore = Color.Tomato
@@ -427,8 +427,8 @@ Partial Public Class FrmResults
             If SettingsAccess.GetSettings().Results_AnalysisReportUseColors = False Then
                 ColorFore = ColorBack   'intentional
             End If
-            ' COUnity comes from entry 6 of the row and fills the last column.
-            TextHelpers.AppendStyledText(MyRichTextBox, COUnity.PadLeft(ColLength), MainFontFF, ColorText, ColorFore, HorizontalAlignment.Left, False)
+            ' TextStressUnity comes from entry 6 of the row and fills the last column.
+            TextHelpers.AppendStyledText(MyRichTextBox, TextStressUnity.PadLeft(ColLength), MainFontFF, ColorText, ColorFore, HorizontalAlignment.Left, False)
         Next
         MyRichTextBox.AppendText(TextDecoder.DecodeString(-1800238318))
         If SettingsAccess.GetSettings().Results_AnalysisReportUseColors Then
