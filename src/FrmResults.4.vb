@@ -22,7 +22,7 @@ Partial Public Class FrmResults
             Dim BigFontBoldUnderline As Font = New Font(TextDecoder.DecodeString(-1800246216), ElemFontSize, FontStyle.Bold Or FontStyle.Underline)
             Dim RichBox1ForeColor As Color = Color.Black
             Dim RichBox1BackColor As Color = Color.Transparent
-            Dim ModelSize As MathGeometry.TwoDPoint
+            Dim LowerCorner As MathGeometry.TwoDPoint
             Dim DX As Double, DY As Double
             Dim ModelRatio As Double
             Dim i As Integer
@@ -64,9 +64,9 @@ Partial Public Class FrmResults
             ' ModelBounds(0) is taken as the lower corner and ModelBounds(1) as the upper one. DX
             ' and DY are the model's extents.
             Dim ModelBounds() As MathGeometry.TwoDPoint = ModelAndAnalysis.Model.BoundingBox()
-            ModelSize = ModelBounds(0)
-            DX = (ModelBounds(1).X - ModelSize.X)
-            DY = (ModelBounds(1).Y - ModelSize.Y)
+            LowerCorner = ModelBounds(0)
+            DX = (ModelBounds(1).X - LowerCorner.X)
+            DY = (ModelBounds(1).Y - LowerCorner.Y)
             DesiredSize = SettingsAccess.GetSettings().Results_PictSize
             ' With no width the ratio cannot be formed, so the picture is square at DesiredSize.
             If DX = 0 Then
