@@ -99,10 +99,10 @@ Module AppUtilities
 
     '// app metadata
     Public Function GetCurrentFileName() As String
-        If TrussSession.StatusText = String.Empty Then
+        If TrussSession.CurrentFilePath = String.Empty Then
             Return "v1.0 (mmxx)"
         Else
-            Return System.IO.Path.GetFileName(TrussSession.StatusText)
+            Return System.IO.Path.GetFileName(TrussSession.CurrentFilePath)
         End If
     End Function
 

@@ -8,8 +8,8 @@ Public NotInheritable Class ChoiceDialog
         '''
         ''' Add any initialization after the InitializeComponent() call.
         '''
-        ' The caption is the session's file name, as on the program's message boxes.
-        Me.Text = TrussSession.FileName
+        ' The caption is the program title, as on the program's message boxes.
+        Me.Text = TrussSession.ProgramTitle
         Me.TitleLabel.Text = title
         Me.MessageLabel.Text = message
         ' These captions always replace the designer's; okText labels the button that returns OK.

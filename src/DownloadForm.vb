@@ -13,7 +13,7 @@ Public NotInheritable Class DownloadForm
     Public Sub New(ByVal url As String, ByVal text As String)
         InitializeComponent()
         _url = url
-        Me.Text = TrussSession.FileName
+        Me.Text = TrussSession.ProgramTitle
         MessageLabel.Text = text
         Dim folder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "Downloads")
         Dim name As String = Path.GetFileName(url)

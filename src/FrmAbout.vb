@@ -47,8 +47,8 @@ Public NotInheritable Class FrmAbout
    End Sub
 
    Private Sub FrmAbout_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-      ' The caption acts as a format string, and {0} becomes the session's file name.
-      Text = String.Format(Text, TrussSession.FileName)
+      ' The caption acts as a format string, and {0} becomes the program title.
+      Text = String.Format(Text, TrussSession.ProgramTitle)
       ' For example, version 1.2.6000.21600 shows as "1.2 - 1.2.6000.21600 Beta" after the prefix.
       VersionLabel.Text = String.Concat(My.Resources.Text_Version, My.Application.Info.Version.Major.ToString, ".", My.Application.Info.Version.Minor.ToString, " - ", My.Application.Info.Version.ToString, " Beta")
       CopyrightLabel.Text = My.Application.Info.Copyright

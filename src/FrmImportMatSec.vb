@@ -129,7 +129,7 @@ Public Class FrmImportMatSec
                 WindowTitleUpdater.Start(New String() {"Yes", "No", "Ok"})
                 Select Case System.Windows.Forms.MessageBox.Show( _
                     "Are you shure to Import Materials from Database?" _
-                       , TrussSession.FileName, System.Windows.Forms.MessageBoxButtons.YesNoCancel, _
+                       , TrussSession.ProgramTitle, System.Windows.Forms.MessageBoxButtons.YesNoCancel, _
                         System.Windows.Forms.MessageBoxIcon.Question)
 
                     Case System.Windows.Forms.DialogResult.Cancel
@@ -308,8 +308,8 @@ Public Class FrmImportMatSec
         ' The report depends on the two top check boxes. If neither is checked, the message box is
         ' shown with empty text.
         If Me.MaterialsCheck.Checked AndAlso Me.SectionsCheck.Checked Then
-            ' The database name is the file name part of TrussSession.StatusText.
-            strMessage = strMessage & "The database: " & Path.GetFileName(TrussSession.StatusText) & vbCrLf
+            ' The database name is the file name part of TrussSession.CurrentFilePath.
+            strMessage = strMessage & "The database: " & Path.GetFileName(TrussSession.CurrentFilePath) & vbCrLf
             strMessage = strMessage & DbMessageLine & vbCrLf & vbCrLf
             strMessage = strMessage & "The number of Materials in database: " & NumberOfMatsFromDB & vbCrLf
             ' MatNoTotal counts only the materials added in this run. For example, appending a
@@ -319,15 +319,15 @@ Public Class FrmImportMatSec
             strMessage = strMessage & "The number of Sections: " & NumberOfSectsFromDB & vbCrLf
             strMessage = strMessage & "The number of Sections in the Model: " & SectNoTotal & vbCrLf
         ElseIf Me.MaterialsCheck.Checked AndAlso Not Me.SectionsCheck.Checked Then
-            strMessage = strMessage & "The materials database: " & Path.GetFileName(TrussSession.StatusText) & vbCrLf
+            strMessage = strMessage & "The materials database: " & Path.GetFileName(TrussSession.CurrentFilePath) & vbCrLf
             strMessage = strMessage & "The number of Materials in database: " & NumberOfMatsFromDB & vbCrLf
             strMessage = strMessage & "The number of Materials in model for use with this database: " & MatNoTotal & vbCrLf
         ElseIf Not Me.MaterialsCheck.Checked AndAlso Me.SectionsCheck.Checked Then
-            strMessage = strMessage & "The sections database: " & Path.GetFileName(TrussSession.StatusText) & vbCrLf
+            strMessage = strMessage & "The sections database: " & Path.GetFileName(TrussSession.CurrentFilePath) & vbCrLf
             strMessage = strMessage & "The number of Sections: " & NumberOfSectsFromDB & vbCrLf
             strMessage = strMessage & "The number of Sections in the Model: " & SectNoTotal & vbCrLf
         End If
-        MsgBox(strMessage, MsgBoxStyle.Information, TrussSession.FileName)
+        MsgBox(strMessage, MsgBoxStyle.Information, TrussSession.ProgramTitle)
 
         ' The dialog is disposed only after the report, on every path except the Cancel answer
         ' above.

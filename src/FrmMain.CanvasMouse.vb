@@ -363,7 +363,7 @@ Partial Public Class FrmMain
                 ' Reached when the section prompt was answered without adding one; only offers
                 ' help, and the check below still stops the drawing.
                 If _isDrawingElement = True AndAlso ModelAndAnalysis.Model.NumSECTIONS = 0 AndAlso ModelAndAnalysis.Model.NumMATERIALS >= 1 Then
-                    If MessageBox.Show(TextDecoder.DecodeString(-1800213228), TrussSession.FileName, MessageBoxButtons.OKCancel,
+                    If MessageBox.Show(TextDecoder.DecodeString(-1800213228), TrussSession.ProgramTitle, MessageBoxButtons.OKCancel,
                                        MessageBoxIcon.Question) =
                         Windows.Forms.DialogResult.OK Then
                         My.Forms.FrmHowToUseMainForm.ShowDialog()

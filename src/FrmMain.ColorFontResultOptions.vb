@@ -347,8 +347,8 @@ Partial Public Class FrmMain
             Case Else : units = TextDecoder.DecodeString(-1800211033)
         End Select
 
-        ' The message box caption is the current file name.
-        Return MessageBox.Show(TextDecoder.DecodeString(-1800211190) & units & TextDecoder.DecodeString(-1800211208), TrussSession.FileName, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
+        ' The message box caption is the program title.
+        Return MessageBox.Show(TextDecoder.DecodeString(-1800211190) & units & TextDecoder.DecodeString(-1800211208), TrussSession.ProgramTitle, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
     End Function
 
     Private Function AskConvertUnits() As DialogResult
@@ -363,7 +363,7 @@ Partial Public Class FrmMain
 
         ' This uses the same unit selection as AskKeepUnits. Only the text around the units
         ' differs.
-        Return MessageBox.Show(TextDecoder.DecodeString(-1800211352) & units & TextDecoder.DecodeString(-1800210773), TrussSession.FileName, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
+        Return MessageBox.Show(TextDecoder.DecodeString(-1800211352) & units & TextDecoder.DecodeString(-1800210773), TrussSession.ProgramTitle, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
     End Function
 
     Private Sub OnNoopClick(sender As Object, e As EventArgs)

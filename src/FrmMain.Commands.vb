@@ -23,10 +23,10 @@ Partial Public Class FrmMain
             PicType = String.Empty
             InitialFileName = String.Empty
 
-            ' With no status text the proposed name is only the view suffix below.
-            If TrussSession.StatusText <> String.Empty Then
+            ' With no file path the proposed name is only the view suffix below.
+            If TrussSession.CurrentFilePath <> String.Empty Then
                 'strip the FolderPath leaving just the file name without the extension
-                InitialFileName = Path.GetFileNameWithoutExtension(TrussSession.StatusText) & TextDecoder.DecodeString(-1800238263)
+                InitialFileName = Path.GetFileNameWithoutExtension(TrussSession.CurrentFilePath) & TextDecoder.DecodeString(-1800238263)
             Else
                 InitialFileName = String.Empty
             End If
@@ -360,7 +360,7 @@ Partial Public Class FrmMain
             End If
         Next
         If HasZeroLength Then
-            Answer = MessageBox.Show(TextDecoder.DecodeString(-1800219634), TrussSession.FileName, MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation)
+            Answer = MessageBox.Show(TextDecoder.DecodeString(-1800219634), TrussSession.ProgramTitle, MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation)
             If Answer = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
             If Answer = System.Windows.Forms.DialogResult.OK Then
                 ' Each pass restarts the For at 1 after a deletion, because RemoveElement shifts
@@ -417,7 +417,7 @@ Partial Public Class FrmMain
         If HasFreeNodes Then
             ' Cancel here returns before RecordModelChange, but any zero-length members deleted above
             ' stay deleted.
-            FreeAnswer = MessageBox.Show(TextDecoder.DecodeString(-1800218687), TrussSession.FileName, MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation)
+            FreeAnswer = MessageBox.Show(TextDecoder.DecodeString(-1800218687), TrussSession.ProgramTitle, MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation)
             If FreeAnswer = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
             If FreeAnswer = System.Windows.Forms.DialogResult.OK Then
                 ' Same restart pattern as the member cleanup above. RemoveNode renumbers the later

@@ -46,7 +46,7 @@ Partial Public Class FrmMain
 
         ' Get user input as a string and check for validity
         Message = TextDecoder.DecodeString(-1800214036)
-        Title = TrussSession.FileName
+        Title = TrussSession.ProgramTitle
         strInput = InputBox(Message, Title, CStr(ModelAndAnalysis.Model.DefaultMaterial))
         ' InputBox returns an empty string on Cancel. An empty entry confirmed with OK equals
         ' vbNullString here too and also leaves silently.
@@ -82,7 +82,7 @@ Partial Public Class FrmMain
 
         ' Get user input as a string and check for validity
         Message = TextDecoder.DecodeString(-1800214399)
-        Title = TrussSession.FileName
+        Title = TrussSession.ProgramTitle
         strInput = InputBox(Message, Title, CStr(ModelAndAnalysis.Model.DefaultSection))
         If strInput = vbNullString Then Exit Sub                          ' Cancel key was pressed
         ' Val reads only the leading number, and anything outside 1 to NumSECTIONS is rejected
@@ -122,7 +122,7 @@ Partial Public Class FrmMain
 
     Private Sub SaveModel()
         ' Saves the current file under its current name
-        ModelFileIO.SaveModel(TrussSession.StatusText)
+        ModelFileIO.SaveModel(TrussSession.CurrentFilePath)
         ' The title is refreshed because the file name or saved state may have changed.
         SetMainFormText()
     End Sub
@@ -143,14 +143,14 @@ Partial Public Class FrmMain
         If Not ModelFileIO.HasUnsavedChanges() Then
             CheckSaveAllOKToProceed = True
         Else
-            MResponse = MessageBox.Show(TextDecoder.DecodeString(-1800214314) & AppUtilities.GetCurrentFileName() & TextDecoder.DecodeString(-1800214522), TrussSession.FileName, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Exclamation)
+            MResponse = MessageBox.Show(TextDecoder.DecodeString(-1800214314) & AppUtilities.GetCurrentFileName() & TextDecoder.DecodeString(-1800214522), TrussSession.ProgramTitle, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Exclamation)
             ' Only Cancel or a failed save stops the caller. No proceeds and drops the changes.
             If MResponse = DialogResult.Cancel Then
                 CheckSaveAllOKToProceed = False
             ElseIf MResponse = DialogResult.Yes Then
                 ' Yes saves under the current name. A failed save returns False, so the caller
                 ' keeps the current model rather than discarding unsaved work.
-                If ModelFileIO.SaveModel(TrussSession.StatusText) Then
+                If ModelFileIO.SaveModel(TrussSession.CurrentFilePath) Then
                     CheckSaveAllOKToProceed = True
                 Else
                     CheckSaveAllOKToProceed = False
@@ -194,9 +194,9 @@ Partial Public Class FrmMain
             ModelAndAnalysis.Model.Reset()
             TrussSession.ShowGrid = False
             LoadDefaultPictureScaleSettings()
-            ' With StatusText empty, a later SaveModel passes the same empty argument that
+            ' With CurrentFilePath empty, a later SaveModel passes the same empty argument that
             ' SaveModelAs does.
-            TrussSession.StatusText = String.Empty
+            TrussSession.CurrentFilePath = String.Empty
             PrepareForNewFileOpenFile()
             ModelRenderer.PaintToPictureBox(Me.PictureBox1, TrussSession.CurrentInput, TrussSession.Display)
         End If

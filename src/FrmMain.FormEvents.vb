@@ -47,12 +47,12 @@ Partial Public Class FrmMain
                 ' if file load error
                 ModelAndAnalysis.Model.Reset()
                 LoadDefaultPictureScaleSettings()
-                TrussSession.StatusText = String.Empty
+                TrussSession.CurrentFilePath = String.Empty
                 CurrentFileWithoutPath.Text = SharedCol_Untitled & ModelAndAnalysis.Model.Units.ToDisplayString()
             End If
         Else
             LoadDefaultPictureScaleSettings()
-            TrussSession.StatusText = String.Empty
+            TrussSession.CurrentFilePath = String.Empty
             ModelAndAnalysis.Model.Units = ModelAndAnalysis.BlankUnits
             ModelAndAnalysis.Model.Decimals = ModelAndAnalysis.DefaultDecimals
             CurrentFileWithoutPath.Text = SharedCol_Untitled & ModelAndAnalysis.Model.Units.ToDisplayString()
@@ -118,7 +118,7 @@ Partial Public Class FrmMain
                         Try
                             NewWindow.Show()
                         Catch ex As Exception
-                            MessageBox.Show(SharedCol_UpdateError & ex.Message, TrussSession.FileName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                            MessageBox.Show(SharedCol_UpdateError & ex.Message, TrussSession.ProgramTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
                         End Try
                         If TrussSession.HasResults Then NewWindow.Dispose()
 
@@ -427,7 +427,7 @@ Partial Public Class FrmMain
 
 
         Catch ex As Exception
-            MsgBox("Error reading/parsing section data file: " & ex.Message, MsgBoxStyle.Critical, TrussSession.FileName)
+            MsgBox("Error reading/parsing section data file: " & ex.Message, MsgBoxStyle.Critical, TrussSession.ProgramTitle)
             ViewHelpers.ShowStatusMessage(lvsHidden, "Error reading/parsing section data file", ViewHelpers.HighlightLevel.Critical, 4.0F)
             ' A failed section load marks the session as modified.
             TrussSession.IsModified = True
@@ -550,7 +550,7 @@ Partial Public Class FrmMain
         TrussSession.DrawContext.Dispose()
     End Sub
     Public Sub SetMainFormText()
-        Me.Text = AppUtilities.GetCurrentFileName() & " - " & TrussSession.FileName
+        Me.Text = AppUtilities.GetCurrentFileName() & " - " & TrussSession.ProgramTitle
     End Sub
     Private Sub DrawDiagram(ByVal g As System.Drawing.Graphics)
         If TrussSession.DrawBuffer IsNot Nothing Then
@@ -565,7 +565,7 @@ Partial Public Class FrmMain
     End Function
 
     Private Function ConfirmSaveChanges() As DialogResult
-        Return MessageBox.Show("Save changes to current project?", TrussSession.FileName, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
+        Return MessageBox.Show("Save changes to current project?", TrussSession.ProgramTitle, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
     End Function
 
     Private Sub OpenNodeEditor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NodeMenuItem2.Click

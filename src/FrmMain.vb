@@ -302,7 +302,7 @@ Partial Public Class FrmMain
         ViewHelpers.ShowStatusMessage(StatusLabel, TextDecoder.DecodeString(-1800218396) & My.Application.Info.Title & TextDecoder.DecodeString(-1800218599), ViewHelpers.HighlightLevel.Info, 10.0F)
         ' Until a file is opened or saved, the session file name is built from the application
         ' title.
-        TrussSession.FileName = My.Application.Info.Title & TextDecoder.DecodeString(-1800218554)
+        TrussSession.ProgramTitle = My.Application.Info.Title & TextDecoder.DecodeString(-1800218554)
     End Sub
 
     ''' <summary>

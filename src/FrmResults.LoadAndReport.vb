@@ -173,7 +173,7 @@ Partial Public Class FrmResults
         ValidatedTxtValue = SettingsAccess.GetSettings().Results_PictSize
     End Sub
     Private Sub OnFormLoad(a As Object, b As EventArgs) Handles MyBase.Load
-        Me.Text = TrussSession.FileName & TextDecoder.DecodeString(-1800248543)
+        Me.Text = TrussSession.ProgramTitle & TextDecoder.DecodeString(-1800248543)
         MakeControlsFromSettings()
 
         ' The report reuses the grids' own captions. Each grid needs at least the columns indexed

@@ -79,7 +79,7 @@ Partial Public Class FrmUnits
     Private Sub OkButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ConfirmButton.Click
         If Not AreComboBoxesAcceptable() Then
             ' Leaves the dialog open so the selections can be corrected.
-            MsgBox(TextDecoder.DecodeString(-1800172152), MsgBoxStyle.Exclamation, TrussSession.FileName)
+            MsgBox(TextDecoder.DecodeString(-1800172152), MsgBoxStyle.Exclamation, TrussSession.ProgramTitle)
             Exit Sub
         ElseIf Not UnitsDifferFromCurrent() Then
             SaveDecimals()
@@ -178,7 +178,7 @@ Partial Public Class FrmUnits
                     ' When the current preset index is 0, the user is informed and the units are
                     ' saved without converting any model values.
                     If ModelAndAnalysis.Model.Units.PresetIndex() = 0 Then
-                        MessageBox.Show(TextDecoder.DecodeString(-1800172432), TrussSession.FileName, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        MessageBox.Show(TextDecoder.DecodeString(-1800172432), TrussSession.ProgramTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         SaveDecimals()
                         SaveUnits()
                         TrussSession.ShowGrid = True
@@ -186,13 +186,13 @@ Partial Public Class FrmUnits
                         ' When the new preset index is 0, the user is informed and the units are
                         ' likewise saved without converting.
                         If NewUnitsOptions.PresetIndex() = 0 Then
-                            MessageBox.Show(TextDecoder.DecodeString(-1800171688), TrussSession.FileName, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                            MessageBox.Show(TextDecoder.DecodeString(-1800171688), TrussSession.ProgramTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
                             SaveDecimals()
                             SaveUnits()
                             TrussSession.ShowGrid = True
                         Else
                             WindowTitleUpdater.Start(New String() {TextDecoder.DecodeString(-1800223085), TextDecoder.DecodeString(-1800171953), TextDecoder.DecodeString(-1800235681)})
-                            Select Case MessageBox.Show(TextDecoder.DecodeString(-1800171964) & ListOfChanges & TextDecoder.DecodeString(-1800175319), TrussSession.FileName, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
+                            Select Case MessageBox.Show(TextDecoder.DecodeString(-1800171964) & ListOfChanges & TextDecoder.DecodeString(-1800175319), TrussSession.ProgramTitle, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
                                 Case DialogResult.Yes
                                     SaveDecimals()
                                     ' Each conversion reads Model.Units as the source units, so

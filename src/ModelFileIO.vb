@@ -65,7 +65,7 @@ Module ModelFileIO
                     versionMajor = versionParts(0)
                     versionMinor = versionParts(1)
                 Else
-                    MsgBox("Input file is incorrect or was produced with a non-validated Fabrikam software! Will not open input file!", MsgBoxStyle.Critical, TrussSession.FileName)
+                    MsgBox("Input file is incorrect or was produced with a non-validated Fabrikam software! Will not open input file!", MsgBoxStyle.Critical, TrussSession.ProgramTitle)
                     ViewHelpers.ShowStatusMessage(My.Forms.FrmMain.StatusLabel, "Input file is incorrect or was produced with a non-validated Fabrikam software! Will not open input file!", ViewHelpers.HighlightLevel.Error, 4.0F)
                     Return False
                 End If
@@ -372,7 +372,7 @@ Module ModelFileIO
                     ' unit unknown for its quantity. The file is then rejected before any geometry
                     ' is read.
                     If unitsOk = False Then
-                        MsgBox("Not enough precision is used on input! Will not open input file!", MsgBoxStyle.Critical, TrussSession.FileName)
+                        MsgBox("Not enough precision is used on input! Will not open input file!", MsgBoxStyle.Critical, TrussSession.ProgramTitle)
                         ViewHelpers.ShowStatusMessage(My.Forms.FrmMain.StatusLabel, "Not enough precision is used on input! Will not open input file!", ViewHelpers.HighlightLevel.Error, 4.0F)
                         Return False
                     End If
@@ -569,11 +569,11 @@ Module ModelFileIO
                     input.Support.DisplacementScale = Val(line)
 
                 ElseIf Val(fileVersion) > 1 Then
-                    MsgBox("Input file was produced with a " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & " newer version of the software which is non-validated by Fabrikam can not be open with this version!", MsgBoxStyle.Critical, TrussSession.FileName)
+                    MsgBox("Input file was produced with a " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & " newer version of the software which is non-validated by Fabrikam can not be open with this version!", MsgBoxStyle.Critical, TrussSession.ProgramTitle)
                     ViewHelpers.ShowStatusMessage(My.Forms.FrmMain.StatusLabel, "Input file was produced with a newer version of the software which is non-validated by Fabrikam can not be open with this version!", ViewHelpers.HighlightLevel.Error, 4.0F)
                     Return False
                 Else
-                    MsgBox("Input file is incorrect or was produced with a non-validated Fabrikam software! Will not open input file!", MsgBoxStyle.Critical, TrussSession.FileName)
+                    MsgBox("Input file is incorrect or was produced with a non-validated Fabrikam software! Will not open input file!", MsgBoxStyle.Critical, TrussSession.ProgramTitle)
                     ViewHelpers.ShowStatusMessage(My.Forms.FrmMain.StatusLabel, "Input file is incorrect or was produced with a non-validated Fabrikam software! Will not open input file!", ViewHelpers.HighlightLevel.Error, 4.0F)
                     Return False
                 End If
@@ -582,8 +582,8 @@ Module ModelFileIO
 
             ' With keepFilePath True, the session path stays as it was, so the loaded file does
             ' not become the current document.
-            If keepFilePath = False Then TrussSession.StatusText = fileName
-            If showMessage = True Then ViewHelpers.ShowStatusMessage(My.Forms.FrmMain.StatusLabel, "Αρχείο " & Path.GetFileName(TrussSession.StatusText) & " φορτώθηκε", ViewHelpers.HighlightLevel.Success, 4.0F)
+            If keepFilePath = False Then TrussSession.CurrentFilePath = fileName
+            If showMessage = True Then ViewHelpers.ShowStatusMessage(My.Forms.FrmMain.StatusLabel, "Αρχείο " & Path.GetFileName(TrussSession.CurrentFilePath) & " φορτώθηκε", ViewHelpers.HighlightLevel.Success, 4.0F)
             ' The snapshot is taken after a successful load of the program's model, so
             ' HasUnsavedChanges reports False for a model just loaded; a load into another
             ' structure (the materials import) leaves the program's unsaved state as it is.
@@ -592,7 +592,7 @@ Module ModelFileIO
 
         Catch ex As Exception
 
-            MsgBox("Error reading input file: " & ex.Message, MsgBoxStyle.Critical, TrussSession.FileName)
+            MsgBox("Error reading input file: " & ex.Message, MsgBoxStyle.Critical, TrussSession.ProgramTitle)
             ViewHelpers.ShowStatusMessage(My.Forms.FrmMain.StatusLabel, "Error reading input file: " & ex.Message, ViewHelpers.HighlightLevel.Error, 4.0F)
             Return False
         End Try
@@ -605,10 +605,10 @@ Module ModelFileIO
         Dim index As Int32
         Dim line As String
 
-        ' The suffix is cut using the length of TrussSession.StatusText, so this check assumes
+        ' The suffix is cut using the length of TrussSession.CurrentFilePath, so this check assumes
         ' fileName is that same path. A ".dat" result forces the dialog so the model is saved
         ' under a chosen name.
-        If fileName = String.Empty OrElse fileName.Substring(TrussSession.StatusText.Length - 4) = ".dat" Then
+        If fileName = String.Empty OrElse fileName.Substring(TrussSession.CurrentFilePath.Length - 4) = ".dat" Then
             saveDialog = New SaveFileDialog
             With saveDialog
                 .DefaultExt = "txt"
@@ -777,14 +777,14 @@ Module ModelFileIO
                 ' so the model still counts as changed.
                 CaptureModelState()
 
-                ' After a save, the saved path becomes the session path shown in the status text.
-                TrussSession.StatusText = fileName
-                ViewHelpers.ShowStatusMessage(My.Forms.FrmMain.StatusLabel, "Αρχείο " & Path.GetFileName(TrussSession.StatusText) & " αποθηκεύτηκε", ViewHelpers.HighlightLevel.Success, 4.0F)
+                ' After a save, the saved path becomes the current file path.
+                TrussSession.CurrentFilePath = fileName
+                ViewHelpers.ShowStatusMessage(My.Forms.FrmMain.StatusLabel, "Αρχείο " & Path.GetFileName(TrussSession.CurrentFilePath) & " αποθηκεύτηκε", ViewHelpers.HighlightLevel.Success, 4.0F)
                 Return True
             End Using
 
         Catch ex As Exception
-            MsgBox("Error writing input file: " & ex.Message, MsgBoxStyle.Critical, TrussSession.FileName)
+            MsgBox("Error writing input file: " & ex.Message, MsgBoxStyle.Critical, TrussSession.ProgramTitle)
             ViewHelpers.ShowStatusMessage(My.Forms.FrmMain.StatusLabel, "Error writing input file: " & ex.Message, ViewHelpers.HighlightLevel.Error, 4.0F)
             Return False
         End Try

@@ -1,6 +1,6 @@
 Partial Friend Module TrussSession
 
-    Public FileName As String
+    Public ProgramTitle As String
     Public HasResults As Boolean
     Public IsModified As Boolean
     Public ShowGrid As Boolean = False
@@ -51,7 +51,7 @@ Partial Friend Module TrussSession
     ''' Eight entries, with indexes 0 through 7.
     ''' </summary>
     Public ForceVector(0 To 7) As Double
-    Public StatusText As String
+    Public CurrentFilePath As String
     Public StartTicks As Long
     Public ElapsedTicks As Long
     Public DrawBuffer As Bitmap

@@ -107,11 +107,11 @@ Public Class ModelFileTests
                 f.mnuOpen.PerformClick()
             End Using
             Assert.Equal(3L, Model.NodeCount())
-            Assert.Equal(opened, TrussSession.StatusText)
+            Assert.Equal(opened, TrussSession.CurrentFilePath)
             Using New ModalDialogs(saved)
                 f.mnuSaveAs.PerformClick()
             End Using
-            Assert.Equal(saved, TrussSession.StatusText)
+            Assert.Equal(saved, TrussSession.CurrentFilePath)
             Assert.False(ModelFileIO.HasUnsavedChanges())
             ' The writer's own layout: a section heading, the count, then one line a node.
             Dim lines = File.ReadAllLines(saved)
@@ -140,7 +140,7 @@ Public Class ModelFileTests
             ' The opened file set a default material and section; a new model has none.
             Model = New ModelStructure
             Model.Reset()
-            TrussSession.StatusText = String.Empty
+            TrussSession.CurrentFilePath = String.Empty
             File.Delete(opened)
             File.Delete(saved)
         End Try
