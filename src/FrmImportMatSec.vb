@@ -57,7 +57,7 @@ Public Class FrmImportMatSec
         End If
 
         TrussSession.Display = TrussSession.ViewMode.Model
-        TrussSession.CurrentLoad = TrussSession.ToolMode.Normal
+        TrussSession.CurrentTool = TrussSession.ToolMode.Normal
 
         My.Forms.FrmMain.PictureBox1.Cursor = Cursors.Cross
 

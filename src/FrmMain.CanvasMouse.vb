@@ -22,12 +22,12 @@ Partial Public Class FrmMain
         End If
 
         If e.Button = Windows.Forms.MouseButtons.Middle OrElse
-           (e.Button = Windows.Forms.MouseButtons.Left AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Pan) Then GetDrawingCanvas().Cursor =
+           (e.Button = Windows.Forms.MouseButtons.Left AndAlso TrussSession.CurrentTool = TrussSession.ToolMode.Pan) Then GetDrawingCanvas().Cursor =
             New System.Windows.Forms.Cursor(Me.GetType,
                                             TextDecoder.DecodeString(-1800219251))
 
         'set the context menu of panel
-        If TrussSession.CurrentLoad = TrussSession.ToolMode.Pan OrElse TrussSession.CurrentLoad = TrussSession.ToolMode.Zoom OrElse TrussSession.CurrentLoad = TrussSession.ToolMode.ZoomWindow Then
+        If TrussSession.CurrentTool = TrussSession.ToolMode.Pan OrElse TrussSession.CurrentTool = TrussSession.ToolMode.Zoom OrElse TrussSession.CurrentTool = TrussSession.ToolMode.ZoomWindow Then
             ' Pan and zoom tools get the view menu; every other tool gets the model menu, which is
             ' filled below.
             GetDrawingCanvas().ContextMenuStrip = contextMenuStrip2
@@ -36,7 +36,7 @@ Partial Public Class FrmMain
         End If
 
         'gives a node number
-        If _isNodePicked = True AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Normal AndAlso TrussSession.Display = TrussSession.ViewMode.Model Then
+        If _isNodePicked = True AndAlso TrussSession.CurrentTool = TrussSession.ToolMode.Normal AndAlso TrussSession.Display = TrussSession.ViewMode.Model Then
             ' Node items are shown only when a node is picked in Normal tool and Model view.
             GetNodeMenuItem1().Visible = True
             GetNodeMenuItem2().Visible = True
@@ -77,7 +77,7 @@ Partial Public Class FrmMain
         End If
 
         'gives an element number
-        If _isElementPicked = True AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Normal AndAlso TrussSession.Display = TrussSession.ViewMode.Model Then
+        If _isElementPicked = True AndAlso TrussSession.CurrentTool = TrussSession.ToolMode.Normal AndAlso TrussSession.Display = TrussSession.ViewMode.Model Then
             GetElementMenuItem1().Visible = True
             GetElementMenuItem2().Visible = True
             GetElementMenuItem3().Visible = True
@@ -123,7 +123,7 @@ Partial Public Class FrmMain
         End If
 
         ' The separator is needed only when both node and element items are shown.
-        If _isNodePicked = True AndAlso _isElementPicked = True AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Normal AndAlso TrussSession.Display = TrussSession.ViewMode.Model Then
+        If _isNodePicked = True AndAlso _isElementPicked = True AndAlso TrussSession.CurrentTool = TrussSession.ToolMode.Normal AndAlso TrussSession.Display = TrussSession.ViewMode.Model Then
             GetNodeElementSeparator().Visible = True
         Else
             GetNodeElementSeparator().Visible = False
@@ -137,14 +137,14 @@ Partial Public Class FrmMain
 
         End If
 
-        If e.Button = Windows.Forms.MouseButtons.Left AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.ZoomWindow Then
+        If e.Button = Windows.Forms.MouseButtons.Left AndAlso TrussSession.CurrentTool = TrussSession.ToolMode.ZoomWindow Then
             ' Cleared on mouse-up, which then performs the window zoom.
             _isDraggingZoomWindow = True
         End If
 
         'drag kodu
         If e.Button = System.Windows.Forms.MouseButtons.Middle OrElse
-           (e.Button = Windows.Forms.MouseButtons.Left AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Pan) Then
+           (e.Button = Windows.Forms.MouseButtons.Left AndAlso TrussSession.CurrentTool = TrussSession.ToolMode.Pan) Then
             ' The pan anchor adds the current pan offset to the device position. Exiting here
             ' skips snapping, drawing and SetToolStripItems for a pan press.
             _panAnchorX = TrussSession.CurrentInput.Load.OffsetX + mousex
@@ -161,16 +161,16 @@ Partial Public Class FrmMain
 
         'try to draw an element at left mouse button down
         If e.Button = Windows.Forms.MouseButtons.Left AndAlso
-                TrussSession.CurrentLoad = TrussSession.ToolMode.Normal AndAlso
+                TrussSession.CurrentTool = TrussSession.ToolMode.Normal AndAlso
                 TrussSession.Display = TrussSession.ViewMode.Model Then
-            ' With blank units and the grid hidden, no drawing starts. Yes opens the units dialog,
-            ' No shows the grid, and every answer leaves the handler.
-            If ModelAndAnalysis.Model.HasDefaultUnits() = True AndAlso TrussSession.ShowGrid = False Then
+            ' With blank units not yet confirmed, no drawing starts. Yes opens the units dialog,
+            ' No marks the units confirmed, and every answer leaves the handler.
+            If ModelAndAnalysis.Model.HasDefaultUnits() = True AndAlso TrussSession.UnitsConfirmed = False Then
                 Dim se As DialogResult
                 se = ConfirmSaveChanges()
 
                 If se = DialogResult.No Then
-                    TrussSession.ShowGrid = True
+                    TrussSession.UnitsConfirmed = True
                 End If
 
                 If se <> DialogResult.Yes Then
@@ -239,7 +239,7 @@ Partial Public Class FrmMain
         Dim mousey1 As Double = GeometryDrawing.FromDeviceY(mousey3, TrussSession.CurrentInput.Load, GetDrawingCanvas().Height)
 
 
-        If _isDraggingZoomWindow = True AndAlso e.Button = System.Windows.Forms.MouseButtons.Left AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.ZoomWindow Then
+        If _isDraggingZoomWindow = True AndAlso e.Button = System.Windows.Forms.MouseButtons.Left AndAlso TrussSession.CurrentTool = TrussSession.ToolMode.ZoomWindow Then
             GetDrawingCanvas().Invalidate()
             _isDraggingZoomWindow = False
 
@@ -433,7 +433,7 @@ Partial Public Class FrmMain
 
         ' Panning keeps the point grabbed at the press under the cursor (anchor set on mouse-down).
         If e.Button = Windows.Forms.MouseButtons.Middle OrElse
-           (e.Button = Windows.Forms.MouseButtons.Left AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Pan) Then
+           (e.Button = Windows.Forms.MouseButtons.Left AndAlso TrussSession.CurrentTool = TrussSession.ToolMode.Pan) Then
             TrussSession.CurrentInput.Load.OffsetX = _panAnchorX - e.X
             TrussSession.CurrentInput.Load.OffsetY = _panAnchorY - e.Y
             canvas.Invalidate()

@@ -79,7 +79,7 @@ Partial Public Class FrmMain
         ' The rectangle is normalized with Min and Abs, so dragging in any direction gives a
         ' positive width and height. Exit Sub skips every other overlay while the zoom window is
         ' shown.
-        If Me._isDraggingZoomWindow AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.ZoomWindow Then
+        If Me._isDraggingZoomWindow AndAlso TrussSession.CurrentTool = TrussSession.ToolMode.ZoomWindow Then
             Dim rectX As Integer = Math.Min(Me._pressX, Me._zoomWindowCorner.X)
             Dim rectY As Integer = Math.Min(Me._pressY, Me._zoomWindowCorner.Y)
             Dim rectWidth As Integer = Math.Abs(Me._zoomWindowCorner.X - Me._pressX)
@@ -96,7 +96,7 @@ Partial Public Class FrmMain
             If Me._pickedNode <= ModelAndAnalysis.Model.NodeCount() AndAlso Me._pickedElement <= ModelAndAnalysis.Model.NumELEMENTS Then
 
 
-                If Me._isNodePicked AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Normal AndAlso TrussSession.Display = TrussSession.ViewMode.Model Then
+                If Me._isNodePicked AndAlso TrussSession.CurrentTool = TrussSession.ToolMode.Normal AndAlso TrussSession.Display = TrussSession.ViewMode.Model Then
 
                     Dim nodePen As New Pen(SettingsAccess.GetSettings().ColorsGUI_ActiveNode, 3)
                     Dim nodeBrush As New SolidBrush(SettingsAccess.GetSettings().ColorsGUI_ActiveNode)
@@ -115,7 +115,7 @@ Partial Public Class FrmMain
                 End If
 
 
-                If SettingsAccess.GetSettings().DrawGeneral_SnapModeOption AndAlso Me._isNodePicked = False AndAlso TrussSession.Display = TrussSession.ViewMode.Model AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Normal Then
+                If SettingsAccess.GetSettings().DrawGeneral_SnapModeOption AndAlso Me._isNodePicked = False AndAlso TrussSession.Display = TrussSession.ViewMode.Model AndAlso TrussSession.CurrentTool = TrussSession.ToolMode.Normal Then
 
                     Me._snapPen.Color = SettingsAccess.GetSettings().ColorsGUI_SnapRectangle
                     ' The 12 px square is centred on the snap point.
@@ -185,7 +185,7 @@ Partial Public Class FrmMain
 
                 ' Cursor value labels appear only when no tool is active and the view is not node
                 ' drawing.
-                If TrussSession.CurrentLoad = TrussSession.ToolMode.Normal AndAlso TrussSession.Display <> TrussSession.ViewMode.Model Then
+                If TrussSession.CurrentTool = TrussSession.ToolMode.Normal AndAlso TrussSession.Display <> TrussSession.ViewMode.Model Then
 
                     If Me._isElementPicked AndAlso Me._cursorLabelText <> String.Empty Then
 
@@ -295,7 +295,7 @@ Partial Public Class FrmMain
                 End If
 
 
-                If Me._isElementPicked AndAlso TrussSession.CurrentLoad = TrussSession.ToolMode.Normal Then
+                If Me._isElementPicked AndAlso TrussSession.CurrentTool = TrussSession.ToolMode.Normal Then
 
                     nodeI = ModelAndAnalysis.Model.Element(Me._pickedElement - 1).NodeI
                     nodeJ = ModelAndAnalysis.Model.Element(Me._pickedElement - 1).NodeJ

@@ -107,13 +107,13 @@ Partial Public Class FrmMain
     ''' tool cursor is loaded from a resource in this form's assembly.
     ''' </summary>
     Private Sub TogglePanTool(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbPan.Click
-        If TrussSession.CurrentLoad <> TrussSession.ToolMode.Pan Then
+        If TrussSession.CurrentTool <> TrussSession.ToolMode.Pan Then
             'Reset the mouse operation variable
-            TrussSession.CurrentLoad = TrussSession.ToolMode.Pan
+            TrussSession.CurrentTool = TrussSession.ToolMode.Pan
             GetCanvas().Cursor = New Cursor(Me.GetType(), TextDecoder.DecodeString(-1800219251))
             ViewHelpers.ShowStatusMessage(GetStatusLabel(), TextDecoder.DecodeString(-1800219233), ViewHelpers.HighlightLevel.Info, 4)
         Else
-            TrussSession.CurrentLoad = TrussSession.ToolMode.Normal
+            TrussSession.CurrentTool = TrussSession.ToolMode.Normal
             GetCanvas().Cursor = Cursors.Cross
         End If
     End Sub
@@ -122,13 +122,13 @@ Partial Public Class FrmMain
     ''' Same toggle as the pan tool, for the zoom tool.
     ''' </summary>
     Private Sub ToggleZoomTool(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbZoom.Click
-        If TrussSession.CurrentLoad <> TrussSession.ToolMode.Zoom Then
+        If TrussSession.CurrentTool <> TrussSession.ToolMode.Zoom Then
             'Reset the mouse operation variable
-            TrussSession.CurrentLoad = TrussSession.ToolMode.Zoom
+            TrussSession.CurrentTool = TrussSession.ToolMode.Zoom
             GetCanvas().Cursor = New Cursor(Me.GetType(), TextDecoder.DecodeString(-1800219199))
             ViewHelpers.ShowStatusMessage(GetStatusLabel(), TextDecoder.DecodeString(-1800219182), ViewHelpers.HighlightLevel.Info, 4)
         Else
-            TrussSession.CurrentLoad = TrussSession.ToolMode.Normal
+            TrussSession.CurrentTool = TrussSession.ToolMode.Normal
             GetCanvas().Cursor = Cursors.Cross
         End If
     End Sub
@@ -137,13 +137,13 @@ Partial Public Class FrmMain
     ''' Same toggle as the pan tool, for the zoom window tool.
     ''' </summary>
     Private Sub ToggleZoomWindowTool(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbZoomWindow.Click
-        If TrussSession.CurrentLoad <> TrussSession.ToolMode.ZoomWindow Then
+        If TrussSession.CurrentTool <> TrussSession.ToolMode.ZoomWindow Then
             'Reset the mouse operation variable
-            TrussSession.CurrentLoad = TrussSession.ToolMode.ZoomWindow
+            TrussSession.CurrentTool = TrussSession.ToolMode.ZoomWindow
             GetCanvas().Cursor = New Cursor(Me.GetType(), TextDecoder.DecodeString(-1800219366))
             ViewHelpers.ShowStatusMessage(GetStatusLabel(), TextDecoder.DecodeString(-1800219347), ViewHelpers.HighlightLevel.Info, 4)
         Else
-            TrussSession.CurrentLoad = TrussSession.ToolMode.Normal
+            TrussSession.CurrentTool = TrussSession.ToolMode.Normal
             GetCanvas().Cursor = Cursors.Cross
         End If
     End Sub
@@ -178,7 +178,7 @@ Partial Public Class FrmMain
     ''' </summary>
     Private Sub SelectNormalMode(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbPointer.Click
         'Reset the mouse operation variable
-        TrussSession.CurrentLoad = TrussSession.ToolMode.Normal
+        TrussSession.CurrentTool = TrussSession.ToolMode.Normal
         GetCanvas().Cursor = Cursors.Cross
     End Sub
 
@@ -188,7 +188,7 @@ Partial Public Class FrmMain
 
     ''' <summary>
     ''' Display returns to Model before anything else, so it stays Model even if the user cancels.
-    ''' With model data and ShowGrid False the user is asked first: Yes opens Units before the
+    ''' With model data and UnitsConfirmed False the user is asked first: Yes opens Units before the
     ''' results dialog, No opens the results dialog alone, and Cancel opens nothing. Any other
     ''' result from ConfirmSaveChanges also opens nothing.
     ''' </summary>
@@ -196,7 +196,7 @@ Partial Public Class FrmMain
         Dim Answer As System.Windows.Forms.DialogResult
         TrussSession.Display = TrussSession.ViewMode.Model
         If Not ModelAndAnalysis.Model.IsEmpty() Then
-            If TrussSession.ShowGrid = False Then
+            If TrussSession.UnitsConfirmed = False Then
                 Answer = ConfirmSaveChanges()
                 If Answer = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
                 If Answer = System.Windows.Forms.DialogResult.No Then
@@ -220,7 +220,7 @@ Partial Public Class FrmMain
         Dim Answer As System.Windows.Forms.DialogResult
         TrussSession.Display = TrussSession.ViewMode.Model
         If Not ModelAndAnalysis.Model.IsEmpty() Then
-            If TrussSession.ShowGrid = False Then
+            If TrussSession.UnitsConfirmed = False Then
                 Answer = ConfirmSaveChanges()
                 If Answer = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
                 If Answer = System.Windows.Forms.DialogResult.No Then
@@ -244,7 +244,7 @@ Partial Public Class FrmMain
         Dim Answer As System.Windows.Forms.DialogResult
         TrussSession.Display = TrussSession.ViewMode.Model
         If Not ModelAndAnalysis.Model.IsEmpty() Then
-            If TrussSession.ShowGrid = False Then
+            If TrussSession.UnitsConfirmed = False Then
                 Answer = ConfirmSaveChanges()
                 If Answer = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
                 If Answer = System.Windows.Forms.DialogResult.No Then
@@ -313,7 +313,7 @@ Partial Public Class FrmMain
         Dim Answer As System.Windows.Forms.DialogResult
         TrussSession.Display = TrussSession.ViewMode.Model
         If Not ModelAndAnalysis.Model.IsEmpty() Then
-            If TrussSession.ShowGrid = False Then
+            If TrussSession.UnitsConfirmed = False Then
                 Answer = ConfirmSaveChanges()
                 If Answer = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
                 If Answer = System.Windows.Forms.DialogResult.No Then

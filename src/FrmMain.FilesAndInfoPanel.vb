@@ -165,7 +165,7 @@ Partial Public Class FrmMain
         ' Sets up the screen for normal modeling after a file is created or opened
         ModelAndAnalysis.Model.Analyzed = False
         TrussSession.Display = TrussSession.ViewMode.Model
-        TrussSession.CurrentLoad = TrussSession.ToolMode.Normal
+        TrussSession.CurrentTool = TrussSession.ToolMode.Normal
         Me.PictureBox1.Cursor = Cursors.Cross
         ViewHelpers.PushModel()
         ViewHelpers.ResetHistory()
@@ -192,7 +192,7 @@ Partial Public Class FrmMain
             ModelAndAnalysis.Model.DefaultMaterial = 0
             ModelAndAnalysis.Model.DefaultSection = 0
             ModelAndAnalysis.Model.Reset()
-            TrussSession.ShowGrid = False
+            TrussSession.UnitsConfirmed = False
             LoadDefaultPictureScaleSettings()
             ' With CurrentFilePath empty, a later SaveModel passes the same empty argument that
             ' SaveModelAs does.

@@ -259,7 +259,7 @@ Partial Public Class FrmMain
         Select Case b.KeyValue
             Case Keys.Escape
                 ' Escape always returns to the pointer tool.
-                TrussSession.CurrentLoad = TrussSession.ToolMode.Normal
+                TrussSession.CurrentTool = TrussSession.ToolMode.Normal
                 Me.PictureBoxDisplay.Cursor = Cursors.Cross
                 b.Handled = True
             Case Keys.F3

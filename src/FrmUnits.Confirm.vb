@@ -87,7 +87,7 @@ Partial Public Class FrmUnits
             _awaitingAnswer = False
             Me.Close()
             Me.Dispose()
-            TrussSession.ShowGrid = True
+            TrussSession.UnitsConfirmed = True
         ElseIf Not AnyConvertedUnitChanged() Then
             ModelAndAnalysis.Model.Units.SectionDims = SectionDimsBox.Text
             ModelAndAnalysis.Model.Units.Angle = AngleBox.Text
@@ -101,7 +101,7 @@ Partial Public Class FrmUnits
             ModelAndAnalysis.Model.Units.Utilization = UtilizationBox.Text
             SaveDecimals()
             My.Forms.FrmMain.SetStatusBarItems()
-            TrussSession.ShowGrid = True
+            TrussSession.UnitsConfirmed = True
             _awaitingAnswer = False
             Me.Close()
             Me.Dispose()
@@ -173,7 +173,7 @@ Partial Public Class FrmUnits
                 Case True
                     SaveDecimals()
                     SaveUnits()
-                    TrussSession.ShowGrid = True
+                    TrussSession.UnitsConfirmed = True
                 Case False
                     ' When the current preset index is 0, the user is informed and the units are
                     ' saved without converting any model values.
@@ -181,7 +181,7 @@ Partial Public Class FrmUnits
                         MessageBox.Show(TextDecoder.DecodeString(-1800172432), TrussSession.ProgramTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         SaveDecimals()
                         SaveUnits()
-                        TrussSession.ShowGrid = True
+                        TrussSession.UnitsConfirmed = True
                     Else
                         ' When the new preset index is 0, the user is informed and the units are
                         ' likewise saved without converting.
@@ -189,7 +189,7 @@ Partial Public Class FrmUnits
                             MessageBox.Show(TextDecoder.DecodeString(-1800171688), TrussSession.ProgramTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
                             SaveDecimals()
                             SaveUnits()
-                            TrussSession.ShowGrid = True
+                            TrussSession.UnitsConfirmed = True
                         Else
                             WindowTitleUpdater.Start(New String() {TextDecoder.DecodeString(-1800223085), TextDecoder.DecodeString(-1800171953), TextDecoder.DecodeString(-1800235681)})
                             Select Case MessageBox.Show(TextDecoder.DecodeString(-1800171964) & ListOfChanges & TextDecoder.DecodeString(-1800175319), TrussSession.ProgramTitle, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
@@ -200,19 +200,19 @@ Partial Public Class FrmUnits
                                     ' settings, which is why it comes before SaveUnits.
                                     ApplyUnitChanges(NewUnitsOptions)
                                     SaveUnits()
-                                    TrussSession.ShowGrid = True
+                                    TrussSession.UnitsConfirmed = True
 
                                 ' Saves the new units but keeps the stored numbers unchanged, so
                                 ' they are read in the new units from now on.
                                 Case DialogResult.No
                                     SaveDecimals()
                                     SaveUnits()
-                                    TrussSession.ShowGrid = True
+                                    TrussSession.UnitsConfirmed = True
 
                                 ' Returns with the dialog open and _awaitingAnswer still set. The
                                 ' status bar is not refreshed and no units are saved.
                                 Case DialogResult.Cancel
-                                    TrussSession.ShowGrid = False
+                                    TrussSession.UnitsConfirmed = False
                                     Exit Sub
                             End Select
                         End If

@@ -3,7 +3,7 @@ Partial Friend Module TrussSession
     Public ProgramTitle As String
     Public HasResults As Boolean
     Public IsModified As Boolean
-    Public ShowGrid As Boolean = False
+    Public UnitsConfirmed As Boolean = False
     Public DecimalPlaces As Integer = 8
     Public YieldStrength As Double = 290
     Public MaxIterations As Integer = 16
@@ -59,7 +59,7 @@ Partial Friend Module TrussSession
     Public ZoomLevel As Integer
     Public Models() As PeltaTra.ModelAndAnalysis.ModelStructure
     Public PrintContext As System.Drawing.Graphics
-    Public CurrentLoad As TrussSession.ToolMode
+    Public CurrentTool As TrussSession.ToolMode
     Public Display As TrussSession.ViewMode
 
     Public Enum ViewMode

@@ -20,7 +20,7 @@ Public Class CanvasJobsTests
         Model.Reset()
         Model.AddMaterial("S", 210, 7850, 235)
         Model.AddSection("A", 28.5, 1943)
-        TrussSession.ShowGrid = True
+        TrussSession.UnitsConfirmed = True
         f.LoadDefaultPictureScaleSettings()
         TrussSession.CurrentInput.Load.Scale = 100
         TrussSession.CurrentInput.Load.OffsetX = 0
@@ -162,14 +162,14 @@ Public Class CanvasJobsTests
         Dim f = NewWindow()
         Dim tool = Sub(name As String) GetType(FrmMain).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f, EventArgs.Empty})
         tool("TogglePanTool")
-        Assert.Equal(TrussSession.ToolMode.Pan, TrussSession.CurrentLoad)
+        Assert.Equal(TrussSession.ToolMode.Pan, TrussSession.CurrentTool)
         tool("ToggleZoomWindowTool")
-        Assert.Equal(TrussSession.ToolMode.ZoomWindow, TrussSession.CurrentLoad)
+        Assert.Equal(TrussSession.ToolMode.ZoomWindow, TrussSession.CurrentTool)
         ' A left drag with the zoom window draws no member.
         Drag(f, 100, 100, 200, 200)
         Assert.Equal(0L, Model.NodeCount())
         tool("ToggleZoomWindowTool")
-        Assert.Equal(TrussSession.ToolMode.Normal, TrussSession.CurrentLoad)
+        Assert.Equal(TrussSession.ToolMode.Normal, TrussSession.CurrentTool)
         Assert.Equal(Cursors.Cross, f.PictureBox1.Cursor)
     End Sub
 
