@@ -7,10 +7,10 @@ Module AppUtilities
 
     Public Sub MoveToPreviousModel()
         '
-        ' ### load previous model (TrussSession.ZoomLevel must be current model index) ###
-        ModelAndAnalysis.Model = ModelAndAnalysis.DeepCopy(Of ModelAndAnalysis.ModelStructure)(TrussSession.Models(TrussSession.ZoomLevel - 1))
+        ' ### load previous model (TrussSession.ModelHistoryIndex must be current model index) ###
+        ModelAndAnalysis.Model = ModelAndAnalysis.DeepCopy(Of ModelAndAnalysis.ModelStructure)(TrussSession.ModelHistory(TrussSession.ModelHistoryIndex - 1))
         '
-        TrussSession.ZoomLevel -= 1
+        TrussSession.ModelHistoryIndex -= 1
         TrussSession.Display = TrussSession.ViewMode.Model
         '
         ModelRenderer.PaintToPictureBox(My.Forms.FrmMain.GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
@@ -23,10 +23,10 @@ Module AppUtilities
 
     Public Sub MoveToNextModel()
         '
-        ' ### load next model (TrussSession.ZoomLevel must be current model index) ###
-        ModelAndAnalysis.Model = ModelAndAnalysis.DeepCopy(Of ModelAndAnalysis.ModelStructure)(TrussSession.Models(TrussSession.ZoomLevel + 1))
+        ' ### load next model (TrussSession.ModelHistoryIndex must be current model index) ###
+        ModelAndAnalysis.Model = ModelAndAnalysis.DeepCopy(Of ModelAndAnalysis.ModelStructure)(TrussSession.ModelHistory(TrussSession.ModelHistoryIndex + 1))
         '
-        TrussSession.ZoomLevel += 1
+        TrussSession.ModelHistoryIndex += 1
         TrussSession.Display = TrussSession.ViewMode.Model
         '
         ModelRenderer.PaintToPictureBox(My.Forms.FrmMain.GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)

@@ -325,13 +325,13 @@ Partial Public Class FrmElements
 
         '' Navigation buttons
         ''''''''''''''''''''''
-        If TrussSession.ZoomLevel >= 1 Then
+        If TrussSession.ModelHistoryIndex >= 1 Then
             BtnGridDel.Enabled = True
         Else
             BtnGridDel.Enabled = False
         End If
         '
-        If TrussSession.ZoomLevel < (TrussSession.Models.Length - 1) Then
+        If TrussSession.ModelHistoryIndex < (TrussSession.ModelHistory.Length - 1) Then
             BtnGridMinus.Enabled = True
         Else
             BtnGridMinus.Enabled = False

@@ -149,19 +149,19 @@ Partial Public Class FrmMain
     End Sub
 
     ''' <summary>
-    ''' PlotPoints keeps one stored view per row: scale in column 0 and offsets in columns 1 and 2.
+    ''' ViewHistory keeps one stored view per row: scale in column 0 and offsets in columns 1 and 2.
     ''' Index 0 is the earliest, so at 0 this does nothing.
     ''' </summary>
     Private Sub StepBackView(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbUndo.Click, mnuPreviousView.Click
-        If TrussSession.SelectedIndex <> 0 Then
-            TrussSession.SelectedIndex = TrussSession.SelectedIndex - 1
-            TrussSession.CurrentInput.Load.Scale = TrussSession.PlotPoints(TrussSession.SelectedIndex, 0)
+        If TrussSession.ViewHistoryIndex <> 0 Then
+            TrussSession.ViewHistoryIndex = TrussSession.ViewHistoryIndex - 1
+            TrussSession.CurrentInput.Load.Scale = TrussSession.ViewHistory(TrussSession.ViewHistoryIndex, 0)
             ' CInt rounds halves to even, so offset 12.5 becomes 12 and 13.5 becomes 14.
-            TrussSession.CurrentInput.Load.OffsetX = CInt(TrussSession.PlotPoints(TrussSession.SelectedIndex, 1))
-            TrussSession.CurrentInput.Load.OffsetY = CInt(TrussSession.PlotPoints(TrussSession.SelectedIndex, 2))
+            TrussSession.CurrentInput.Load.OffsetX = CInt(TrussSession.ViewHistory(TrussSession.ViewHistoryIndex, 1))
+            TrussSession.CurrentInput.Load.OffsetY = CInt(TrussSession.ViewHistory(TrussSession.ViewHistoryIndex, 2))
             ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
             ' The back button is disabled once the earliest stored view is shown.
-            If TrussSession.SelectedIndex = 0 Then
+            If TrussSession.ViewHistoryIndex = 0 Then
                 tsbUndo.Enabled = False
             Else
                 tsbUndo.Enabled = True

@@ -169,8 +169,8 @@ Partial Public Class FrmMain
         Me.PictureBox1.Cursor = Cursors.Cross
         ViewHelpers.PushModel()
         ViewHelpers.ResetHistory()
-        ' Undo is enabled only when SelectedIndex is nonzero after the history reset.
-        If TrussSession.SelectedIndex = 0 Then
+        ' Undo is enabled only when ViewHistoryIndex is nonzero after the history reset.
+        If TrussSession.ViewHistoryIndex = 0 Then
             Me.tsbUndo.Enabled = False
         Else
             Me.tsbUndo.Enabled = True

@@ -347,7 +347,7 @@ Partial Public Class FrmMain
     ''' <summary>
     ''' Recomputes the enabled state and tooltip of the commands from four inputs: material,
     ''' section, node and element counts; ModelAndAnalysis.Model.Analyzed; and the position
-    ''' TrussSession.ZoomLevel holds in TrussSession.Models. Call it after any of these changes, or
+    ''' TrussSession.ModelHistoryIndex holds in TrussSession.ModelHistory. Call it after any of these changes, or
     ''' the toolbar and menus show stale states.
     ''' </summary>
     Public Sub SetToolStripItems()
@@ -431,18 +431,18 @@ Partial Public Class FrmMain
             Me.CmsVisualizeLinearization.ToolTipText = "Draw Element stress/strain linearization"
         End If
 
-        ' TrussSession.ZoomLevel is compared as a position in TrussSession.Models. Undo needs at
+        ' TrussSession.ModelHistoryIndex is compared as a position in TrussSession.ModelHistory. Undo needs at
         ' least one entry before it, so position 0 disables it.
-        If TrussSession.ZoomLevel >= 1 Then
+        If TrussSession.ModelHistoryIndex >= 1 Then
             Me.CmsUndo.Enabled = True
         Else
             Me.CmsUndo.Enabled = False
         End If
 
         ' Redo needs an entry after the current position. With 5 models, position 2 enables both
-        ' undo and redo, and position 4 enables undo only. With an empty Models array, Length - 1
+        ' undo and redo, and position 4 enables undo only. With an empty ModelHistory array, Length - 1
         ' is -1, so redo stays disabled.
-        If TrussSession.ZoomLevel < TrussSession.Models.Length - 1 Then
+        If TrussSession.ModelHistoryIndex < TrussSession.ModelHistory.Length - 1 Then
             Me.CmsRedo.Enabled = True
         Else
             Me.CmsRedo.Enabled = False

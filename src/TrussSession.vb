@@ -34,12 +34,12 @@ Partial Friend Module TrussSession
     Public LoadCaseIndex As Integer
     Public LoadNames() As String
     Public CurrentInput As TrussSession.AnalysisInput
-    Public SelectedIndex As Integer
+    Public ViewHistoryIndex As Integer
 
     ''' <summary>
     ''' Bounds are inclusive, so this holds 101 rows of 3 values, with row indexes 0 through 100.
     ''' </summary>
-    Public PlotPoints(0 To 100, 0 To 2) As Double
+    Public ViewHistory(0 To 100, 0 To 2) As Double
 
     ''' <summary>
     ''' Both models are created when the module is first used, as separate instances.
@@ -56,8 +56,8 @@ Partial Friend Module TrussSession
     Public ElapsedTicks As Long
     Public DrawBuffer As Bitmap
     Public DrawContext As System.Drawing.Graphics
-    Public ZoomLevel As Integer
-    Public Models() As PeltaTra.ModelAndAnalysis.ModelStructure
+    Public ModelHistoryIndex As Integer
+    Public ModelHistory() As PeltaTra.ModelAndAnalysis.ModelStructure
     Public PrintContext As System.Drawing.Graphics
     Public CurrentTool As TrussSession.ToolMode
     Public Display As TrussSession.ViewMode

@@ -76,29 +76,29 @@ Module ViewHelpers
 
         ' A new entry of the view's scale and offsets is stored only when the history is empty
         ' or a value differs from the current entry.
-        If (TrussSession.SelectedIndex = -1) OrElse (TrussSession.PlotPoints(TrussSession.SelectedIndex, 0) <> TrussSession.CurrentInput.Load.Scale) OrElse (TrussSession.PlotPoints(TrussSession.SelectedIndex, 1) <> TrussSession.CurrentInput.Load.OffsetX) OrElse (TrussSession.PlotPoints(TrussSession.SelectedIndex, 2) <> TrussSession.CurrentInput.Load.OffsetY) Then
+        If (TrussSession.ViewHistoryIndex = -1) OrElse (TrussSession.ViewHistory(TrussSession.ViewHistoryIndex, 0) <> TrussSession.CurrentInput.Load.Scale) OrElse (TrussSession.ViewHistory(TrussSession.ViewHistoryIndex, 1) <> TrussSession.CurrentInput.Load.OffsetX) OrElse (TrussSession.ViewHistory(TrussSession.ViewHistoryIndex, 2) <> TrussSession.CurrentInput.Load.OffsetY) Then
 
             ' Rows 0 to 100 are used. When full, the rows shift down one, dropping the oldest, and
             ' the index drops to 99 before the increment.
-            If TrussSession.SelectedIndex = 100 Then
+            If TrussSession.ViewHistoryIndex = 100 Then
 
                 Dim ii As Integer
                 For ii = 1 To 100
-                    TrussSession.PlotPoints(ii - 1, 0) = TrussSession.PlotPoints(ii, 0)
-                    TrussSession.PlotPoints(ii - 1, 1) = TrussSession.PlotPoints(ii, 1)
-                    TrussSession.PlotPoints(ii - 1, 2) = TrussSession.PlotPoints(ii, 2)
+                    TrussSession.ViewHistory(ii - 1, 0) = TrussSession.ViewHistory(ii, 0)
+                    TrussSession.ViewHistory(ii - 1, 1) = TrussSession.ViewHistory(ii, 1)
+                    TrussSession.ViewHistory(ii - 1, 2) = TrussSession.ViewHistory(ii, 2)
                 Next ii
-                TrussSession.SelectedIndex = 99
+                TrussSession.ViewHistoryIndex = 99
 
             End If
 
-            TrussSession.SelectedIndex = TrussSession.SelectedIndex + 1
-            TrussSession.PlotPoints(TrussSession.SelectedIndex, 0) = TrussSession.CurrentInput.Load.Scale
-            TrussSession.PlotPoints(TrussSession.SelectedIndex, 1) = TrussSession.CurrentInput.Load.OffsetX
-            TrussSession.PlotPoints(TrussSession.SelectedIndex, 2) = TrussSession.CurrentInput.Load.OffsetY
+            TrussSession.ViewHistoryIndex = TrussSession.ViewHistoryIndex + 1
+            TrussSession.ViewHistory(TrussSession.ViewHistoryIndex, 0) = TrussSession.CurrentInput.Load.Scale
+            TrussSession.ViewHistory(TrussSession.ViewHistoryIndex, 1) = TrussSession.CurrentInput.Load.OffsetX
+            TrussSession.ViewHistory(TrussSession.ViewHistoryIndex, 2) = TrussSession.CurrentInput.Load.OffsetY
 
             ' Undo is enabled only when an earlier entry exists.
-            If TrussSession.SelectedIndex = 0 Then
+            If TrussSession.ViewHistoryIndex = 0 Then
                 My.Forms.FrmMain.tsbUndo.Enabled = False
             Else
                 My.Forms.FrmMain.tsbUndo.Enabled = True
@@ -110,7 +110,7 @@ Module ViewHelpers
     Public Sub ResetHistory()
 
         ' Setting -1 forces RecordHistory to store the current counts as entry 0 and disable undo.
-        TrussSession.SelectedIndex = -1
+        TrussSession.ViewHistoryIndex = -1
         RecordHistory()
 
     End Sub
@@ -118,38 +118,38 @@ Module ViewHelpers
     Public Sub PushModel()
 
         ' Leaves the current model as the only snapshot, at level 0.
-        TrussSession.ZoomLevel = 0
-        ReDim Preserve TrussSession.Models(TrussSession.ZoomLevel)
+        TrussSession.ModelHistoryIndex = 0
+        ReDim Preserve TrussSession.ModelHistory(TrussSession.ModelHistoryIndex)
 
-        TrussSession.Models(TrussSession.ZoomLevel) = ModelAndAnalysis.DeepCopy(Of ModelAndAnalysis.ModelStructure)(ModelAndAnalysis.Model)
+        TrussSession.ModelHistory(TrussSession.ModelHistoryIndex) = ModelAndAnalysis.DeepCopy(Of ModelAndAnalysis.ModelStructure)(ModelAndAnalysis.Model)
 
     End Sub
 
     Public Sub RecordModelChange()
 
-        If Not (ModelAndAnalysis.Model = TrussSession.Models(TrussSession.ZoomLevel)) Then
+        If Not (ModelAndAnalysis.Model = TrussSession.ModelHistory(TrussSession.ModelHistoryIndex)) Then
 
-            TrussSession.ZoomLevel = TrussSession.ZoomLevel + 1
+            TrussSession.ModelHistoryIndex = TrussSession.ModelHistoryIndex + 1
 
             ' At most 51 snapshots (0 to 50) are kept. Beyond that, entries shift down one, the
             ' newest goes in slot 50 and the level stays at 50.
-            If TrussSession.ZoomLevel <= 50 Then
+            If TrussSession.ModelHistoryIndex <= 50 Then
 
                 ' ReDim Preserve sets the upper bound to the new level, dropping any snapshots
                 ' after it.
-                ReDim Preserve TrussSession.Models(TrussSession.ZoomLevel)
-                TrussSession.Models(TrussSession.ZoomLevel) = ModelAndAnalysis.DeepCopy(Of ModelAndAnalysis.ModelStructure)(ModelAndAnalysis.Model)
+                ReDim Preserve TrussSession.ModelHistory(TrussSession.ModelHistoryIndex)
+                TrussSession.ModelHistory(TrussSession.ModelHistoryIndex) = ModelAndAnalysis.DeepCopy(Of ModelAndAnalysis.ModelStructure)(ModelAndAnalysis.Model)
 
             Else
 
                 Dim i As Integer
 
-                For i = 0 To TrussSession.ZoomLevel - 2
-                    TrussSession.Models(i) = ModelAndAnalysis.DeepCopy(Of ModelAndAnalysis.ModelStructure)(TrussSession.Models(i + 1))
+                For i = 0 To TrussSession.ModelHistoryIndex - 2
+                    TrussSession.ModelHistory(i) = ModelAndAnalysis.DeepCopy(Of ModelAndAnalysis.ModelStructure)(TrussSession.ModelHistory(i + 1))
                 Next
 
-                TrussSession.Models(TrussSession.ZoomLevel - 1) = ModelAndAnalysis.DeepCopy(Of ModelAndAnalysis.ModelStructure)(ModelAndAnalysis.Model)
-                TrussSession.ZoomLevel = TrussSession.ZoomLevel - 1
+                TrussSession.ModelHistory(TrussSession.ModelHistoryIndex - 1) = ModelAndAnalysis.DeepCopy(Of ModelAndAnalysis.ModelStructure)(ModelAndAnalysis.Model)
+                TrussSession.ModelHistoryIndex = TrussSession.ModelHistoryIndex - 1
 
             End If
 

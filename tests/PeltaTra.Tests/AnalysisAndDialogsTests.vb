@@ -139,8 +139,8 @@ Public Class AnalysisAndDialogsTests
     ' The dialogs work on the global model: the apex truss with its undo history of one state.
     Private Shared Sub OpenModel()
         Model = ApexTruss()
-        TrussSession.Models = {DeepCopy(Of ModelStructure)(Model)}
-        TrussSession.ZoomLevel = 0
+        TrussSession.ModelHistory = {DeepCopy(Of ModelStructure)(Model)}
+        TrussSession.ModelHistoryIndex = 0
     End Sub
 
     <Fact>
@@ -173,7 +173,7 @@ Public Class AnalysisAndDialogsTests
         f.OK_Button_Click(f, EventArgs.Empty)
         Assert.Equal(5.0, Model.Node(1).X.GivenValue)
         Assert.Equal(4.0, Model.Node(1).Y.GivenValue)
-        Assert.Equal(1, TrussSession.ZoomLevel)
+        Assert.Equal(1, TrussSession.ModelHistoryIndex)
         f = New DialogNodes
         f.Show()
         f.AddButton_Click(f, EventArgs.Empty)
@@ -270,7 +270,7 @@ Public Class AnalysisAndDialogsTests
         Assert.False(Model.Constraint(2).DXCon)
         Assert.True(Model.Constraint(2).DYCon)
         Assert.Equal(1000.0, Model.Spring(2).KXStif.GivenValue)
-        Assert.Equal(1, TrussSession.ZoomLevel)
+        Assert.Equal(1, TrussSession.ModelHistoryIndex)
     End Sub
 
     <Fact>

@@ -20,8 +20,8 @@ Public Class ElementsDialogTests
         Model.AddNode(4, 0)
         Model.AddNode(4, 3)
         Model.AddElement(1, 1, 1, 2)
-        TrussSession.Models = {DeepCopy(Of ModelStructure)(Model)}
-        TrussSession.ZoomLevel = 0
+        TrussSession.ModelHistory = {DeepCopy(Of ModelStructure)(Model)}
+        TrussSession.ModelHistoryIndex = 0
         TrussSession.ElapsedTicks = 0
         Dim f As New FrmElements
         f.Show()
@@ -53,7 +53,7 @@ Public Class ElementsDialogTests
             Assert.Equal(1L, Model.Element(1).Material)
             Assert.Equal(2, f.DataGridView1.Rows.Count)
             Assert.Equal(MathUtils.FormatFixed(5, Model.Decimals.Length1), f.DataGridView1.Item(4, 1).Value)
-            Assert.Equal(1, TrussSession.ZoomLevel)
+            Assert.Equal(1, TrussSession.ModelHistoryIndex)
         End Using
     End Sub
 
@@ -217,8 +217,8 @@ Public Class ElementsDialogTests
         Model.Reset()
         Model.AddMaterial("Steel", 210000, 7850, 235)
         Model.AddSection("Bar", 10, 100)
-        TrussSession.Models = {DeepCopy(Of ModelStructure)(Model)}
-        TrussSession.ZoomLevel = 0
+        TrussSession.ModelHistory = {DeepCopy(Of ModelStructure)(Model)}
+        TrussSession.ModelHistoryIndex = 0
         Dim path = WriteDatabase()
         Try
             Import(path)
@@ -228,7 +228,7 @@ Public Class ElementsDialogTests
             Assert.Equal(24.0, Model.Material(1).YieldStress.GivenValue)
             Assert.Equal(3L, Model.NumSECTIONS)
             Assert.Equal(24.6, Model.Section(2).MomentOfInertia2.GivenValue)
-            Assert.Equal(1, TrussSession.ZoomLevel)
+            Assert.Equal(1, TrussSession.ModelHistoryIndex)
             Import(path)
             Assert.Equal(2L, Model.NumMATERIALS)
             Assert.Equal(3L, Model.NumSECTIONS)

@@ -38,8 +38,8 @@ Public Class UnitsAndAboutTests
         m.SetNodalLoad(2, 6, -7)
         m.SetElementalLoad(1, 8, 9)
         ModelAndAnalysis.Model = m
-        TrussSession.Models = {DeepCopy(Of ModelStructure)(m)}
-        TrussSession.ZoomLevel = 0
+        TrussSession.ModelHistory = {DeepCopy(Of ModelStructure)(m)}
+        TrussSession.ModelHistoryIndex = 0
         Return m
     End Function
 
