@@ -20,13 +20,13 @@ Public Class DialogElementLoads
             Grid.Item(0, R).Tag = Grid.Item(0, R).Value
             Grid.Item(1, R).Tag = Grid.Item(1, R).Value
         Next El
-        ' ElapsedTicks carries the 1-based member picked on the canvas; 0 preselects nothing. It
+        ' SelectedMember carries the 1-based member picked on the canvas; 0 preselects nothing. It
         ' is reset so the next opening does not reselect the same member.
-        If TrussSession.ElapsedTicks > 0 AndAlso TrussSession.ElapsedTicks <= Model.NumELEMENTS Then
+        If TrussSession.SelectedMember > 0 AndAlso TrussSession.SelectedMember <= Model.NumELEMENTS Then
             Grid.ClearSelection()
-            Grid.CurrentCell = Grid.Item(0, CInt(TrussSession.ElapsedTicks - 1))
+            Grid.CurrentCell = Grid.Item(0, CInt(TrussSession.SelectedMember - 1))
         End If
-        TrussSession.ElapsedTicks = 0
+        TrussSession.SelectedMember = 0
     End Sub
 
     Friend Sub OK_Button_Click(ByVal sender As Object, ByVal e As EventArgs) Handles OK_Button.Click

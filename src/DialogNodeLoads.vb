@@ -19,13 +19,13 @@ Public Class DialogNodeLoads
             Grid.Item(0, R).Tag = Grid.Item(0, R).Value
             Grid.Item(1, R).Tag = Grid.Item(1, R).Value
         Next N
-        ' StartTicks carries the 1-based node picked on the canvas; 0 preselects nothing. It is
+        ' SelectedNode carries the 1-based node picked on the canvas; 0 preselects nothing. It is
         ' reset so the next opening does not reselect the same node.
-        If TrussSession.StartTicks > 0 AndAlso TrussSession.StartTicks <= Model.NodeCount() Then
+        If TrussSession.SelectedNode > 0 AndAlso TrussSession.SelectedNode <= Model.NodeCount() Then
             Grid.ClearSelection()
-            Grid.CurrentCell = Grid.Item(0, CInt(TrussSession.StartTicks - 1))
+            Grid.CurrentCell = Grid.Item(0, CInt(TrussSession.SelectedNode - 1))
         End If
-        TrussSession.StartTicks = 0
+        TrussSession.SelectedNode = 0
     End Sub
 
     Friend Sub OK_Button_Click(ByVal sender As Object, ByVal e As EventArgs) Handles OK_Button.Click

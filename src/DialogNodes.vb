@@ -18,13 +18,13 @@ Public Class DialogNodes
         For N As Long = 1 To Model.NodeCount()
             AddRow(Model.Node(N - 1).X.GivenValue, Model.Node(N - 1).Y.GivenValue)
         Next N
-        ' StartTicks carries the 1-based node picked on the canvas; 0 preselects nothing. It is
+        ' SelectedNode carries the 1-based node picked on the canvas; 0 preselects nothing. It is
         ' reset so the next opening does not reselect the same node.
-        If TrussSession.StartTicks > 0 AndAlso TrussSession.StartTicks <= Model.NodeCount() Then
+        If TrussSession.SelectedNode > 0 AndAlso TrussSession.SelectedNode <= Model.NodeCount() Then
             Grid.ClearSelection()
-            Grid.CurrentCell = Grid.Item(0, CInt(TrussSession.StartTicks - 1))
+            Grid.CurrentCell = Grid.Item(0, CInt(TrussSession.SelectedNode - 1))
         End If
-        TrussSession.StartTicks = 0
+        TrussSession.SelectedNode = 0
     End Sub
 
     Private Sub AddRow(ByVal X As Double, ByVal Y As Double)

@@ -40,19 +40,19 @@ Partial Public Class FrmElements
         ' The rows must exist before the selection below indexes into them.
         LoadElementsGrid()
         SetColumnHeaderUnits()
-        ' ElapsedTicks carries the 1-based number of a member to preselect. At its default value
+        ' SelectedMember carries the 1-based number of a member to preselect. At its default value
         ' nothing is selected and focus goes to the node J box.
-        If TrussSession.ElapsedTicks <> Nothing Then
+        If TrussSession.SelectedMember <> Nothing Then
             Me.DataGridView1.ClearSelection()
-            Me.DataGridView1.Rows(TrussSession.ElapsedTicks - 1).Selected = True
-            Me.DataGridView1.CurrentCell = Me.DataGridView1.Rows(TrussSession.ElapsedTicks - 1).Cells(0)
-            ViewHelpers.ShowStatusMessage(Label20, "Member " & CStr(TrussSession.ElapsedTicks) & " is selected.", ViewHelpers.HighlightLevel.Info, 4)
+            Me.DataGridView1.Rows(TrussSession.SelectedMember - 1).Selected = True
+            Me.DataGridView1.CurrentCell = Me.DataGridView1.Rows(TrussSession.SelectedMember - 1).Cells(0)
+            ViewHelpers.ShowStatusMessage(Label20, "Member " & CStr(TrussSession.SelectedMember) & " is selected.", ViewHelpers.HighlightLevel.Info, 4)
         Else
             Me.ActiveControl = TextBox1
         End If
         ComboBox5.SelectedIndex = 0
         ' Reset so the next opening of the dialog does not reselect the same member.
-        TrussSession.ElapsedTicks = Nothing
+        TrussSession.SelectedMember = Nothing
         UpdateNavigationButtons()
     End Sub
 

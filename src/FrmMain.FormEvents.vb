@@ -570,7 +570,7 @@ Partial Public Class FrmMain
 
     Private Sub OpenNodeEditor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NodeMenuItem2.Click
         ' run the edit form that reloads the form with latest data
-        TrussSession.StartTicks = _pickedNode
+        TrussSession.SelectedNode = _pickedNode
         My.Forms.DialogNodes.ShowDialog()
     End Sub
     Private Sub RemovePickedNode(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NodeMenuItem3.Click
@@ -583,7 +583,7 @@ Partial Public Class FrmMain
 
     Private Sub OpenNodalLoadEditor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NodeMenuItem5.Click
         ' run the edit form that reloads the form with latest data
-        TrussSession.StartTicks = _pickedNode
+        TrussSession.SelectedNode = _pickedNode
         My.Forms.DialogNodeLoads.ShowDialog()
     End Sub
 
@@ -594,7 +594,7 @@ Partial Public Class FrmMain
     End Sub
     Private Sub OpenMemberEditor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ElementMenuItem2.Click
         ' run the edit form that reloads the form with latest data
-        TrussSession.ElapsedTicks = _pickedElement
+        TrussSession.SelectedMember = _pickedElement
         My.Forms.FrmElements.ShowDialog()
     End Sub
 
@@ -612,7 +612,7 @@ Partial Public Class FrmMain
     End Sub
     Private Sub OpenMemberLoadEditor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ElementMenuItem6.Click
         ' run the edit form that reloads the form with latest data
-        TrussSession.ElapsedTicks = _pickedElement
+        TrussSession.SelectedMember = _pickedElement
         My.Forms.DialogElementLoads.ShowDialog()
     End Sub
 

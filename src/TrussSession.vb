@@ -52,8 +52,8 @@ Partial Friend Module TrussSession
     ''' </summary>
     Public ForceVector(0 To 7) As Double
     Public CurrentFilePath As String
-    Public StartTicks As Long
-    Public ElapsedTicks As Long
+    Public SelectedNode As Long
+    Public SelectedMember As Long
     Public DrawBuffer As Bitmap
     Public DrawContext As System.Drawing.Graphics
     Public ModelHistoryIndex As Integer

@@ -165,7 +165,7 @@ Public Class AnalysisAndDialogsTests
     <Fact>
     Public Sub TheNodesDialogMovesThePickedNodeAndCancelPutsBackAddedNodes()
         OpenModel()
-        TrussSession.StartTicks = 2
+        TrussSession.SelectedNode = 2
         Dim f As New DialogNodes
         f.Show()
         Assert.Equal(1, f.Grid.CurrentCell.RowIndex)
@@ -208,7 +208,7 @@ Public Class AnalysisAndDialogsTests
         f.Show()
         f.OK_Button_Click(f, EventArgs.Empty)
         Assert.True(Model.Analyzed)                      ' nothing edited, nothing written
-        TrussSession.StartTicks = 2
+        TrussSession.SelectedNode = 2
         f = New DialogNodeLoads
         f.Show()
         Assert.Equal(1, f.Grid.CurrentCell.RowIndex)
@@ -231,7 +231,7 @@ Public Class AnalysisAndDialogsTests
     <Fact>
     Public Sub TheMemberLoadsDialogSetsTheLoadOfThePickedMember()
         OpenModel()
-        TrussSession.ElapsedTicks = 2
+        TrussSession.SelectedMember = 2
         Dim f As New DialogElementLoads
         f.Show()
         Assert.Equal(1, f.Grid.CurrentCell.RowIndex)
@@ -239,7 +239,7 @@ Public Class AnalysisAndDialogsTests
         f.OK_Button_Click(f, EventArgs.Empty)
         Assert.Equal(-2.5, Model.ElementalLoad(1).ForceY.GivenValue)
         Assert.False(Model.HasElementalLoad(1))
-        Assert.Equal(0L, TrussSession.ElapsedTicks)
+        Assert.Equal(0L, TrussSession.SelectedMember)
     End Sub
 
     <Fact>

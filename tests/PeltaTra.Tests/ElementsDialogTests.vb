@@ -22,7 +22,7 @@ Public Class ElementsDialogTests
         Model.AddElement(1, 1, 1, 2)
         TrussSession.ModelHistory = {DeepCopy(Of ModelStructure)(Model)}
         TrussSession.ModelHistoryIndex = 0
-        TrussSession.ElapsedTicks = 0
+        TrussSession.SelectedMember = 0
         Dim f As New FrmElements
         f.Show()
         Return f
