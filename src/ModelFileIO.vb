@@ -551,7 +551,7 @@ Module ModelFileIO
                     line = reader.ReadLine
                     line = reader.ReadLine
                     ' The eight display settings are read in the same order SaveModel writes them
-                    ' and CaptureModelState stores them in ForceVector slots 0 to 7.
+                    ' and CaptureModelState stores them in SavedView slots 0 to 7.
                     input.Load.Scale = Val(line)
                     line = reader.ReadLine
                     input.Load.OffsetX = Val(line)
@@ -795,17 +795,17 @@ Module ModelFileIO
     ''' edits to Model do not also change the snapshot.
     ''' </summary>
     Public Sub CaptureModelState()
-        TrussSession.AnalysisModel = PeltaTra.ModelAndAnalysis.DeepCopy(Of PeltaTra.ModelAndAnalysis.ModelStructure)(PeltaTra.ModelAndAnalysis.Model)
+        TrussSession.SavedModel = PeltaTra.ModelAndAnalysis.DeepCopy(Of PeltaTra.ModelAndAnalysis.ModelStructure)(PeltaTra.ModelAndAnalysis.Model)
         ' Slots 0 to 7 hold the display settings in a fixed order that HasUnsavedChanges must use
         ' too.
-        TrussSession.ForceVector(0) = TrussSession.CurrentInput.Load.Scale
-        TrussSession.ForceVector(1) = TrussSession.CurrentInput.Load.OffsetX
-        TrussSession.ForceVector(2) = TrussSession.CurrentInput.Load.OffsetY
-        TrussSession.ForceVector(3) = TrussSession.CurrentInput.Support.SymbolSize
-        TrussSession.ForceVector(4) = TrussSession.CurrentInput.Support.ForceScale
-        TrussSession.ForceVector(5) = TrussSession.CurrentInput.Support.StressScale
-        TrussSession.ForceVector(6) = TrussSession.CurrentInput.Support.StrainScale
-        TrussSession.ForceVector(7) = TrussSession.CurrentInput.Support.DisplacementScale
+        TrussSession.SavedView(0) = TrussSession.CurrentInput.Load.Scale
+        TrussSession.SavedView(1) = TrussSession.CurrentInput.Load.OffsetX
+        TrussSession.SavedView(2) = TrussSession.CurrentInput.Load.OffsetY
+        TrussSession.SavedView(3) = TrussSession.CurrentInput.Support.SymbolSize
+        TrussSession.SavedView(4) = TrussSession.CurrentInput.Support.ForceScale
+        TrussSession.SavedView(5) = TrussSession.CurrentInput.Support.StressScale
+        TrussSession.SavedView(6) = TrussSession.CurrentInput.Support.StrainScale
+        TrussSession.SavedView(7) = TrussSession.CurrentInput.Support.DisplacementScale
     End Sub
 
     ''' <summary>
@@ -834,15 +834,15 @@ Module ModelFileIO
         Else
             ' Any difference in the model or in one of the eight display settings from the last
             ' snapshot counts as unsaved.
-            If PeltaTra.ModelAndAnalysis.Model <> TrussSession.AnalysisModel Then Return True
-            If TrussSession.ForceVector(0) <> TrussSession.CurrentInput.Load.Scale Then Return True
-            If TrussSession.ForceVector(1) <> TrussSession.CurrentInput.Load.OffsetX Then Return True
-            If TrussSession.ForceVector(2) <> TrussSession.CurrentInput.Load.OffsetY Then Return True
-            If TrussSession.ForceVector(3) <> TrussSession.CurrentInput.Support.SymbolSize Then Return True
-            If TrussSession.ForceVector(4) <> TrussSession.CurrentInput.Support.ForceScale Then Return True
-            If TrussSession.ForceVector(5) <> TrussSession.CurrentInput.Support.StressScale Then Return True
-            If TrussSession.ForceVector(6) <> TrussSession.CurrentInput.Support.StrainScale Then Return True
-            If TrussSession.ForceVector(7) <> TrussSession.CurrentInput.Support.DisplacementScale Then Return True
+            If PeltaTra.ModelAndAnalysis.Model <> TrussSession.SavedModel Then Return True
+            If TrussSession.SavedView(0) <> TrussSession.CurrentInput.Load.Scale Then Return True
+            If TrussSession.SavedView(1) <> TrussSession.CurrentInput.Load.OffsetX Then Return True
+            If TrussSession.SavedView(2) <> TrussSession.CurrentInput.Load.OffsetY Then Return True
+            If TrussSession.SavedView(3) <> TrussSession.CurrentInput.Support.SymbolSize Then Return True
+            If TrussSession.SavedView(4) <> TrussSession.CurrentInput.Support.ForceScale Then Return True
+            If TrussSession.SavedView(5) <> TrussSession.CurrentInput.Support.StressScale Then Return True
+            If TrussSession.SavedView(6) <> TrussSession.CurrentInput.Support.StrainScale Then Return True
+            If TrussSession.SavedView(7) <> TrussSession.CurrentInput.Support.DisplacementScale Then Return True
 
             Return False
 

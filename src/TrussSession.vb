@@ -44,13 +44,13 @@ Partial Friend Module TrussSession
     ''' <summary>
     ''' Both models are created when the module is first used, as separate instances.
     ''' </summary>
-    Public AnalysisModel As New PeltaTra.ModelAndAnalysis.ModelStructure
+    Public SavedModel As New PeltaTra.ModelAndAnalysis.ModelStructure
     Public ReferenceModel As New PeltaTra.ModelAndAnalysis.ModelStructure
 
     ''' <summary>
     ''' Eight entries, with indexes 0 through 7.
     ''' </summary>
-    Public ForceVector(0 To 7) As Double
+    Public SavedView(0 To 7) As Double
     Public CurrentFilePath As String
     Public SelectedNode As Long
     Public SelectedMember As Long
