@@ -597,8 +597,8 @@ Module ModelRenderer
         valueBrush = New SolidBrush(SettingsAccess.GetSettings().ColorsModel_NodalLoads)
         Dim centerFormat As New StringFormat
         Dim leftFormat As New StringFormat
-        Dim offsetPixels As Integer = CInt(GeometryDrawing.ToDeviceLength(TrussSession.Tolerance * view.Support.SymbolSize, view.Load))
-        offset = TrussSession.Tolerance * view.Support.SymbolSize
+        Dim offsetPixels As Integer = CInt(GeometryDrawing.ToDeviceLength(TrussSession.LoadOffsetRatio * view.Support.SymbolSize, view.Load))
+        offset = TrussSession.LoadOffsetRatio * view.Support.SymbolSize
         centerFormat.LineAlignment = StringAlignment.Near
         centerFormat.Alignment = StringAlignment.Center
         leftFormat.LineAlignment = StringAlignment.Center
@@ -629,7 +629,7 @@ Module ModelRenderer
                 Case False
                     If ModelAndAnalysis.Model.NodalLoad(i - 1).FX.GivenValue <> 0 Then
                         sign = Math.Sign(ModelAndAnalysis.Model.NodalLoad(i - 1).FX.GivenValue)
-                        ' The anchor is moved back from the node by Tolerance * SymbolSize world
+                        ' The anchor is moved back from the node by LoadOffsetRatio * SymbolSize world
                         ' units against the load direction, so the arrow stops short of the node.
                         shiftX = offset * sign
                         If sign > 0 Then
@@ -640,10 +640,10 @@ Module ModelRenderer
                         ' The arrow length is proportional to the load, with the largest load
                         ' getting maxLength (half of SymbolSize in pixels). With maxLength 100 px
                         ' and maxForce 20, a load of 5 gives 25 px. Short arrows are raised to
-                        ' TrussSession.DecimalPlaces.
+                        ' TrussSession.MinArrowLength.
                         arrowLength = maxLength * Math.Abs(ModelAndAnalysis.Model.NodalLoad(i - 1).FX.GivenValue) / maxForce
-                        If arrowLength < TrussSession.DecimalPlaces Then
-                            arrowLength = TrussSession.DecimalPlaces
+                        If arrowLength < TrussSession.MinArrowLength Then
+                            arrowLength = TrussSession.MinArrowLength
                         End If
                         If SettingsAccess.GetSettings().DrawModel_LoadsShowNodal Then
                             GeometryDrawing.DrawMemberArrow(g, view.Load, loadPen, headPen, x - shiftX, y, CInt(-arrowLength), 0, angle, CInt(arrowLength), headLength, headWidth, True, headBrush, True)
@@ -689,8 +689,8 @@ Module ModelRenderer
                         resultShiftY = offset * Math.Sin(resultant.Argument())
                         magnitude = resultant.Modulus()
                         arrowLength = maxLength * magnitude / maxForce
-                        If arrowLength < TrussSession.DecimalPlaces Then
-                            arrowLength = TrussSession.DecimalPlaces
+                        If arrowLength < TrussSession.MinArrowLength Then
+                            arrowLength = TrussSession.MinArrowLength
                         End If
                         If SettingsAccess.GetSettings().DrawModel_LoadsShowNodal Then
                             GeometryDrawing.DrawMemberArrow(g, view.Load, loadPen, headPen, x - resultShiftX, y - resultShiftY, CInt(-arrowLength), 0, angle, CInt(arrowLength), headLength, headWidth, True, headBrush, True)
@@ -738,7 +738,7 @@ Module ModelRenderer
         horizontalFormat = New StringFormat
         horizontalFormat.LineAlignment = StringAlignment.Center
         verticalFormat = New StringFormat With {.Alignment = StringAlignment.Center}
-        Dim offsetPixels As Integer = CInt(GeometryDrawing.ToDeviceLength(TrussSession.Tolerance * view.Support.SymbolSize, view.Load))
+        Dim offsetPixels As Integer = CInt(GeometryDrawing.ToDeviceLength(TrussSession.LoadOffsetRatio * view.Support.SymbolSize, view.Load))
         maxHeight = GeometryDrawing.ToDeviceLength(0.4 * view.Support.SymbolSize, view.Load)
         headLength = GeometryDrawing.ToDeviceLength(0.08 * view.Support.SymbolSize, view.Load)
         headHalfWidth = GeometryDrawing.ToDeviceLength(0.022 * view.Support.SymbolSize, view.Load)
@@ -966,8 +966,8 @@ Module ModelRenderer
                         angle = 180
                     End If
                     arrowLength = maxLength * Math.Abs(reactionX) / maxReaction
-                    If arrowLength < TrussSession.DecimalPlaces Then
-                        arrowLength = TrussSession.DecimalPlaces
+                    If arrowLength < TrussSession.MinArrowLength Then
+                        arrowLength = TrussSession.MinArrowLength
                     End If
                     If SettingsAccess.GetSettings().DrawModel_LoadsShowNodal Then
                         ' The extra 18 px appears both in the arrow call and in the label offset
@@ -994,8 +994,8 @@ Module ModelRenderer
                         angle = 270
                     End If
                     arrowLength = maxLength * Math.Abs(reactionY) / maxReaction
-                    If arrowLength < TrussSession.DecimalPlaces Then
-                        arrowLength = TrussSession.DecimalPlaces
+                    If arrowLength < TrussSession.MinArrowLength Then
+                        arrowLength = TrussSession.MinArrowLength
                     End If
                     If SettingsAccess.GetSettings().DrawModel_LoadsShowNodal Then
                         GeometryDrawing.DrawMemberArrow(g, view.Load, arrowPen, headPen, x, y, CInt(-arrowLength - 18), 0, angle, CInt(arrowLength), headLength, headWidth, True, headBrush, True)
@@ -1874,7 +1874,7 @@ Module ModelRenderer
         If fitScales Then
             Select Case mode
                 Case TrussSession.ViewMode.Model, TrussSession.ViewMode.Reactions
-                    result.Support.SymbolSize = GeometryDrawing.FromDeviceLength(TrussSession.MaxIterations, result.Load) * 10.0
+                    result.Support.SymbolSize = GeometryDrawing.FromDeviceLength(TrussSession.SymbolBasePixels, result.Load) * 10.0
                 Case TrussSession.ViewMode.AxialForces
                     If Math.Abs(maxForce) > 0.0000000001 Then
                         ' The scale is chosen so that Load.Scale * ForceScale * maxForce equals

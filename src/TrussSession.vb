@@ -4,10 +4,10 @@ Partial Friend Module TrussSession
     Public HasResults As Boolean
     Public IsModified As Boolean
     Public UnitsConfirmed As Boolean = False
-    Public DecimalPlaces As Integer = 8
+    Public MinArrowLength As Integer = 8
     Public YieldStrength As Double = 290
-    Public MaxIterations As Integer = 16
-    Public Tolerance As Double = 0.05
+    Public SymbolBasePixels As Integer = 16
+    Public LoadOffsetRatio As Double = 0.05
 
     ''' <summary>
     ''' These arrays are Nothing until sized with ReDim, so indexing them before that throws.
