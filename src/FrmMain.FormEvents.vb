@@ -330,100 +330,100 @@ Partial Public Class FrmMain
                 Do Until sr.EndOfStream
                     ' The array grows by one per data line, so element i holds data line i+1 of
                     ' the file.
-                    ReDim Preserve TrussSession.Members(i)
+                    ReDim Preserve TrussSession.JoistSections(i)
 
                     sLine = sr.ReadLine.Trim()
-                    TrussSession.Members(i).ParseFromLine(sLine)
+                    TrussSession.JoistSections(i).ParseFromLine(sLine)
                     i += 1
                 Loop
             End Using
 
-            TrussSession.MemberCount = TrussSession.Members.Length
+            TrussSession.JoistSectionCount = TrussSession.JoistSections.Length
 
             ' create a list of unique section families
             iCount = 0
             ' The unique names keep first-seen order. The linear search makes this quadratic in
             ' the number of rows.
-            For i As Integer = 1 To TrussSession.MemberCount
-                sFamily = TrussSession.Members(i - 1).SectionName
+            For i As Integer = 1 To TrussSession.JoistSectionCount
+                sFamily = TrussSession.JoistSections(i - 1).SectionName
                 bFound = False
                 ' Now do we already exist in our new array
                 For ii As Integer = 1 To iCount
                     ' A name counts as seen only when it matches exactly.
-                    If TrussSession.MemberNames(ii - 1) = sFamily Then bFound = True
+                    If TrussSession.JoistFamilies(ii - 1) = sFamily Then bFound = True
                 Next
                 If bFound = False Then
                     ' we can add a new unique value to the collection
                     iCount += 1
-                    ReDim Preserve TrussSession.MemberNames(iCount - 1)
-                    TrussSession.MemberNames(iCount - 1) = sFamily
+                    ReDim Preserve TrussSession.JoistFamilies(iCount - 1)
+                    TrussSession.JoistFamilies(iCount - 1) = sFamily
                 End If
             Next
-            TrussSession.ResultCount = TrussSession.MemberNames.Length ' return unique profiles after cleanup
+            TrussSession.JoistFamilyCount = TrussSession.JoistFamilies.Length ' return unique profiles after cleanup
 
             Using sr As New StreamReader(FilePathSectionTS)
                 sLine = sr.ReadLine.Trim
                 Dim i As Integer = 0
                 Do Until sr.EndOfStream
-                    ReDim Preserve TrussSession.UndoMembers(i)
+                    ReDim Preserve TrussSession.TubeSections(i)
 
                     sLine = sr.ReadLine.Trim()
-                    TrussSession.UndoMembers(i).ParseFromLine(sLine)
+                    TrussSession.TubeSections(i).ParseFromLine(sLine)
                     i += 1
                 Loop
             End Using
 
-            TrussSession.JointCount = TrussSession.UndoMembers.Length
+            TrussSession.TubeSectionCount = TrussSession.TubeSections.Length
 
             ' create a list of unique section families
             iCount = 0
-            For i As Integer = 1 To TrussSession.JointCount
-                sFamily = TrussSession.UndoMembers(i - 1).SectionName
+            For i As Integer = 1 To TrussSession.TubeSectionCount
+                sFamily = TrussSession.TubeSections(i - 1).SectionName
                 bFound = False
                 ' Now do we already exist in our new array
                 For ii As Integer = 1 To iCount
-                    If TrussSession.JointNames(ii - 1) = sFamily Then bFound = True
+                    If TrussSession.TubeFamilies(ii - 1) = sFamily Then bFound = True
                 Next
                 If bFound = False Then
                     ' we can add a new unique value to the collection
                     iCount += 1
-                    ReDim Preserve TrussSession.JointNames(iCount - 1)
-                    TrussSession.JointNames(iCount - 1) = sFamily
+                    ReDim Preserve TrussSession.TubeFamilies(iCount - 1)
+                    TrussSession.TubeFamilies(iCount - 1) = sFamily
                 End If
             Next
-            TrussSession.SupportCount = TrussSession.JointNames.Length ' return unique profiles after cleanup
+            TrussSession.TubeFamilyCount = TrussSession.TubeFamilies.Length ' return unique profiles after cleanup
 
             Using sr As New StreamReader(FilePathSectionIC)
                 sLine = sr.ReadLine.Trim
                 Dim i As Integer = 0
                 Do Until sr.EndOfStream
-                    ReDim Preserve TrussSession.MemberResults(i)
+                    ReDim Preserve TrussSession.ICSections(i)
 
                     sLine = sr.ReadLine.Trim()
-                    TrussSession.MemberResults(i).ParseFromLine(sLine)
+                    TrussSession.ICSections(i).ParseFromLine(sLine)
                     i += 1
                 Loop
             End Using
 
-            TrussSession.LoadCount = TrussSession.MemberResults.Length
+            TrussSession.ICSectionCount = TrussSession.ICSections.Length
 
             ' create a list of unique section families
             iCount = 0
-            For i As Integer = 1 To TrussSession.LoadCount
-                sFamily = TrussSession.MemberResults(i - 1).MemberName
+            For i As Integer = 1 To TrussSession.ICSectionCount
+                sFamily = TrussSession.ICSections(i - 1).MemberName
                 bFound = False
                 ' Now do we already exist in our new array
                 For ii As Integer = 1 To iCount
-                    If TrussSession.LoadNames(ii - 1) = sFamily Then bFound = True
+                    If TrussSession.ICFamilies(ii - 1) = sFamily Then bFound = True
                 Next
                 If bFound = False Then
                     ' we can add a new unique value to the collection
                     iCount += 1
-                    ReDim Preserve TrussSession.LoadNames(iCount - 1)
-                    TrussSession.LoadNames(iCount - 1) = sFamily
+                    ReDim Preserve TrussSession.ICFamilies(iCount - 1)
+                    TrussSession.ICFamilies(iCount - 1) = sFamily
                 End If
             Next
-            TrussSession.LoadCaseIndex = TrussSession.LoadNames.Length ' return unique profiles after cleanup
+            TrussSession.ICFamilyCount = TrussSession.ICFamilies.Length ' return unique profiles after cleanup
 
 
         Catch ex As Exception

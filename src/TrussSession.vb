@@ -12,27 +12,27 @@ Partial Friend Module TrussSession
     ''' <summary>
     ''' These arrays are Nothing until sized with ReDim, so indexing them before that throws.
     ''' </summary>
-    Public Members() As TrussSession.MemberRecord
+    Public JoistSections() As TrussSession.MemberRecord
     ''' <summary>
-    ''' Assigning Members to this variable would share one array, so later edits to Members would
-    ''' show here too.
+    ''' Rows of the tube/square section database, read into an array of its own, not shared with
+    ''' JoistSections.
     ''' </summary>
-    Public UndoMembers() As TrussSession.MemberRecord
-    Public MemberResults() As TrussSession.MemberResult
+    Public TubeSections() As TrussSession.MemberRecord
+    Public ICSections() As TrussSession.MemberResult
 
     ''' <summary>
     ''' Nothing in this module ties these counts to the array lengths, so they must be updated
     ''' whenever the arrays are resized.
     ''' </summary>
-    Public MemberCount As Integer
-    Public ResultCount As Integer
-    Public MemberNames() As String
-    Public JointCount As Integer
-    Public SupportCount As Integer
-    Public JointNames() As String
-    Public LoadCount As Integer
-    Public LoadCaseIndex As Integer
-    Public LoadNames() As String
+    Public JoistSectionCount As Integer
+    Public JoistFamilyCount As Integer
+    Public JoistFamilies() As String
+    Public TubeSectionCount As Integer
+    Public TubeFamilyCount As Integer
+    Public TubeFamilies() As String
+    Public ICSectionCount As Integer
+    Public ICFamilyCount As Integer
+    Public ICFamilies() As String
     Public CurrentInput As TrussSession.AnalysisInput
     Public ViewHistoryIndex As Integer
 
