@@ -289,11 +289,11 @@ Partial Public Class FrmElements
             '
             Dim XMaxI, YMaxI As Double
             Dim XMaxJ, YMaxJ As Double
-            XMaxI = GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(NodeI - 1).X.GivenValue, TrussSession.CurrentInput.Load)
-            YMaxI = GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(NodeI - 1).Y.GivenValue, TrussSession.CurrentInput.Load, My.Forms.FrmMain.PictureBox1.Height)
+            XMaxI = GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(NodeI - 1).X.GivenValue, TrussSession.CurrentInput.Transform)
+            YMaxI = GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(NodeI - 1).Y.GivenValue, TrussSession.CurrentInput.Transform, My.Forms.FrmMain.PictureBox1.Height)
             '
-            XMaxJ = GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(NodeJ - 1).X.GivenValue, TrussSession.CurrentInput.Load)
-            YMaxJ = GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(NodeJ - 1).Y.GivenValue, TrussSession.CurrentInput.Load, My.Forms.FrmMain.PictureBox1.Height)
+            XMaxJ = GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(NodeJ - 1).X.GivenValue, TrussSession.CurrentInput.Transform)
+            YMaxJ = GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(NodeJ - 1).Y.GivenValue, TrussSession.CurrentInput.Transform, My.Forms.FrmMain.PictureBox1.Height)
             '
             Dim MaxX, MinX, MaxY, MinY As Double
             MaxX = Max(XMaxI, XMaxJ)

@@ -8,8 +8,8 @@ Partial Public Class FrmMain
         Dim abcelementnumber, abcnodenumber As String
         Dim mousex As Integer = e.X
         Dim mousey As Integer = e.Y
-        Dim mousex1 As Double = GeometryDrawing.FromDeviceX(mousex, TrussSession.CurrentInput.Load)
-        Dim mousey1 As Double = GeometryDrawing.FromDeviceY(mousey, TrussSession.CurrentInput.Load, GetDrawingCanvas().Height)
+        Dim mousex1 As Double = GeometryDrawing.FromDeviceX(mousex, TrussSession.CurrentInput.Transform)
+        Dim mousey1 As Double = GeometryDrawing.FromDeviceY(mousey, TrussSession.CurrentInput.Transform, GetDrawingCanvas().Height)
         ' Stored before any early exit, because mouse-up compares this press point with
         ' _zoomWindowCorner to decide whether to zoom to a window.
         _pressX = mousex
@@ -147,8 +147,8 @@ Partial Public Class FrmMain
            (e.Button = Windows.Forms.MouseButtons.Left AndAlso TrussSession.CurrentTool = TrussSession.ToolMode.Pan) Then
             ' The pan anchor adds the current pan offset to the device position. Exiting here
             ' skips snapping, drawing and SetToolStripItems for a pan press.
-            _panAnchorX = TrussSession.CurrentInput.Load.OffsetX + mousex
-            _panAnchorY = TrussSession.CurrentInput.Load.OffsetY + mousey
+            _panAnchorX = TrussSession.CurrentInput.Transform.OffsetX + mousex
+            _panAnchorY = TrussSession.CurrentInput.Transform.OffsetY + mousey
             Exit Sub
         End If
 
@@ -184,8 +184,8 @@ Partial Public Class FrmMain
             If _isNodePicked = True Then
                 ' _pickedNode is a one-based node number while Node() is zero-based, hence the
                 ' minus one. _lineStartX and _lineStartY receive the start's device X and Y.
-                _lineStartX = CInt(GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(_pickedNode - 1).X.GivenValue, TrussSession.CurrentInput.Load))
-                _lineStartY = CInt(GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(_pickedNode - 1).Y.GivenValue, TrussSession.CurrentInput.Load, GetDrawingCanvas().Height))
+                _lineStartX = CInt(GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(_pickedNode - 1).X.GivenValue, TrussSession.CurrentInput.Transform))
+                _lineStartY = CInt(GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(_pickedNode - 1).Y.GivenValue, TrussSession.CurrentInput.Transform, GetDrawingCanvas().Height))
                 _dragStartX = ModelAndAnalysis.Model.Node((_pickedNode - 1)).X.GivenValue
                 _dragStartY = ModelAndAnalysis.Model.Node((_pickedNode - 1)).Y.GivenValue
                 _lineStartNode = _pickedNode
@@ -235,8 +235,8 @@ Partial Public Class FrmMain
 
         mousex3 = e.X
         mousey3 = e.Y
-        Dim mousex1 As Double = GeometryDrawing.FromDeviceX(mousex3, TrussSession.CurrentInput.Load)
-        Dim mousey1 As Double = GeometryDrawing.FromDeviceY(mousey3, TrussSession.CurrentInput.Load, GetDrawingCanvas().Height)
+        Dim mousex1 As Double = GeometryDrawing.FromDeviceX(mousex3, TrussSession.CurrentInput.Transform)
+        Dim mousey1 As Double = GeometryDrawing.FromDeviceY(mousey3, TrussSession.CurrentInput.Transform, GetDrawingCanvas().Height)
 
 
         If _isDraggingZoomWindow = True AndAlso e.Button = System.Windows.Forms.MouseButtons.Left AndAlso TrussSession.CurrentTool = TrussSession.ToolMode.ZoomWindow Then
@@ -248,11 +248,11 @@ Partial Public Class FrmMain
             ' on to the drawing code below.
             If _pressX <> _zoomWindowCorner.X OrElse _pressY <> _zoomWindowCorner.Y Then
                 Dim mousepoint As MathGeometry.TwoDPoint
-                mousepoint.X = GeometryDrawing.FromDeviceX(_pressX, TrussSession.CurrentInput.Load)
-                mousepoint.Y = GeometryDrawing.FromDeviceY(_pressY, TrussSession.CurrentInput.Load, GetDrawingCanvas().Height)
+                mousepoint.X = GeometryDrawing.FromDeviceX(_pressX, TrussSession.CurrentInput.Transform)
+                mousepoint.Y = GeometryDrawing.FromDeviceY(_pressY, TrussSession.CurrentInput.Transform, GetDrawingCanvas().Height)
                 Dim snapfullstartpoint As MathGeometry.TwoDPoint
-                snapfullstartpoint.X = GeometryDrawing.FromDeviceX(_zoomWindowCorner.X, TrussSession.CurrentInput.Load)
-                snapfullstartpoint.Y = GeometryDrawing.FromDeviceY(_zoomWindowCorner.Y, TrussSession.CurrentInput.Load, GetDrawingCanvas().Height)
+                snapfullstartpoint.X = GeometryDrawing.FromDeviceX(_zoomWindowCorner.X, TrussSession.CurrentInput.Transform)
+                snapfullstartpoint.Y = GeometryDrawing.FromDeviceY(_zoomWindowCorner.Y, TrussSession.CurrentInput.Transform, GetDrawingCanvas().Height)
                 ModelRenderer.AnimateZoomToBounds(GetDrawingCanvas(), TrussSession.CurrentInput, mousepoint, snapfullstartpoint, TrussSession.ViewMode.Model, False, True)
                 Exit Sub
             End If
@@ -264,8 +264,8 @@ Partial Public Class FrmMain
             ' the next press reads as the start of a snapped line.
             snappedX = SnapToGrid(mousex1)
             snappedY = SnapToGrid(mousey1)
-            _snapX = CInt(GeometryDrawing.ToDeviceLong(snappedX, TrussSession.CurrentInput.Load))
-            _snapY = CInt(GeometryDrawing.ToDeviceYLong(snappedY, TrussSession.CurrentInput.Load, GetDrawingCanvas().Height))
+            _snapX = CInt(GeometryDrawing.ToDeviceLong(snappedX, TrussSession.CurrentInput.Transform))
+            _snapY = CInt(GeometryDrawing.ToDeviceYLong(snappedY, TrussSession.CurrentInput.Transform, GetDrawingCanvas().Height))
         End If
 
         ' Runs on every release, whatever the button, before the drawing checks.
@@ -428,14 +428,14 @@ Partial Public Class FrmMain
     ''' </summary>
     Private Sub HandleCanvasMouseMove(sender As Object, e As MouseEventArgs) Handles PictureBox1.MouseMove
         Dim canvas As PictureBox = GetDrawingCanvas()
-        Dim mousex1 As Double = GeometryDrawing.FromDeviceX(e.X, TrussSession.CurrentInput.Load)
-        Dim mousey1 As Double = GeometryDrawing.FromDeviceY(e.Y, TrussSession.CurrentInput.Load, canvas.Height)
+        Dim mousex1 As Double = GeometryDrawing.FromDeviceX(e.X, TrussSession.CurrentInput.Transform)
+        Dim mousey1 As Double = GeometryDrawing.FromDeviceY(e.Y, TrussSession.CurrentInput.Transform, canvas.Height)
 
         ' Panning keeps the point grabbed at the press under the cursor (anchor set on mouse-down).
         If e.Button = Windows.Forms.MouseButtons.Middle OrElse
            (e.Button = Windows.Forms.MouseButtons.Left AndAlso TrussSession.CurrentTool = TrussSession.ToolMode.Pan) Then
-            TrussSession.CurrentInput.Load.OffsetX = _panAnchorX - e.X
-            TrussSession.CurrentInput.Load.OffsetY = _panAnchorY - e.Y
+            TrussSession.CurrentInput.Transform.OffsetX = _panAnchorX - e.X
+            TrussSession.CurrentInput.Transform.OffsetY = _panAnchorY - e.Y
             canvas.Invalidate()
             Exit Sub
         End If
@@ -449,7 +449,7 @@ Partial Public Class FrmMain
         Dim nodeHit As Integer = 0
         Dim elementHit As Integer = 0
         If SettingsAccess.GetSettings().DrawGeneral_SnapToNodeOption Then
-            nodeHit = CInt(ModelAndAnalysis.Model.FindNode(New MathGeometry.TwoDPoint(mousex1, mousey1), GeometryDrawing.FromDeviceLength(16, TrussSession.CurrentInput.Load)))
+            nodeHit = CInt(ModelAndAnalysis.Model.FindNode(New MathGeometry.TwoDPoint(mousex1, mousey1), GeometryDrawing.FromDeviceLength(16, TrussSession.CurrentInput.Transform)))
         End If
         If nodeHit = 0 Then elementHit = ElementAtDevicePoint(e.X, e.Y, canvas.Height, 6)
         Dim hitChanged As Boolean = nodeHit <> _pickedNode OrElse elementHit <> _pickedElement
@@ -467,8 +467,8 @@ Partial Public Class FrmMain
         If SettingsAccess.GetSettings().DrawGeneral_SnapModeOption Then
             endX = SnapToGrid(mousex1)
             endY = SnapToGrid(mousey1)
-            _snapX = CInt(GeometryDrawing.ToDeviceLong(endX, TrussSession.CurrentInput.Load))
-            _snapY = CInt(GeometryDrawing.ToDeviceYLong(endY, TrussSession.CurrentInput.Load, canvas.Height))
+            _snapX = CInt(GeometryDrawing.ToDeviceLong(endX, TrussSession.CurrentInput.Transform))
+            _snapY = CInt(GeometryDrawing.ToDeviceYLong(endY, TrussSession.CurrentInput.Transform, canvas.Height))
             If _snapX <> oldSnapX OrElse _snapY <> oldSnapY Then changed = True
         End If
         If _isNodePicked Then
@@ -476,8 +476,8 @@ Partial Public Class FrmMain
             endY = ModelAndAnalysis.Model.Node(_pickedNode - 1).Y.GivenValue
         End If
         If _isDrawingElement Then
-            _lineEndX = CInt(GeometryDrawing.ToDeviceLong(endX, TrussSession.CurrentInput.Load))
-            _lineEndY = CInt(GeometryDrawing.ToDeviceYLong(endY, TrussSession.CurrentInput.Load, canvas.Height))
+            _lineEndX = CInt(GeometryDrawing.ToDeviceLong(endX, TrussSession.CurrentInput.Transform))
+            _lineEndY = CInt(GeometryDrawing.ToDeviceYLong(endY, TrussSession.CurrentInput.Transform, canvas.Height))
             _dragEndX = endX
             _dragEndY = endY
             changed = True
@@ -491,10 +491,10 @@ Partial Public Class FrmMain
         If _isElementPicked AndAlso TrussSession.Display <> TrussSession.ViewMode.Model AndAlso ModelAndAnalysis.Model.Analyzed Then
             Dim ni As Long = ModelAndAnalysis.Model.Element(_pickedElement - 1).NodeI
             Dim nj As Long = ModelAndAnalysis.Model.Element(_pickedElement - 1).NodeJ
-            Dim xi As Double = GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(CInt(ni - 1)).X.GivenValue, TrussSession.CurrentInput.Load)
-            Dim yi As Double = GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(CInt(ni - 1)).Y.GivenValue, TrussSession.CurrentInput.Load, canvas.Height)
-            Dim xj As Double = GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(CInt(nj - 1)).X.GivenValue, TrussSession.CurrentInput.Load)
-            Dim yj As Double = GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(CInt(nj - 1)).Y.GivenValue, TrussSession.CurrentInput.Load, canvas.Height)
+            Dim xi As Double = GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(CInt(ni - 1)).X.GivenValue, TrussSession.CurrentInput.Transform)
+            Dim yi As Double = GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(CInt(ni - 1)).Y.GivenValue, TrussSession.CurrentInput.Transform, canvas.Height)
+            Dim xj As Double = GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(CInt(nj - 1)).X.GivenValue, TrussSession.CurrentInput.Transform)
+            Dim yj As Double = GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(CInt(nj - 1)).Y.GivenValue, TrussSession.CurrentInput.Transform, canvas.Height)
             Dim t As Double = SegmentParameter(e.X, e.Y, xi, yi, xj, yj)
             Dim location As Double = t * ModelAndAnalysis.Model.ElementLengthInUnits(_pickedElement)
             Dim values() As Double = ModelAndAnalysis.Model.ElementAxialStressesInUnits(_pickedElement)
@@ -546,10 +546,10 @@ Partial Public Class FrmMain
         For el As Integer = 1 To CInt(ModelAndAnalysis.Model.NumELEMENTS)
             Dim ni As Long = ModelAndAnalysis.Model.Element(el - 1).NodeI
             Dim nj As Long = ModelAndAnalysis.Model.Element(el - 1).NodeJ
-            Dim xi As Double = GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(CInt(ni - 1)).X.GivenValue, TrussSession.CurrentInput.Load)
-            Dim yi As Double = GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(CInt(ni - 1)).Y.GivenValue, TrussSession.CurrentInput.Load, height)
-            Dim xj As Double = GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(CInt(nj - 1)).X.GivenValue, TrussSession.CurrentInput.Load)
-            Dim yj As Double = GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(CInt(nj - 1)).Y.GivenValue, TrussSession.CurrentInput.Load, height)
+            Dim xi As Double = GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(CInt(ni - 1)).X.GivenValue, TrussSession.CurrentInput.Transform)
+            Dim yi As Double = GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(CInt(ni - 1)).Y.GivenValue, TrussSession.CurrentInput.Transform, height)
+            Dim xj As Double = GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(CInt(nj - 1)).X.GivenValue, TrussSession.CurrentInput.Transform)
+            Dim yj As Double = GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(CInt(nj - 1)).Y.GivenValue, TrussSession.CurrentInput.Transform, height)
             Dim t As Double = SegmentParameter(x, y, xi, yi, xj, yj)
             If Math.Sqrt((xi + t * (xj - xi) - x) ^ 2 + (yi + t * (yj - yi) - y) ^ 2) <= tolerance Then Return el
         Next

@@ -105,12 +105,12 @@ Partial Public Class FrmMain
 
                     ' The 32 px circle is centred on the node by subtracting 16 from each device
                     ' coordinate.
-                    e.Graphics.FillEllipse(nodeFillBrush, CInt(GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(Me._pickedNode - 1).X.GivenValue, TrussSession.CurrentInput.Load) - 16), CInt(GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(Me._pickedNode - 1).Y.GivenValue, TrussSession.CurrentInput.Load, PicDrawing.Height) - 16), 32, 32)
-                    e.Graphics.DrawEllipse(nodePen, CInt(GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(Me._pickedNode - 1).X.GivenValue, TrussSession.CurrentInput.Load) - 16), CInt(GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(Me._pickedNode - 1).Y.GivenValue, TrussSession.CurrentInput.Load, PicDrawing.Height) - 16), 32, 32)
+                    e.Graphics.FillEllipse(nodeFillBrush, CInt(GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(Me._pickedNode - 1).X.GivenValue, TrussSession.CurrentInput.Transform) - 16), CInt(GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(Me._pickedNode - 1).Y.GivenValue, TrussSession.CurrentInput.Transform, PicDrawing.Height) - 16), 32, 32)
+                    e.Graphics.DrawEllipse(nodePen, CInt(GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(Me._pickedNode - 1).X.GivenValue, TrussSession.CurrentInput.Transform) - 16), CInt(GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(Me._pickedNode - 1).Y.GivenValue, TrussSession.CurrentInput.Transform, PicDrawing.Height) - 16), 32, 32)
 
                     Dim nodeLabel As String = ModelAndAnalysis.NodeLabel(Me._pickedNode)
 
-                    e.Graphics.DrawString(nodeLabel, nodeFont, nodeBrush, CInt(GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(Me._pickedNode - 1).X.GivenValue, TrussSession.CurrentInput.Load) - 16), CInt(GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(Me._pickedNode - 1).Y.GivenValue, TrussSession.CurrentInput.Load, PicDrawing.Height) - 16), Me._labelFormat)
+                    e.Graphics.DrawString(nodeLabel, nodeFont, nodeBrush, CInt(GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(Me._pickedNode - 1).X.GivenValue, TrussSession.CurrentInput.Transform) - 16), CInt(GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(Me._pickedNode - 1).Y.GivenValue, TrussSession.CurrentInput.Transform, PicDrawing.Height) - 16), Me._labelFormat)
 
                 End If
 
@@ -300,11 +300,11 @@ Partial Public Class FrmMain
                     nodeI = ModelAndAnalysis.Model.Element(Me._pickedElement - 1).NodeI
                     nodeJ = ModelAndAnalysis.Model.Element(Me._pickedElement - 1).NodeJ
                     Dim startPoint As TwoDPoint
-                    startPoint.X = GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(nodeI - 1).X.GivenValue, TrussSession.CurrentInput.Load)
-                    startPoint.Y = GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(nodeI - 1).Y.GivenValue, TrussSession.CurrentInput.Load, PicDrawing.Height)
+                    startPoint.X = GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(nodeI - 1).X.GivenValue, TrussSession.CurrentInput.Transform)
+                    startPoint.Y = GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(nodeI - 1).Y.GivenValue, TrussSession.CurrentInput.Transform, PicDrawing.Height)
                     Dim endPoint As TwoDPoint
-                    endPoint.X = GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(nodeJ - 1).X.GivenValue, TrussSession.CurrentInput.Load)
-                    endPoint.Y = GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(nodeJ - 1).Y.GivenValue, TrussSession.CurrentInput.Load, PicDrawing.Height)
+                    endPoint.X = GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(nodeJ - 1).X.GivenValue, TrussSession.CurrentInput.Transform)
+                    endPoint.Y = GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(nodeJ - 1).Y.GivenValue, TrussSession.CurrentInput.Transform, PicDrawing.Height)
 
                     ' Most modes use a partly transparent highlight (alpha 180). The result plots
                     ' replace it with the opaque plot colour.
@@ -398,9 +398,9 @@ Partial Public Class FrmMain
                         ' The arrow sizes are fractions of the model span (0.5, 0.1 and 0.06),
                         ' converted to device pixels, so they scale with the zoom. For a span of
                         ' 10 these are 5, 1 and 0.6 model units before conversion.
-                        maxArrowLength = CInt(GeometryDrawing.ToDeviceLength(0.5 * TrussSession.CurrentInput.Support.SymbolSize, TrussSession.CurrentInput.Load))
-                        arrowHeadLength = CInt(GeometryDrawing.ToDeviceLength(0.1 * TrussSession.CurrentInput.Support.SymbolSize, TrussSession.CurrentInput.Load))
-                        arrowHeadWidth = CInt(GeometryDrawing.ToDeviceLength(0.06 * TrussSession.CurrentInput.Support.SymbolSize, TrussSession.CurrentInput.Load))
+                        maxArrowLength = CInt(GeometryDrawing.ToDeviceLength(0.5 * TrussSession.CurrentInput.Scales.SymbolSize, TrussSession.CurrentInput.Transform))
+                        arrowHeadLength = CInt(GeometryDrawing.ToDeviceLength(0.1 * TrussSession.CurrentInput.Scales.SymbolSize, TrussSession.CurrentInput.Transform))
+                        arrowHeadWidth = CInt(GeometryDrawing.ToDeviceLength(0.06 * TrussSession.CurrentInput.Scales.SymbolSize, TrussSession.CurrentInput.Transform))
                         ' The alpha is forced to 255 and the RGB of the force colour is kept.
                         arrowFillBrush.Color = Color.FromArgb(255, arrowFillBrush.Color.R, arrowFillBrush.Color.G, arrowFillBrush.Color.B)
                         maxForce = ModelAndAnalysis.Model.MaxForceMagnitude(True)
@@ -439,13 +439,13 @@ Partial Public Class FrmMain
                                 Case Else : offsetI = 18
                             End Select
 
-                            GeometryDrawing.DrawMemberArrow(e.Graphics, TrussSession.CurrentInput.Load, arrowPen, arrowOutline, startNode.X, startNode.Y, offsetI, 0, elementAngle + arrowAngle, CInt(arrowLength), arrowHeadLength, arrowHeadWidth, True, arrowFillBrush, True)
+                            GeometryDrawing.DrawMemberArrow(e.Graphics, TrussSession.CurrentInput.Transform, arrowPen, arrowOutline, startNode.X, startNode.Y, offsetI, 0, elementAngle + arrowAngle, CInt(arrowLength), arrowHeadLength, arrowHeadWidth, True, arrowFillBrush, True)
                             forceText = MathUtils.FormatFixed(Math.Abs(endForceI), ModelAndAnalysis.Model.Decimals.Force)
                             If SettingsAccess.GetSettings().DrawModel_ShowUnitsOnDrawing Then forceText &= TextHelpers.PrefixIfNotEmpty(ModelAndAnalysis.Model.Units.Force)
                             ' The label always sits arrowLength + 18 px back, whatever the sign.
                             ' It shows the absolute value, and the direction is carried by the
                             ' arrow.
-                            GeometryDrawing.DrawRotatedLabel(e.Graphics, TrussSession.CurrentInput.Load, endForceFont, endForceBrush, startNode.X, startNode.Y, forceText, elementAngle, Nothing, GeometryDrawing.GetAngleStringFormat(180), CInt(-(arrowLength + 18)), 0)
+                            GeometryDrawing.DrawRotatedLabel(e.Graphics, TrussSession.CurrentInput.Transform, endForceFont, endForceBrush, startNode.X, startNode.Y, forceText, elementAngle, Nothing, GeometryDrawing.GetAngleStringFormat(180), CInt(-(arrowLength + 18)), 0)
                         End If
 
                         If endForceJ <> 0 AndAlso Math.Abs(endForceJ) > 0.0000000001 Then
@@ -466,10 +466,10 @@ Partial Public Class FrmMain
                                 Case Else : offsetJ = CInt(-(arrowLength + 18))
                             End Select
 
-                            GeometryDrawing.DrawMemberArrow(e.Graphics, TrussSession.CurrentInput.Load, arrowPen, arrowOutline, endNode.X, endNode.Y, offsetJ, 0, elementAngle + arrowAngle, CInt(arrowLength), arrowHeadLength, arrowHeadWidth, True, arrowFillBrush, True)
+                            GeometryDrawing.DrawMemberArrow(e.Graphics, TrussSession.CurrentInput.Transform, arrowPen, arrowOutline, endNode.X, endNode.Y, offsetJ, 0, elementAngle + arrowAngle, CInt(arrowLength), arrowHeadLength, arrowHeadWidth, True, arrowFillBrush, True)
                             forceText = MathUtils.FormatFixed(Math.Abs(endForceJ), ModelAndAnalysis.Model.Decimals.Force)
                             If SettingsAccess.GetSettings().DrawModel_ShowUnitsOnDrawing Then forceText &= TextHelpers.PrefixIfNotEmpty(ModelAndAnalysis.Model.Units.Force)
-                            GeometryDrawing.DrawRotatedLabel(e.Graphics, TrussSession.CurrentInput.Load, endForceFont, endForceBrush, endNode.X, endNode.Y, forceText, elementAngle, Nothing, GeometryDrawing.GetAngleStringFormat(0), CInt(arrowLength + 18), 0)
+                            GeometryDrawing.DrawRotatedLabel(e.Graphics, TrussSession.CurrentInput.Transform, endForceFont, endForceBrush, endNode.X, endNode.Y, forceText, elementAngle, Nothing, GeometryDrawing.GetAngleStringFormat(0), CInt(arrowLength + 18), 0)
                         End If
 
                     End If
@@ -516,19 +516,19 @@ Partial Public Class FrmMain
         If Me._isWheelZoomOn Then
             ' The model point under the cursor is captured before zooming so it can be held fixed
             ' afterwards.
-            modelX = GeometryDrawing.FromDeviceX(mouseX, TrussSession.CurrentInput.Load)
-            Dim modelY As Double = GeometryDrawing.FromDeviceY(mouseY, TrussSession.CurrentInput.Load, PicDrawing.Height)
+            modelX = GeometryDrawing.FromDeviceX(mouseX, TrussSession.CurrentInput.Transform)
+            Dim modelY As Double = GeometryDrawing.FromDeviceY(mouseY, TrussSession.CurrentInput.Transform, PicDrawing.Height)
             ' One wheel notch (delta 120) multiplies the zoom by 1.18, and -120 multiplies it by
             ' 0.82. Clamping comes before the offsets are recomputed, so the offsets match the
             ' zoom actually applied.
-            TrussSession.CurrentInput.Load.Scale *= (1.0F + (e.Delta * 0.0015F))
+            TrussSession.CurrentInput.Transform.Scale *= (1.0F + (e.Delta * 0.0015F))
             ModelRenderer.ClampViewScales(TrussSession.CurrentInput)
-            newX = GeometryDrawing.ToDeviceLong(modelX, TrussSession.CurrentInput.Load)
-            newY = GeometryDrawing.ToDeviceYLong(modelY, TrussSession.CurrentInput.Load, PicDrawing.Height)
+            newX = GeometryDrawing.ToDeviceLong(modelX, TrussSession.CurrentInput.Transform)
+            newY = GeometryDrawing.ToDeviceYLong(modelY, TrussSession.CurrentInput.Transform, PicDrawing.Height)
             ' Shifting the offset by the pixel drift puts the same model point back under the
             ' cursor.
-            TrussSession.CurrentInput.Load.OffsetX += (newX - mouseX)
-            TrussSession.CurrentInput.Load.OffsetY += (newY - mouseY)
+            TrussSession.CurrentInput.Transform.OffsetX += (newX - mouseX)
+            TrussSession.CurrentInput.Transform.OffsetY += (newY - mouseY)
             ModelRenderer.PaintToPictureBox(PicDrawing, TrussSession.CurrentInput, TrussSession.Display)
         End If
 

@@ -155,10 +155,10 @@ Partial Public Class FrmMain
     Private Sub StepBackView(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbUndo.Click, mnuPreviousView.Click
         If TrussSession.ViewHistoryIndex <> 0 Then
             TrussSession.ViewHistoryIndex = TrussSession.ViewHistoryIndex - 1
-            TrussSession.CurrentInput.Load.Scale = TrussSession.ViewHistory(TrussSession.ViewHistoryIndex, 0)
+            TrussSession.CurrentInput.Transform.Scale = TrussSession.ViewHistory(TrussSession.ViewHistoryIndex, 0)
             ' CInt rounds halves to even, so offset 12.5 becomes 12 and 13.5 becomes 14.
-            TrussSession.CurrentInput.Load.OffsetX = CInt(TrussSession.ViewHistory(TrussSession.ViewHistoryIndex, 1))
-            TrussSession.CurrentInput.Load.OffsetY = CInt(TrussSession.ViewHistory(TrussSession.ViewHistoryIndex, 2))
+            TrussSession.CurrentInput.Transform.OffsetX = CInt(TrussSession.ViewHistory(TrussSession.ViewHistoryIndex, 1))
+            TrussSession.CurrentInput.Transform.OffsetY = CInt(TrussSession.ViewHistory(TrussSession.ViewHistoryIndex, 2))
             ModelRenderer.PaintToPictureBox(GetCanvas(), TrussSession.CurrentInput, TrussSession.Display)
             ' The back button is disabled once the earliest stored view is shown.
             If TrussSession.ViewHistoryIndex = 0 Then
@@ -404,9 +404,9 @@ Partial Public Class FrmMain
                 ' canvas surface, so the next repaint of the control wipes it.
                 Using NodeBrush As New SolidBrush(Color.FromArgb(60, SettingsAccess.GetSettings().ColorsGUI_ActiveNode)),
                       NodePen As New Pen(SettingsAccess.GetSettings().ColorsGUI_ActiveNode, 3)
-                px = CInt(GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(CInt(FreeNodes(CInt(k - 1)) - 1)).X.GivenValue, TrussSession.CurrentInput.Load))
+                px = CInt(GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(CInt(FreeNodes(CInt(k - 1)) - 1)).X.GivenValue, TrussSession.CurrentInput.Transform))
                 ' The Y mapping also needs the canvas height, unlike X.
-                py = CInt(GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(CInt(FreeNodes(CInt(k - 1)) - 1)).Y.GivenValue, TrussSession.CurrentInput.Load, GetCanvas().Height))
+                py = CInt(GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(CInt(FreeNodes(CInt(k - 1)) - 1)).Y.GivenValue, TrussSession.CurrentInput.Transform, GetCanvas().Height))
                 Using G As Graphics = GetCanvas().CreateGraphics()
                     G.FillEllipse(NodeBrush, px - 16, py - 16, 32, 32)
                     G.DrawEllipse(NodePen, px - 16, py - 16, 32, 32)

@@ -462,50 +462,50 @@ Partial Public Class FrmMain
             Case TrussSession.ViewMode.Model, TrussSession.ViewMode.Reactions
                 ' For geometry and loads the step is 30 divided by the cell width. The default
                 ' width of 80 gives 0.375. Max keeps the scale from going below 0.
-                TrussSession.CurrentInput.Support.SymbolSize = Math.Max(0, _
-                TrussSession.CurrentInput.Support.SymbolSize + direction * 30 / TrussSession.CurrentInput.Load.Scale)
+                TrussSession.CurrentInput.Scales.SymbolSize = Math.Max(0, _
+                TrussSession.CurrentInput.Scales.SymbolSize + direction * 30 / TrussSession.CurrentInput.Transform.Scale)
 
             Case TrussSession.ViewMode.AxialForces
                 ' A maximum of 0 skips the change, because the step divides by it. For example, 15
                 ' / 80 / 200 = 0.0009375 per click.
                 If direction = 1 AndAlso MaxValue0 <> 0 Then ' if increasing and some element exists
-                    TrussSession.CurrentInput.Support.ForceScale = Math.Max(0, _
-                    TrussSession.CurrentInput.Support.ForceScale + direction * 15 / TrussSession.CurrentInput.Load.Scale / MaxValue0)
+                    TrussSession.CurrentInput.Scales.ForceScale = Math.Max(0, _
+                    TrussSession.CurrentInput.Scales.ForceScale + direction * 15 / TrussSession.CurrentInput.Transform.Scale / MaxValue0)
                 ElseIf direction = -1 AndAlso MaxValue0 <> 0 Then
                     ' The decrease is a plain step only while the largest value, drawn at this
                     ' scale, is shorter than the diagonal. Otherwise the scale is set so that it
                     ' equals the diagonal. For example, 1000 / 80 / 200 = 0.0625.
-                    If MaxValue0 * TrussSession.CurrentInput.Load.Scale * TrussSession.CurrentInput.Support.ForceScale < PictureDiagonal Then
-                        TrussSession.CurrentInput.Support.ForceScale = Math.Max(0, _
-                        TrussSession.CurrentInput.Support.ForceScale + direction * 15 / TrussSession.CurrentInput.Load.Scale / MaxValue0)
+                    If MaxValue0 * TrussSession.CurrentInput.Transform.Scale * TrussSession.CurrentInput.Scales.ForceScale < PictureDiagonal Then
+                        TrussSession.CurrentInput.Scales.ForceScale = Math.Max(0, _
+                        TrussSession.CurrentInput.Scales.ForceScale + direction * 15 / TrussSession.CurrentInput.Transform.Scale / MaxValue0)
                     Else ' fit to the picture
-                        TrussSession.CurrentInput.Support.ForceScale = (PictureDiagonal / TrussSession.CurrentInput.Load.Scale) / MaxValue0
+                        TrussSession.CurrentInput.Scales.ForceScale = (PictureDiagonal / TrussSession.CurrentInput.Transform.Scale) / MaxValue0
                     End If
                 End If
 
             Case TrussSession.ViewMode.AxialStresses
                 If direction = 1 AndAlso MaxValue1 <> 0 Then ' if increasing and some element exists
-                    TrussSession.CurrentInput.Support.StressScale = Math.Max(0, _
-                    TrussSession.CurrentInput.Support.StressScale + direction * 15 / TrussSession.CurrentInput.Load.Scale / MaxValue1)
+                    TrussSession.CurrentInput.Scales.StressScale = Math.Max(0, _
+                    TrussSession.CurrentInput.Scales.StressScale + direction * 15 / TrussSession.CurrentInput.Transform.Scale / MaxValue1)
                 ElseIf direction = -1 AndAlso MaxValue1 <> 0 Then
-                    If MaxValue1 * TrussSession.CurrentInput.Load.Scale * TrussSession.CurrentInput.Support.StressScale < PictureDiagonal Then
-                        TrussSession.CurrentInput.Support.StressScale = Math.Max(0, _
-                        TrussSession.CurrentInput.Support.StressScale + direction * 15 / TrussSession.CurrentInput.Load.Scale / MaxValue1)
+                    If MaxValue1 * TrussSession.CurrentInput.Transform.Scale * TrussSession.CurrentInput.Scales.StressScale < PictureDiagonal Then
+                        TrussSession.CurrentInput.Scales.StressScale = Math.Max(0, _
+                        TrussSession.CurrentInput.Scales.StressScale + direction * 15 / TrussSession.CurrentInput.Transform.Scale / MaxValue1)
                     Else ' fit to the picture
-                        TrussSession.CurrentInput.Support.StressScale = (PictureDiagonal / TrussSession.CurrentInput.Load.Scale) / MaxValue1
+                        TrussSession.CurrentInput.Scales.StressScale = (PictureDiagonal / TrussSession.CurrentInput.Transform.Scale) / MaxValue1
                     End If
                 End If
 
             Case TrussSession.ViewMode.AxialStrains
                 If direction = 1 AndAlso MaxValue2 <> 0 Then ' if increasing and some element exists
-                    TrussSession.CurrentInput.Support.StrainScale = Math.Max(0, _
-                    TrussSession.CurrentInput.Support.StrainScale + direction * 15 / TrussSession.CurrentInput.Load.Scale / MaxValue2)
+                    TrussSession.CurrentInput.Scales.StrainScale = Math.Max(0, _
+                    TrussSession.CurrentInput.Scales.StrainScale + direction * 15 / TrussSession.CurrentInput.Transform.Scale / MaxValue2)
                 ElseIf direction = -1 AndAlso MaxValue2 <> 0 Then
-                    If MaxValue2 * TrussSession.CurrentInput.Load.Scale * TrussSession.CurrentInput.Support.StrainScale < PictureDiagonal Then
-                        TrussSession.CurrentInput.Support.StrainScale = Math.Max(0, _
-                        TrussSession.CurrentInput.Support.StrainScale + direction * 15 / TrussSession.CurrentInput.Load.Scale / MaxValue2)
+                    If MaxValue2 * TrussSession.CurrentInput.Transform.Scale * TrussSession.CurrentInput.Scales.StrainScale < PictureDiagonal Then
+                        TrussSession.CurrentInput.Scales.StrainScale = Math.Max(0, _
+                        TrussSession.CurrentInput.Scales.StrainScale + direction * 15 / TrussSession.CurrentInput.Transform.Scale / MaxValue2)
                     Else ' fit to the picture
-                        TrussSession.CurrentInput.Support.StrainScale = (PictureDiagonal / TrussSession.CurrentInput.Load.Scale) / MaxValue2
+                        TrussSession.CurrentInput.Scales.StrainScale = (PictureDiagonal / TrussSession.CurrentInput.Transform.Scale) / MaxValue2
                     End If
                 End If
 
@@ -514,8 +514,8 @@ Partial Public Class FrmMain
 
                 ' A displacement of 0 leaves the scale unchanged, because the step divides by it.
                 If NewDisplacementToCheck <> 0 Then
-                    TrussSession.CurrentInput.Support.DisplacementScale = Math.Max( _
-                    0, TrussSession.CurrentInput.Support.DisplacementScale + direction * 15 / TrussSession.CurrentInput.Load.Scale / NewDisplacementToCheck)
+                    TrussSession.CurrentInput.Scales.DisplacementScale = Math.Max( _
+                    0, TrussSession.CurrentInput.Scales.DisplacementScale + direction * 15 / TrussSession.CurrentInput.Transform.Scale / NewDisplacementToCheck)
                 End If
 
         End Select
@@ -524,15 +524,15 @@ Partial Public Class FrmMain
 
     Public Sub LoadDefaultPictureScaleSettings()
         ' The scale steps in HandleScaleButtonClick divide by this width, so it must stay nonzero.
-        TrussSession.CurrentInput.Load.Scale = 80
-        TrussSession.CurrentInput.Load.OffsetX = 100
+        TrussSession.CurrentInput.Transform.Scale = 80
+        TrussSession.CurrentInput.Transform.OffsetX = 100
         ' The existing rule holds: this value is negative.
-        TrussSession.CurrentInput.Load.OffsetY = -100 ' always -ve
-        TrussSession.CurrentInput.Support.SymbolSize = 2
-        TrussSession.CurrentInput.Support.ForceScale = 0.3
-        TrussSession.CurrentInput.Support.StressScale = 0.3
-        TrussSession.CurrentInput.Support.StrainScale = 0.3
-        TrussSession.CurrentInput.Support.DisplacementScale = 0.3
+        TrussSession.CurrentInput.Transform.OffsetY = -100 ' always -ve
+        TrussSession.CurrentInput.Scales.SymbolSize = 2
+        TrussSession.CurrentInput.Scales.ForceScale = 0.3
+        TrussSession.CurrentInput.Scales.StressScale = 0.3
+        TrussSession.CurrentInput.Scales.StrainScale = 0.3
+        TrussSession.CurrentInput.Scales.DisplacementScale = 0.3
     End Sub
 
     Private Sub CopyDrawingToClipboard()

@@ -10,10 +10,10 @@ Partial Public Class FrmMain
         ' Drawing through CreateGraphics is not kept: the next repaint of Picture1 erases these
         ' arcs.
         Dim g As Graphics = Picture1.CreateGraphics()
-        GeometryDrawing.DrawArcSegment(g, TrussSession.CurrentInput.Load, p, 1, 1, 1, 45, 90)
+        GeometryDrawing.DrawArcSegment(g, TrussSession.CurrentInput.Transform, p, 1, 1, 1, 45, 90)
 
         Dim g2 As Graphics = Picture1.CreateGraphics()
-        GeometryDrawing.DrawArcIfVisible(g2, TrussSession.CurrentInput.Load, p, -2, -2, 50, 45, 90)
+        GeometryDrawing.DrawArcIfVisible(g2, TrussSession.CurrentInput.Transform, p, -2, -2, 50, 45, 90)
 
         g.Dispose()
         g2.Dispose()

@@ -552,21 +552,21 @@ Module ModelFileIO
                     line = reader.ReadLine
                     ' The eight display settings are read in the same order SaveModel writes them
                     ' and CaptureModelState stores them in SavedView slots 0 to 7.
-                    input.Load.Scale = Val(line)
+                    input.Transform.Scale = Val(line)
                     line = reader.ReadLine
-                    input.Load.OffsetX = Val(line)
+                    input.Transform.OffsetX = Val(line)
                     line = reader.ReadLine
-                    input.Load.OffsetY = Val(line)
+                    input.Transform.OffsetY = Val(line)
                     line = reader.ReadLine
-                    input.Support.SymbolSize = Val(line)
+                    input.Scales.SymbolSize = Val(line)
                     line = reader.ReadLine
-                    input.Support.ForceScale = Val(line)
+                    input.Scales.ForceScale = Val(line)
                     line = reader.ReadLine
-                    input.Support.StressScale = Val(line)
+                    input.Scales.StressScale = Val(line)
                     line = reader.ReadLine
-                    input.Support.StrainScale = Val(line)
+                    input.Scales.StrainScale = Val(line)
                     line = reader.ReadLine
-                    input.Support.DisplacementScale = Val(line)
+                    input.Scales.DisplacementScale = Val(line)
 
                 ElseIf Val(fileVersion) > 1 Then
                     MsgBox("Input file was produced with a " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & " newer version of the software which is non-validated by Fabrikam can not be open with this version!", MsgBoxStyle.Critical, TrussSession.ProgramTitle)
@@ -763,14 +763,14 @@ Module ModelFileIO
                 writer.WriteLine("Settings")
                 ' Settings are written in the order LoadModel reads them and CaptureModelState
                 ' stores them.
-                writer.WriteLine(CStr(TrussSession.CurrentInput.Load.Scale))
-                writer.WriteLine(CStr(TrussSession.CurrentInput.Load.OffsetX))
-                writer.WriteLine(CStr(TrussSession.CurrentInput.Load.OffsetY))
-                writer.WriteLine(CStr(TrussSession.CurrentInput.Support.SymbolSize))
-                writer.WriteLine(CStr(TrussSession.CurrentInput.Support.ForceScale))
-                writer.WriteLine(CStr(TrussSession.CurrentInput.Support.StressScale))
-                writer.WriteLine(CStr(TrussSession.CurrentInput.Support.StrainScale))
-                writer.WriteLine(CStr(TrussSession.CurrentInput.Support.DisplacementScale))
+                writer.WriteLine(CStr(TrussSession.CurrentInput.Transform.Scale))
+                writer.WriteLine(CStr(TrussSession.CurrentInput.Transform.OffsetX))
+                writer.WriteLine(CStr(TrussSession.CurrentInput.Transform.OffsetY))
+                writer.WriteLine(CStr(TrussSession.CurrentInput.Scales.SymbolSize))
+                writer.WriteLine(CStr(TrussSession.CurrentInput.Scales.ForceScale))
+                writer.WriteLine(CStr(TrussSession.CurrentInput.Scales.StressScale))
+                writer.WriteLine(CStr(TrussSession.CurrentInput.Scales.StrainScale))
+                writer.WriteLine(CStr(TrussSession.CurrentInput.Scales.DisplacementScale))
                 writer.Close()
 
                 ' The snapshot is taken only after every write succeeded. An exception skips it,
@@ -798,14 +798,14 @@ Module ModelFileIO
         TrussSession.SavedModel = PeltaTra.ModelAndAnalysis.DeepCopy(Of PeltaTra.ModelAndAnalysis.ModelStructure)(PeltaTra.ModelAndAnalysis.Model)
         ' Slots 0 to 7 hold the display settings in a fixed order that HasUnsavedChanges must use
         ' too.
-        TrussSession.SavedView(0) = TrussSession.CurrentInput.Load.Scale
-        TrussSession.SavedView(1) = TrussSession.CurrentInput.Load.OffsetX
-        TrussSession.SavedView(2) = TrussSession.CurrentInput.Load.OffsetY
-        TrussSession.SavedView(3) = TrussSession.CurrentInput.Support.SymbolSize
-        TrussSession.SavedView(4) = TrussSession.CurrentInput.Support.ForceScale
-        TrussSession.SavedView(5) = TrussSession.CurrentInput.Support.StressScale
-        TrussSession.SavedView(6) = TrussSession.CurrentInput.Support.StrainScale
-        TrussSession.SavedView(7) = TrussSession.CurrentInput.Support.DisplacementScale
+        TrussSession.SavedView(0) = TrussSession.CurrentInput.Transform.Scale
+        TrussSession.SavedView(1) = TrussSession.CurrentInput.Transform.OffsetX
+        TrussSession.SavedView(2) = TrussSession.CurrentInput.Transform.OffsetY
+        TrussSession.SavedView(3) = TrussSession.CurrentInput.Scales.SymbolSize
+        TrussSession.SavedView(4) = TrussSession.CurrentInput.Scales.ForceScale
+        TrussSession.SavedView(5) = TrussSession.CurrentInput.Scales.StressScale
+        TrussSession.SavedView(6) = TrussSession.CurrentInput.Scales.StrainScale
+        TrussSession.SavedView(7) = TrussSession.CurrentInput.Scales.DisplacementScale
     End Sub
 
     ''' <summary>
@@ -835,14 +835,14 @@ Module ModelFileIO
             ' Any difference in the model or in one of the eight display settings from the last
             ' snapshot counts as unsaved.
             If PeltaTra.ModelAndAnalysis.Model <> TrussSession.SavedModel Then Return True
-            If TrussSession.SavedView(0) <> TrussSession.CurrentInput.Load.Scale Then Return True
-            If TrussSession.SavedView(1) <> TrussSession.CurrentInput.Load.OffsetX Then Return True
-            If TrussSession.SavedView(2) <> TrussSession.CurrentInput.Load.OffsetY Then Return True
-            If TrussSession.SavedView(3) <> TrussSession.CurrentInput.Support.SymbolSize Then Return True
-            If TrussSession.SavedView(4) <> TrussSession.CurrentInput.Support.ForceScale Then Return True
-            If TrussSession.SavedView(5) <> TrussSession.CurrentInput.Support.StressScale Then Return True
-            If TrussSession.SavedView(6) <> TrussSession.CurrentInput.Support.StrainScale Then Return True
-            If TrussSession.SavedView(7) <> TrussSession.CurrentInput.Support.DisplacementScale Then Return True
+            If TrussSession.SavedView(0) <> TrussSession.CurrentInput.Transform.Scale Then Return True
+            If TrussSession.SavedView(1) <> TrussSession.CurrentInput.Transform.OffsetX Then Return True
+            If TrussSession.SavedView(2) <> TrussSession.CurrentInput.Transform.OffsetY Then Return True
+            If TrussSession.SavedView(3) <> TrussSession.CurrentInput.Scales.SymbolSize Then Return True
+            If TrussSession.SavedView(4) <> TrussSession.CurrentInput.Scales.ForceScale Then Return True
+            If TrussSession.SavedView(5) <> TrussSession.CurrentInput.Scales.StressScale Then Return True
+            If TrussSession.SavedView(6) <> TrussSession.CurrentInput.Scales.StrainScale Then Return True
+            If TrussSession.SavedView(7) <> TrussSession.CurrentInput.Scales.DisplacementScale Then Return True
 
             Return False
 

@@ -75,7 +75,7 @@ Module ModelRenderer
                 title = TextDecoder.DecodeString(-1800219952)
             Case TrussSession.ViewMode.Deformed
                 ' The deformed-view title shows the current displacement scale to 2 decimals.
-                title = TextDecoder.DecodeString(-1800165315) & MathUtils.FormatFixed(view.Support.DisplacementScale, 2) & TextDecoder.DecodeString(-1800233924)
+                title = TextDecoder.DecodeString(-1800165315) & MathUtils.FormatFixed(view.Scales.DisplacementScale, 2) & TextDecoder.DecodeString(-1800233924)
             Case TrussSession.ViewMode.Reactions
                 title = TextDecoder.DecodeString(-1800216693)
         End Select
@@ -126,19 +126,19 @@ Module ModelRenderer
             ' fills. The head is 15 px long and 10 px wide, placed past a 75 px shaft at the world
             ' origin.
             xArrow = New PointF() {
-                New PointF(GeometryDrawing.ToDeviceLong(0, view.Load) + axisLength + arrowLength, GeometryDrawing.ToDeviceYLong(0, view.Load, height)),
-                New PointF(GeometryDrawing.ToDeviceLong(0, view.Load) + axisLength, GeometryDrawing.ToDeviceYLong(0, view.Load, height) + arrowHalfWidth),
-                New PointF(GeometryDrawing.ToDeviceLong(0, view.Load) + axisLength, GeometryDrawing.ToDeviceYLong(0, view.Load, height) - arrowHalfWidth),
-                New PointF(GeometryDrawing.ToDeviceLong(0, view.Load) + axisLength + arrowLength, GeometryDrawing.ToDeviceYLong(0, view.Load, height))}
+                New PointF(GeometryDrawing.ToDeviceLong(0, view.Transform) + axisLength + arrowLength, GeometryDrawing.ToDeviceYLong(0, view.Transform, height)),
+                New PointF(GeometryDrawing.ToDeviceLong(0, view.Transform) + axisLength, GeometryDrawing.ToDeviceYLong(0, view.Transform, height) + arrowHalfWidth),
+                New PointF(GeometryDrawing.ToDeviceLong(0, view.Transform) + axisLength, GeometryDrawing.ToDeviceYLong(0, view.Transform, height) - arrowHalfWidth),
+                New PointF(GeometryDrawing.ToDeviceLong(0, view.Transform) + axisLength + arrowLength, GeometryDrawing.ToDeviceYLong(0, view.Transform, height))}
             xPath = New GraphicsPath(FillMode.Alternate)
             xPath.AddLines(xArrow)
             xPath.CloseFigure()
 
             yArrow = New PointF() {
-                New PointF(GeometryDrawing.ToDeviceLong(0, view.Load), GeometryDrawing.ToDeviceYLong(0, view.Load, height) - totalLength),
-                New PointF(GeometryDrawing.ToDeviceLong(0, view.Load) - arrowHalfWidth, GeometryDrawing.ToDeviceYLong(0, view.Load, height) - axisLength),
-                New PointF(GeometryDrawing.ToDeviceLong(0, view.Load) + arrowHalfWidth, GeometryDrawing.ToDeviceYLong(0, view.Load, height) - totalLength + arrowLength),
-                New PointF(GeometryDrawing.ToDeviceLong(0, view.Load), GeometryDrawing.ToDeviceYLong(0, view.Load, height) - totalLength)}
+                New PointF(GeometryDrawing.ToDeviceLong(0, view.Transform), GeometryDrawing.ToDeviceYLong(0, view.Transform, height) - totalLength),
+                New PointF(GeometryDrawing.ToDeviceLong(0, view.Transform) - arrowHalfWidth, GeometryDrawing.ToDeviceYLong(0, view.Transform, height) - axisLength),
+                New PointF(GeometryDrawing.ToDeviceLong(0, view.Transform) + arrowHalfWidth, GeometryDrawing.ToDeviceYLong(0, view.Transform, height) - totalLength + arrowLength),
+                New PointF(GeometryDrawing.ToDeviceLong(0, view.Transform), GeometryDrawing.ToDeviceYLong(0, view.Transform, height) - totalLength)}
             yPath = New GraphicsPath(FillMode.Alternate)
             yPath.AddLines(yArrow)
             yPath.CloseFigure()
@@ -146,21 +146,21 @@ Module ModelRenderer
             labelFormat = New StringFormat
 
             ' The shaft starts 10 px on the negative side of the origin.
-            g.DrawLine(axisPen, GeometryDrawing.ToDeviceLong(0, view.Load) - tailLength, GeometryDrawing.ToDeviceYLong(0, view.Load, height), GeometryDrawing.ToDeviceLong(0, view.Load) + axisLength, GeometryDrawing.ToDeviceYLong(0, view.Load, height))
+            g.DrawLine(axisPen, GeometryDrawing.ToDeviceLong(0, view.Transform) - tailLength, GeometryDrawing.ToDeviceYLong(0, view.Transform, height), GeometryDrawing.ToDeviceLong(0, view.Transform) + axisLength, GeometryDrawing.ToDeviceYLong(0, view.Transform, height))
             g.FillPath(fillBrush, xPath)
             g.DrawLines(outlinePen, xArrow)
 
             With g
                 labelFormat.LineAlignment = StringAlignment.Near
                 labelFormat.Alignment = StringAlignment.Center
-                .DrawString(TextDecoder.DecodeString(-1800257010), axisFont, textBrush, GeometryDrawing.ToDeviceLong(0, view.Load) + totalLength, GeometryDrawing.ToDeviceYLong(0, view.Load, height) + arrowHalfWidth, labelFormat)
+                .DrawString(TextDecoder.DecodeString(-1800257010), axisFont, textBrush, GeometryDrawing.ToDeviceLong(0, view.Transform) + totalLength, GeometryDrawing.ToDeviceYLong(0, view.Transform, height) + arrowHalfWidth, labelFormat)
 
-                .DrawLine(axisPen, GeometryDrawing.ToDeviceLong(0, view.Load), GeometryDrawing.ToDeviceYLong(0, view.Load, height) + tailLength, GeometryDrawing.ToDeviceLong(0, view.Load), GeometryDrawing.ToDeviceYLong(0, view.Load, height) - axisLength)
+                .DrawLine(axisPen, GeometryDrawing.ToDeviceLong(0, view.Transform), GeometryDrawing.ToDeviceYLong(0, view.Transform, height) + tailLength, GeometryDrawing.ToDeviceLong(0, view.Transform), GeometryDrawing.ToDeviceYLong(0, view.Transform, height) - axisLength)
                 .FillPath(fillBrush, yPath)
                 .DrawLines(outlinePen, yArrow)
                 labelFormat.LineAlignment = StringAlignment.Center
                 labelFormat.Alignment = StringAlignment.Far
-                .DrawString(TextDecoder.DecodeString(-1800256986), axisFont, textBrush, GeometryDrawing.ToDeviceLong(0, view.Load) - arrowHalfWidth, GeometryDrawing.ToDeviceYLong(0, view.Load, height) - totalLength, labelFormat)
+                .DrawString(TextDecoder.DecodeString(-1800256986), axisFont, textBrush, GeometryDrawing.ToDeviceLong(0, view.Transform) - arrowHalfWidth, GeometryDrawing.ToDeviceYLong(0, view.Transform, height) - totalLength, labelFormat)
             End With
         End If
 
@@ -179,13 +179,13 @@ Module ModelRenderer
         ' A grid size of zero or less is skipped as well, since it would give zero spacing.
         If Not CDbl(SettingsAccess.GetSettings().DrawGeneral_GridSize) <= 0 Then
             If SettingsAccess.GetSettings().DrawGeneral_ShowGrid Then
-                spacing = CDbl(SettingsAccess.GetSettings().DrawGeneral_GridSize) * view.Load.Scale
+                spacing = CDbl(SettingsAccess.GetSettings().DrawGeneral_GridSize) * view.Transform.Scale
                 Dim x, y As Single
                 ' Taking the offset modulo the spacing keeps grid lines on world multiples of the
                 ' grid size while panning. With spacing 50 and OffsetX 120, the first line is at x
                 ' = -20.
-                Dim offsetX As Double = view.Load.OffsetX Mod spacing
-                Dim offsetY As Double = view.Load.OffsetY Mod spacing
+                Dim offsetX As Double = view.Transform.OffsetX Mod spacing
+                Dim offsetY As Double = view.Transform.OffsetY Mod spacing
 
                 ' Below 15 px the grid is skipped entirely with a status warning, and nothing of
                 ' it is drawn.
@@ -323,7 +323,7 @@ Module ModelRenderer
         Dim nodePen As New Pen(SettingsAccess.GetSettings().ColorsModel_Elements)
         Dim nodeFill As New SolidBrush(SettingsAccess.GetSettings().ColorsGeneral_Background)
         ' The node circle radius is 5 % of SymbolSize, converted to pixels at the current scale.
-        Dim nodeRadius As Integer = CInt(GeometryDrawing.ToDeviceLength(0.05 * view.Support.SymbolSize, view.Load))
+        Dim nodeRadius As Integer = CInt(GeometryDrawing.ToDeviceLength(0.05 * view.Scales.SymbolSize, view.Transform))
         Dim xText, yText As String
         Dim supportImage As Bitmap
 
@@ -332,7 +332,7 @@ Module ModelRenderer
         For i = 1 To ModelAndAnalysis.Model.NodeCount()
             If SettingsAccess.GetSettings().DrawModel_NodShowNodes Then
                 If showNodes Then
-                    GeometryDrawing.FillAndOutlineCircle(g, view.Load, nodeFill, nodePen, ModelAndAnalysis.Model.Node(i - 1).X.GivenValue, ModelAndAnalysis.Model.Node(i - 1).Y.GivenValue, nodeRadius)
+                    GeometryDrawing.FillAndOutlineCircle(g, view.Transform, nodeFill, nodePen, ModelAndAnalysis.Model.Node(i - 1).X.GivenValue, ModelAndAnalysis.Model.Node(i - 1).Y.GivenValue, nodeRadius)
                 End If
             End If
 
@@ -342,7 +342,7 @@ Module ModelRenderer
                 Else
                     nodeLabel = CStr(i)
                 End If
-                GeometryDrawing.DrawRotatedLabel(g, view.Load, numberFont, textBrush, ModelAndAnalysis.Model.Node(i - 1).X.GivenValue, ModelAndAnalysis.Model.Node(i - 1).Y.GivenValue, nodeLabel, 0, New PointF, Nothing, 2, 2)
+                GeometryDrawing.DrawRotatedLabel(g, view.Transform, numberFont, textBrush, ModelAndAnalysis.Model.Node(i - 1).X.GivenValue, ModelAndAnalysis.Model.Node(i - 1).Y.GivenValue, nodeLabel, 0, New PointF, Nothing, 2, 2)
             End If
 
             If SettingsAccess.GetSettings().DrawModel_NodShowXCoord AndAlso SettingsAccess.GetSettings().DrawModel_NodShowYCoord Then
@@ -362,7 +362,7 @@ Module ModelRenderer
                 ' the measurement.
                 Dim numberSize As SizeF = g.MeasureString(CStr(i), numberFont, New SizeF(100, 100))
                 Dim coordSize As SizeF = g.MeasureString(label, coordFont, New SizeF(500, 500))
-                GeometryDrawing.DrawRotatedLabel(g, view.Load, coordFont, textBrush, ModelAndAnalysis.Model.Node(i - 1).X.GivenValue, ModelAndAnalysis.Model.Node(i - 1).Y.GivenValue, label, 0, New PointF, Nothing, CInt(-coordSize.Width / 2), CInt(numberSize.Height))
+                GeometryDrawing.DrawRotatedLabel(g, view.Transform, coordFont, textBrush, ModelAndAnalysis.Model.Node(i - 1).X.GivenValue, ModelAndAnalysis.Model.Node(i - 1).Y.GivenValue, label, 0, New PointF, Nothing, CInt(-coordSize.Width / 2), CInt(numberSize.Height))
             ElseIf SettingsAccess.GetSettings().DrawModel_NodShowXCoord AndAlso Not SettingsAccess.GetSettings().DrawModel_NodShowYCoord Then
                 xText = MathUtils.FormatFixed(ModelAndAnalysis.Model.Node(i - 1).X.GivenValue, ModelAndAnalysis.Model.Decimals.Coordinates)
                 label = TextDecoder.DecodeString(-1800251318) & xText
@@ -371,7 +371,7 @@ Module ModelRenderer
                 End If
                 Dim numberSize As SizeF = g.MeasureString(CStr(i), numberFont, New SizeF(100, 100))
                 Dim coordSize As SizeF = g.MeasureString(label, coordFont, New SizeF(500, 500))
-                GeometryDrawing.DrawRotatedLabel(g, view.Load, coordFont, textBrush, ModelAndAnalysis.Model.Node(i - 1).X.GivenValue, ModelAndAnalysis.Model.Node(i - 1).Y.GivenValue, label, 0, New PointF, Nothing, CInt(-coordSize.Width / 2), CInt(numberSize.Height))
+                GeometryDrawing.DrawRotatedLabel(g, view.Transform, coordFont, textBrush, ModelAndAnalysis.Model.Node(i - 1).X.GivenValue, ModelAndAnalysis.Model.Node(i - 1).Y.GivenValue, label, 0, New PointF, Nothing, CInt(-coordSize.Width / 2), CInt(numberSize.Height))
             ElseIf SettingsAccess.GetSettings().DrawModel_NodShowYCoord AndAlso Not SettingsAccess.GetSettings().DrawModel_NodShowXCoord Then
                 yText = MathUtils.FormatFixed(ModelAndAnalysis.Model.Node(i - 1).Y.GivenValue, ModelAndAnalysis.Model.Decimals.Coordinates)
                 label = TextDecoder.DecodeString(-1800251341) & yText
@@ -380,7 +380,7 @@ Module ModelRenderer
                 End If
                 Dim numberSize As SizeF = g.MeasureString(CStr(i), numberFont, New SizeF(100, 100))
                 Dim coordSize As SizeF = g.MeasureString(label, coordFont, New SizeF(500, 500))
-                GeometryDrawing.DrawRotatedLabel(g, view.Load, coordFont, textBrush, ModelAndAnalysis.Model.Node(i - 1).X.GivenValue, ModelAndAnalysis.Model.Node(i - 1).Y.GivenValue, label, 0, New PointF, Nothing, CInt(-coordSize.Width / 2), CInt(numberSize.Height))
+                GeometryDrawing.DrawRotatedLabel(g, view.Transform, coordFont, textBrush, ModelAndAnalysis.Model.Node(i - 1).X.GivenValue, ModelAndAnalysis.Model.Node(i - 1).Y.GivenValue, label, 0, New PointF, Nothing, CInt(-coordSize.Width / 2), CInt(numberSize.Height))
             End If
 
             If showSupports Then
@@ -402,7 +402,7 @@ Module ModelRenderer
                         ' both constraints, and types 5 and 6 are X and Y springs. Every image is
                         ' 71x71 and centred on the node by the 35 px shift.
                         supportImage = New Bitmap(My.Forms.FrmMain.SupportImages.Images(supportType - 1))
-                        Dim destRect As New Rectangle(CInt(GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(i - 1).X.GivenValue, view.Load) - 35), CInt(GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(i - 1).Y.GivenValue, view.Load, height) - 35), 71, 71)
+                        Dim destRect As New Rectangle(CInt(GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(i - 1).X.GivenValue, view.Transform) - 35), CInt(GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(i - 1).Y.GivenValue, view.Transform, height) - 35), 71, 71)
                         g.DrawImage(supportImage, destRect, 0, 0, 71, 71, GraphicsUnit.Pixel, imageAttr)
                     End If
                 End If
@@ -412,13 +412,13 @@ Module ModelRenderer
                         If ModelAndAnalysis.Model.Spring(i - 1).KXStif.GivenValue <> 0 Then
                             supportType = 5
                             supportImage = New Bitmap(My.Forms.FrmMain.SupportImages.Images(supportType - 1))
-                            Dim destRect As New Rectangle(CInt(GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(i - 1).X.GivenValue, view.Load) - 35), CInt(GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(i - 1).Y.GivenValue, view.Load, height) - 35), 71, 71)
+                            Dim destRect As New Rectangle(CInt(GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(i - 1).X.GivenValue, view.Transform) - 35), CInt(GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(i - 1).Y.GivenValue, view.Transform, height) - 35), 71, 71)
                             g.DrawImage(supportImage, destRect, 0, 0, 71, 71, GraphicsUnit.Pixel, imageAttr)
                         End If
                         If ModelAndAnalysis.Model.Spring(i - 1).KYStif.GivenValue <> 0 Then
                             supportType = 6
                             supportImage = New Bitmap(My.Forms.FrmMain.SupportImages.Images(supportType - 1))
-                            Dim destRect As New Rectangle(CInt(GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(i - 1).X.GivenValue, view.Load) - 35), CInt(GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(i - 1).Y.GivenValue, view.Load, height) - 35), 71, 71)
+                            Dim destRect As New Rectangle(CInt(GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(i - 1).X.GivenValue, view.Transform) - 35), CInt(GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(i - 1).Y.GivenValue, view.Transform, height) - 35), 71, 71)
                             g.DrawImage(supportImage, destRect, 0, 0, 71, 71, GraphicsUnit.Pixel, imageAttr)
                         End If
                     End If
@@ -436,7 +436,7 @@ Module ModelRenderer
                             ' are Far with a (-18, -3) offset.
                             springFormat.LineAlignment = StringAlignment.Far
                             springFormat.Alignment = StringAlignment.Far
-                            GeometryDrawing.DrawRotatedLabel(g, view.Load, coordFont, textBrush, ModelAndAnalysis.Model.Node(i - 1).X.GivenValue, ModelAndAnalysis.Model.Node(i - 1).Y.GivenValue, label, 0, New PointF, springFormat, -18, -3)
+                            GeometryDrawing.DrawRotatedLabel(g, view.Transform, coordFont, textBrush, ModelAndAnalysis.Model.Node(i - 1).X.GivenValue, ModelAndAnalysis.Model.Node(i - 1).Y.GivenValue, label, 0, New PointF, springFormat, -18, -3)
                         End If
                         If ModelAndAnalysis.Model.Spring(i - 1).KYStif.GivenValue <> 0 Then
                             label = CStr(ModelAndAnalysis.Model.Spring(i - 1).KYStif.GivenValue)
@@ -452,7 +452,7 @@ Module ModelRenderer
                             Else
                                 springOffsetY = 20
                             End If
-                            GeometryDrawing.DrawRotatedLabel(g, view.Load, coordFont, textBrush, ModelAndAnalysis.Model.Node(i - 1).X.GivenValue, ModelAndAnalysis.Model.Node(i - 1).Y.GivenValue, label, 0, New PointF, springFormat, -2, springOffsetY)
+                            GeometryDrawing.DrawRotatedLabel(g, view.Transform, coordFont, textBrush, ModelAndAnalysis.Model.Node(i - 1).X.GivenValue, ModelAndAnalysis.Model.Node(i - 1).Y.GivenValue, label, 0, New PointF, springFormat, -2, springOffsetY)
                         End If
                     End If
                 End If
@@ -507,7 +507,7 @@ Module ModelRenderer
             angleDisplay = UnitConversionTables.ConvertToDisplayUnits(angleRad, ModelAndAnalysis.QuantityKind.Angle, ModelAndAnalysis.Model.Units)
 
             If SettingsAccess.GetSettings().DrawModel_EleShowLines Then
-                GeometryDrawing.DrawWorldLine(g, view.Load, elementPen, pointI.X, pointI.Y, pointJ.X, pointJ.Y)
+                GeometryDrawing.DrawWorldLine(g, view.Transform, elementPen, pointI.X, pointI.Y, pointJ.X, pointJ.Y)
             End If
 
             label = String.Empty
@@ -557,7 +557,7 @@ Module ModelRenderer
             End If
 
             labelFormat = New StringFormat With {.LineAlignment = StringAlignment.Near, .Alignment = StringAlignment.Center}
-            GeometryDrawing.DrawRotatedLabel(g, view.Load, labelFont, labelBrush, midPoint.X, midPoint.Y, label, CSng(angleDeg), CType(midPoint, PointF), labelFormat, 0, 0)
+            GeometryDrawing.DrawRotatedLabel(g, view.Transform, labelFont, labelBrush, midPoint.X, midPoint.Y, label, CSng(angleDeg), CType(midPoint, PointF), labelFormat, 0, 0)
 
             If SettingsAccess.GetSettings().DrawModel_EleShowOrientation Then
                 Dim arrowSize As Single = 8
@@ -565,8 +565,8 @@ Module ModelRenderer
                 dy1 = arrowSize * Math.Sin(-direction.Argument() - 2.5307273864746094)
                 dx2 = arrowSize * Math.Cos(-direction.Argument() + 2.5307273864746094)
                 dy2 = arrowSize * Math.Sin(-direction.Argument() + 2.5307273864746094)
-                GeometryDrawing.DrawPixelOffsetLine(g, view.Load, orientationPen, pointJ.X * 0.6F + pointI.X * 0.4F, pointJ.Y * 0.6F + pointI.Y * 0.4F, CInt(dx1), CInt(dy1))
-                GeometryDrawing.DrawPixelOffsetLine(g, view.Load, orientationPen, pointJ.X * 0.6F + pointI.X * 0.4F, pointJ.Y * 0.6F + pointI.Y * 0.4F, CInt(dx2), CInt(dy2))
+                GeometryDrawing.DrawPixelOffsetLine(g, view.Transform, orientationPen, pointJ.X * 0.6F + pointI.X * 0.4F, pointJ.Y * 0.6F + pointI.Y * 0.4F, CInt(dx1), CInt(dy1))
+                GeometryDrawing.DrawPixelOffsetLine(g, view.Transform, orientationPen, pointJ.X * 0.6F + pointI.X * 0.4F, pointJ.Y * 0.6F + pointI.Y * 0.4F, CInt(dx2), CInt(dy2))
             End If
         Next
     End Sub
@@ -597,15 +597,15 @@ Module ModelRenderer
         valueBrush = New SolidBrush(SettingsAccess.GetSettings().ColorsModel_NodalLoads)
         Dim centerFormat As New StringFormat
         Dim leftFormat As New StringFormat
-        Dim offsetPixels As Integer = CInt(GeometryDrawing.ToDeviceLength(TrussSession.LoadOffsetRatio * view.Support.SymbolSize, view.Load))
-        offset = TrussSession.LoadOffsetRatio * view.Support.SymbolSize
+        Dim offsetPixels As Integer = CInt(GeometryDrawing.ToDeviceLength(TrussSession.LoadOffsetRatio * view.Scales.SymbolSize, view.Transform))
+        offset = TrussSession.LoadOffsetRatio * view.Scales.SymbolSize
         centerFormat.LineAlignment = StringAlignment.Near
         centerFormat.Alignment = StringAlignment.Center
         leftFormat.LineAlignment = StringAlignment.Center
         leftFormat.Alignment = StringAlignment.Near
-        maxLength = CInt(GeometryDrawing.ToDeviceLength(0.5 * view.Support.SymbolSize, view.Load))
-        headLength = CInt(GeometryDrawing.ToDeviceLength(0.1 * view.Support.SymbolSize, view.Load))
-        headWidth = CInt(GeometryDrawing.ToDeviceLength(0.06 * view.Support.SymbolSize, view.Load))
+        maxLength = CInt(GeometryDrawing.ToDeviceLength(0.5 * view.Scales.SymbolSize, view.Transform))
+        headLength = CInt(GeometryDrawing.ToDeviceLength(0.1 * view.Scales.SymbolSize, view.Transform))
+        headWidth = CInt(GeometryDrawing.ToDeviceLength(0.06 * view.Scales.SymbolSize, view.Transform))
 
         ' Nodal loads are scaled against MaxForceMagnitude(False) in Model and ColorForces modes and
         ' against MaxForceMagnitude(True) in Reactions mode. Every other mode draws nothing.
@@ -646,14 +646,14 @@ Module ModelRenderer
                             arrowLength = TrussSession.MinArrowLength
                         End If
                         If SettingsAccess.GetSettings().DrawModel_LoadsShowNodal Then
-                            GeometryDrawing.DrawMemberArrow(g, view.Load, loadPen, headPen, x - shiftX, y, CInt(-arrowLength), 0, angle, CInt(arrowLength), headLength, headWidth, True, headBrush, True)
+                            GeometryDrawing.DrawMemberArrow(g, view.Transform, loadPen, headPen, x - shiftX, y, CInt(-arrowLength), 0, angle, CInt(arrowLength), headLength, headWidth, True, headBrush, True)
                         End If
                         If SettingsAccess.GetSettings().DrawModel_LoadsShowNodalValues Then
                             valueText = MathUtils.FormatFixed(Math.Abs(ModelAndAnalysis.Model.NodalLoad(i - 1).FX.GivenValue), ModelAndAnalysis.Model.Decimals.Force)
                             If SettingsAccess.GetSettings().DrawModel_ShowUnitsOnDrawing Then
                                 valueText &= TextHelpers.PrefixIfNotEmpty(ModelAndAnalysis.Model.Units.Force)
                             End If
-                            GeometryDrawing.DrawRotatedLabel(g, view.Load, valueFont, valueBrush, x - shiftX, y, valueText, 0, New PointF, GeometryDrawing.GetAngleStringFormat(180 + angle), CInt(-sign * arrowLength), 0)
+                            GeometryDrawing.DrawRotatedLabel(g, view.Transform, valueFont, valueBrush, x - shiftX, y, valueText, 0, New PointF, GeometryDrawing.GetAngleStringFormat(180 + angle), CInt(-sign * arrowLength), 0)
                         End If
                     End If
 
@@ -667,14 +667,14 @@ Module ModelRenderer
                             angle = 270
                         End If
                         If SettingsAccess.GetSettings().DrawModel_LoadsShowNodal Then
-                            GeometryDrawing.DrawMemberArrow(g, view.Load, loadPen, headPen, x, y - shiftY, CInt(-arrowLength), 0, angle, CInt(arrowLength), headLength, headWidth, True, headBrush, True)
+                            GeometryDrawing.DrawMemberArrow(g, view.Transform, loadPen, headPen, x, y - shiftY, CInt(-arrowLength), 0, angle, CInt(arrowLength), headLength, headWidth, True, headBrush, True)
                         End If
                         If SettingsAccess.GetSettings().DrawModel_LoadsShowNodalValues Then
                             valueText = MathUtils.FormatFixed(Math.Abs(ModelAndAnalysis.Model.NodalLoad(i - 1).FY.GivenValue), ModelAndAnalysis.Model.Decimals.Force)
                             If SettingsAccess.GetSettings().DrawModel_ShowUnitsOnDrawing Then
                                 valueText &= TextHelpers.PrefixIfNotEmpty(ModelAndAnalysis.Model.Units.Force)
                             End If
-                            GeometryDrawing.DrawRotatedLabel(g, view.Load, valueFont, valueBrush, x, y - shiftY, valueText, 0, New PointF, GeometryDrawing.GetAngleStringFormat(180 + angle), 0, CInt(sign * arrowLength))
+                            GeometryDrawing.DrawRotatedLabel(g, view.Transform, valueFont, valueBrush, x, y - shiftY, valueText, 0, New PointF, GeometryDrawing.GetAngleStringFormat(180 + angle), 0, CInt(sign * arrowLength))
                         End If
                     End If
 
@@ -693,7 +693,7 @@ Module ModelRenderer
                             arrowLength = TrussSession.MinArrowLength
                         End If
                         If SettingsAccess.GetSettings().DrawModel_LoadsShowNodal Then
-                            GeometryDrawing.DrawMemberArrow(g, view.Load, loadPen, headPen, x - resultShiftX, y - resultShiftY, CInt(-arrowLength), 0, angle, CInt(arrowLength), headLength, headWidth, True, headBrush, True)
+                            GeometryDrawing.DrawMemberArrow(g, view.Transform, loadPen, headPen, x - resultShiftX, y - resultShiftY, CInt(-arrowLength), 0, angle, CInt(arrowLength), headLength, headWidth, True, headBrush, True)
                         End If
                         If SettingsAccess.GetSettings().DrawModel_LoadsShowNodalValues Then
                             valueText = MathUtils.FormatFixed(magnitude, ModelAndAnalysis.Model.Decimals.Force)
@@ -703,7 +703,7 @@ Module ModelRenderer
                             ' The label offset is the arrow length along the unit resultant. The Y
                             ' component keeps its sign while X is negated, which matches the
                             ' device Y flip.
-                            GeometryDrawing.DrawRotatedLabel(g, view.Load, valueFont, valueBrush, x - resultShiftX, y - resultShiftY, valueText, 0, New PointF, GeometryDrawing.GetAngleStringFormat(180 + angle), CInt(-arrowLength * resultant.Real / magnitude), CInt(arrowLength * resultant.Imaginary / magnitude))
+                            GeometryDrawing.DrawRotatedLabel(g, view.Transform, valueFont, valueBrush, x - resultShiftX, y - resultShiftY, valueText, 0, New PointF, GeometryDrawing.GetAngleStringFormat(180 + angle), CInt(-arrowLength * resultant.Real / magnitude), CInt(arrowLength * resultant.Imaginary / magnitude))
                         End If
                     End If
             End Select
@@ -738,10 +738,10 @@ Module ModelRenderer
         horizontalFormat = New StringFormat
         horizontalFormat.LineAlignment = StringAlignment.Center
         verticalFormat = New StringFormat With {.Alignment = StringAlignment.Center}
-        Dim offsetPixels As Integer = CInt(GeometryDrawing.ToDeviceLength(TrussSession.LoadOffsetRatio * view.Support.SymbolSize, view.Load))
-        maxHeight = GeometryDrawing.ToDeviceLength(0.4 * view.Support.SymbolSize, view.Load)
-        headLength = GeometryDrawing.ToDeviceLength(0.08 * view.Support.SymbolSize, view.Load)
-        headHalfWidth = GeometryDrawing.ToDeviceLength(0.022 * view.Support.SymbolSize, view.Load)
+        Dim offsetPixels As Integer = CInt(GeometryDrawing.ToDeviceLength(TrussSession.LoadOffsetRatio * view.Scales.SymbolSize, view.Transform))
+        maxHeight = GeometryDrawing.ToDeviceLength(0.4 * view.Scales.SymbolSize, view.Transform)
+        headLength = GeometryDrawing.ToDeviceLength(0.08 * view.Scales.SymbolSize, view.Transform)
+        headHalfWidth = GeometryDrawing.ToDeviceLength(0.022 * view.Scales.SymbolSize, view.Transform)
         maxLoad = 0
         Dim xPoints(), yPoints() As PointF
         Dim startTipX, endTipX, startTipY, endTipY As Double
@@ -759,10 +759,10 @@ Module ModelRenderer
         ' finished with it.
         For i = 1 To ModelAndAnalysis.Model.NumELEMENTS
             If ModelAndAnalysis.Model.ElementalLoad(i - 1).ForceX.GivenValue <> 0 OrElse ModelAndAnalysis.Model.ElementalLoad(i - 1).ForceY.GivenValue <> 0 Then
-                x1 = GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(ModelAndAnalysis.Model.Element(i - 1).NodeI - 1).X.GivenValue, view.Load)
-                y1 = GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(ModelAndAnalysis.Model.Element(i - 1).NodeI - 1).Y.GivenValue, view.Load, height)
-                x2 = GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(ModelAndAnalysis.Model.Element(i - 1).NodeJ - 1).X.GivenValue, view.Load)
-                y2 = GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(ModelAndAnalysis.Model.Element(i - 1).NodeJ - 1).Y.GivenValue, view.Load, height)
+                x1 = GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(ModelAndAnalysis.Model.Element(i - 1).NodeI - 1).X.GivenValue, view.Transform)
+                y1 = GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(ModelAndAnalysis.Model.Element(i - 1).NodeI - 1).Y.GivenValue, view.Transform, height)
+                x2 = GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(ModelAndAnalysis.Model.Element(i - 1).NodeJ - 1).X.GivenValue, view.Transform)
+                y2 = GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(ModelAndAnalysis.Model.Element(i - 1).NodeJ - 1).Y.GivenValue, view.Transform, height)
                 loadX = ModelAndAnalysis.Model.ElementalLoad(i - 1).ForceX.GivenValue
                 loadY = ModelAndAnalysis.Model.ElementalLoad(i - 1).ForceY.GivenValue
                 ' Interior arrows are spaced about every 30 px of device length, with 1 to 5
@@ -906,11 +906,11 @@ Module ModelRenderer
             dispYI = UnitConversionTables.ConvertToDisplayUnits(ModelAndAnalysis.Model.RESULTSNodesDisplacementsMAT.Item(nodeI - 1, 1), ModelAndAnalysis.QuantityKind.Displacement, ModelAndAnalysis.Model.Units)
             dispXJ = UnitConversionTables.ConvertToDisplayUnits(ModelAndAnalysis.Model.RESULTSNodesDisplacementsMAT.Item(nodeJ - 1, 0), ModelAndAnalysis.QuantityKind.Displacement, ModelAndAnalysis.Model.Units)
             dispYJ = UnitConversionTables.ConvertToDisplayUnits(ModelAndAnalysis.Model.RESULTSNodesDisplacementsMAT.Item(nodeJ - 1, 1), ModelAndAnalysis.QuantityKind.Displacement, ModelAndAnalysis.Model.Units)
-            deformedI.X = pointI.X + dispXI * view.Support.DisplacementScale
-            deformedI.Y = pointI.Y + dispYI * view.Support.DisplacementScale
-            deformedJ.X = pointJ.X + dispXJ * view.Support.DisplacementScale
-            deformedJ.Y = pointJ.Y + dispYJ * view.Support.DisplacementScale
-            GeometryDrawing.DrawWorldLine(g, view.Load, deformedPen, deformedI.X, deformedI.Y, deformedJ.X, deformedJ.Y)
+            deformedI.X = pointI.X + dispXI * view.Scales.DisplacementScale
+            deformedI.Y = pointI.Y + dispYI * view.Scales.DisplacementScale
+            deformedJ.X = pointJ.X + dispXJ * view.Scales.DisplacementScale
+            deformedJ.Y = pointJ.Y + dispYJ * view.Scales.DisplacementScale
+            GeometryDrawing.DrawWorldLine(g, view.Transform, deformedPen, deformedI.X, deformedI.Y, deformedJ.X, deformedJ.Y)
         Next
     End Sub
 
@@ -938,9 +938,9 @@ Module ModelRenderer
         centerFormat.Alignment = StringAlignment.Center
         leftFormat.LineAlignment = StringAlignment.Center
         leftFormat.Alignment = StringAlignment.Near
-        Dim maxLength As Integer = CInt(GeometryDrawing.ToDeviceLength(0.5 * view.Support.SymbolSize, view.Load))
-        Dim headLength As Integer = CInt(GeometryDrawing.ToDeviceLength(0.1 * view.Support.SymbolSize, view.Load))
-        Dim headWidth As Integer = CInt(GeometryDrawing.ToDeviceLength(0.06 * view.Support.SymbolSize, view.Load))
+        Dim maxLength As Integer = CInt(GeometryDrawing.ToDeviceLength(0.5 * view.Scales.SymbolSize, view.Transform))
+        Dim headLength As Integer = CInt(GeometryDrawing.ToDeviceLength(0.1 * view.Scales.SymbolSize, view.Transform))
+        Dim headWidth As Integer = CInt(GeometryDrawing.ToDeviceLength(0.06 * view.Scales.SymbolSize, view.Transform))
         Dim arrowPen As New Pen(SettingsAccess.GetSettings().ColorsF_SupportReactions)
         arrowPen.Width = 3.5F
         Dim headPen As New Pen(SettingsAccess.GetSettings().ColorsF_SupportReactions)
@@ -972,14 +972,14 @@ Module ModelRenderer
                     If SettingsAccess.GetSettings().DrawModel_LoadsShowNodal Then
                         ' The extra 18 px appears both in the arrow call and in the label offset
                         ' below, which keeps the value beside its arrow. Change both together.
-                        GeometryDrawing.DrawMemberArrow(g, view.Load, arrowPen, headPen, x, y, CInt(-arrowLength - 18), 0, angle, CInt(arrowLength), headLength, headWidth, True, headBrush, True)
+                        GeometryDrawing.DrawMemberArrow(g, view.Transform, arrowPen, headPen, x, y, CInt(-arrowLength - 18), 0, angle, CInt(arrowLength), headLength, headWidth, True, headBrush, True)
                     End If
                     If SettingsAccess.GetSettings().DrawModel_LoadsShowNodalValues Then
                         valueText = MathUtils.FormatFixed(Math.Abs(reactionX), ModelAndAnalysis.Model.Decimals.Force)
                         If SettingsAccess.GetSettings().DrawModel_ShowUnitsOnDrawing Then
                             valueText &= TextHelpers.PrefixIfNotEmpty(ModelAndAnalysis.Model.Units.Force)
                         End If
-                        GeometryDrawing.DrawRotatedLabel(g, view.Load, reactionFont, reactionBrush, x, y, valueText, 0, New PointF, GeometryDrawing.GetAngleStringFormat(180 + angle), CInt(-sign * (arrowLength + 18)), 0)
+                        GeometryDrawing.DrawRotatedLabel(g, view.Transform, reactionFont, reactionBrush, x, y, valueText, 0, New PointF, GeometryDrawing.GetAngleStringFormat(180 + angle), CInt(-sign * (arrowLength + 18)), 0)
                     End If
                 End If
             End If
@@ -998,14 +998,14 @@ Module ModelRenderer
                         arrowLength = TrussSession.MinArrowLength
                     End If
                     If SettingsAccess.GetSettings().DrawModel_LoadsShowNodal Then
-                        GeometryDrawing.DrawMemberArrow(g, view.Load, arrowPen, headPen, x, y, CInt(-arrowLength - 18), 0, angle, CInt(arrowLength), headLength, headWidth, True, headBrush, True)
+                        GeometryDrawing.DrawMemberArrow(g, view.Transform, arrowPen, headPen, x, y, CInt(-arrowLength - 18), 0, angle, CInt(arrowLength), headLength, headWidth, True, headBrush, True)
                     End If
                     If SettingsAccess.GetSettings().DrawModel_LoadsShowNodalValues Then
                         valueText = MathUtils.FormatFixed(Math.Abs(reactionY), ModelAndAnalysis.Model.Decimals.Force)
                         If SettingsAccess.GetSettings().DrawModel_ShowUnitsOnDrawing Then
                             valueText &= TextHelpers.PrefixIfNotEmpty(ModelAndAnalysis.Model.Units.Force)
                         End If
-                        GeometryDrawing.DrawRotatedLabel(g, view.Load, reactionFont, reactionBrush, x, y, valueText, 0, New PointF, GeometryDrawing.GetAngleStringFormat(180 + angle), 0, CInt(sign * (arrowLength + 18)))
+                        GeometryDrawing.DrawRotatedLabel(g, view.Transform, reactionFont, reactionBrush, x, y, valueText, 0, New PointF, GeometryDrawing.GetAngleStringFormat(180 + angle), 0, CInt(sign * (arrowLength + 18)))
                     End If
                 End If
             End If
@@ -1126,10 +1126,10 @@ Module ModelRenderer
 
             ' x1, y1, x2 and y2 are declared As Object, so the arithmetic on them below is
             ' late-bound.
-            x1 = GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(ModelAndAnalysis.Model.Element(f - 1).NodeI - 1).X.GivenValue, view.Load)
-            y1 = GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(ModelAndAnalysis.Model.Element(f - 1).NodeI - 1).Y.GivenValue, view.Load, height)
-            x2 = GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(ModelAndAnalysis.Model.Element(f - 1).NodeJ - 1).X.GivenValue, view.Load)
-            y2 = GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(ModelAndAnalysis.Model.Element(f - 1).NodeJ - 1).Y.GivenValue, view.Load, height)
+            x1 = GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(ModelAndAnalysis.Model.Element(f - 1).NodeI - 1).X.GivenValue, view.Transform)
+            y1 = GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(ModelAndAnalysis.Model.Element(f - 1).NodeI - 1).Y.GivenValue, view.Transform, height)
+            x2 = GeometryDrawing.ToDeviceLong(ModelAndAnalysis.Model.Node(ModelAndAnalysis.Model.Element(f - 1).NodeJ - 1).X.GivenValue, view.Transform)
+            y2 = GeometryDrawing.ToDeviceYLong(ModelAndAnalysis.Model.Node(ModelAndAnalysis.Model.Element(f - 1).NodeJ - 1).Y.GivenValue, view.Transform, height)
             segmentLength = CSng(Math.Sqrt(CDbl((x1 - x2) ^ 2 + (y1 - y2) ^ 2)))
             ' There is roughly one station every 12 px, rounded to a multiple of 4 and kept
             ' between 4 and 16. For example, a 200 px member gives 16 segments, and anything under
@@ -1150,11 +1150,11 @@ Module ModelRenderer
                     ' Pixels per diagram unit are the view scale times the mode's own diagram
                     ' scale. ComputeZoomedView and ClampViewScales use the same product, so all
                     ' three must change together.
-                    scale = view.Load.Scale * view.Support.ForceScale
+                    scale = view.Transform.Scale * view.Scales.ForceScale
                 Case 2
-                    scale = view.Load.Scale * view.Support.StressScale
+                    scale = view.Transform.Scale * view.Scales.StressScale
                 Case 3
-                    scale = view.Load.Scale * view.Support.StrainScale
+                    scale = view.Transform.Scale * view.Scales.StrainScale
             End Select
 
             offsetTop = New PointF(0, CSng(scale * -value))
@@ -1374,10 +1374,10 @@ Module ModelRenderer
             dispYI = UnitConversionTables.ConvertToDisplayUnits(ModelAndAnalysis.Model.RESULTSNodesDisplacementsMAT.Item(nodeI - 1, 1), ModelAndAnalysis.QuantityKind.Displacement, ModelAndAnalysis.Model.Units)
             dispXJ = UnitConversionTables.ConvertToDisplayUnits(ModelAndAnalysis.Model.RESULTSNodesDisplacementsMAT.Item(nodeJ - 1, 0), ModelAndAnalysis.QuantityKind.Displacement, ModelAndAnalysis.Model.Units)
             dispYJ = UnitConversionTables.ConvertToDisplayUnits(ModelAndAnalysis.Model.RESULTSNodesDisplacementsMAT.Item(nodeJ - 1, 1), ModelAndAnalysis.QuantityKind.Displacement, ModelAndAnalysis.Model.Units)
-            deformedI.X = pointI.X + dispXI * view.Support.DisplacementScale
-            deformedI.Y = pointI.Y + dispYI * view.Support.DisplacementScale
-            deformedJ.X = pointJ.X + dispXJ * view.Support.DisplacementScale
-            deformedJ.Y = pointJ.Y + dispYJ * view.Support.DisplacementScale
+            deformedI.X = pointI.X + dispXI * view.Scales.DisplacementScale
+            deformedI.Y = pointI.Y + dispYI * view.Scales.DisplacementScale
+            deformedJ.X = pointJ.X + dispXJ * view.Scales.DisplacementScale
+            deformedJ.Y = pointJ.Y + dispYJ * view.Scales.DisplacementScale
             deformedMidPoint.X = CSng((5 * deformedI.X + 5 * deformedJ.X) / 10)
             deformedMidPoint.Y = CSng((5 * deformedI.Y + 5 * deformedJ.Y) / 10)
             Dim deformedVector As New ComplexMath.Complex(deformedJ.X - deformedI.X, deformedJ.Y - deformedI.Y)
@@ -1419,16 +1419,16 @@ Module ModelRenderer
             elementPen.Color = elementColor
             valueBrush = New SolidBrush(elementColor)
             If onDeformed Then
-                GeometryDrawing.DrawWorldLine(g, view.Load, elementPen, deformedI.X, deformedI.Y, deformedJ.X, deformedJ.Y)
+                GeometryDrawing.DrawWorldLine(g, view.Transform, elementPen, deformedI.X, deformedI.Y, deformedJ.X, deformedJ.Y)
             Else
-                GeometryDrawing.DrawWorldLine(g, view.Load, elementPen, pointI.X, pointI.Y, pointJ.X, pointJ.Y)
+                GeometryDrawing.DrawWorldLine(g, view.Transform, elementPen, pointI.X, pointI.Y, pointJ.X, pointJ.Y)
             End If
             valueFormat = New StringFormat With {.LineAlignment = StringAlignment.Near, .Alignment = StringAlignment.Center}
             If SettingsAccess.GetSettings().ColorPlots_PlotDrawValues Then
                 If onDeformed Then
-                    GeometryDrawing.DrawRotatedLabel(g, view.Load, valueFont, valueBrush, deformedMidPoint.X, deformedMidPoint.Y, valueText, CSng(deformedAngleDeg), deformedMidPoint, valueFormat, 0, 10)
+                    GeometryDrawing.DrawRotatedLabel(g, view.Transform, valueFont, valueBrush, deformedMidPoint.X, deformedMidPoint.Y, valueText, CSng(deformedAngleDeg), deformedMidPoint, valueFormat, 0, 10)
                 Else
-                    GeometryDrawing.DrawRotatedLabel(g, view.Load, valueFont, valueBrush, midPoint.X, midPoint.Y, valueText, CSng(angleDeg), midPoint, valueFormat, 0, 10)
+                    GeometryDrawing.DrawRotatedLabel(g, view.Transform, valueFont, valueBrush, midPoint.X, midPoint.Y, valueText, CSng(angleDeg), midPoint, valueFormat, 0, 10)
                 End If
             End If
         Next
@@ -1616,57 +1616,57 @@ Module ModelRenderer
         If animate Then
             Dim fraction, startDisplacementScale As Double
             Dim stepIndex As Integer
-            Dim startScale As Double = view.Load.Scale
-            Dim startOffsetX As Double = view.Load.OffsetX
-            Dim startOffsetY As Double = view.Load.OffsetY
-            Dim startSymbolSize As Double = view.Support.SymbolSize
-            Dim startForceScale As Double = view.Support.ForceScale
-            Dim startStressScale As Double = view.Support.StressScale
-            Dim startStrainScale As Double = view.Support.StrainScale
-            startDisplacementScale = view.Support.DisplacementScale
+            Dim startScale As Double = view.Transform.Scale
+            Dim startOffsetX As Double = view.Transform.OffsetX
+            Dim startOffsetY As Double = view.Transform.OffsetY
+            Dim startSymbolSize As Double = view.Scales.SymbolSize
+            Dim startForceScale As Double = view.Scales.ForceScale
+            Dim startStressScale As Double = view.Scales.StressScale
+            Dim startStrainScale As Double = view.Scales.StrainScale
+            startDisplacementScale = view.Scales.DisplacementScale
 
             For stepIndex = 1 To 8
                 fraction = stepIndex / 8
-                view.Load.Scale = startScale + (target.Load.Scale - startScale) * fraction
+                view.Transform.Scale = startScale + (target.Transform.Scale - startScale) * fraction
                 ' Offsets are rounded to whole pixels at every step.
-                view.Load.OffsetX = CInt(startOffsetX + (target.Load.OffsetX - startOffsetX) * fraction)
-                view.Load.OffsetY = CInt(startOffsetY + (target.Load.OffsetY - startOffsetY) * fraction)
-                view.Support.SymbolSize = startSymbolSize + (target.Support.SymbolSize - startSymbolSize) * fraction
+                view.Transform.OffsetX = CInt(startOffsetX + (target.Transform.OffsetX - startOffsetX) * fraction)
+                view.Transform.OffsetY = CInt(startOffsetY + (target.Transform.OffsetY - startOffsetY) * fraction)
+                view.Scales.SymbolSize = startSymbolSize + (target.Scales.SymbolSize - startSymbolSize) * fraction
                 Select Case mode
                     Case TrussSession.ViewMode.AxialForces
-                        view.Support.ForceScale = startForceScale + (target.Support.ForceScale - startForceScale) * fraction
+                        view.Scales.ForceScale = startForceScale + (target.Scales.ForceScale - startForceScale) * fraction
                     Case TrussSession.ViewMode.AxialStresses
-                        view.Support.StressScale = startStressScale + (target.Support.StressScale - startStressScale) * fraction
+                        view.Scales.StressScale = startStressScale + (target.Scales.StressScale - startStressScale) * fraction
                     Case TrussSession.ViewMode.AxialStrains
-                        view.Support.StrainScale = startStrainScale + (target.Support.StrainScale - startStrainScale) * fraction
+                        view.Scales.StrainScale = startStrainScale + (target.Scales.StrainScale - startStrainScale) * fraction
                     Case TrussSession.ViewMode.Deformed
-                        view.Support.DisplacementScale = startDisplacementScale + (target.Support.DisplacementScale - startDisplacementScale) * fraction
+                        view.Scales.DisplacementScale = startDisplacementScale + (target.Scales.DisplacementScale - startDisplacementScale) * fraction
                     Case TrussSession.ViewMode.ColorForces, TrussSession.ViewMode.ColorStresses, TrussSession.ViewMode.ColorStrains
                         If SettingsAccess.GetSettings().ColorPlots_PlotOnDeformed Then
-                            view.Support.DisplacementScale = startDisplacementScale + (target.Support.DisplacementScale - startDisplacementScale) * fraction
+                            view.Scales.DisplacementScale = startDisplacementScale + (target.Scales.DisplacementScale - startDisplacementScale) * fraction
                         End If
                 End Select
                 PaintToPictureBox(box, view, mode)
             Next
         Else
-            view.Load.Scale = target.Load.Scale
-            view.Load.OffsetX = target.Load.OffsetX
-            view.Load.OffsetY = target.Load.OffsetY
-            view.Support.SymbolSize = target.Support.SymbolSize
+            view.Transform.Scale = target.Transform.Scale
+            view.Transform.OffsetX = target.Transform.OffsetX
+            view.Transform.OffsetY = target.Transform.OffsetY
+            view.Scales.SymbolSize = target.Scales.SymbolSize
             Select Case mode
                 Case TrussSession.ViewMode.AxialForces
-                    view.Support.ForceScale = target.Support.ForceScale
+                    view.Scales.ForceScale = target.Scales.ForceScale
                 Case TrussSession.ViewMode.AxialStresses
-                    view.Support.StressScale = target.Support.StressScale
+                    view.Scales.StressScale = target.Scales.StressScale
                 Case TrussSession.ViewMode.AxialStrains
-                    view.Support.StrainScale = target.Support.StrainScale
+                    view.Scales.StrainScale = target.Scales.StrainScale
                 Case TrussSession.ViewMode.Deformed
-                    view.Support.DisplacementScale = target.Support.DisplacementScale
+                    view.Scales.DisplacementScale = target.Scales.DisplacementScale
                 Case TrussSession.ViewMode.ColorForces, TrussSession.ViewMode.ColorStresses, TrussSession.ViewMode.ColorStrains
                     ' When the colour plot is not drawn on the deformed shape, the target still
                     ' carries the current DisplacementScale, so this assignment leaves it
                     ' unchanged.
-                    view.Support.DisplacementScale = target.Support.DisplacementScale
+                    view.Scales.DisplacementScale = target.Scales.DisplacementScale
             End Select
             PaintToPictureBox(box, view, mode)
         End If
@@ -1697,46 +1697,46 @@ Module ModelRenderer
             margin = 0
         End If
 
-        startScale = view.Load.Scale
-        startOffsetX = view.Load.OffsetX
-        startOffsetY = view.Load.OffsetY
-        startSymbolSize = view.Support.SymbolSize
-        startForceScale = view.Support.ForceScale
-        startStressScale = view.Support.StressScale
-        startStrainScale = view.Support.StrainScale
-        startDisplacementScale = view.Support.DisplacementScale
+        startScale = view.Transform.Scale
+        startOffsetX = view.Transform.OffsetX
+        startOffsetY = view.Transform.OffsetY
+        startSymbolSize = view.Scales.SymbolSize
+        startForceScale = view.Scales.ForceScale
+        startStressScale = view.Scales.StressScale
+        startStrainScale = view.Scales.StrainScale
+        startDisplacementScale = view.Scales.DisplacementScale
 
         Dim target As TrussSession.AnalysisInput = ComputeZoomedView(box, corner1, corner2, CInt(margin), view, addMargin, mode)
-        targetScale = target.Load.Scale
-        targetOffsetX = target.Load.OffsetX
-        targetOffsetY = target.Load.OffsetY
-        targetSymbolSize = target.Support.SymbolSize
-        targetForceScale = target.Support.ForceScale
-        targetStressScale = target.Support.StressScale
-        targetStrainScale = target.Support.StrainScale
-        targetDisplacementScale = target.Support.DisplacementScale
+        targetScale = target.Transform.Scale
+        targetOffsetX = target.Transform.OffsetX
+        targetOffsetY = target.Transform.OffsetY
+        targetSymbolSize = target.Scales.SymbolSize
+        targetForceScale = target.Scales.ForceScale
+        targetStressScale = target.Scales.StressScale
+        targetStrainScale = target.Scales.StrainScale
+        targetDisplacementScale = target.Scales.DisplacementScale
 
         If Not animate Then
-            view.Load.Scale = targetScale
-            view.Load.OffsetX = CInt(targetOffsetX)
-            view.Load.OffsetY = CInt(targetOffsetY)
-            view.Support.SymbolSize = targetSymbolSize
-            view.Support.ForceScale = targetForceScale
-            view.Support.StressScale = targetStressScale
-            view.Support.StrainScale = targetStrainScale
-            view.Support.DisplacementScale = targetDisplacementScale
+            view.Transform.Scale = targetScale
+            view.Transform.OffsetX = CInt(targetOffsetX)
+            view.Transform.OffsetY = CInt(targetOffsetY)
+            view.Scales.SymbolSize = targetSymbolSize
+            view.Scales.ForceScale = targetForceScale
+            view.Scales.StressScale = targetStressScale
+            view.Scales.StrainScale = targetStrainScale
+            view.Scales.DisplacementScale = targetDisplacementScale
             PaintToPictureBox(box, view, mode)
         Else
             For stepIndex = 1 To 8
                 fraction = stepIndex / 8
-                view.Load.Scale = startScale + (targetScale - startScale) * fraction
-                view.Load.OffsetX = CInt(startOffsetX + (targetOffsetX - startOffsetX) * fraction)
-                view.Load.OffsetY = CInt(startOffsetY + (targetOffsetY - startOffsetY) * fraction)
-                view.Support.SymbolSize = startSymbolSize + (targetSymbolSize - startSymbolSize) * fraction
-                view.Support.ForceScale = startForceScale + (targetForceScale - startForceScale) * fraction
-                view.Support.StressScale = startStressScale + (targetStressScale - startStressScale) * fraction
-                view.Support.StrainScale = startStrainScale + (targetStrainScale - startStrainScale) * fraction
-                view.Support.DisplacementScale = startDisplacementScale + (targetDisplacementScale - startDisplacementScale) * fraction
+                view.Transform.Scale = startScale + (targetScale - startScale) * fraction
+                view.Transform.OffsetX = CInt(startOffsetX + (targetOffsetX - startOffsetX) * fraction)
+                view.Transform.OffsetY = CInt(startOffsetY + (targetOffsetY - startOffsetY) * fraction)
+                view.Scales.SymbolSize = startSymbolSize + (targetSymbolSize - startSymbolSize) * fraction
+                view.Scales.ForceScale = startForceScale + (targetForceScale - startForceScale) * fraction
+                view.Scales.StressScale = startStressScale + (targetStressScale - startStressScale) * fraction
+                view.Scales.StrainScale = startStrainScale + (targetStrainScale - startStrainScale) * fraction
+                view.Scales.DisplacementScale = startDisplacementScale + (targetDisplacementScale - startDisplacementScale) * fraction
                 PaintToPictureBox(box, view, mode)
             Next
         End If
@@ -1761,17 +1761,17 @@ Module ModelRenderer
         ' With no nodes or a single node, only Scale and the offsets are set. SymbolSize and every
         ' diagram scale keep the values of the given view.
         If nodeCount = 0 Then
-            result.Load.Scale = view.Load.Scale
+            result.Transform.Scale = view.Transform.Scale
             ' OffsetX = -100 and OffsetY = 100 place the world origin 100 px right of the left
             ' edge and 100 px above the bottom.
-            result.Load.OffsetX = -100
-            result.Load.OffsetY = 100
+            result.Transform.OffsetX = -100
+            result.Transform.OffsetY = 100
         ElseIf nodeCount = 1 Then
-            result.Load.Scale = view.Load.Scale
+            result.Transform.Scale = view.Transform.Scale
             ' With one node, the node is centred: its device position becomes boxWidth / 2,
             ' boxHeight / 2 at the unchanged scale.
-            result.Load.OffsetX = CInt(GeometryDrawing.ToDeviceLength(ModelAndAnalysis.Model.Node(0).X.GivenValue, view.Load) - boxWidth / 2)
-            result.Load.OffsetY = CInt(boxHeight - GeometryDrawing.ToDeviceLength(ModelAndAnalysis.Model.Node(0).Y.GivenValue, view.Load) - boxHeight / 2)
+            result.Transform.OffsetX = CInt(GeometryDrawing.ToDeviceLength(ModelAndAnalysis.Model.Node(0).X.GivenValue, view.Transform) - boxWidth / 2)
+            result.Transform.OffsetY = CInt(boxHeight - GeometryDrawing.ToDeviceLength(ModelAndAnalysis.Model.Node(0).Y.GivenValue, view.Transform) - boxHeight / 2)
         ElseIf nodeCount >= 2 Then
             Dim bounds() As MathGeometry.TwoDPoint = ModelAndAnalysis.Model.BoundingBox()
             Dim lowerCorner As MathGeometry.TwoDPoint = bounds(0)
@@ -1790,14 +1790,14 @@ Module ModelRenderer
         Dim result As TrussSession.AnalysisInput = Nothing
         Dim scaleX, scaleY, maxDisplacement, maxForce, maxStress, maxStrain As Double
 
-        result.Load.Scale = view.Load.Scale
-        result.Load.OffsetX = view.Load.OffsetX
-        result.Load.OffsetY = view.Load.OffsetY
-        result.Support.SymbolSize = view.Support.SymbolSize
-        result.Support.ForceScale = view.Support.ForceScale
-        result.Support.StressScale = view.Support.StressScale
-        result.Support.StrainScale = view.Support.StrainScale
-        result.Support.DisplacementScale = view.Support.DisplacementScale
+        result.Transform.Scale = view.Transform.Scale
+        result.Transform.OffsetX = view.Transform.OffsetX
+        result.Transform.OffsetY = view.Transform.OffsetY
+        result.Scales.SymbolSize = view.Scales.SymbolSize
+        result.Scales.ForceScale = view.Scales.ForceScale
+        result.Scales.StressScale = view.Scales.StressScale
+        result.Scales.StrainScale = view.Scales.StrainScale
+        result.Scales.DisplacementScale = view.Scales.DisplacementScale
 
         Dim lowerCorner As MathGeometry.TwoDPoint
         ' The corners are normalised so that lowerCorner holds both minima and upperCorner both
@@ -1844,16 +1844,16 @@ Module ModelRenderer
         ' box (zero height) always fits X, and a zero-width box leaves scaleX at 0 and falls
         ' through to the Y branch.
         If upperCorner.Y = lowerCorner.Y OrElse (scaleX <= scaleY AndAlso scaleX > 0) Then
-            result.Load.Scale = scaleX
+            result.Transform.Scale = scaleX
             ' These offsets follow the mapping used across the module: device x = world x * Scale
             ' - OffsetX, and device y = height - world y * Scale - OffsetY. With this OffsetX,
             ' lowerCorner.X lands exactly margin pixels from the left edge.
-            result.Load.OffsetX = CInt(GeometryDrawing.ToDeviceLength(lowerCorner.X, result.Load) - margin)
-            result.Load.OffsetY = CInt(box.Height - GeometryDrawing.ToDeviceLength(upperCorner.Y, result.Load) - (box.Height - GeometryDrawing.ToDeviceLength(upperCorner.Y - lowerCorner.Y, result.Load)) / 2)
+            result.Transform.OffsetX = CInt(GeometryDrawing.ToDeviceLength(lowerCorner.X, result.Transform) - margin)
+            result.Transform.OffsetY = CInt(box.Height - GeometryDrawing.ToDeviceLength(upperCorner.Y, result.Transform) - (box.Height - GeometryDrawing.ToDeviceLength(upperCorner.Y - lowerCorner.Y, result.Transform)) / 2)
         ElseIf upperCorner.X = lowerCorner.X OrElse (scaleX > scaleY AndAlso scaleY > 0) Then
-            result.Load.Scale = scaleY
-            result.Load.OffsetX = CInt(GeometryDrawing.ToDeviceLength(lowerCorner.X, result.Load) - (box.Width - GeometryDrawing.ToDeviceLength(upperCorner.X - lowerCorner.X, result.Load)) / 2)
-            result.Load.OffsetY = CInt(box.Height - GeometryDrawing.ToDeviceLength(upperCorner.Y, result.Load) - margin)
+            result.Transform.Scale = scaleY
+            result.Transform.OffsetX = CInt(GeometryDrawing.ToDeviceLength(lowerCorner.X, result.Transform) - (box.Width - GeometryDrawing.ToDeviceLength(upperCorner.X - lowerCorner.X, result.Transform)) / 2)
+            result.Transform.OffsetY = CInt(box.Height - GeometryDrawing.ToDeviceLength(upperCorner.Y, result.Transform) - margin)
         End If
 
         ' Diagrams are sized so the largest ordinate is 20 px smaller than the margin. With margin
@@ -1874,30 +1874,30 @@ Module ModelRenderer
         If fitScales Then
             Select Case mode
                 Case TrussSession.ViewMode.Model, TrussSession.ViewMode.Reactions
-                    result.Support.SymbolSize = GeometryDrawing.FromDeviceLength(TrussSession.SymbolBasePixels, result.Load) * 10.0
+                    result.Scales.SymbolSize = GeometryDrawing.FromDeviceLength(TrussSession.SymbolBasePixels, result.Transform) * 10.0
                 Case TrussSession.ViewMode.AxialForces
                     If Math.Abs(maxForce) > 0.0000000001 Then
-                        ' The scale is chosen so that Load.Scale * ForceScale * maxForce equals
+                        ' The scale is chosen so that Transform.Scale * ForceScale * maxForce equals
                         ' diagramSize, which is the product DrawForceDiagram uses for its peak
                         ' ordinate. Values at or below 1e-10 leave the previous scale in place, so
                         ' a near-zero result does not blow up the scale.
-                        result.Support.ForceScale = diagramSize / result.Load.Scale / maxForce
+                        result.Scales.ForceScale = diagramSize / result.Transform.Scale / maxForce
                     End If
                 Case TrussSession.ViewMode.AxialStresses
                     If Math.Abs(maxStress) > 0.0000000001 Then
-                        result.Support.StressScale = diagramSize / result.Load.Scale / maxStress
+                        result.Scales.StressScale = diagramSize / result.Transform.Scale / maxStress
                     End If
                 Case TrussSession.ViewMode.AxialStrains
                     If Math.Abs(maxStrain) > 0.0000000001 Then
-                        result.Support.StrainScale = diagramSize / result.Load.Scale / maxStrain
+                        result.Scales.StrainScale = diagramSize / result.Transform.Scale / maxStrain
                     End If
                 Case TrussSession.ViewMode.Deformed
                     If maxDisplacement <> 0 Then
-                        result.Support.DisplacementScale = displacementSize / result.Load.Scale / maxDisplacement
+                        result.Scales.DisplacementScale = displacementSize / result.Transform.Scale / maxDisplacement
                     End If
                 Case TrussSession.ViewMode.ColorForces, TrussSession.ViewMode.ColorStresses, TrussSession.ViewMode.ColorStrains
                     If SettingsAccess.GetSettings().ColorPlots_PlotOnDeformed AndAlso maxDisplacement <> 0 Then
-                        result.Support.DisplacementScale = displacementSize / result.Load.Scale / maxDisplacement
+                        result.Scales.DisplacementScale = displacementSize / result.Transform.Scale / maxDisplacement
                     End If
             End Select
         End If
@@ -1912,10 +1912,10 @@ Module ModelRenderer
         Dim maxForce As Double
 
         ' The view scale is kept between 5e-7 and 2e6 pixels per world unit.
-        If view.Load.Scale > 2000000.0 Then
-            view.Load.Scale = 2000000.0
-        ElseIf view.Load.Scale < 0.0000005 Then
-            view.Load.Scale = 0.0000005
+        If view.Transform.Scale > 2000000.0 Then
+            view.Transform.Scale = 2000000.0
+        ElseIf view.Transform.Scale < 0.0000005 Then
+            view.Transform.Scale = 0.0000005
         End If
 
         ' The diagram limits need analysis results, so before analysis only the view scale is
@@ -1931,17 +1931,17 @@ Module ModelRenderer
             ' example, with scale 50, ForceScale 5 and maxForce 100, the product is 25000, so
             ' ForceScale is reset to 2. A zero maximum keeps the product at zero and never reaches
             ' the division.
-            If view.Load.Scale * view.Support.ForceScale * maxForce > 10000 Then
-                view.Support.ForceScale = 10000 / maxForce / view.Load.Scale
+            If view.Transform.Scale * view.Scales.ForceScale * maxForce > 10000 Then
+                view.Scales.ForceScale = 10000 / maxForce / view.Transform.Scale
             End If
-            If view.Load.Scale * view.Support.StressScale * maxStress > 10000 Then
-                view.Support.StressScale = 10000 / maxStress / view.Load.Scale
+            If view.Transform.Scale * view.Scales.StressScale * maxStress > 10000 Then
+                view.Scales.StressScale = 10000 / maxStress / view.Transform.Scale
             End If
-            If view.Load.Scale * view.Support.StrainScale * maxStrain > 10000 Then
-                view.Support.StrainScale = 10000 / maxStrain / view.Load.Scale
+            If view.Transform.Scale * view.Scales.StrainScale * maxStrain > 10000 Then
+                view.Scales.StrainScale = 10000 / maxStrain / view.Transform.Scale
             End If
-            If view.Load.Scale * view.Support.DisplacementScale * maxDisplacement > 10000 Then
-                view.Support.DisplacementScale = 10000 / maxDisplacement / view.Load.Scale
+            If view.Transform.Scale * view.Scales.DisplacementScale * maxDisplacement > 10000 Then
+                view.Scales.DisplacementScale = 10000 / maxDisplacement / view.Transform.Scale
             End If
         End If
     End Sub

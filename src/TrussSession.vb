@@ -199,8 +199,8 @@ Partial Friend Module TrussSession
     End Structure
 
     Public Structure AnalysisInput
-        Dim Load As TrussSession.NodalLoad2
-        Dim Support As TrussSession.Displacement2
+        Dim Transform As TrussSession.NodalLoad2
+        Dim Scales As TrussSession.Displacement2
     End Structure
 
     Public Structure Displacement2

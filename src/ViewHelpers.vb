@@ -76,7 +76,7 @@ Module ViewHelpers
 
         ' A new entry of the view's scale and offsets is stored only when the history is empty
         ' or a value differs from the current entry.
-        If (TrussSession.ViewHistoryIndex = -1) OrElse (TrussSession.ViewHistory(TrussSession.ViewHistoryIndex, 0) <> TrussSession.CurrentInput.Load.Scale) OrElse (TrussSession.ViewHistory(TrussSession.ViewHistoryIndex, 1) <> TrussSession.CurrentInput.Load.OffsetX) OrElse (TrussSession.ViewHistory(TrussSession.ViewHistoryIndex, 2) <> TrussSession.CurrentInput.Load.OffsetY) Then
+        If (TrussSession.ViewHistoryIndex = -1) OrElse (TrussSession.ViewHistory(TrussSession.ViewHistoryIndex, 0) <> TrussSession.CurrentInput.Transform.Scale) OrElse (TrussSession.ViewHistory(TrussSession.ViewHistoryIndex, 1) <> TrussSession.CurrentInput.Transform.OffsetX) OrElse (TrussSession.ViewHistory(TrussSession.ViewHistoryIndex, 2) <> TrussSession.CurrentInput.Transform.OffsetY) Then
 
             ' Rows 0 to 100 are used. When full, the rows shift down one, dropping the oldest, and
             ' the index drops to 99 before the increment.
@@ -93,9 +93,9 @@ Module ViewHelpers
             End If
 
             TrussSession.ViewHistoryIndex = TrussSession.ViewHistoryIndex + 1
-            TrussSession.ViewHistory(TrussSession.ViewHistoryIndex, 0) = TrussSession.CurrentInput.Load.Scale
-            TrussSession.ViewHistory(TrussSession.ViewHistoryIndex, 1) = TrussSession.CurrentInput.Load.OffsetX
-            TrussSession.ViewHistory(TrussSession.ViewHistoryIndex, 2) = TrussSession.CurrentInput.Load.OffsetY
+            TrussSession.ViewHistory(TrussSession.ViewHistoryIndex, 0) = TrussSession.CurrentInput.Transform.Scale
+            TrussSession.ViewHistory(TrussSession.ViewHistoryIndex, 1) = TrussSession.CurrentInput.Transform.OffsetX
+            TrussSession.ViewHistory(TrussSession.ViewHistoryIndex, 2) = TrussSession.CurrentInput.Transform.OffsetY
 
             ' Undo is enabled only when an earlier entry exists.
             If TrussSession.ViewHistoryIndex = 0 Then

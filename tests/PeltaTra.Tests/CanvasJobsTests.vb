@@ -22,9 +22,9 @@ Public Class CanvasJobsTests
         Model.AddSection("A", 28.5, 1943)
         TrussSession.UnitsConfirmed = True
         f.LoadDefaultPictureScaleSettings()
-        TrussSession.CurrentInput.Load.Scale = 100
-        TrussSession.CurrentInput.Load.OffsetX = 0
-        TrussSession.CurrentInput.Load.OffsetY = 0
+        TrussSession.CurrentInput.Transform.Scale = 100
+        TrussSession.CurrentInput.Transform.OffsetX = 0
+        TrussSession.CurrentInput.Transform.OffsetY = 0
         f.PrepareForNewFileOpenFile()
         Return f
     End Function
@@ -138,13 +138,13 @@ Public Class CanvasJobsTests
         Dim f = NewWindow()
         Raise(f, "OnActivated", EventArgs.Empty)
         Raise(f.PictureBox1, "OnMouseEnter", EventArgs.Empty)
-        Dim x = GeometryDrawing.FromDeviceX(200, TrussSession.CurrentInput.Load)
+        Dim x = GeometryDrawing.FromDeviceX(200, TrussSession.CurrentInput.Transform)
         Raise(f.PictureBox1, "OnMouseWheel", New MouseEventArgs(MouseButtons.None, 0, 200, 150, 120))
-        Assert.Equal(118.0, TrussSession.CurrentInput.Load.Scale, 3)
-        Assert.Equal(x, GeometryDrawing.FromDeviceX(200, TrussSession.CurrentInput.Load), 2)
+        Assert.Equal(118.0, TrussSession.CurrentInput.Transform.Scale, 3)
+        Assert.Equal(x, GeometryDrawing.FromDeviceX(200, TrussSession.CurrentInput.Transform), 2)
         GetType(FrmMain).GetMethod("StepBackView", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f, EventArgs.Empty})
-        Assert.Equal(100.0, TrussSession.CurrentInput.Load.Scale, 6)
-        Assert.Equal(0, TrussSession.CurrentInput.Load.OffsetX)
+        Assert.Equal(100.0, TrussSession.CurrentInput.Transform.Scale, 6)
+        Assert.Equal(0, TrussSession.CurrentInput.Transform.OffsetX)
     End Sub
 
     <Fact>
@@ -153,8 +153,8 @@ Public Class CanvasJobsTests
         Mouse(f, "OnMouseMove", MouseButtons.None, 100, 100)
         Mouse(f, "OnMouseDown", MouseButtons.Middle, 100, 100)
         Mouse(f, "OnMouseMove", MouseButtons.Middle, 130, 90)
-        Assert.Equal(-30, TrussSession.CurrentInput.Load.OffsetX)
-        Assert.Equal(10, TrussSession.CurrentInput.Load.OffsetY)
+        Assert.Equal(-30, TrussSession.CurrentInput.Transform.OffsetX)
+        Assert.Equal(10, TrussSession.CurrentInput.Transform.OffsetY)
     End Sub
 
     <Fact>

@@ -60,9 +60,9 @@ Public Class ModelFileTests
         Assert.Equal(-10000.0, m.NodalLoad(1).FY.GivenValue)
         Assert.Equal(-500.0, m.ElementalLoad(1).ForceY.GivenValue)
         Assert.Equal(6, m.Decimals.Area)
-        Assert.Equal(80.0, input.Load.Scale)
-        Assert.Equal(-100, input.Load.OffsetX)
-        Assert.Equal(0.3, input.Support.DisplacementScale)
+        Assert.Equal(80.0, input.Transform.Scale)
+        Assert.Equal(-100, input.Transform.OffsetX)
+        Assert.Equal(0.3, input.Scales.DisplacementScale)
     End Sub
 
     <Fact>

@@ -25,7 +25,7 @@ Public Class RendererTests
 
     Private Function Render(mode As TrussSession.ViewMode) As TrussSession.AnalysisInput
         Dim v As TrussSession.AnalysisInput
-        v.Load.Scale = 1
+        v.Transform.Scale = 1
         v = ModelRenderer.ComputeFittedView(box, v, mode)
         ModelRenderer.RenderToBuffer(box, v, mode)
         Return v
@@ -39,7 +39,7 @@ Public Class RendererTests
             Dim n = CInt(If(k = 0, m.Element(e - 1).NodeI, m.Element(e - 1).NodeJ)) - 1
             Dim u = If(s = 0, 0, m.RESULTSNodesDisplacementsMAT.Item(n, 0) * s)
             Dim w = If(s = 0, 0, m.RESULTSNodesDisplacementsMAT.Item(n, 1) * s)
-            p(k) = New PointF(GeometryDrawing.ToDeviceLong(m.Node(n).X.GivenValue + u, v.Load), GeometryDrawing.ToDeviceYLong(m.Node(n).Y.GivenValue + w, v.Load, box.Height))
+            p(k) = New PointF(GeometryDrawing.ToDeviceLong(m.Node(n).X.GivenValue + u, v.Transform), GeometryDrawing.ToDeviceYLong(m.Node(n).Y.GivenValue + w, v.Transform, box.Height))
         Next
         Return New PointF(CSng(p(0).X + t * (p(1).X - p(0).X)), CSng(p(0).Y + t * (p(1).Y - p(0).Y)))
     End Function
@@ -70,7 +70,7 @@ Public Class RendererTests
     Public Sub ModelViewPaintsMembersAndTheNodalLoad()
         BuildTriangle(False)
         Dim v As TrussSession.AnalysisInput
-        v.Load.Scale = 1
+        v.Transform.Scale = 1
         v = ModelRenderer.ComputeFittedView(box, v, TrussSession.ViewMode.Model)
         ModelRenderer.PaintToPictureBox(box, v, TrussSession.ViewMode.Model)
         For e = 1 To 3
@@ -86,18 +86,18 @@ Public Class RendererTests
         ' Unanalysed, the Reactions mode must fit without reading results.
         BuildTriangle(False)
         Dim v As TrussSession.AnalysisInput
-        v.Load.Scale = 1
+        v.Transform.Scale = 1
         v = ModelRenderer.ComputeFittedView(box, v, TrussSession.ViewMode.Reactions)
-        Assert.Equal(35.0, v.Load.Scale, 9)
-        Assert.Equal(160L, GeometryDrawing.ToDeviceLength(v.Support.SymbolSize, v.Load))
+        Assert.Equal(35.0, v.Transform.Scale, 9)
+        Assert.Equal(160L, GeometryDrawing.ToDeviceLength(v.Scales.SymbolSize, v.Transform))
 
         ModelAndAnalysis.Model.Reset()
         ModelAndAnalysis.Model.AddNode(2, 1)
-        v.Support.ForceScale = 3
+        v.Scales.ForceScale = 3
         Dim fitted = ModelRenderer.ComputeFittedView(box, v, TrussSession.ViewMode.Model)
-        Assert.Equal(v.Support.SymbolSize, fitted.Support.SymbolSize)
-        Assert.Equal(3.0, fitted.Support.ForceScale)
-        Assert.Equal(200L, GeometryDrawing.ToDeviceLong(2, fitted.Load))
+        Assert.Equal(v.Scales.SymbolSize, fitted.Scales.SymbolSize)
+        Assert.Equal(3.0, fitted.Scales.ForceScale)
+        Assert.Equal(200L, GeometryDrawing.ToDeviceLong(2, fitted.Transform))
     End Sub
 
     <Theory>
@@ -131,11 +131,11 @@ Public Class RendererTests
     Public Sub ColourPlotsColourEachMemberByItsValue(mode As Integer)
         BuildTriangle(True)
         Dim v As TrussSession.AnalysisInput
-        v.Load.Scale = 1
+        v.Transform.Scale = 1
         v = ModelRenderer.ComputeFittedView(box, v, CType(mode, TrussSession.ViewMode))
         ' The members are drawn before the legend, whatever becomes of it.
         Record.Exception(Sub() ModelRenderer.RenderToBuffer(box, v, CType(mode, TrussSession.ViewMode)))
-        Dim s = v.Support.DisplacementScale
+        Dim s = v.Scales.DisplacementScale
         Assert.True(Near(At(v, 1, 0.25, s), SettingsAccess.GetSettings().Colors_Compression))
         Dim c3 = ModelRenderer.ElementColor(3, mode)
         Assert.True(c3.R > c3.B + 100)
@@ -147,9 +147,9 @@ Public Class RendererTests
         BuildTriangle(True)
         Dim v = Render(TrussSession.ViewMode.Deformed)
         ' The largest displacement component is fitted to 30 px.
-        Assert.Equal(30L, GeometryDrawing.ToDeviceLength(ModelAndAnalysis.Model.MaxDisplacement() * v.Support.DisplacementScale, v.Load))
+        Assert.Equal(30L, GeometryDrawing.ToDeviceLength(ModelAndAnalysis.Model.MaxDisplacement() * v.Scales.DisplacementScale, v.Transform))
         Dim deformed = SettingsAccess.GetSettings().ColorsD_DeformedModel
-        Assert.True(Near(At(v, 1, 0.9, v.Support.DisplacementScale), deformed))
+        Assert.True(Near(At(v, 1, 0.9, v.Scales.DisplacementScale), deformed))
         Assert.False(Near(At(v, 1, 0.9), deformed))
     End Sub
 
