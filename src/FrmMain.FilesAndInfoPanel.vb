@@ -167,7 +167,7 @@ Partial Public Class FrmMain
         TrussSession.Display = TrussSession.ViewMode.Model
         TrussSession.CurrentTool = TrussSession.ToolMode.Normal
         Me.PictureBox1.Cursor = Cursors.Cross
-        ViewHelpers.PushModel()
+        ViewHelpers.ResetModelHistory()
         ViewHelpers.ResetHistory()
         ' Undo is enabled only when ViewHistoryIndex is nonzero after the history reset.
         If TrussSession.ViewHistoryIndex = 0 Then

@@ -115,7 +115,7 @@ Module ViewHelpers
 
     End Sub
 
-    Public Sub PushModel()
+    Public Sub ResetModelHistory()
 
         ' Leaves the current model as the only snapshot, at level 0.
         TrussSession.ModelHistoryIndex = 0
