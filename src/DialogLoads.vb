@@ -20,7 +20,7 @@ Public Class DialogLoads
 
     Friend Sub OK_Button_Click(ByVal sender As Object, ByVal e As EventArgs) Handles OK_Button.Click
         For Each Box As TextBox In {TxtAccelerationX, TxtAccelerationY}
-            If Box.Text <> CStr(Box.Tag) AndAlso Not TextHelpers.MatchesFirstPattern(Box.Text) Then
+            If Box.Text <> CStr(Box.Tag) AndAlso Not TextHelpers.IsNumber(Box.Text) Then
                 ViewHelpers.ShowStatusMessage(LblStatus, "invalid number", ViewHelpers.HighlightLevel.Error, 4)
                 Box.Focus()
                 Exit Sub

@@ -121,7 +121,7 @@ Partial Public Class FrmElements
 		Dim tb = DirectCast(sender, TextBox)
 		Dim Cancel As Boolean
 		' ========================================================================== 
-		If TextHelpers.MatchesAnyPattern(tb.Text) = False Then
+		If TextHelpers.IsNumberOrLetterLabel(tb.Text) = False Then
 			' Empty text is allowed; any other text that fits no pattern is refused and skips the
 			' zero check.
 			If tb.Text <> String.Empty Then
@@ -130,7 +130,7 @@ Partial Public Class FrmElements
 			End If
 		End If
 		' ========================================================================== 
-		If TextHelpers.MatchesFirstPattern(tb.Text) Then
+		If TextHelpers.IsNumber(tb.Text) Then
 			' Val returns 0 for "0" and "0.0" as well as for empty text, so the empty check keeps
 			' a cleared box valid while a zero value is refused.
 			If Val(tb.Text) = 0 AndAlso tb.Text <> String.Empty Then

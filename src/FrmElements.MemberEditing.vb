@@ -107,14 +107,14 @@ Partial Public Class FrmElements
                     e.Cancel = True
                     Exit Sub
                 End If
-                If Not TextHelpers.MatchesAnyPattern(newContent) Then
+                If Not TextHelpers.IsNumberOrLetterLabel(newContent) Then
                     DataGridView1.Rows(e.RowIndex).ErrorText = "invalid number"
                     e.Cancel = True
                     Exit Sub
                 Else
-                    ' MatchesFirstPattern picks the numeric form. Anything else that matched a
+                    ' IsNumber picks the numeric form. Anything else that matched a
                     ' pattern is read as a letter label through ParseIndex.
-                    If TextHelpers.MatchesFirstPattern(newContent) Then
+                    If TextHelpers.IsNumber(newContent) Then
                         ' Val reads the leading number, so "2.5" passes the pattern but fails the
                         ' whole-number test.
                         If Val(newContent) <= 0 OrElse Val(newContent) <> Int(Val(newContent)) Then
@@ -347,14 +347,14 @@ Partial Public Class FrmElements
         If Me.TextBox1.Text = String.Empty Then
             ViewHelpers.ShowStatusMessage(Label20, "node J field must not be empty", ViewHelpers.HighlightLevel.Error, 4)
             Exit Sub
-        ElseIf Not TextHelpers.MatchesAnyPattern(Me.TextBox1.Text) Then
+        ElseIf Not TextHelpers.IsNumberOrLetterLabel(Me.TextBox1.Text) Then
             ViewHelpers.ShowStatusMessage(Label20, "invalid number (node J)", ViewHelpers.HighlightLevel.Error, 4)
             Exit Sub
         Else
             Dim NodeJ As Long
             ' Node J is accepted in letter form through ToColumnIndex or in numeric form through
             ' Val. The first failed check shows a status message and adds nothing.
-            If TextHelpers.MatchesSecondPattern(Me.TextBox1.Text) Then
+            If TextHelpers.IsLetterLabel(Me.TextBox1.Text) Then
                 NodeJ = TextHelpers.ToColumnIndex(Me.TextBox1.Text)
                 If NodeJ <= 0 Then
                     ViewHelpers.ShowStatusMessage(Label20, "invalid number (node J)", ViewHelpers.HighlightLevel.Error, 4)
@@ -364,7 +364,7 @@ Partial Public Class FrmElements
                     Exit Sub
                 End If
             End If
-            If TextHelpers.MatchesFirstPattern(Me.TextBox1.Text) Then
+            If TextHelpers.IsNumber(Me.TextBox1.Text) Then
                 NodeJ = CLng(Val(Me.TextBox1.Text))
                 ' Zero and negative are tested before the whole-number test, so "-1.5" is reported
                 ' as negative.
@@ -386,12 +386,12 @@ Partial Public Class FrmElements
             If Me.TextBox2.Text = String.Empty Then
                 ViewHelpers.ShowStatusMessage(Label20, "node I field must not be empty", ViewHelpers.HighlightLevel.Error, 4)
                 Exit Sub
-            ElseIf Not TextHelpers.MatchesAnyPattern(Me.TextBox2.Text) Then
+            ElseIf Not TextHelpers.IsNumberOrLetterLabel(Me.TextBox2.Text) Then
                 ViewHelpers.ShowStatusMessage(Label20, "invalid number (node I)", ViewHelpers.HighlightLevel.Error, 4)
                 Exit Sub
             Else
                 Dim NodeI As Long
-                If TextHelpers.MatchesSecondPattern(Me.TextBox2.Text) Then
+                If TextHelpers.IsLetterLabel(Me.TextBox2.Text) Then
                     NodeI = TextHelpers.ToColumnIndex(Me.TextBox2.Text)
                     If NodeI <= 0 Then
                         ViewHelpers.ShowStatusMessage(Label20, "invalid number (node I)", ViewHelpers.HighlightLevel.Error, 4)
@@ -401,7 +401,7 @@ Partial Public Class FrmElements
                         Exit Sub
                     End If
                 End If
-                If TextHelpers.MatchesFirstPattern(Me.TextBox2.Text) Then
+                If TextHelpers.IsNumber(Me.TextBox2.Text) Then
                     NodeI = CLng(Val(Me.TextBox2.Text))
                     If Val(Me.TextBox2.Text) = 0 Then
                         ViewHelpers.ShowStatusMessage(Label20, "invalid number (node I)", ViewHelpers.HighlightLevel.Error, 4)

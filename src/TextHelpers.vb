@@ -36,19 +36,19 @@ Module TextHelpers
     ''' <summary>
     ''' A number: an optional sign, digits, optional decimals.
     ''' </summary>
-    Public Function MatchesFirstPattern(ByVal s As String) As Boolean
+    Public Function IsNumber(ByVal s As String) As Boolean
         Return s IsNot Nothing AndAlso Regex.IsMatch(s.Trim(), "^[+-]?(\d+\.?\d*|\.\d+)$")
     End Function
 
     ''' <summary>
     ''' A letter label: A, B, ..., Z, AA, AB, ...
     ''' </summary>
-    Public Function MatchesSecondPattern(ByVal s As String) As Boolean
+    Public Function IsLetterLabel(ByVal s As String) As Boolean
         Return s IsNot Nothing AndAlso Regex.IsMatch(s.Trim(), "^[A-Za-z]+$")
     End Function
 
-    Public Function MatchesAnyPattern(ByVal s As String) As Boolean
-        Return MatchesFirstPattern(s) OrElse MatchesSecondPattern(s)
+    Public Function IsNumberOrLetterLabel(ByVal s As String) As Boolean
+        Return IsNumber(s) OrElse IsLetterLabel(s)
     End Function
 
     ''' <summary>
@@ -80,8 +80,8 @@ Module TextHelpers
     ''' </summary>
     Public Function ParseIndex(ByVal value As Object) As Long
         Dim s As String = If(value Is Nothing, String.Empty, value.ToString())
-        If MatchesFirstPattern(s) Then Return CLng(Val(s))
-        If MatchesSecondPattern(s) Then Return ToColumnIndex(s)
+        If IsNumber(s) Then Return CLng(Val(s))
+        If IsLetterLabel(s) Then Return ToColumnIndex(s)
         Return 0
     End Function
 

@@ -61,7 +61,7 @@ Module ViewHelpers
     Public Function RejectInvalidEdits(ByVal Grid As DataGridView, ByVal FirstCol As Integer, ByVal LastCol As Integer, ByVal Status As Label, ByVal Kind As String) As Boolean
         For R As Integer = 0 To Grid.Rows.Count - 1
             For C As Integer = FirstCol To LastCol
-                If IsCellEdited(Grid, R, C) AndAlso Not TextHelpers.MatchesFirstPattern(CStr(Grid.Item(C, R).Value)) Then
+                If IsCellEdited(Grid, R, C) AndAlso Not TextHelpers.IsNumber(CStr(Grid.Item(C, R).Value)) Then
                     Grid.Rows(R).ErrorText = "invalid number"
                     Grid.CurrentCell = Grid.Item(C, R)
                     ShowStatusMessage(Status, "invalid number (" & Kind & " " & CStr(Grid.Rows(R).HeaderCell.Value) & ")", HighlightLevel.Error, 4)
