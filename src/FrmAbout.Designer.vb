@@ -105,7 +105,7 @@ Partial Class FrmAbout
         'HomepageLogo
         '
         Me.HomepageLogo.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.HomepageLogo.Image = LocalizedResources.GetBitmapPrimary()
+        Me.HomepageLogo.Image = LocalizedResources.GetAboutLogo()
         Me.HomepageLogo.Location = New System.Drawing.Point(15, 140)
         Me.HomepageLogo.Name = "PBox1"
         Me.HomepageLogo.Size = New System.Drawing.Size(150, 93)

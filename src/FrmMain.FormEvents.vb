@@ -25,7 +25,7 @@ Partial Public Class FrmMain
         _zoomWindowPen.DashStyle = System.Drawing.Drawing2D.DashStyle.Dash
         AddHandler AppUtilities.HideTimer.Tick, AddressOf AppUtilities.OnHideTimerTick
 
-        Me.Icon = LocalizedResources.GetIconSecondary()
+        Me.Icon = LocalizedResources.GetWindowIcon()
         ' assign the size, location, windowstate
         Me.Size = My.Settings.HiddenMainForm_Size
         _cachedSize = Me.Size

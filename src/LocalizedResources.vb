@@ -4,17 +4,17 @@
 ''' </summary>
 Module LocalizedResources
 
-    Public Function GetBitmapPrimary() As Image
+    Public Function GetAboutLogo() As Image
         Return New Bitmap(64, 64)
     End Function
 
-    Public Function GetIconSecondary() As Icon
+    Public Function GetWindowIcon() As Icon
         Using blank As New Bitmap(32, 32)
             Return Icon.FromHandle(blank.GetHicon())
         End Using
     End Function
 
-    Public Function GetBitmapTertiary() As Bitmap
+    Public Function GetTruss2DIcon() As Bitmap
         Return New Bitmap(40, 52)
     End Function
 

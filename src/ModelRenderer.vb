@@ -89,7 +89,7 @@ Module ModelRenderer
         If SettingsAccess.GetSettings().DrawGeneral_ShowTruss2DIcon Then
             Dim iconWidth, iconHeight As Integer
             Dim imageAttr As New ImageAttributes
-            Dim icon As New Bitmap(LocalizedResources.GetBitmapTertiary())
+            Dim icon As New Bitmap(LocalizedResources.GetTruss2DIcon())
             iconWidth = 40
             iconHeight = 52
             ' The 40x52 icon sits 20 px in from the right and bottom edges. Only the top-left
