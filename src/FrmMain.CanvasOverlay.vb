@@ -439,7 +439,7 @@ Partial Public Class FrmMain
                                 Case Else : offsetI = 18
                             End Select
 
-                            GeometryDrawing.DrawMemberArrow(e.Graphics, TrussSession.CurrentInput.Transform, arrowPen, arrowOutline, startNode.X, startNode.Y, offsetI, 0, elementAngle + arrowAngle, CInt(arrowLength), arrowHeadLength, arrowHeadWidth, True, arrowFillBrush, True)
+                            GeometryDrawing.DrawArrow(e.Graphics, TrussSession.CurrentInput.Transform, arrowPen, arrowOutline, startNode.X, startNode.Y, offsetI, 0, elementAngle + arrowAngle, CInt(arrowLength), arrowHeadLength, arrowHeadWidth, True, arrowFillBrush, True)
                             forceText = MathUtils.FormatFixed(Math.Abs(endForceI), ModelAndAnalysis.Model.Decimals.Force)
                             If SettingsAccess.GetSettings().DrawModel_ShowUnitsOnDrawing Then forceText &= TextHelpers.PrefixIfNotEmpty(ModelAndAnalysis.Model.Units.Force)
                             ' The label always sits arrowLength + 18 px back, whatever the sign.
@@ -466,7 +466,7 @@ Partial Public Class FrmMain
                                 Case Else : offsetJ = CInt(-(arrowLength + 18))
                             End Select
 
-                            GeometryDrawing.DrawMemberArrow(e.Graphics, TrussSession.CurrentInput.Transform, arrowPen, arrowOutline, endNode.X, endNode.Y, offsetJ, 0, elementAngle + arrowAngle, CInt(arrowLength), arrowHeadLength, arrowHeadWidth, True, arrowFillBrush, True)
+                            GeometryDrawing.DrawArrow(e.Graphics, TrussSession.CurrentInput.Transform, arrowPen, arrowOutline, endNode.X, endNode.Y, offsetJ, 0, elementAngle + arrowAngle, CInt(arrowLength), arrowHeadLength, arrowHeadWidth, True, arrowFillBrush, True)
                             forceText = MathUtils.FormatFixed(Math.Abs(endForceJ), ModelAndAnalysis.Model.Decimals.Force)
                             If SettingsAccess.GetSettings().DrawModel_ShowUnitsOnDrawing Then forceText &= TextHelpers.PrefixIfNotEmpty(ModelAndAnalysis.Model.Units.Force)
                             GeometryDrawing.DrawRotatedLabel(e.Graphics, TrussSession.CurrentInput.Transform, endForceFont, endForceBrush, endNode.X, endNode.Y, forceText, elementAngle, Nothing, GeometryDrawing.GetAngleStringFormat(0), CInt(arrowLength + 18), 0)

@@ -346,7 +346,7 @@ Friend Module GeometryDrawing
         p.RotateAt(-Rotate, P_f, System.Drawing.Drawing2D.MatrixOrder.Append)
         g.Transform = p
         ' dx and dy are pixels added after conversion, so a positive dy moves the text down on
-        ' screen, whereas DrawMemberArrow subtracts dy.
+        ' screen, whereas DrawArrow subtracts dy.
         g.DrawString(s, Font, fColor,
                      CSng(ToDeviceLong(x, ps) + dx),
                      CSng(ToDeviceYLong(y, ps, vh) + dy),
@@ -394,7 +394,7 @@ Friend Module GeometryDrawing
         If sf Is Nothing Then tempSf.Dispose()
     End Sub
 #Region "MemberLine"
-    Public Sub DrawMemberArrow(ByVal g As Graphics, ByVal ps As TrussSession.NodalLoad2, _
+    Public Sub DrawArrow(ByVal g As Graphics, ByVal ps As TrussSession.NodalLoad2, _
                                ByVal pLine As Pen, ByVal dLine As Pen, _
                                ByVal x As Double, ByVal y As Double, _
                                ByVal dx As Integer, ByVal dy As Integer, _

@@ -646,7 +646,7 @@ Module ModelRenderer
                             arrowLength = TrussSession.MinArrowLength
                         End If
                         If SettingsAccess.GetSettings().DrawModel_LoadsShowNodal Then
-                            GeometryDrawing.DrawMemberArrow(g, view.Transform, loadPen, headPen, x - shiftX, y, CInt(-arrowLength), 0, angle, CInt(arrowLength), headLength, headWidth, True, headBrush, True)
+                            GeometryDrawing.DrawArrow(g, view.Transform, loadPen, headPen, x - shiftX, y, CInt(-arrowLength), 0, angle, CInt(arrowLength), headLength, headWidth, True, headBrush, True)
                         End If
                         If SettingsAccess.GetSettings().DrawModel_LoadsShowNodalValues Then
                             valueText = MathUtils.FormatFixed(Math.Abs(ModelAndAnalysis.Model.NodalLoad(i - 1).FX.GivenValue), ModelAndAnalysis.Model.Decimals.Force)
@@ -667,7 +667,7 @@ Module ModelRenderer
                             angle = 270
                         End If
                         If SettingsAccess.GetSettings().DrawModel_LoadsShowNodal Then
-                            GeometryDrawing.DrawMemberArrow(g, view.Transform, loadPen, headPen, x, y - shiftY, CInt(-arrowLength), 0, angle, CInt(arrowLength), headLength, headWidth, True, headBrush, True)
+                            GeometryDrawing.DrawArrow(g, view.Transform, loadPen, headPen, x, y - shiftY, CInt(-arrowLength), 0, angle, CInt(arrowLength), headLength, headWidth, True, headBrush, True)
                         End If
                         If SettingsAccess.GetSettings().DrawModel_LoadsShowNodalValues Then
                             valueText = MathUtils.FormatFixed(Math.Abs(ModelAndAnalysis.Model.NodalLoad(i - 1).FY.GivenValue), ModelAndAnalysis.Model.Decimals.Force)
@@ -693,7 +693,7 @@ Module ModelRenderer
                             arrowLength = TrussSession.MinArrowLength
                         End If
                         If SettingsAccess.GetSettings().DrawModel_LoadsShowNodal Then
-                            GeometryDrawing.DrawMemberArrow(g, view.Transform, loadPen, headPen, x - resultShiftX, y - resultShiftY, CInt(-arrowLength), 0, angle, CInt(arrowLength), headLength, headWidth, True, headBrush, True)
+                            GeometryDrawing.DrawArrow(g, view.Transform, loadPen, headPen, x - resultShiftX, y - resultShiftY, CInt(-arrowLength), 0, angle, CInt(arrowLength), headLength, headWidth, True, headBrush, True)
                         End If
                         If SettingsAccess.GetSettings().DrawModel_LoadsShowNodalValues Then
                             valueText = MathUtils.FormatFixed(magnitude, ModelAndAnalysis.Model.Decimals.Force)
@@ -972,7 +972,7 @@ Module ModelRenderer
                     If SettingsAccess.GetSettings().DrawModel_LoadsShowNodal Then
                         ' The extra 18 px appears both in the arrow call and in the label offset
                         ' below, which keeps the value beside its arrow. Change both together.
-                        GeometryDrawing.DrawMemberArrow(g, view.Transform, arrowPen, headPen, x, y, CInt(-arrowLength - 18), 0, angle, CInt(arrowLength), headLength, headWidth, True, headBrush, True)
+                        GeometryDrawing.DrawArrow(g, view.Transform, arrowPen, headPen, x, y, CInt(-arrowLength - 18), 0, angle, CInt(arrowLength), headLength, headWidth, True, headBrush, True)
                     End If
                     If SettingsAccess.GetSettings().DrawModel_LoadsShowNodalValues Then
                         valueText = MathUtils.FormatFixed(Math.Abs(reactionX), ModelAndAnalysis.Model.Decimals.Force)
@@ -998,7 +998,7 @@ Module ModelRenderer
                         arrowLength = TrussSession.MinArrowLength
                     End If
                     If SettingsAccess.GetSettings().DrawModel_LoadsShowNodal Then
-                        GeometryDrawing.DrawMemberArrow(g, view.Transform, arrowPen, headPen, x, y, CInt(-arrowLength - 18), 0, angle, CInt(arrowLength), headLength, headWidth, True, headBrush, True)
+                        GeometryDrawing.DrawArrow(g, view.Transform, arrowPen, headPen, x, y, CInt(-arrowLength - 18), 0, angle, CInt(arrowLength), headLength, headWidth, True, headBrush, True)
                     End If
                     If SettingsAccess.GetSettings().DrawModel_LoadsShowNodalValues Then
                         valueText = MathUtils.FormatFixed(Math.Abs(reactionY), ModelAndAnalysis.Model.Decimals.Force)
