@@ -267,7 +267,7 @@ Partial Public Class FrmElements
 
             Dim nForceC As Double = UnitConversionTables.ConvertToDisplayUnits(nForce, QuantityKind.Stress, Model.Units)
             Dim pcrC As Double = UnitConversionTables.ConvertToDisplayUnits(pcrStress, QuantityKind.Stress, Model.Units)
-            Dim gamma_RadC As Double = Model.ElementVectorLengthInUnits(rowIndex + 1)   'LOCAL x GLOBAL
+            Dim gamma_RadC As Double = Model.ElementAngleInUnits(rowIndex + 1)   'LOCAL x GLOBAL
 
 
             ' Columns 4 to 9 hold length, angle, volume, mass, axial capacity and buckling load,
@@ -488,7 +488,7 @@ Partial Public Class FrmElements
 
                     Dim nForceC As Double = UnitConversionTables.ConvertToDisplayUnits(nForce, QuantityKind.Stress, Model.Units)
                     Dim pcrC As Double = UnitConversionTables.ConvertToDisplayUnits(pcrStress, QuantityKind.Stress, Model.Units)
-                    Dim gamma_RadC As Double = Model.ElementVectorLengthInUnits(RowIndex + 1)   'LOCAL x GLOBAL
+                    Dim gamma_RadC As Double = Model.ElementAngleInUnits(RowIndex + 1)   'LOCAL x GLOBAL
 
                     '----------------------------------
 

@@ -447,7 +447,7 @@ Partial Public Class FrmElements
             Dim pUy As Double = Model.Material(CInt(El.Material) - 1).YieldStress.ConvertTo(QuantityKind.Stress, Model.Units)
             Dim L As Double = Model.ElementLength(r + 1)
             Row.Cells(4).Value = MathUtils.FormatFixed(Model.ElementLengthInUnits(r + 1), Model.Decimals.Length1)
-            Row.Cells(5).Value = MathUtils.FormatFixed(Model.ElementVectorLengthInUnits(r + 1), Model.Decimals.Angle)
+            Row.Cells(5).Value = MathUtils.FormatFixed(Model.ElementAngleInUnits(r + 1), Model.Decimals.Angle)
             Row.Cells(6).Value = MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(L * A, QuantityKind.Volume, Model.Units), Model.Decimals.Volume)
             Row.Cells(7).Value = MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(L * A * gamma, QuantityKind.Mass, Model.Units), Model.Decimals.Mass)
             Row.Cells(8).Value = MathUtils.FormatFixed(UnitConversionTables.ConvertToDisplayUnits(pUy * A, QuantityKind.Force, Model.Units), Model.Decimals.Force)

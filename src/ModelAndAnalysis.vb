@@ -811,7 +811,7 @@ Partial Module ModelAndAnalysis
         End Sub
 
         ''' <summary>
-        ''' Swapping the ends reverses the I-to-J direction that ElementVectorLength and
+        ''' Swapping the ends reverses the I-to-J direction that ElementAngle and
         ''' DeflectedPoint measure from.
         ''' </summary>
         Public Sub FlipElement(ByVal E As Long)
@@ -943,7 +943,7 @@ Partial Module ModelAndAnalysis
             Return Math.Sqrt((X1 - X2) ^ 2 + (Y1 - Y2) ^ 2)
         End Function
 
-        Public Function ElementVectorLength(ByVal El As Long) As Double
+        Public Function ElementAngle(ByVal El As Long) As Double
             Dim D1 As Long = Element(El - 1).NodeI
             Dim D2 As Long = Element(El - 1).NodeJ
             Dim X1 As Double = Node(D1 - 1).X.GivenValue
@@ -957,8 +957,8 @@ Partial Module ModelAndAnalysis
         ''' <summary>
         ''' The result is converted as an Angle quantity.
         ''' </summary>
-        Public Function ElementVectorLengthInUnits(ByVal El As Long) As Double
-            Return UnitConversionTables.ConvertToDisplayUnits(ElementVectorLength(El), QuantityKind.Angle, Model.Units)
+        Public Function ElementAngleInUnits(ByVal El As Long) As Double
+            Return UnitConversionTables.ConvertToDisplayUnits(ElementAngle(El), QuantityKind.Angle, Model.Units)
         End Function
 
         ''' <summary>

@@ -497,7 +497,7 @@ Module ModelRenderer
             pointJ.Y = ModelAndAnalysis.Model.Node(nodeJ - 1).Y.GivenValue
             midPoint.X = (4.5 * pointI.X + 5.5 * pointJ.X) / 10
             midPoint.Y = (4.5 * pointI.Y + 5.5 * pointJ.Y) / 10
-            ModelAndAnalysis.Model.ElementVectorLengthInUnits(e)
+            ModelAndAnalysis.Model.ElementAngleInUnits(e)
             length = ModelAndAnalysis.Model.ElementLengthInUnits(e)
             ' The member angle is taken from the node coordinates in radians. angleDeg rotates the
             ' label, and angleDisplay is only the printed value in the model's angle unit.
@@ -1092,7 +1092,7 @@ Module ModelRenderer
             pointI.Y = CSng(ModelAndAnalysis.Model.Node(nodeI - 1).Y.GivenValue)
             pointJ.X = CSng(ModelAndAnalysis.Model.Node(nodeJ - 1).X.GivenValue)
             pointJ.Y = CSng(ModelAndAnalysis.Model.Node(nodeJ - 1).Y.GivenValue)
-            ModelAndAnalysis.Model.ElementVectorLengthInUnits(f)
+            ModelAndAnalysis.Model.ElementAngleInUnits(f)
             ModelAndAnalysis.Model.ElementLength(f)
             elasticity = ModelAndAnalysis.Model.Material(ModelAndAnalysis.Model.Element(f - 1).Material - 1).ElasticModulus2.ConvertTo(ModelAndAnalysis.QuantityKind.ElasticModulus, ModelAndAnalysis.Model.Units)
             area = ModelAndAnalysis.Model.Section(ModelAndAnalysis.Model.Element(f - 1).Section - 1).Area.ConvertTo(ModelAndAnalysis.QuantityKind.Area, ModelAndAnalysis.Model.Units)
