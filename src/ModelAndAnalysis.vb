@@ -12,11 +12,11 @@ Partial Module ModelAndAnalysis
     Public ReducedStiffness As Matrix1
     Public ReducedForces As Matrix1
     ''' <summary>
-    ''' SolveDisplacements assigns these from the reordered net load vector: FreeDisplacements
-    ''' gets the free-DOF part and SupportReactions the constrained-DOF part.
+    ''' PartitionNetLoads assigns these from the reordered net load vector: FreeLoads
+    ''' gets the free-DOF part and ConstrainedLoads the constrained-DOF part.
     ''' </summary>
-    Public FreeDisplacements As Matrix1
-    Public SupportReactions As Matrix1
+    Public FreeLoads As Matrix1
+    Public ConstrainedLoads As Matrix1
 
     Public Enum QuantityKind
         Coordinates = 0
@@ -488,7 +488,7 @@ Partial Module ModelAndAnalysis
 
         ''' <summary>
         ''' DofIndex, NodeOfDof, DofDirection, AddEquivalentForces and the load vector in
-        ''' SolveDisplacements all write the factor 2 directly, so they depend on this value.
+        ''' PartitionNetLoads all write the factor 2 directly, so they depend on this value.
         ''' </summary>
         Public Const DOFsPerNode As Integer = 2
 
@@ -1300,7 +1300,7 @@ Partial Module ModelAndAnalysis
 
         End Sub
 
-        Public Sub SolveDisplacements()
+        Public Sub PartitionNetLoads()
             Dim FBE As New Matrix1(CInt(NumDOFs), 1) ' Column vector of the applied nodal loads
             Dim FRF As Matrix1
             Dim L As Long
@@ -1320,11 +1320,11 @@ Partial Module ModelAndAnalysis
             Dim RGSM As Matrix1 = ReorderVector(FRF, DOFsRearrangedOrderVEC)
 
             ' Split into free and constrained parts
-            FreeDisplacements = RGSM.Submatrix(1, 1, UnknownDisplacementsNUM, 1)
+            FreeLoads = RGSM.Submatrix(1, 1, UnknownDisplacementsNUM, 1)
             ' After reordering, the first UnknownDisplacementsNUM rows belong to free DOFs and
             ' the rest to constrained DOFs, so RearrangeDofs must run first. At this point
             ' both globals hold parts of the net load vector.
-            SupportReactions = RGSM.Submatrix(UnknownDisplacementsNUM + 1, 1, NumDOFs, 1)
+            ConstrainedLoads = RGSM.Submatrix(UnknownDisplacementsNUM + 1, 1, NumDOFs, 1)
         End Sub
 
         ''' <summary>
@@ -1738,7 +1738,7 @@ Partial Module ModelAndAnalysis
         ''' Linear analysis of the model. Assembles the global stiffness matrix (members EA/L in
         ''' global axes, springs on the diagonal) and the equivalent nodal forces of the member
         ''' loads (distributed loads plus density times area times the base acceleration, stored
-        ''' as the fixed-end reactions -wL/2 that SolveDisplacements subtracts), solves the free
+        ''' as the fixed-end reactions -wL/2 that PartitionNetLoads subtracts), solves the free
         ''' DOFs and fills the three RESULTS matrices in metric base units: node displacements
         ''' (ux, uy), member forces (column 1 = axial force N, tension positive, column 0 = -N)
         ''' and reactions acting on the structure (constraints plus springs, -k u). Analyzed is
@@ -1787,8 +1787,8 @@ Partial Module ModelAndAnalysis
             StiffnessMATRearranged = RearrangeMatrix(StiffnessMAT, DOFsRearrangedOrderVEC)
             KffMAT = StiffnessMATRearranged.Submatrix(1, 1, Nf, Nf)
             KsfMAT = StiffnessMATRearranged.Submatrix(Nf + 1, 1, NumDOFs, Nf)
-            SolveDisplacements()
-            Dim Uf As Matrix1 = MathMatrix.Solve(KffMAT, FreeDisplacements)
+            PartitionNetLoads()
+            Dim Uf As Matrix1 = MathMatrix.Solve(KffMAT, FreeLoads)
             If Uf.Item Is Nothing Then Exit Sub ' singular: the model is a mechanism or unsupported
 
             ' Scatter: free DOFs get their solved displacement, constrained DOFs stay at 0, and
@@ -1799,7 +1799,7 @@ Partial Module ModelAndAnalysis
                 If K <= Nf Then
                     U(Dof) = Uf.Item(CInt(K - 1), 0)
                 Else
-                    Rc(Dof) = -SupportReactions.Item(CInt(K - Nf - 1), 0)
+                    Rc(Dof) = -ConstrainedLoads.Item(CInt(K - Nf - 1), 0)
                     For J As Long = 1 To Nf
                         Rc(Dof) += KsfMAT.Item(CInt(K - Nf - 1), CInt(J - 1)) * Uf.Item(CInt(J - 1), 0)
                     Next J
