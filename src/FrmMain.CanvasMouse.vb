@@ -286,7 +286,7 @@ Partial Public Class FrmMain
                     If se = DialogResult.Yes Then
                         Dim defaultModulus, defaultDensity, defaultYield As Double
                         ' In SI the three defaults are used as given; otherwise they are converted
-                        ' from ImperialUnits to the model units as elastic modulus, density and
+                        ' from SIMillimetreUnits to the model units as elastic modulus, density and
                         ' stress.
                         defaultModulus = 210
                         defaultDensity = 7850
@@ -294,15 +294,15 @@ Partial Public Class FrmMain
                         If ModelAndAnalysis.Model.IsSIUnits() = False Then
                             defaultModulus = UnitConversionTables.ConvertBetweenUnits(defaultModulus,
                                                                    ModelAndAnalysis.QuantityKind.ElasticModulus,
-                                                                   ModelAndAnalysis.ImperialUnits,
+                                                                   ModelAndAnalysis.SIMillimetreUnits,
                                                                    ModelAndAnalysis.Model.Units)
                             defaultDensity = UnitConversionTables.ConvertBetweenUnits(defaultDensity,
                                                                    ModelAndAnalysis.QuantityKind.Density,
-                                                                   ModelAndAnalysis.ImperialUnits,
+                                                                   ModelAndAnalysis.SIMillimetreUnits,
                                                                    ModelAndAnalysis.Model.Units)
                             defaultYield = UnitConversionTables.ConvertBetweenUnits(defaultYield,
                                                                    ModelAndAnalysis.QuantityKind.Stress,
-                                                                   ModelAndAnalysis.ImperialUnits,
+                                                                   ModelAndAnalysis.SIMillimetreUnits,
                                                                    ModelAndAnalysis.Model.Units)
                         End If
                         ModelAndAnalysis.Model.AddMaterial(TextDecoder.DecodeString(-1800213004), defaultModulus,
@@ -336,11 +336,11 @@ Partial Public Class FrmMain
 
                         If ModelAndAnalysis.Model.IsSIUnits() = False Then
                             defaultArea = UnitConversionTables.ConvertBetweenUnits(defaultArea, ModelAndAnalysis.QuantityKind.Area,
-                                                                  ModelAndAnalysis.ImperialUnits,
+                                                                  ModelAndAnalysis.SIMillimetreUnits,
                                                                   ModelAndAnalysis.Model.Units)
                             defaultInertia = UnitConversionTables.ConvertBetweenUnits(defaultInertia,
                                                                   ModelAndAnalysis.QuantityKind.MomentOfInertia,
-                                                                  ModelAndAnalysis.ImperialUnits,
+                                                                  ModelAndAnalysis.SIMillimetreUnits,
                                                                   ModelAndAnalysis.Model.Units)
                         End If
                         ModelAndAnalysis.Model.AddSection(TextDecoder.DecodeString(-1800213222), defaultArea,

@@ -342,7 +342,7 @@ Partial Public Class FrmUnits
     End Sub
 
     ''' <summary>
-    ''' Applies ImperialUnits to the unit boxes under the same rules as the first preset: units are
+    ''' Applies SIMillimetreUnits to the unit boxes under the same rules as the first preset: units are
     ''' always written and locked, and decimals only when automatic decimals are on and the form is
     ''' not loading.
     ''' </summary>
@@ -350,26 +350,26 @@ Partial Public Class FrmUnits
 
         If Option1Radio2.Checked = True Then
 
-            CoordinatesBox.Text = ModelAndAnalysis.ImperialUnits.Coordinates
-            AccelerationBox.Text = ModelAndAnalysis.ImperialUnits.Acceleration
-            ElasticModulusBox.Text = ModelAndAnalysis.ImperialUnits.ElasticModulus
-            DensityBox.Text = ModelAndAnalysis.ImperialUnits.Density
-            StressBox.Text = ModelAndAnalysis.ImperialUnits.Stress
-            AreaBox.Text = ModelAndAnalysis.ImperialUnits.Area
-            MomentOfInertiaBox.Text = ModelAndAnalysis.ImperialUnits.MomentOfInertia
-            SectionDimsBox.Text = ModelAndAnalysis.ImperialUnits.SectionDims
-            StiffnessBox.Text = ModelAndAnalysis.ImperialUnits.Stiffness
-            ForceBox.Text = ModelAndAnalysis.ImperialUnits.Force
-            DistributedLoadBox.Text = ModelAndAnalysis.ImperialUnits.DistributedLoad
-            AngleBox.Text = ModelAndAnalysis.ImperialUnits.Angle
-            LengthBox.Text = ModelAndAnalysis.ImperialUnits.Length1
-            VolumeBox2.Text = ModelAndAnalysis.ImperialUnits.Volume
-            MassBox.Text = ModelAndAnalysis.ImperialUnits.Mass
-            MomentBox.Text = ModelAndAnalysis.ImperialUnits.Moment
-            DisplacementBox.Text = ModelAndAnalysis.ImperialUnits.Displacement
-            EnergyBox.Text = ModelAndAnalysis.ImperialUnits.Energy
-            StrainBox.Text = ModelAndAnalysis.ImperialUnits.Strain
-            UtilizationBox.Text = ModelAndAnalysis.ImperialUnits.Utilization
+            CoordinatesBox.Text = ModelAndAnalysis.SIMillimetreUnits.Coordinates
+            AccelerationBox.Text = ModelAndAnalysis.SIMillimetreUnits.Acceleration
+            ElasticModulusBox.Text = ModelAndAnalysis.SIMillimetreUnits.ElasticModulus
+            DensityBox.Text = ModelAndAnalysis.SIMillimetreUnits.Density
+            StressBox.Text = ModelAndAnalysis.SIMillimetreUnits.Stress
+            AreaBox.Text = ModelAndAnalysis.SIMillimetreUnits.Area
+            MomentOfInertiaBox.Text = ModelAndAnalysis.SIMillimetreUnits.MomentOfInertia
+            SectionDimsBox.Text = ModelAndAnalysis.SIMillimetreUnits.SectionDims
+            StiffnessBox.Text = ModelAndAnalysis.SIMillimetreUnits.Stiffness
+            ForceBox.Text = ModelAndAnalysis.SIMillimetreUnits.Force
+            DistributedLoadBox.Text = ModelAndAnalysis.SIMillimetreUnits.DistributedLoad
+            AngleBox.Text = ModelAndAnalysis.SIMillimetreUnits.Angle
+            LengthBox.Text = ModelAndAnalysis.SIMillimetreUnits.Length1
+            VolumeBox2.Text = ModelAndAnalysis.SIMillimetreUnits.Volume
+            MassBox.Text = ModelAndAnalysis.SIMillimetreUnits.Mass
+            MomentBox.Text = ModelAndAnalysis.SIMillimetreUnits.Moment
+            DisplacementBox.Text = ModelAndAnalysis.SIMillimetreUnits.Displacement
+            EnergyBox.Text = ModelAndAnalysis.SIMillimetreUnits.Energy
+            StrainBox.Text = ModelAndAnalysis.SIMillimetreUnits.Strain
+            UtilizationBox.Text = ModelAndAnalysis.SIMillimetreUnits.Utilization
 
             DisableInputControls()
 

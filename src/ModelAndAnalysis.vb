@@ -103,7 +103,7 @@ Partial Module ModelAndAnalysis
         ''' </summary>
         Public Function PresetIndex() As Integer
             If Me = BlankUnits Then Return 0
-            If Me = ImperialUnits Then Return 1
+            If Me = SIMillimetreUnits Then Return 1
             If Me = ExtendedUnits Then Return 2
             If Me = MetricUnits Then Return 3
             Return 4
@@ -115,7 +115,7 @@ Partial Module ModelAndAnalysis
         ''' </summary>
         Public Function PresetName() As String
             If Me = BlankUnits Then Return TextDecoder.DecodeString(-1800170917)
-            If Me = ImperialUnits Then Return TextDecoder.DecodeString(-1800172921)
+            If Me = SIMillimetreUnits Then Return TextDecoder.DecodeString(-1800172921)
             If Me = ExtendedUnits Then Return TextDecoder.DecodeString(-1800172736)
             If Me = MetricUnits Then Return TextDecoder.DecodeString(-1800172631)
             Return TextDecoder.DecodeString(-1800173466)
@@ -178,7 +178,7 @@ Partial Module ModelAndAnalysis
         .Utilization = String.Empty
     }
     ' ~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~
-    Public ReadOnly ImperialUnits As New UnitsStructure With {
+    Public ReadOnly SIMillimetreUnits As New UnitsStructure With {
         .Coordinates = TextDecoder.DecodeString(-1800226814),
         .Acceleration = TextDecoder.DecodeString(-1800236704),
         .ElasticModulus = TextDecoder.DecodeString(-1800261163),
@@ -1022,7 +1022,7 @@ Partial Module ModelAndAnalysis
         ''' given in, so they are used as given.
         ''' </summary>
         Public Function IsSIUnits() As Boolean
-            Return Units = ImperialUnits
+            Return Units = SIMillimetreUnits
         End Function
 
         Public Function HasDefaultUnits() As Boolean
