@@ -2,32 +2,32 @@ Partial Public Class FrmUnits
     Inherits Form
 
     ''' <summary>
-    ''' When the Option2 preset is selected, this fills all twenty unit fields from ExtendedUnits.
+    ''' When the Option2 preset is selected, this fills all twenty unit fields from ImperialUnits.
     ''' The handler also runs when the radio is unchecked, so the Checked test keeps a deselected
     ''' preset from overwriting the fields.
     ''' </summary>
     Private Sub ShowStandardUnits(ByVal sender As Object, ByVal e As EventArgs) Handles Option2Radio.CheckedChanged
         If Option2Radio.Checked Then
-            CoordinatesBox.Text = ModelAndAnalysis.ExtendedUnits.Coordinates
-            AccelerationBox.Text = ModelAndAnalysis.ExtendedUnits.Acceleration
-            ElasticModulusBox.Text = ModelAndAnalysis.ExtendedUnits.ElasticModulus
-            DensityBox.Text = ModelAndAnalysis.ExtendedUnits.Density
-            StressBox.Text = ModelAndAnalysis.ExtendedUnits.Stress
-            AreaBox.Text = ModelAndAnalysis.ExtendedUnits.Area
-            MomentOfInertiaBox.Text = ModelAndAnalysis.ExtendedUnits.MomentOfInertia
-            SectionDimsBox.Text = ModelAndAnalysis.ExtendedUnits.SectionDims
-            StiffnessBox.Text = ModelAndAnalysis.ExtendedUnits.Stiffness
-            ForceBox.Text = ModelAndAnalysis.ExtendedUnits.Force
-            DistributedLoadBox.Text = ModelAndAnalysis.ExtendedUnits.DistributedLoad
-            AngleBox.Text = ModelAndAnalysis.ExtendedUnits.Angle
-            LengthBox.Text = ModelAndAnalysis.ExtendedUnits.Length1
-            VolumeBox2.Text = ModelAndAnalysis.ExtendedUnits.Volume
-            MassBox.Text = ModelAndAnalysis.ExtendedUnits.Mass
-            MomentBox.Text = ModelAndAnalysis.ExtendedUnits.Moment
-            DisplacementBox.Text = ModelAndAnalysis.ExtendedUnits.Displacement
-            EnergyBox.Text = ModelAndAnalysis.ExtendedUnits.Energy
-            StrainBox.Text = ModelAndAnalysis.ExtendedUnits.Strain
-            UtilizationBox.Text = ModelAndAnalysis.ExtendedUnits.Utilization
+            CoordinatesBox.Text = ModelAndAnalysis.ImperialUnits.Coordinates
+            AccelerationBox.Text = ModelAndAnalysis.ImperialUnits.Acceleration
+            ElasticModulusBox.Text = ModelAndAnalysis.ImperialUnits.ElasticModulus
+            DensityBox.Text = ModelAndAnalysis.ImperialUnits.Density
+            StressBox.Text = ModelAndAnalysis.ImperialUnits.Stress
+            AreaBox.Text = ModelAndAnalysis.ImperialUnits.Area
+            MomentOfInertiaBox.Text = ModelAndAnalysis.ImperialUnits.MomentOfInertia
+            SectionDimsBox.Text = ModelAndAnalysis.ImperialUnits.SectionDims
+            StiffnessBox.Text = ModelAndAnalysis.ImperialUnits.Stiffness
+            ForceBox.Text = ModelAndAnalysis.ImperialUnits.Force
+            DistributedLoadBox.Text = ModelAndAnalysis.ImperialUnits.DistributedLoad
+            AngleBox.Text = ModelAndAnalysis.ImperialUnits.Angle
+            LengthBox.Text = ModelAndAnalysis.ImperialUnits.Length1
+            VolumeBox2.Text = ModelAndAnalysis.ImperialUnits.Volume
+            MassBox.Text = ModelAndAnalysis.ImperialUnits.Mass
+            MomentBox.Text = ModelAndAnalysis.ImperialUnits.Moment
+            DisplacementBox.Text = ModelAndAnalysis.ImperialUnits.Displacement
+            EnergyBox.Text = ModelAndAnalysis.ImperialUnits.Energy
+            StrainBox.Text = ModelAndAnalysis.ImperialUnits.Strain
+            UtilizationBox.Text = ModelAndAnalysis.ImperialUnits.Utilization
             ' The fields are locked only after they are filled, so a preset can never be edited
             ' field by field. Selecting Option4Radio is the only path that unlocks them here.
             DisableInputControls()

@@ -104,7 +104,7 @@ Partial Module ModelAndAnalysis
         Public Function PresetIndex() As Integer
             If Me = BlankUnits Then Return 0
             If Me = SIMillimetreUnits Then Return 1
-            If Me = ExtendedUnits Then Return 2
+            If Me = ImperialUnits Then Return 2
             If Me = MetricUnits Then Return 3
             Return 4
         End Function
@@ -116,7 +116,7 @@ Partial Module ModelAndAnalysis
         Public Function PresetName() As String
             If Me = BlankUnits Then Return TextDecoder.DecodeString(-1800170917)
             If Me = SIMillimetreUnits Then Return TextDecoder.DecodeString(-1800172921)
-            If Me = ExtendedUnits Then Return TextDecoder.DecodeString(-1800172736)
+            If Me = ImperialUnits Then Return TextDecoder.DecodeString(-1800172736)
             If Me = MetricUnits Then Return TextDecoder.DecodeString(-1800172631)
             Return TextDecoder.DecodeString(-1800173466)
         End Function
@@ -201,7 +201,7 @@ Partial Module ModelAndAnalysis
         .Utilization = TextDecoder.DecodeString(-1800167732)
     }
     ' ~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~~
-    Public ReadOnly ExtendedUnits As New UnitsStructure With {
+    Public ReadOnly ImperialUnits As New UnitsStructure With {
         .Coordinates = TextDecoder.DecodeString(-1800170026),
         .Acceleration = TextDecoder.DecodeString(-1800170003),
         .ElasticModulus = TextDecoder.DecodeString(-1800169991),
