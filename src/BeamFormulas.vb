@@ -51,7 +51,7 @@ Module BeamFormulas
     End Function
 
     Function ComputeShearAtSection(ByVal baseValue As Double, ByVal slope As Double, ByVal w1 As Double, ByVal w2 As Double, ByVal v1 As Double, ByVal v2 As Double, ByVal h2 As Double, ByVal h1 As Double, ByVal span As Double, ByVal x As Double) As Double
-        ' x = 0 returns early, so no zero-area trapezoid reaches ComputeRatio. span must be
+        ' x = 0 returns early, so no zero-area trapezoid reaches TrapezoidCentroid. span must be
         ' nonzero otherwise.
         If x = 0 Then
             ComputeShearAtSection = baseValue
@@ -63,14 +63,14 @@ Module BeamFormulas
             Dim centroidV, centroidW, termW As Double
             ' When the area is zero, the closed-form term is used instead of a centroid.
             If areaW <> 0 Then
-                centroidW = CDbl(MathGeometry.ComputeRatio(w1, w, h1))
+                centroidW = CDbl(MathGeometry.TrapezoidCentroid(w1, w, h1))
                 termW = areaW * (h1 - centroidW)
             Else
                 termW = x * h1 * w1 / 6
             End If
             Dim termV As Double
             If areaV <> 0 Then
-                centroidV = CDbl(MathGeometry.ComputeRatio(v1, v, h2))
+                centroidV = CDbl(MathGeometry.TrapezoidCentroid(v1, v, h2))
                 termV = -areaV * (h2 - centroidV)
             Else
                 termV = -x * h2 * v1 / 6
@@ -108,12 +108,12 @@ Module BeamFormulas
         beta5 = beta(5)
         axial = beta0 * u1.X + beta1 * u2.X
         Dim bending As Double = beta2 * u1.Y + beta3 * rot1 + beta4 * u2.Y + beta5 * rot2
-        ' ComputeRatio is called only when the two end intensities do not sum to zero.
+        ' TrapezoidCentroid is called only when the two end intensities do not sum to zero.
         If p1.X + p2.X = 0 Then
             axialLoad = 0
         Else
-            ratio = MathGeometry.ComputeRatio(p1.X, p2.X, length)
-            disp = MathGeometry.ComputeDisplacement(p1.X, p2.X, length) * (length - ratio) / length
+            ratio = MathGeometry.TrapezoidCentroid(p1.X, p2.X, length)
+            disp = MathGeometry.TrapezoidArea(p1.X, p2.X, length) * (length - ratio) / length
             axialLoad = CDbl((-(p2.X - p1.X) / (6 * length) * pos ^ 3 - p1.X / 2 * pos ^ 2 + disp * pos) / ea)
         End If
         ' This term is zero at both ends. For example, at x = L/2 it gives qL^4/(384·EI).

@@ -28,14 +28,14 @@ Friend Module MathGeometry
     ''' Average of u and v times t. Example: u=2, v=4, t=3 gives 6 + 3 = 9. Arguments are late-bound
     ''' Objects.
     ''' </summary>
-    Public Function ComputeDisplacement(u As Object, v As Object, t As Object) As Object
+    Public Function TrapezoidArea(u As Object, v As Object, t As Object) As Object
         Return u * t + 0.5 * t * (v - u)
     End Function
     ''' <summary>
     ''' Distance of a trapezoid's centroid from side a, with parallel sides a and b and height h.
     ''' Example: a=2, b=4, h=3 gives 30/18 ≈ 1.67. Fails when a + b = 0.
     ''' </summary>
-    Public Function ComputeRatio(a As Object, b As Object, h As Object) As Object
+    Public Function TrapezoidCentroid(a As Object, b As Object, h As Object) As Object
         Return (a + 2 * b) * h / (3 * (a + b))
     End Function
     ''' <summary> Trung điểm của đoạn thẳng AB.</summary>
