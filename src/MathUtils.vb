@@ -451,11 +451,11 @@ Module MathUtils
         Return String.Join(String.Empty, result.ToArray())
     End Function
     ''' <summary>
-    ''' Divides by inMax - outMin, so those two must differ. Example: (0, 10, 4, 2, 3) gives 2 + 10
+    ''' Divides by x2 - x1, so those two must differ. Example: (0, 10, 4, 2, 3) gives 2 + 10
     ''' * (3 - 2) / 4 = 4.5.
     ''' </summary>
-    Function Interpolate(ByVal outMin As Double, ByVal inMin As Double, ByVal inMax As Double, ByVal outMax As Double, ByVal value As Double) As Double
-        Return outMax + (inMin - outMin) * (value - outMax) / (inMax - outMin)
+    Function Interpolate(ByVal x1 As Double, ByVal x As Double, ByVal x2 As Double, ByVal y1 As Double, ByVal y2 As Double) As Double
+        Return y1 + (x - x1) * (y2 - y1) / (x2 - x1)
     End Function
 
 End Module
