@@ -243,7 +243,7 @@ Module MathUtils
     ''' Builds the Format pattern by appending one decoded piece per requested digit, then parses
     ''' the formatted text back with Val.
     ''' </summary>
-    Function RoundToSignificant(ByVal value As Double, ByVal point As Integer) As Double
+    Function RoundToDecimals(ByVal value As Double, ByVal point As Integer) As Double
         Dim i As Integer
         Dim str As String = TextDecoder.DecodeString(-1800167745)
         For i = 1 To point
@@ -260,7 +260,7 @@ Module MathUtils
         If mupltiple = 0 Then
             Return 0
         Else
-            Return RoundToSignificant(value / mupltiple, 0) * mupltiple
+            Return RoundToDecimals(value / mupltiple, 0) * mupltiple
         End If
     End Function
 

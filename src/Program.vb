@@ -653,7 +653,7 @@ Module TrussAnalysis
     End Sub
 
     Public Function FormatFixedWidth(ByVal Value As Double, ByVal Width As Integer, ByVal Decimals As Integer) As String
-        Value = MathUtils.RoundToSignificant(Value, Decimals)
+        Value = MathUtils.RoundToDecimals(Value, Decimals)
         Dim Result As String
         Dim Zeros As String = String.Empty
         Dim i, j, m, n As Integer
