@@ -148,7 +148,7 @@ Module TrussAnalysis
         Next i
 
         For ee = 1 To lq
-            ' Only a value of exactly 1 marks a DOF as fixed in ApplyLoadFactors.
+            ' Only a value of exactly 1 marks a DOF as fixed in ApplyFixedDofs.
             pos = (CInt(SupportTable(ee, 1)) - 1) * 2 + 1
 
             ifixedG(pos) = SupportTable(ee, 2)
@@ -156,11 +156,11 @@ Module TrussAnalysis
 
         Next ee
 
-        ComputeBarForces(n1, m1, cc, df, ICONN, JCONN, T11, T12, T21, T22, BarLength)
+        ComputeBarGeometry(n1, m1, cc, df, ICONN, JCONN, T11, T12, T21, T22, BarLength)
         ' This must come before the first force update, so that with DU = DV = 0 each bar starts
         ' at Force = PreForce.
-        ZeroConstrainedRows(m1, DU, DV, PreForce, ms, Disp)
-        UpdateNodalStiffnessSums(m1, BarLength, DU, DV, Extension, PreForce, AxialForce, moduluse)
+        InitializeState(m1, DU, DV, PreForce, ms, Disp)
+        UpdateBarForces(m1, BarLength, DU, DV, Extension, PreForce, AxialForce, moduluse)
 
         'NONLINEAR LOOP
         Do
@@ -177,7 +177,7 @@ Module TrussAnalysis
 
             'solver route
             '=============================
-            ApplyLoadFactors(ms, RigK, dum11, Disp, ifixedG)
+            ApplyFixedDofs(ms, RigK, dum11, Disp, ifixedG)
             SolveLinearSystem(ms, RigK, dum11, DeltaDisp, Perm)
 
             For i = 1 To ms
@@ -185,8 +185,8 @@ Module TrussAnalysis
                 Disp(i) = Disp(i) + DeltaDisp(i)
             Next i
 
-            ApplyDisplacementIncrement(m1, DU, DV, T11, T12, T21, T22, Disp, ms, ICONN, JCONN)
-            UpdateNodalStiffnessSums(m1, BarLength, DU, DV, Extension, PreForce, AxialForce, moduluse)
+            ComputeBarDeformations(m1, DU, DV, T11, T12, T21, T22, Disp, ms, ICONN, JCONN)
+            UpdateBarForces(m1, BarLength, DU, DV, Extension, PreForce, AxialForce, moduluse)
 
             'SUM up
             L1 = 0
@@ -219,9 +219,9 @@ Module TrussAnalysis
             ' error1 starts at 0, so on the first pass Norm is 1 whenever L1 is nonzero. The exit
             ' test runs only from the second pass on.
             If tt = 1 Then
-                RecoverElementStresses(n1, m1, AxialForce, Disp, ms, PreForce, cc, df, XNew, YNew)
+                ComputeDeformedPositions(n1, m1, AxialForce, Disp, ms, PreForce, cc, df, XNew, YNew)
             Else
-                RecoverElementStresses(n1, m1, AxialForce, Disp, ms, PreForce, cc, df, XNew, YNew)
+                ComputeDeformedPositions(n1, m1, AxialForce, Disp, ms, PreForce, cc, df, XNew, YNew)
 
                 If Not (Math.Abs(Norm) >= tolerance) Then
 
@@ -262,7 +262,7 @@ Module TrussAnalysis
     ''' d = ((L + du)/l, dv/l) is the deformed bar direction in local axes. l = L + Extension, so
     ''' Extension must already be current for this bar.
     ''' </summary>
-    Public Sub AssembleElementLoads(ByVal NumOfElements, ByVal el, ByVal BarLength, ByVal DU, ByVal DV, ByVal Extension, ByVal DirVec)
+    Public Sub ComputeDirectionVector(ByVal NumOfElements, ByVal el, ByVal BarLength, ByVal DU, ByVal DV, ByVal Extension, ByVal DirVec)
         Dim curLength As Double = BarLength(el) + Extension(el)
 
         DirVec(1, 1) = (BarLength(el) + DU(el)) / curLength
@@ -273,7 +273,7 @@ Module TrussAnalysis
     ''' Computes length and direction cosines. For example, (0,0) to (5,3) gives L ≈ 5.831, c ≈
     ''' 0.857, s ≈ 0.514. The two end nodes of a bar must not coincide.
     ''' </summary>
-    Public Sub ComputeBarForces(ByVal NoOfNodes, ByVal NumOfElements, ByVal XNode, ByVal YNode, ByVal ICONN, ByVal JCONN, ByVal T11, ByVal T12, ByVal T21, ByVal T22, ByVal BarLength)
+    Public Sub ComputeBarGeometry(ByVal NoOfNodes, ByVal NumOfElements, ByVal XNode, ByVal YNode, ByVal ICONN, ByVal JCONN, ByVal T11, ByVal T12, ByVal T21, ByVal T22, ByVal BarLength)
         Dim el As Object
         Dim dx As Double
         Dim dy As Double
@@ -295,7 +295,7 @@ Module TrussAnalysis
     ''' Geometric stiffness N/l³·[dv², -dv·lx; -dv·lx, lx²], with lx = L + du and l the current
     ''' length. Since lx² + dv² = l², this equals N/l·(I - d·dᵀ) for the unit vector d.
     ''' </summary>
-    Public Sub BuildElementStiffness(ByVal NumOfElements, ByVal el, ByVal BarLength, ByVal DU, ByVal DV, ByVal Extension, ByVal Force, ByVal KG)
+    Public Sub BuildGeometricStiffness(ByVal NumOfElements, ByVal el, ByVal BarLength, ByVal DU, ByVal DV, ByVal Extension, ByVal Force, ByVal KG)
         Dim denom As Double = BarLength(el) + Extension(el)
         denom = denom * denom * denom
 
@@ -312,7 +312,7 @@ Module TrussAnalysis
     ''' Plain product C = A·B. C(i, j) is cleared before A and B are read, so C must not be the same
     ''' array as A or B.
     ''' </summary>
-    Public Sub AssembleGlobalStiffness(ByVal Rows, ByVal Inner, ByVal Cols, ByVal A, ByVal B, ByVal C)
+    Public Sub MultiplyMatrices(ByVal Rows, ByVal Inner, ByVal Cols, ByVal A, ByVal B, ByVal C)
         Dim i, j, k As Object
 
         For i = 1 To Rows
@@ -325,7 +325,7 @@ Module TrussAnalysis
         Next i
     End Sub
 
-    Public Sub AccumulateNodalSums(ByVal Rows, ByVal Cols, ByVal A, ByVal B, ByVal C)
+    Public Sub AddMatrices(ByVal Rows, ByVal Cols, ByVal A, ByVal B, ByVal C)
         Dim i, j As Object
 
         For i = 1 To Rows
@@ -335,7 +335,7 @@ Module TrussAnalysis
         Next i
     End Sub
 
-    Public Sub ZeroConstrainedRows(ByVal NumOfElements, ByVal DU, ByVal DV, ByVal PreForce, ByVal NumOfDOF, ByVal Disp)
+    Public Sub InitializeState(ByVal NumOfElements, ByVal DU, ByVal DV, ByVal PreForce, ByVal NumOfDOF, ByVal Disp)
         Dim i, j As Object
 
         For i = 1 To NumOfElements
@@ -369,7 +369,7 @@ Module TrussAnalysis
 
         'FORWARD ELIMINATION
         For i = 1 To N - 1
-            PivotAndEliminate(A, B, N, i, Perm)
+            PivotAndNormalize(A, B, N, i, Perm)
             For row = i + 1 To N
                 ' A(i, i) is already 1 after normalizing, so the entry itself is the elimination
                 ' factor.
@@ -411,7 +411,7 @@ Module TrussAnalysis
     ''' entry's row into row k and its column into column k, recording the column swap in Perm. It
     ''' then divides row k and B(k) by the pivot so that A(k, k) = 1.
     ''' </summary>
-    Public Sub PivotAndEliminate(ByVal A, ByVal B, ByVal N, ByVal k, ByVal Perm)
+    Public Sub PivotAndNormalize(ByVal A, ByVal B, ByVal N, ByVal k, ByVal Perm)
         Dim col, row, i, j, normCol As Object
         Dim tmp As Double
         Dim pivotRow, pivotCol As Integer
@@ -470,7 +470,7 @@ Module TrussAnalysis
         B(k) = B(k) / pivot
     End Sub
 
-    Public Sub CalculateNodalContributions(ByVal NumOfElements, ByVal el, ByVal T11, ByVal T12, ByVal T21, ByVal T22, ByVal TI, ByVal TJ)
+    Public Sub BuildEndTransforms(ByVal NumOfElements, ByVal el, ByVal T11, ByVal T12, ByVal T21, ByVal T22, ByVal TI, ByVal TJ)
         TI(1, 1) = -T11(el)
         TI(1, 2) = -T12(el)
         TI(2, 1) = -T21(el)
@@ -486,7 +486,7 @@ Module TrussAnalysis
     ''' DU is the relative end displacement along the original bar axis, and DV is the component
     ''' across it.
     ''' </summary>
-    Public Sub ApplyDisplacementIncrement(ByVal NumOfElements, ByVal DU, ByVal DV, ByVal T11, ByVal T12, ByVal T21, ByVal T22, ByVal Disp, ByVal NumOfDOF, ByVal ICONN, ByVal JCONN)
+    Public Sub ComputeBarDeformations(ByVal NumOfElements, ByVal DU, ByVal DV, ByVal T11, ByVal T12, ByVal T21, ByVal T22, ByVal Disp, ByVal NumOfDOF, ByVal ICONN, ByVal JCONN)
         Dim el As Object
         Dim u1, u2, v1, v2 As Double
         Dim i1, j1 As Integer
@@ -508,7 +508,7 @@ Module TrussAnalysis
     ''' XNew and YNew are the deformed positions. cc and df keep the undeformed coordinates, so
     ''' lengths are always measured from the original geometry.
     ''' </summary>
-    Public Sub RecoverElementStresses(ByVal NoOfNodes, ByVal NumOfElements, ByVal Force, ByVal Disp, ByVal NumOfDOF, ByVal PreForce, ByVal XNode, ByVal YNode, ByVal XNew, ByVal YNew)
+    Public Sub ComputeDeformedPositions(ByVal NoOfNodes, ByVal NumOfElements, ByVal Force, ByVal Disp, ByVal NumOfDOF, ByVal PreForce, ByVal XNode, ByVal YNode, ByVal XNew, ByVal YNew)
         Dim node, el As Object
         Dim k As Integer
         Dim ux, uy, xn, yn As Double
@@ -534,7 +534,7 @@ Module TrussAnalysis
     ''' Example: L = 5, du = 0.01, dv = 0, E = 50000 gives Extension = 0.01 and Force = PreForce +
     ''' 50000·0.01/5 = PreForce + 100.
     ''' </summary>
-    Public Sub UpdateNodalStiffnessSums(ByVal NumOfElements, ByVal BarLength, ByVal DU, ByVal DV, ByVal Extension, ByVal PreForce, ByVal Force, ByVal EModulus)
+    Public Sub UpdateBarForces(ByVal NumOfElements, ByVal BarLength, ByVal DU, ByVal DV, ByVal Extension, ByVal PreForce, ByVal Force, ByVal EModulus)
         Dim el As Object
 
         For el = 1 To NumOfElements
@@ -579,38 +579,38 @@ Module TrussAnalysis
             baseI = (ICONN(el) - 1) * 2
             baseJ = (JCONN(el) - 1) * 2
 
-            CalculateNodalContributions(NumOfElements, el, T11, T12, T21, T22, TI, TJ)
-            AssembleElementLoads(NumOfElements, el, BarLength, DU, DV, Extension, DirVec)
-            BuildElementStiffness(NumOfElements, el, BarLength, DU, DV, Extension, Force, KG)
+            BuildEndTransforms(NumOfElements, el, T11, T12, T21, T22, TI, TJ)
+            ComputeDirectionVector(NumOfElements, el, BarLength, DU, DV, Extension, DirVec)
+            BuildGeometricStiffness(NumOfElements, el, BarLength, DU, DV, Extension, Force, KG)
 
             'ELEMENT STIFFNESS IN LOCAL COORD SYS
             TransposeMatrix(1, 2, DirVec, DirT)
-            AssembleGlobalStiffness(2, 1, 2, DirT, DirVec, KE)
+            MultiplyMatrices(2, 1, 2, DirT, DirVec, KE)
             EoverL = EModulus(el) / BarLength(el)
             ScaleMatrix(2, 2, KE, EoverL)
             ' The output aliases the first input. This works only because the sum is taken element
             ' by element.
-            AccumulateNodalSums(2, 2, KE, KG, KE)
+            AddMatrices(2, 2, KE, KG, KE)
 
             'ROTATE TO GLOBAL COORD SYS
             TransposeMatrix(2, 2, TI, TIt)
-            AssembleGlobalStiffness(2, 2, 2, TIt, KE, Tmp)
+            MultiplyMatrices(2, 2, 2, TIt, KE, Tmp)
             ' TI = -TJ, so K11 = K22 = -K12, and K21 is K12 transposed.
-            AssembleGlobalStiffness(2, 2, 2, Tmp, TI, K11)
-            AssembleGlobalStiffness(2, 2, 2, Tmp, TJ, K12)
+            MultiplyMatrices(2, 2, 2, Tmp, TI, K11)
+            MultiplyMatrices(2, 2, 2, Tmp, TJ, K12)
             TransposeMatrix(2, 2, K12, K21)
             TransposeMatrix(2, 2, TJ, TJt)
             ' Tmp is reused here, so K11 and K12 must be formed before this line.
-            AssembleGlobalStiffness(2, 2, 2, TJt, KE, Tmp)
-            AssembleGlobalStiffness(2, 2, 2, Tmp, TJ, K22)
+            MultiplyMatrices(2, 2, 2, TJt, KE, Tmp)
+            MultiplyMatrices(2, 2, 2, Tmp, TJ, K22)
 
             'INTERNAL FORCE VECTOR
-            AssembleGlobalStiffness(2, 2, 1, TIt, DirT, FVec)
+            MultiplyMatrices(2, 2, 1, TIt, DirT, FVec)
             For i = 1 To 2
                 FInt(baseI + i) = FInt(baseI + i) + FVec(i, 1) * Force(el)
             Next i
 
-            AssembleGlobalStiffness(2, 2, 1, TJt, DirT, FVec)
+            MultiplyMatrices(2, 2, 1, TJt, DirT, FVec)
             For m = 1 To 2
                 FInt(baseJ + m) = FInt(baseJ + m) + FVec(m, 1) * Force(el)
             Next m
@@ -636,7 +636,7 @@ Module TrussAnalysis
     ''' The row and column then become an identity row with R(i) = Disp(i). Fixed DOFs start at zero
     ''' in Disp and get a zero increment, so they stay at zero.
     ''' </summary>
-    Public Sub ApplyLoadFactors(ByVal NumOfDOF, ByVal K, ByVal R, ByVal Disp, ByVal Fixed)
+    Public Sub ApplyFixedDofs(ByVal NumOfDOF, ByVal K, ByVal R, ByVal Disp, ByVal Fixed)
         Dim i, j As Object
 
         For i = 1 To NumOfDOF
