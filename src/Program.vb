@@ -1,6 +1,6 @@
 Module TrussAnalysis
 
-    Public SharedValues(100) As Object
+    Public ElementPrestress(100) As Object
 
     Private NN As Integer = 12
     Private NE As Integer = 6
@@ -11,8 +11,8 @@ Module TrussAnalysis
     Private SupportTable(300, 3) As Object
 
     Public Sub RunAnalysis()
-        Dim cc(300) As Object
-        Dim df(300) As Object
+        Dim XNode(300) As Object
+        Dim YNode(300) As Object
         Dim ICONN(200) As Object
         Dim JCONN(200) As Object
         Dim ifixedG(600) As Object
@@ -29,9 +29,9 @@ Module TrussAnalysis
         Dim DV(200) As Object
         Dim Extension(200) As Object
         Dim AxialForce(200) As Object
-        Dim dum12(300) As Object
+        Dim InternalForce(300) As Object
         Dim PreForce(200) As Object
-        Dim dum11(300) As Object
+        Dim Residual(300) As Object
         Dim DeltaDisp(300) As Object
         Dim Disp(300) As Object
         Dim Perm(100) As Object
@@ -67,7 +67,7 @@ Module TrussAnalysis
         ModelAndAnalysis.Model.AddElement(1, 1, 2, 3)
         ModelAndAnalysis.Model.NumELEMENTS = 2
 
-        ' Node numbers count from 1 because they index cc and df directly.
+        ' Node numbers count from 1 because they index XNode and YNode directly.
         ModelAndAnalysis.Model.Element(0).NodeI = 1
         ModelAndAnalysis.Model.Element(0).NodeJ = 2
 
@@ -111,10 +111,10 @@ Module TrussAnalysis
         ' ASSEMBLY PHASE
 
         ms = n1 * 2
-        ' cc and df are indexed by node number from 1, which ICONN and JCONN use directly.
+        ' XNode and YNode are indexed by node number from 1, which ICONN and JCONN use directly.
         For a1 = 1 To n1
-            cc(a1) = ModelAndAnalysis.Model.Node(a1 - 1).X.GivenValue
-            df(a1) = ModelAndAnalysis.Model.Node(a1 - 1).Y.GivenValue
+            XNode(a1) = ModelAndAnalysis.Model.Node(a1 - 1).X.GivenValue
+            YNode(a1) = ModelAndAnalysis.Model.Node(a1 - 1).Y.GivenValue
         Next
 
         For lg = 1 To m1
@@ -156,7 +156,7 @@ Module TrussAnalysis
 
         Next ee
 
-        ComputeBarGeometry(n1, m1, cc, df, ICONN, JCONN, T11, T12, T21, T22, BarLength)
+        ComputeBarGeometry(n1, m1, XNode, YNode, ICONN, JCONN, T11, T12, T21, T22, BarLength)
         ' This must come before the first force update, so that with DU = DV = 0 each bar starts
         ' at Force = PreForce.
         InitializeState(m1, DU, DV, PreForce, ms, Disp)
@@ -167,18 +167,18 @@ Module TrussAnalysis
 
             tt += 1
 
-            AssembleStiffnessMatrix(RigK, m1, ICONN, JCONN, T11, T12, T21, T22, BarLength, DU, DV, Extension, AxialForce, moduluse, dum12, ms)
+            AssembleStiffnessMatrix(RigK, m1, ICONN, JCONN, T11, T12, T21, T22, BarLength, DU, DV, Extension, AxialForce, moduluse, InternalForce, ms)
 
             ' Residual is external load minus internal force. The solve gives the displacement
             ' increment that reduces it.
             For i = 1 To ms
-                dum11(i) = FG(i) - dum12(i)
+                Residual(i) = FG(i) - InternalForce(i)
             Next i
 
             'solver route
             '=============================
-            ApplyFixedDofs(ms, RigK, dum11, Disp, ifixedG)
-            SolveLinearSystem(ms, RigK, dum11, DeltaDisp, Perm)
+            ApplyFixedDofs(ms, RigK, Residual, Disp, ifixedG)
+            SolveLinearSystem(ms, RigK, Residual, DeltaDisp, Perm)
 
             For i = 1 To ms
                 ' Disp holds total displacements and DeltaDisp only this pass's increment.
@@ -219,9 +219,9 @@ Module TrussAnalysis
             ' error1 starts at 0, so on the first pass Norm is 1 whenever L1 is nonzero. The exit
             ' test runs only from the second pass on.
             If tt = 1 Then
-                ComputeDeformedPositions(n1, m1, AxialForce, Disp, ms, PreForce, cc, df, XNew, YNew)
+                ComputeDeformedPositions(n1, m1, AxialForce, Disp, ms, PreForce, XNode, YNode, XNew, YNew)
             Else
-                ComputeDeformedPositions(n1, m1, AxialForce, Disp, ms, PreForce, cc, df, XNew, YNew)
+                ComputeDeformedPositions(n1, m1, AxialForce, Disp, ms, PreForce, XNode, YNode, XNew, YNew)
 
                 If Not (Math.Abs(Norm) >= tolerance) Then
 
@@ -341,8 +341,8 @@ Module TrussAnalysis
         For i = 1 To NumOfElements
             DU(i) = 0
             DV(i) = 0
-            ' Prestress of element i is read from SharedValues(i), with elements numbered from 1.
-            PreForce(i) = SharedValues(i)
+            ' Prestress of element i is read from ElementPrestress(i), with elements numbered from 1.
+            PreForce(i) = ElementPrestress(i)
         Next i
 
         For j = 1 To NumOfDOF
@@ -505,7 +505,7 @@ Module TrussAnalysis
     End Sub
 
     ''' <summary>
-    ''' XNew and YNew are the deformed positions. cc and df keep the undeformed coordinates, so
+    ''' XNew and YNew are the deformed positions. XNode and YNode keep the undeformed coordinates, so
     ''' lengths are always measured from the original geometry.
     ''' </summary>
     Public Sub ComputeDeformedPositions(ByVal NoOfNodes, ByVal NumOfElements, ByVal Force, ByVal Disp, ByVal NumOfDOF, ByVal PreForce, ByVal XNode, ByVal YNode, ByVal XNew, ByVal YNew)
