@@ -79,7 +79,7 @@ Module BeamFormulas
         End If
     End Function
 
-    Function ComputeEndForceResultant(ByVal ea As Double, ByVal ei As Double, ByVal x As Double, ByVal dx As Double, ByVal dy As Double, ByVal length As Double, ByVal disp1 As MathGeometry.TwoDPoint, ByVal disp2 As MathGeometry.TwoDPoint, ByVal rot1 As Double, ByVal rot2 As Double, ByVal load1 As MathGeometry.TwoDPoint, ByVal load2 As MathGeometry.TwoDPoint) As MathGeometry.TwoDPoint
+    Function ComputeLocalDisplacement(ByVal ea As Double, ByVal ei As Double, ByVal x As Double, ByVal dx As Double, ByVal dy As Double, ByVal length As Double, ByVal disp1 As MathGeometry.TwoDPoint, ByVal disp2 As MathGeometry.TwoDPoint, ByVal rot1 As Double, ByVal rot2 As Double, ByVal load1 As MathGeometry.TwoDPoint, ByVal load2 As MathGeometry.TwoDPoint) As MathGeometry.TwoDPoint
         Dim p1, p2 As MathGeometry.TwoDPoint
         Dim pos, angle, bendingLoad As Double
         Dim u1, u2 As MathGeometry.TwoDPoint
@@ -117,7 +117,7 @@ Module BeamFormulas
             axialLoad = CDbl((-(p2.X - p1.X) / (6 * length) * pos ^ 3 - p1.X / 2 * pos ^ 2 + disp * pos) / ea)
         End If
         ' This term is zero at both ends. For example, at x = L/2 it gives qL^4/(384·EI).
-        bendingLoad = CDbl(ComputeMomentTerm(pos, length, baseLoad.Y, ei))
+        bendingLoad = CDbl(UniformLoadDeflection(pos, length, baseLoad.Y, ei))
         ' This term is also zero at both ends: at x = L the bracket is 3L³ − 2L³ − L³ = 0.
         bendingLoad += ComputeCubicLoadIntegral(pos, length, loadDelta.Y, ei)
         sumX = axial + axialLoad
@@ -127,8 +127,8 @@ Module BeamFormulas
         Return result
     End Function
 
-    Function ComputeMomentTerm(ByVal x As Double, ByVal length As Double, ByVal q As Double, ByVal EI As Double) As Object
-        ComputeMomentTerm = q * x ^ 2 * (x - length) ^ 2 / (24 * EI)
+    Function UniformLoadDeflection(ByVal x As Double, ByVal length As Double, ByVal q As Double, ByVal EI As Double) As Object
+        UniformLoadDeflection = q * x ^ 2 * (x - length) ^ 2 / (24 * EI)
     End Function
 
     Function ComputeCubicLoadIntegral(ByVal x As Double, ByVal length As Double, ByVal q As Double, ByVal EI As Double) As Double
