@@ -269,7 +269,7 @@ Partial Public Class FrmMain
         End If
 
         ' Runs on every release, whatever the button, before the drawing checks.
-        Call ViewHelpers.RecordHistory()
+        Call ViewHelpers.RecordViewHistory()
 
         If e.Button = Windows.Forms.MouseButtons.Left Then
             ' No element is added when the release is on the start node itself

@@ -506,7 +506,7 @@ Partial Public Class FrmMain
         Dim modelX As Double
         Dim newX As Double
         Dim newY As Double
-        ' The cursor is swapped during the zoom and restored at the end. RecordHistory runs even
+        ' The cursor is swapped during the zoom and restored at the end. RecordViewHistory runs even
         ' when no zoom took place.
         Dim previousCursor As Cursor = PicDrawing.Cursor
         PicDrawing.Cursor = New Cursor(Me.GetType, TextDecoder.DecodeString(-1800219199))
@@ -532,7 +532,7 @@ Partial Public Class FrmMain
             ModelRenderer.PaintToPictureBox(PicDrawing, TrussSession.CurrentInput, TrussSession.Display)
         End If
 
-        ViewHelpers.RecordHistory()
+        ViewHelpers.RecordViewHistory()
         PicDrawing.Cursor = previousCursor
 
     End Sub

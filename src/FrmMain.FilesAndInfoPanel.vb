@@ -168,7 +168,7 @@ Partial Public Class FrmMain
         TrussSession.CurrentTool = TrussSession.ToolMode.Normal
         Me.PictureBox1.Cursor = Cursors.Cross
         ViewHelpers.ResetModelHistory()
-        ViewHelpers.ResetHistory()
+        ViewHelpers.ResetViewHistory()
         ' Undo is enabled only when ViewHistoryIndex is nonzero after the history reset.
         If TrussSession.ViewHistoryIndex = 0 Then
             Me.tsbUndo.Enabled = False

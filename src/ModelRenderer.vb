@@ -1672,7 +1672,7 @@ Module ModelRenderer
         End If
 
         If recordHistory Then
-            ViewHelpers.RecordHistory()
+            ViewHelpers.RecordViewHistory()
         End If
     End Sub
 
@@ -1741,7 +1741,7 @@ Module ModelRenderer
             Next
         End If
 
-        ViewHelpers.RecordHistory()
+        ViewHelpers.RecordViewHistory()
     End Sub
 
     ''' <summary>

@@ -72,7 +72,7 @@ Module ViewHelpers
         Return False
     End Function
 
-    Public Sub RecordHistory()
+    Public Sub RecordViewHistory()
 
         ' A new entry of the view's scale and offsets is stored only when the history is empty
         ' or a value differs from the current entry.
@@ -107,11 +107,11 @@ Module ViewHelpers
 
     End Sub
 
-    Public Sub ResetHistory()
+    Public Sub ResetViewHistory()
 
-        ' Setting -1 forces RecordHistory to store the current counts as entry 0 and disable undo.
+        ' Setting -1 forces RecordViewHistory to store the current counts as entry 0 and disable undo.
         TrussSession.ViewHistoryIndex = -1
-        RecordHistory()
+        RecordViewHistory()
 
     End Sub
 
