@@ -509,7 +509,7 @@ Partial Public Class FrmMain
                 Case TrussSession.ViewMode.AxialStrains, TrussSession.ViewMode.ColorStrains
                     _cursorLabelText = MathUtils.FormatFixed(values(2), ModelAndAnalysis.Model.Decimals.Strain) & TextHelpers.PrefixIfNotEmpty(ModelAndAnalysis.Model.Units.Strain)
                 Case TrussSession.ViewMode.Deformed
-                    Dim d As MathGeometry.TwoDPoint = ModelAndAnalysis.Model.DeflectedPoint(_pickedElement, location)
+                    Dim d As MathGeometry.TwoDPoint = ModelAndAnalysis.Model.DisplacementAt(_pickedElement, location)
                     _cursorLabelText = MathUtils.FormatFixed(Math.Sqrt(d.X ^ 2 + d.Y ^ 2), ModelAndAnalysis.Model.Decimals.Displacement) & TextHelpers.PrefixIfNotEmpty(ModelAndAnalysis.Model.Units.Displacement)
                 Case Else
                     _cursorLabelText = MathUtils.FormatFixed(values(0), ModelAndAnalysis.Model.Decimals.Force) & TextHelpers.PrefixIfNotEmpty(ModelAndAnalysis.Model.Units.Force)

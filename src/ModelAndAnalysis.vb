@@ -812,7 +812,7 @@ Partial Module ModelAndAnalysis
 
         ''' <summary>
         ''' Swapping the ends reverses the I-to-J direction that ElementAngle and
-        ''' DeflectedPoint measure from.
+        ''' DisplacementAt measure from.
         ''' </summary>
         Public Sub FlipElement(ByVal E As Long)
             Dim T As Long = Element(E - 1).NodeI
@@ -1153,7 +1153,7 @@ Partial Module ModelAndAnalysis
             End If
         End Function
 
-        Public Function DeflectedPoint(ByVal E As Long, ByVal Location As Double) As MathGeometry.TwoDPoint
+        Public Function DisplacementAt(ByVal E As Long, ByVal Location As Double) As MathGeometry.TwoDPoint
             Dim D1 As Long = Element(E - 1).NodeI
             Dim D2 As Long = Element(E - 1).NodeJ
             Dim L As Double = ElementLengthInUnits(E)
