@@ -14,9 +14,9 @@ Module ModelRenderer
     Public Sub PaintToPictureBox(uiPictureBox As PictureBox, uiView As TrussSession.AnalysisInput, ByVal plotType As TrussSession.ViewMode)
 
         Call RenderToBuffer(uiPictureBox, uiView, plotType)
-        Dim PBox As Graphics = uiPictureBox.CreateGraphics
-        PBox.DrawImage(TrussSession.DrawBuffer, 0, 0)
-        PBox.Dispose()
+        Dim boxGraphics As Graphics = uiPictureBox.CreateGraphics
+        boxGraphics.DrawImage(TrussSession.DrawBuffer, 0, 0)
+        boxGraphics.Dispose()
 
     End Sub
 
