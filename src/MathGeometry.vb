@@ -203,7 +203,7 @@ Friend Module MathGeometry
         Return New TwoDPoint With {.X = l, .Y = i}
     End Function
     '''<summary>Deg</summary>
-    Public Function ToPolarWrapped(A As TwoDPoint) As TwoDPoint
+    Public Function ToPolarDegrees(A As TwoDPoint) As TwoDPoint
         Dim l As Double = Magnitude(A)
         Dim i As Double = PolarAngle(A)
         Return New TwoDPoint With {.X = l, .Y = MathUtils.ToDegrees(i)}
@@ -217,7 +217,7 @@ Friend Module MathGeometry
         Return New TwoDPoint With {.X = l * Cos(i), .Y = l * Sin(i)}
     End Function
     '''<summary>Deg</summary>
-    Public Function FromPolarAdjusted(A As TwoDPoint) As TwoDPoint
+    Public Function FromPolarDegrees(A As TwoDPoint) As TwoDPoint
         Dim l As Double = A.X
         Dim i As Double = MathUtils.ToRadians(A.Y)
         Return New TwoDPoint With {.X = l * Cos(i), .Y = l * Sin(i)}
@@ -228,7 +228,7 @@ Friend Module MathGeometry
     ''' the foot of the perpendicular from C. The divisor b1 equals the squared length of AB, so A =
     ''' B gives NaN.
     ''' </summary>
-    Public Function IntersectLineWithOffset(A As TwoDPoint, b As TwoDPoint, c As TwoDPoint) As TwoDPoint
+    Public Function PerpendicularFoot(A As TwoDPoint, b As TwoDPoint, c As TwoDPoint) As TwoDPoint
         Dim d As Double = b.X - A.X
         Dim d2 As Double = b.Y - A.Y
         Dim a1 As Double = -d2
