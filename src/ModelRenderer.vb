@@ -28,7 +28,12 @@ Module ModelRenderer
         ' A Bitmap cannot have zero width or height. A collapsed box renders nothing and leaves
         ' the previous TrussSession.DrawBuffer in place, which PaintToPictureBox then shows again.
         If Not uiPictureBox.ClientSize.Width < 1 AndAlso Not uiPictureBox.ClientSize.Height < 1 Then
-            TrussSession.DrawBuffer = New Bitmap(uiPictureBox.Size.Width, uiPictureBox.Size.Height, uiPictureBox.CreateGraphics)
+            ' The previous bitmap and the box's Graphics are released here, so repeated renders
+            ' do not hold on to them.
+            Dim boxGraphics As Graphics = uiPictureBox.CreateGraphics
+            If TrussSession.DrawBuffer IsNot Nothing Then TrussSession.DrawBuffer.Dispose()
+            TrussSession.DrawBuffer = New Bitmap(uiPictureBox.Size.Width, uiPictureBox.Size.Height, boxGraphics)
+            boxGraphics.Dispose()
             TrussSession.DrawContext = Graphics.FromImage(TrussSession.DrawBuffer)
 
             With TrussSession.DrawContext

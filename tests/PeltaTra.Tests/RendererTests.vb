@@ -79,6 +79,10 @@ Public Class RendererTests
         ' The load of 10 down at node 2 is the largest, so its 80 px arrow stands above the node.
         Dim top = At(v, 1, 1)
         Assert.True(Near(New PointF(top.X, top.Y - 40), SettingsAccess.GetSettings().ColorsModel_NodalLoads))
+        ' The next paint releases the bitmap it replaces.
+        Dim previous = TrussSession.DrawBuffer
+        ModelRenderer.PaintToPictureBox(box, v, TrussSession.ViewMode.Model)
+        Assert.Throws(Of ArgumentException)(Function() previous.Width)
     End Sub
 
     <Fact>
@@ -98,6 +102,11 @@ Public Class RendererTests
         Assert.Equal(v.Scales.SymbolSize, fitted.Scales.SymbolSize)
         Assert.Equal(3.0, fitted.Scales.ForceScale)
         Assert.Equal(200L, GeometryDrawing.ToDeviceLong(2, fitted.Transform))
+        ' Two nodes at one point span no box, so the view is kept.
+        ModelAndAnalysis.Model.AddNode(2, 1)
+        fitted = ModelRenderer.ComputeFittedView(box, v, TrussSession.ViewMode.Model)
+        Assert.Equal(v.Transform.Scale, fitted.Transform.Scale)
+        Assert.Equal(v.Scales.SymbolSize, fitted.Scales.SymbolSize)
     End Sub
 
     <Theory>
