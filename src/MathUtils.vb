@@ -367,8 +367,10 @@ Module MathUtils
             Case 0
                 ' The product is non-negative only when c lies between a and b, in either order.
                 ' Example: a = 2, b = 5, c = 5 gives 3 * 0 = 0. Case 0 counts the endpoints as
-                ' inside.
-                If (c - a) * (b - c) >= 0 Then
+                ' inside, and lets the product fall short of 0 by DecimalPointPosotion times the
+                ' squared values, so a computed c that round-off put just past a zero-width range
+                ' (a = b, as for the X of a vertical segment) still counts.
+                If (c - a) * (b - c) >= -DecimalPointPosotion * (a * a + b * b + c * c) Then
                     Return True
                 Else
                     Return False

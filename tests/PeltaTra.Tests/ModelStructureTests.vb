@@ -51,4 +51,12 @@ Public Class ModelStructureTests
         Assert.Equal(0L, m.FindNode(New MathGeometry.TwoDPoint With {.X = 5.05, .Y = 3}, 0))
     End Sub
 
+    <Fact>
+    Public Sub SegmentsIntersectFindsAVerticalSegmentCrossingASlantedOne()
+        ' The crossing's X comes out as 1.0999999999999999, just off the vertical segment's X.
+        Dim p = Function(x As Double, y As Double) New MathGeometry.TwoDPoint With {.X = x, .Y = y}
+        Assert.True(MathGeometry.SegmentsIntersect(p(1.1, 0), p(1.1, 5), p(-4.1, 1.5), p(14.2, 2.4)))
+        Assert.False(MathGeometry.SegmentsIntersect(p(1.1, 0), p(1.1, 5), p(-4.1, 1.5), p(1, 2.4)))
+    End Sub
+
 End Class
